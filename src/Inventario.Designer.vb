@@ -1,0 +1,56 @@
+Partial Class invent
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EdiciónToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SalirToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ModificarYAgregarToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents txtcode As System.Windows.Forms.TextBox
+    Friend WithEvents txtsearch As System.Windows.Forms.TextBox
+    Friend WithEvents txtprovee As System.Windows.Forms.TextBox
+    Friend WithEvents txtdescribe As System.Windows.Forms.TextBox
+    Friend WithEvents txtextras As System.Windows.Forms.TextBox
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents txtidprovee As System.Windows.Forms.TextBox
+    Friend WithEvents cmddepart As System.Windows.Forms.Button
+    Friend WithEvents cmdprovee As System.Windows.Forms.Button
+    Friend WithEvents OtrosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblcrearaqui As System.Windows.Forms.Label
+    Friend WithEvents AvanzadosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InsertarImagenDeProductoToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BuscarPorListadoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EntradaDeProToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InformeDeCostoDeInventarioToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ModificarCódigoDeProductoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DescomprometerExistenciasDeEsteCodiToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DesaspciarImagenDeProductoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DuplicarImagenDeProductoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DesbloquearCasillasDePorcentajeDiferencialToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tpl1 As System.Windows.Forms.ToolTip
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents TabControl2 As System.Windows.Forms.TabControl
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents button2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmdcancel As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnrevisar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btninicia As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TableLayoutPanel2 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents cmdsalvar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents NuevoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GuardarToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CancelarToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripButton3 As System.Windows.Forms.ToolStripButton
+End Class

@@ -1,0 +1,63 @@
+Partial Class RecepcInven
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents txtnumfac As System.Windows.Forms.TextBox
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents txtemite As System.Windows.Forms.DateTimePicker
+    Friend WithEvents txtobservadoc As System.Windows.Forms.TextBox
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents txtdaterecibe As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents txthora As System.Windows.Forms.TextBox
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents txttransporte As System.Windows.Forms.TextBox
+    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents lbltotalarfail As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents lblqtyOK As System.Windows.Forms.Label
+    Friend WithEvents ToolStrip2 As System.Windows.Forms.ToolStrip
+    Friend WithEvents date2 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dbhistoric As System.Windows.Forms.DataGridView
+    Friend WithEvents tlfind As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStrip3 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripLabel2 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents ToolStripSeparator18 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton15 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton16 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripLabel3 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents lblordencompra As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents ToolStripDropDownButton2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents txtcontrolnro As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents lbltipoproducto As System.Windows.Forms.Label
+    Friend WithEvents lblproductos As System.Windows.Forms.Label
+    Friend WithEvents cmbuni As System.Windows.Forms.Label
+    Friend WithEvents lblanotherheads As System.Windows.Forms.Label
+    Friend WithEvents lblfeetanother As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents lblqtyfail As System.Windows.Forms.Label
+    Friend WithEvents tlfiltrar As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem5 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuporidprovee As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PorIdProveedorToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents PorAplicarToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ParcialmenteAplicadaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TotalmenteAplicadaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MostrarTodoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblque As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents txtbuscar As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripLabel1 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents tlterminar As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents YPrepararParaCargaPorComprasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+
+End Class

@@ -1,0 +1,56 @@
+Partial Class ventas
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Button29 As System.Windows.Forms.Button
+    Friend WithEvents Button26 As System.Windows.Forms.Button
+    Friend WithEvents Button25 As System.Windows.Forms.Button
+    Friend WithEvents Button24 As System.Windows.Forms.Button
+    Friend WithEvents Button23 As System.Windows.Forms.Button
+    Friend WithEvents Button8 As System.Windows.Forms.Button
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents QuitarTodosLosProductosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ProductoExtraToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ConfigurarTablaDeAccesoRapidoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents lbltablecontrolA As System.Windows.Forms.Label
+    Friend WithEvents MostrarHiperTablaDeProductosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CambiarLugarToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents pbimage1 As System.Windows.Forms.PictureBox
+    Friend WithEvents UnirOFusionarAOtraMesaBarraToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LblCode As System.Windows.Forms.Label
+    Friend WithEvents ct3 As System.Windows.Forms.Label
+    Friend WithEvents ct2 As System.Windows.Forms.Label
+    Friend WithEvents ct1 As System.Windows.Forms.Label
+    Friend WithEvents lblcontorno As System.Windows.Forms.Label
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents btndeparta As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btntabla As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmdprecio2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton6 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton9 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tlprefac As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton4 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton5 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton7 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Panel8 As System.Windows.Forms.Panel
+    Friend WithEvents lbli3 As System.Windows.Forms.Label
+    Friend WithEvents lbli2 As System.Windows.Forms.Label
+    Friend WithEvents TxtPrecio As System.Windows.Forms.ComboBox
+    Friend WithEvents MnuEscogerPrecios As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ModoBalanzaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnubuscardeparta As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripButton3 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tldelivery As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Lc1 As System.Windows.Forms.Label
+    Friend WithEvents PredefinirPagosMultiplesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CambiarMesoneroToolStripMenuItem As ToolStripMenuItem
+End Class
