@@ -17,13 +17,6 @@ Imports Hotel.frmFacturacion_New
 
 Partial Public Class Facturacion
     ''' <summary>
-    ''' These builders are read with ToString on every page, so each must be non-Nothing before
-    ''' printing starts, even when empty.
-    ''' </summary>
-    Dim det_pago1, clinti1, cii1, diri1, tili1, FechaEmite1, FechaVence1, Vendedor1, NdetallesExtras,
-        mensajeNuevo1, Transportes1, cajasbulticos1, MonedaSe As System.Text.StringBuilder
-
-    ''' <summary>
     ''' PrintPage handler for the service-order ticket. It is called once per page and draws
     ''' header, client, contact, reference, features, then as many item rows as fit.
     ''' </summary>

@@ -33,7 +33,7 @@ Public Class FctDig_emisionCo
     Dim RangoHasta2 As String
     Dim NemailTrash As String
     Dim PrefijoNAjuste As String
-    Dim nxprofilCountry As New Datas_COL
+    Dim nxprofilCountry As New COL_Datas
 
 
     Const LlinkkDefault As String = "https://test.endpoint.emision.co/"

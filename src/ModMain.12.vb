@@ -1,5 +1,4 @@
 Partial Module ModMain
-    Friend Const Lomasnuevo = "http://www.vendor.example/ve/productos/hotel_/last_modified10.html"
 
     '---> LAS VARIABLES A UTILIZAR PARA LAS CONEXIONES IP
     '--variables para el servidor (la del nombre del IP de nuestro servidor

@@ -100,7 +100,7 @@ Partial Public Class Pagos
         If MyCodeCountry = 170 Then 'COL
             btnmoredata.Enabled = True
             cmbidentifica.Enabled = True
-            Dim cl As New Datas_COL
+            Dim cl As New COL_Datas
             cl.Listar_Identificacion(cmbidentifica)
 
             cmbcontribuye.Enabled = True

@@ -1,0 +1,2 @@
+Public Class Balanzas_all
+End Class

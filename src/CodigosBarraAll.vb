@@ -1,0 +1,2 @@
+Public Class CodigosBarraAll
+End Class

@@ -1,0 +1,2 @@
+Public Class ReportsAll
+End Class
