@@ -19,7 +19,7 @@ Partial Public Class AdminProceso
         If bfind = 0 Then
             Exit Function
         End If
-        If CBool(ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal)) = False Then
+        If CBool(ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal)) = False Then
             Exit Function
         End If
         ' MyData, MyCommand and MyAdapter are shared with the other loaders. Every field of this
@@ -179,7 +179,7 @@ Partial Public Class AdminProceso
         If dinu = 0 Then
             Exit Sub
         End If
-        If CBool(ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal)) = False Then
+        If CBool(ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal)) = False Then
             Exit Sub
         End If
         Try
@@ -262,7 +262,7 @@ Partial Public Class AdminProceso
 
         If dinucta = 0 Then Exit Function
         LblHuespedasign.Text = 0
-        If CBool(ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal)) = False Then Exit Function
+        If CBool(ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal)) = False Then Exit Function
         Try
             Dim xfil As Integer
             MyData = New DataTable
@@ -348,7 +348,7 @@ Partial Public Class AdminProceso
         dbrestaurante.Rows.Clear()
         SumarRestaurant()
 
-        If CBool(ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal)) = False Then Return False
+        If CBool(ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal)) = False Then Return False
 
         Dim xtpuesto As Integer = DevTiposPuestosINT("H")
         Try

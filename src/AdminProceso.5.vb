@@ -86,7 +86,7 @@ Partial Public Class AdminProceso
         ' fails.
         dbservicios.Rows.Clear()
         SumarServicios()
-            If Not ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then Return False
+            If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then Return False
             With dbservicios
             Dim tipo As Integer = DevTiposPuestosINT("H")
             Try

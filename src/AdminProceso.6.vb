@@ -122,7 +122,7 @@ Partial Public Class AdminProceso
     Friend Function FindCuentaLocal(ByVal bfind As Integer) As Boolean
         ' An id of 0 means no registration, so the form is left untouched.
         If bfind = 0 Then Return False
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then Return False
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Return False
         MyData = New DataTable
         MyCommand.Connection = CoN
         MyCommand.CommandText = "select * FROM prereserv where prid=" & bfind & ";"

@@ -8,7 +8,7 @@ Partial Public Class AdminProceso
     Private Function TotalizarHabitacionesDisponibles(ByVal etipo As Integer, ByVal ecamas As Integer) As Integer
         Dim nrows As Integer
 
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then
             Return 0
         End If
         Try
@@ -92,7 +92,7 @@ Partial Public Class AdminProceso
 
         ' Exit Function here returns False, the same result as a plan that is not found.
         If bfind = 0 Then Exit Function
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then Exit Function
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Exit Function
 
         MyData = New DataTable
         MyCommand.Connection = CoN
@@ -263,7 +263,7 @@ Partial Public Class AdminProceso
     End Sub
 
     Function ObtieneNroHabitdisponible(ByVal ntipo As Integer, ByVal nespacio As Integer) As Integer
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then
             Return 0
         End If
         Try
@@ -296,7 +296,7 @@ Partial Public Class AdminProceso
     End Function
 
     Function ObtieneReservasFecha(ByVal ndate1 As String, ByVal ndate2 As String, ByVal ntipo As Integer, ByVal nplan As Integer) As Integer
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then
             Return 0
         End If
         Try

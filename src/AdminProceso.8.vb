@@ -279,7 +279,7 @@ Partial Public Class AdminProceso
         ' looked up.
         Toacc = 0
         'consulta de nro habitaciones
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then Exit Function
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Exit Function
         MyData = New DataTable
         MyCommand.Connection = CoN
         MyCommand.CommandText = "select hcode,htipo,hcat,hdes,hubica,hidplan FROM habitas where hcode='" & MySqlHelper.EscapeString(bfind) & "' and hstatusbusy=0;"

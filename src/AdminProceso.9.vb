@@ -392,7 +392,7 @@ Partial Public Class AdminProceso
         If dinucta = 0 Then Return False
         LblTotalcarsAsign.Text = 0
         ' A failed connection returns False and keeps the previous rows.
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then Exit Function
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Exit Function
         Try
             MyData = New DataTable
             MyCommand.Connection = CoN

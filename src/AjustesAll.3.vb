@@ -41,7 +41,7 @@ Partial Public Class AjustesAll
             llenarListaAjust()
             ' If the connection fails, the function exits with its default result of False while
             ' the grid keeps the lines read from file.
-            If Not ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then
+            If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then
                 Exit Function
             End If
             MyData = New DataTable
@@ -280,7 +280,7 @@ Partial Public Class AjustesAll
         ' Both dates are converted to year-month-day for the query. BETWEEN includes both ends of
         ' the range.
         Dim iConsul As String = "tras_fecha BETWEEN '" & FechaFormatedYMD(fecha1) & "' and '" & FechaFormatedYMD(fecha2) & "'"
-        If Not ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then
+        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then
             Exit Function
         End If
         MyData = New DataTable

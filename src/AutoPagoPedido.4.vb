@@ -233,7 +233,7 @@ Partial Public Class AutoPagoPedido
     Friend Function FindPseudoCodInVentas(ByVal Bfind As String) As Boolean
         ' An empty code returns False without touching the database.
         If Bfind = "" Then Exit Function
-        If Not conectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then Return False
+        If Not conectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then Return False
         MyData = New DataTable : MyCommand.Connection = CoN
         MyCommand.Parameters.Clear()
         MyCommand.CommandText = "select * from pseudoprod where pcodeasoc=@pcodeasoc"

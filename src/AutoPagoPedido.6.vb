@@ -16,7 +16,7 @@ Partial Public Class AutoPagoPedido
 
         ' If the connection fails, it returns before anything is cleared, so the previous item
         ' stays on screen.
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then
             Return False
         End If
 
@@ -222,7 +222,7 @@ Partial Public Class AutoPagoPedido
     ''' quantity, shows a message and refocuses the search box.
     ''' </summary>
     Friend Function BuscaPorinServicios(ByVal bfind As String) As Boolean
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then
             Return False
         End If
 

@@ -14,7 +14,7 @@ Partial Public Class AutoPagoPedido
         db1.Rows.Clear
         ' Totals are recalculated on the cleared grid here and again after loading.
         AutosumaFac
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then Return False
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Return False
         Dim Est As Integer = DevTiposPuestosINT(TipoPuesto)
         Dim AplicarComision As Boolean = False
         ' Only types 0, 1 and 3 can get the automatic commission. Any other type never does.

@@ -13,7 +13,7 @@ Partial Public Class BalStreCon
         Dim m_moneda, _c_unidad As Integer
         Dim m_valorcambio, nvalorItem As Double
 
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then
             Return ""
         End If
 

@@ -103,7 +103,7 @@ Public Class Busqueda
         numcol += 1
     End Sub
     Private Sub BuscaporBusqueda(ByVal bfind As String, ByVal todos As Integer)
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then Exit Sub
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Exit Sub
         MyData = New DataTable
         MyCommand.Connection = CoN
         ' MyCommand is reused, so parameters from the previous search are dropped before new ones

@@ -159,7 +159,7 @@ Partial Public Class CheckInOutDone
         ' fails.
         If bfind = 0 Then Exit Function
 
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then Exit Function
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Exit Function
         DefinirPlanenBase = False
         MyData = New DataTable
         MyCommand.Connection = CoN

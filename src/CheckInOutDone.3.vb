@@ -156,7 +156,7 @@ Val(laVar(17)), tTipo, 0, True) = True Then
         If dinucta = 0 Then Exit Function
         ' The count is zeroed before connecting, so a failed connection leaves 0 assigned.
         LblHuespedasign.Text = 0
-        If Not ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then Exit Function
+        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then Exit Function
         Try
             MyData = New DataTable
             MyCommand.Connection = CoN
@@ -263,7 +263,7 @@ Val(laVar(17)), tTipo, 0, True) = True Then
 
     Private Function BuscarCuentaLocal(dinu As Integer) As Boolean
         If dinu = 0 Then Return False
-        If Not ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then Return False
+        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then Return False
         Dim tx As Boolean = False
         Try
             MyData = New DataTable

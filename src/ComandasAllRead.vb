@@ -483,7 +483,7 @@ Public Class ComandasAllRead
     Private Function GetAllCmdsOrders(ByVal Nmesa As Integer, ByVal NroPuestoMesaoBarra As Integer, ByVal TipoPuestoSTR As String, ByVal nroCuenta As Integer) As Boolean
         PreparaDbChangesGrid()
         DbChanges.Rows.Clear()
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then
             GetAllCmdsOrders = False
             Exit Function
         End If
@@ -630,7 +630,7 @@ Public Class ComandasAllRead
     Private Function GetCmdsAnularOrders(ByVal NitemSignedAfected As String, ByVal Nmesa As Integer, ByVal NroPuestoMesaoBarra As Integer, ByVal TipoPuestoSTR As String, ByVal nroCuenta As Integer) As Boolean
         PreparaDbChangesGrid()
         DbChanges.Rows.Clear()
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then
             GetCmdsAnularOrders = False
             Exit Function
         End If

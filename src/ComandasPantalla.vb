@@ -13,7 +13,7 @@ Public Class ComandasPantalla
 
 
 
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then Exit Function
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Exit Function
 
         MyData = New DataTable
         MyCommand.Connection = CoN

@@ -8,7 +8,7 @@ Public Class EditAreas
     ''' contents and no message is shown. The connection is closed on every path.
     ''' </summary>
     Public Sub CArgaLinea()
-        If Not ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then Exit Sub
+        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then Exit Sub
         'Creamos el DataTable
         MyData = New DataTable
         'Definimos la conexion

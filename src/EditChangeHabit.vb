@@ -53,7 +53,7 @@ Public Class EditChangeHabit
         SumarReservacion()
         dbreser.Rows.Clear()
         If dinu = 0 Then Exit Sub
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then Exit Sub
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Exit Sub
         Try
             MyData = New DataTable
             MyCommand.Connection = CoN

@@ -140,7 +140,7 @@ Partial Public Class Emisiones
         If bfind = 0 Then
             Return "0|0|0"
         End If
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then
             Return "0|0|0"
         End If
         MyData = New DataTable

@@ -76,7 +76,7 @@ Partial Public Class Emisiones
 	Private Sub CargarPagos(ByVal idpedido As Integer, stipoDocumento As Byte)
 		' An order id of 0 or a failed connection returns without touching the grid.
 		If idpedido = 0 Then Exit Sub
-		If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then Exit Sub
+		If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Exit Sub
 		MyData = New DataTable
 		MyCommand.Connection = CoN
 		MyCommand.CommandText = "select * from " & "ispagos" & " WHERE sidped=" & idpedido & " and stipodoc=" & stipoDocumento & " And sstatuspayme=0"

@@ -171,7 +171,7 @@ Partial Public Class Facturador
     ''' </summary>
     Private Function LlenarCuentasUnicas(dinu As Integer) As Boolean
         If dinu = 0 Then Return False
-        If Not ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then Return False
+        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then Return False
         Dim lAbio As Boolean = False
         Try
             MyData = New DataTable

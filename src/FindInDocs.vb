@@ -87,7 +87,7 @@ Public Class FindInDocs
     End Function
     Private Function RevisarFolder(Especifico As String, Nfile As String, Ante As String, Ndate As String, Lparameters As String()) As Boolean
         ' If the connection fails, the document is treated as having no matching lines.
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then
             RevisarFolder = False
             Exit Function
         End If

@@ -106,7 +106,7 @@ Public Class HuellaReader
         ' counting as a failed attempt.
         If Not Caracteristicas Is Nothing Then
             Dim result As DPFP.Verification.Verification.Result = New DPFP.Verification.Verification.Result()
-            If Not ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then
+            If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then
                 MessageBox.Show("¡Imposible conectarse con la Base de Datos!", "Fallo al inicializar", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Sub
             End If

@@ -96,7 +96,7 @@ Public Class ListOc
         dbhistoric.Columns(6).Visible = False
     
 
-        If Not ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then
+        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then
             Return False
         End If
         MyData = New DataTable

@@ -92,7 +92,7 @@ Public Class Lobby
 
         db1.Rows.Clear()
 
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then
         Else
             Try
                 MyData = New DataTable
@@ -224,7 +224,7 @@ Public Class Lobby
     ''' overwrites the shared MyData and closes CoN.
     ''' </summary>
     Private Function ObtenerNumerodeHabitaciones(IDreserva As Integer) As String
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then
             Return ""
         Else
             Try
@@ -295,7 +295,7 @@ Public Class Lobby
         db1.Columns(5).Width = 100
         db1.Columns(6).Width = 40
         db1.Columns(7).Width = 60
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then
         Else
 
             Try

@@ -48,7 +48,7 @@ Public Class Mantenimiento
         db1.Columns(7).Width = 200
         ' If the connection fails, the function leaves with the columns rebuilt and no data
         ' loaded.
-        If Not ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then
+        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then
             Exit Function
         End If
         Try

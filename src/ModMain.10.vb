@@ -11,7 +11,7 @@ Partial Module ModMain
 
     Friend Function MostrarMyDocumento(ByVal npedido As String, ByVal ndoc As String, ByVal eltipo As String, ByVal FechaSearch As String, ByVal PorPedido As Boolean, ByVal NuevoFormato As Byte) As Boolean
 
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then
             Return False
         End If
 
@@ -174,7 +174,7 @@ Partial Module ModMain
 
 
     Friend Function MostrarReciboHistorico(ByVal npedido As String, ByVal ndoc As String, ByVal eltipo As String, ByVal NuevoFormato As Byte) As Boolean
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then
             Return False
         End If
 
@@ -340,7 +340,7 @@ Partial Module ModMain
 
         End If
 
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then
             Return "0" & "|"
         End If
 

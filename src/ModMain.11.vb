@@ -93,8 +93,8 @@ Partial Module ModMain
         With MyConnection
             .Server = Ser_localHost
             .Database = DBGlobal
-            .UserID = UserD3xDRoot
-            .Password = PassD3xDRoot
+            .UserID = UserDordaBexRoot
+            .Password = PassDordaBexRoot
             ' Connector/NET counts this in seconds, so an unreachable server can block for up to
             ' four minutes.
             .ConnectionTimeout = 240
@@ -170,8 +170,8 @@ Partial Module ModMain
         With MyConnection
             .Server = Ser_localHost
             .Database = DBGlobal
-            .UserID = UserD3xDRoot
-            .Password = PassD3xDRoot
+            .UserID = UserDordaBexRoot
+            .Password = PassDordaBexRoot
             .ConnectionTimeout = 240
         End With
 
@@ -380,7 +380,7 @@ Partial Module ModMain
 
         ' If the connection fails, the function exits with the default False and nothing is
         ' updated.
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then Exit Function
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Exit Function
         MyData = New DataTable()
         MyCommand.Connection = CoN
         ' Dashes and dots are stripped from the stored RIF, but only dashes are stripped from
@@ -441,7 +441,7 @@ Partial Module ModMain
     Function Saldo_Proveedores(ByVal bfind As String, por_montoA As Double, av1 As Short, chr1 As String, GIdorif As Short) As Boolean
         If bfind = "" Then Return False
 
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then Exit Function
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Exit Function
         MyData = New DataTable()
         MyCommand.Connection = CoN
         Dim cadena As String = " where replace(replace(srif,'-',''),'.','') ='" & MySqlHelper.EscapeString(Replace(bfind, "-", "")) & "'"
@@ -506,7 +506,7 @@ Partial Module ModMain
 
         ' If the connection fails, the function exits with the default 0, the same value as a
         ' missing supplier.
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then Exit Function
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Exit Function
         MyData = New DataTable()
         MyCommand.Connection = CoN
         Dim cadena As String = " where replace(replace(srif,'-',''),'.','') ='" & MySqlHelper.EscapeString(Replace(bfind, "-", "")) & "'"
@@ -550,7 +550,7 @@ Partial Module ModMain
     Function Saldo_ReservaSet(ByVal Bfind As Integer, ByVal Por_monto As Double, ByVal SiAplicableparaIGTF As Double, ByVal RegtrinDifMone As Short, ByVal chr1 As Char) As Boolean
         ' An id of 0 never reaches the database.
         If Bfind = 0 Then Return False
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then Exit Function
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Exit Function
 
         MyData = New DataTable()
         MyCommand.Connection = CoN

@@ -250,7 +250,7 @@ Partial Module ModMain
 
 
     Friend Function SiExiste(ByVal eup As Integer, ByVal maP As Short) As Boolean
-        If Not ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then Return False
+        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then Return False
         MyData = New DataTable
         MyCommand.Connection = CoN
         MyCommand.CommandText = "select nmesa FROM npide where nmesa=" & eup & " and ntipoi=" & maP & ";"
@@ -346,8 +346,8 @@ Partial Module ModMain
         Dim bs As New MySqlConnectionStringBuilder With {
                 .Server = Ser_localHost,
                 .Database = DBGlobal,
-                .UserID = UserD3xDRoot,
-                .Password = PassD3xDRoot,
+                .UserID = UserDordaBexRoot,
+                .Password = PassDordaBexRoot,
                 .ConnectionTimeout = 240
             }
         Dim CreoYes As Boolean = False

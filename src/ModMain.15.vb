@@ -94,7 +94,7 @@ Partial Module ModMain
     Friend Function ObtenerDatosdeClientes(Bfind As String, Op As Integer) As String
         Dim ResForm As String
         If Bfind = "" Then Return ""
-        If Not ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then Return ""
+        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then Return ""
         MyData = New DataTable
         MyCommand.Connection = CoN
         Dim CCnd As String
@@ -152,7 +152,7 @@ Partial Module ModMain
     ''' found (even if an update reports failure), otherwise the expense lookup's result.
     ''' </summary>
     Friend Function BuscarFacturaCompraOriginal(bfind As String, idpr As Integer, totalnota As Double, NroFactura As String) As Short 'retorna si se encontroo
-        If Not ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then Return 0
+        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then Return 0
         MyData = New DataTable
         MyCommand.Connection = CoN
         MyCommand.CommandText = "select buy_codigo,buy_fecha,buy_fechaa,Buy_pagado,buy_otrsaldoajustado,buy_define,buy_tasacambio from lista_compras where buy_numerof ='" & MySqlHelper.EscapeString(If(bfind, "")) & "' and Buy_conforma=1 and buy_idprov ='" & idpr & "' and buy_doc<>1"
@@ -223,7 +223,7 @@ Partial Module ModMain
     ''' no expense matches either.
     ''' </summary>
     Friend Function BuscarEnGastosTambien(bfind As String, idpr As Integer, totalnota As Double, NroFactura As String) As Short
-        If Not ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then Return 0
+        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then Return 0
         MyData = New DataTable
         MyCommand.Connection = CoN
         MyCommand.CommandText = "select gref, gfecha, gfechavence, gotrsaldoajustado, gpagado,gtasacambio,gdefine from lista_gastos where gnumerof='" & MySqlHelper.EscapeString(If(bfind, "")) & "' and gidprov='" & idpr & "'"
@@ -289,7 +289,7 @@ Partial Module ModMain
     Friend Function GetDocCompraDBL(bfind As String, itp As Integer, montocomp As Double) As String
 
         If bfind = "" Then Return "F|0"
-        If Not ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then Return "F|0"
+        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then Return "F|0"
         MyData = New DataTable
         MyCommand.Connection = CoN
         If itp = 0 Then

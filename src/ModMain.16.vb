@@ -15,7 +15,7 @@ Partial Module ModMain
 
         ' If the connection fails, the function exits here before any file is touched, so it
         ' returns the Boolean default of False.
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then Exit Function
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Exit Function
 
         MyData = New DataTable
         MyCommand.Connection = CoN

@@ -68,8 +68,8 @@ Partial Module ModMain
         Dim dataConexion As New MySqlConnectionStringBuilder
         dataConexion.Server = Ser_localHost
         dataConexion.Database = DBGlobal
-        dataConexion.UserID = UserD3xDRoot
-        dataConexion.Password = PassD3xDRoot
+        dataConexion.UserID = UserDordaBexRoot
+        dataConexion.Password = PassDordaBexRoot
         dataConexion.ConnectionTimeout = 240
         Dim DBConLocalServer As MySqlConnectionStringBuilder = dataConexion
         Dim autorizado As Boolean = False
@@ -143,8 +143,8 @@ Partial Module ModMain
         Dim DDveptoLifeReturn As New MySqlConnectionStringBuilder
         DDveptoLifeReturn.Server = Ser_localHost
         DDveptoLifeReturn.Database = DBGlobal
-        DDveptoLifeReturn.UserID = UserD3xDRoot
-        DDveptoLifeReturn.Password = PassD3xDRoot
+        DDveptoLifeReturn.UserID = UserDordaBexRoot
+        DDveptoLifeReturn.Password = PassDordaBexRoot
         DDveptoLifeReturn.ConnectionTimeout = 240
         Dim DBveptoLifeReturn As MySqlConnectionStringBuilder = DDveptoLifeReturn
         Dim cadafora As Boolean = False
@@ -260,7 +260,7 @@ Partial Module ModMain
     ''' </summary>
     Friend Function GetHuespedAnonimoID() As Integer
         'NO HAY CONEXCION A SERVER
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then Return 0
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Return 0
         MyData = New DataTable
         MyCommand.Connection = CoN
         MyCommand.CommandText = "select hid FROM huespedes where hnombre='HUESPED ANONIMO';"

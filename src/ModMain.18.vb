@@ -17,7 +17,7 @@ Partial Module ModMain
         If iSec = "gastos" Then Consulta = "select max(gref) as id from lista_gastos;"
         If iSec = "compras" Then Consulta = "select max(buy_codigo) as id from lista_compras;"
         ' The function returns String, so this 0 and the others reach callers as "0".
-        If Not ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then Return 0
+        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then Return 0
         MyData = New DataTable
         MyCommand.Connection = CoN
         MyCommand.CommandText = Consulta
@@ -40,7 +40,7 @@ Partial Module ModMain
         End Try
     End Function
     Friend Function ObtenerNumberIDCompra(idreferencia As String, idefecha As String, nombreprovee As String) As String
-        If Not ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then Return ""
+        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then Return ""
         MyData = New DataTable
         MyCommand.Connection = CoN
         MyCommand.Parameters.Clear()

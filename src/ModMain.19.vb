@@ -199,7 +199,7 @@ Partial Module ModMain
     ''' </summary>
     Friend Function ObtenerTasaDeGastoOCompra(ByVal tipol1 As Short, ByVal idgasto As String) As Double
 
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then Return 0
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Return 0
 
         Try
 
@@ -415,7 +415,7 @@ Partial Module ModMain
             Return False
         End If
 
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then GoTo Saltocompleto
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then GoTo Saltocompleto
         MyData = New DataTable
         MyCommand.Connection = CoN
         MyCommand.CommandText = "select * FROM habitalockin where hnrohab='" & Replace(Replace(Nhabita, "\", "\\"), "'", "''") & "';"

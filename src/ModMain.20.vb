@@ -11,7 +11,7 @@ Partial Module ModMain
     Friend Function MakeListProdTXTorXML(Ntipel As Integer) As Boolean
         ' A Boolean Nothing is False. Every value other than 0 and 2 writes a .txt file.
         If Ntipel = 0 Then Return Nothing
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then
             Return False
         End If
         Dim ExtDoc As String = "txt"
@@ -71,7 +71,7 @@ Partial Module ModMain
     Friend Function GetPseudoCod(Bfind As String) As Boolean
         ' In VB a Nothing string equals "", so Nothing also returns False here.
         If Bfind = "" Then Return Nothing
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then
             Return False
         End If
         MyData = New DataTable
@@ -163,7 +163,7 @@ Partial Module ModMain
         Return Promp
     End Function
     Friend Function ClasificaCustomerSTR(NidCust As Integer) As String
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then
             Return ""
         End If
         MyData = New DataTable
@@ -187,7 +187,7 @@ Partial Module ModMain
         End Try
     End Function
     Friend Function RellenarVendedorSTR(idvende As Integer) As String
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then
             Return ""
         End If
         MyData = New DataTable
@@ -210,7 +210,7 @@ Partial Module ModMain
         End Try
     End Function
     Friend Function RellenarMesonerosSTR(idvende As Integer) As String
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then
             Return ""
         End If
         MyData = New DataTable
@@ -236,7 +236,7 @@ Partial Module ModMain
     ''' these cases from a real zero cost.
     ''' </summary>
     Friend Function DevPcostoProducto(laidenti As String) As Double
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then
             Return Nothing
         End If
         MyData = New DataTable
@@ -267,7 +267,7 @@ Partial Module ModMain
         End Try
     End Function
     Friend Function DevPrecioPVP_Producto(laidenti As String, NprecioCual As Short) As Double
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then
             Return Nothing
         End If
         Dim Campo1$
@@ -299,7 +299,7 @@ Partial Module ModMain
         End Try
     End Function
     Friend Function DevPcostoServicio(laidenti As String) As Double
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then
             Return Nothing
         End If
         MyData = New DataTable
@@ -326,7 +326,7 @@ Partial Module ModMain
         End Try
     End Function
     Friend Function DevPrecioPVP_Servicio(laidenti As String, NprecioCual As Short) As Double
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then
             Return Nothing
         End If
         Dim Campo1$

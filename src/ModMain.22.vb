@@ -17,7 +17,7 @@ Partial Module ModMain
     ''' </summary>
     Friend Function VerificarSiexisteMediodePagoPrevio(idpedido As Integer, stipoDocumento As Byte) As Boolean
         Dim resultado As Boolean = False
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then
             Return resultado
         End If
 
@@ -181,7 +181,7 @@ Partial Module ModMain
     ''' </summary>
     Friend Function DevDocumentoIDCreditoClientes(idcliente As Integer, ndoc As String, nfecha As String) As Integer
         If idcliente = 0 Then Return 0
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then
             Return 0
         End If
         Dim mp As String = " and ldocnumber=@ndoc"
@@ -277,8 +277,8 @@ Partial Module ModMain
             Dim builder As New MySqlConnectionStringBuilder()
             builder.Server = Ser_localHost
             builder.Database = DBGlobal
-            builder.UserID = UserD3xDRoot
-            builder.Password = PassD3xDRoot
+            builder.UserID = UserDordaBexRoot
+            builder.Password = PassDordaBexRoot
             ' Allows up to 240 seconds to open the connection.
             builder.ConnectionTimeout = 240
 
@@ -322,8 +322,8 @@ Partial Module ModMain
             Dim builder As New MySqlConnectionStringBuilder()
             builder.Server = Ser_localHost
             builder.Database = DBGlobal
-            builder.UserID = UserD3xDRoot
-            builder.Password = PassD3xDRoot
+            builder.UserID = UserDordaBexRoot
+            builder.Password = PassDordaBexRoot
             builder.ConnectionTimeout = 240
 
             Using connection As New MySqlConnection(builder.ToString())
@@ -412,7 +412,7 @@ Partial Module ModMain
     ''' False, so errors read as "no linked payments".
     ''' </summary>
     Friend Function VerificarSiHayPagosVinculadosaReferencia(Nrefe As Integer) As Boolean
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then
             Return Nothing
         End If
 
@@ -445,8 +445,8 @@ Partial Module ModMain
             Dim builder As New MySqlConnectionStringBuilder()
             builder.Server = Ser_localHost
             builder.Database = DBGlobal
-            builder.UserID = UserD3xDRoot
-            builder.Password = PassD3xDRoot
+            builder.UserID = UserDordaBexRoot
+            builder.Password = PassDordaBexRoot
             builder.ConnectionTimeout = 240
 
             Using connection As New MySqlConnection(builder.ToString())

@@ -75,8 +75,8 @@ Partial Module ModMain
         Dim builder As New MySqlConnectionStringBuilder()
         builder.Server = Ser_localHost
         builder.Database = DBGlobal
-        builder.UserID = UserD3xDRoot
-        builder.Password = PassD3xDRoot
+        builder.UserID = UserDordaBexRoot
+        builder.Password = PassDordaBexRoot
         builder.ConnectionTimeout = 240
         Dim connBuilder As MySqlConnectionStringBuilder = builder
         Try
@@ -103,7 +103,7 @@ Partial Module ModMain
     End Function
 
     Friend Sub ChcekMark_Abuse(fecha1 As String, fecha2 As String)
-        If Not Module1.ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then Exit Sub
+        If Not Module1.ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then Exit Sub
         Dim desde As Date = CDate(fecha1)
         Dim hasta As Date = CDate(fecha2)
         Dim alterados As Integer = 0
@@ -133,7 +133,7 @@ Partial Module ModMain
             Module1.CN_Close(Module1.CoN)
         End Try
 
-        If Not Module1.ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then Exit Sub
+        If Not Module1.ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then Exit Sub
         sql = "select * from dailydat where ddecovi=10"
         Module1.MyData = New DataTable()
         Module1.MyCommand.Connection = Module1.CoN
@@ -169,8 +169,8 @@ Partial Module ModMain
         Dim builder As New MySqlConnectionStringBuilder()
         builder.Server = Ser_localHost
         builder.Database = DBGlobal
-        builder.UserID = UserD3xDRoot
-        builder.Password = PassD3xDRoot
+        builder.UserID = UserDordaBexRoot
+        builder.Password = PassDordaBexRoot
         builder.ConnectionTimeout = 240
         Dim connBuilder As MySqlConnectionStringBuilder = builder
         Dim guardado As Boolean = False
@@ -213,8 +213,8 @@ Partial Module ModMain
         Dim builder As New MySqlConnectionStringBuilder()
         builder.Server = Ser_localHost
         builder.Database = DBGlobal
-        builder.UserID = UserD3xDRoot
-        builder.Password = PassD3xDRoot
+        builder.UserID = UserDordaBexRoot
+        builder.Password = PassDordaBexRoot
         builder.ConnectionTimeout = 240
         Dim resultado As Boolean
         Dim connBuilder As MySqlConnectionStringBuilder = builder
@@ -241,7 +241,7 @@ Partial Module ModMain
 
     Friend Function GetLasInsertID(NombreTabal As String) As Integer
         Dim resultado As Integer
-        If Not Module1.ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then
+        If Not Module1.ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then
             resultado = 0
         Else
             Module1.MyData = New DataTable()
@@ -272,8 +272,8 @@ Partial Module ModMain
         Dim builder As New MySqlConnectionStringBuilder()
         builder.Server = Ser_localHost
         builder.Database = DBGlobal
-        builder.UserID = UserD3xDRoot
-        builder.Password = PassD3xDRoot
+        builder.UserID = UserDordaBexRoot
+        builder.Password = PassDordaBexRoot
         builder.ConnectionTimeout = 240
         Dim connBuilder As MySqlConnectionStringBuilder = builder
         onjjk.Items.Clear()
@@ -303,7 +303,7 @@ Partial Module ModMain
 
     Public Function ObtenerMontoDeudaaClienteApp(idpedido As Integer, lTipoDoc As String) As Double
         Dim resultado As Double
-        If Not Module1.ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then
+        If Not Module1.ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then
             resultado = 0
         Else
             Dim tipoDoc As Byte = DevTipoDocumentoSoloPagosByte(lTipoDoc)
@@ -401,8 +401,8 @@ Partial Module ModMain
         Dim builder As New MySqlConnectionStringBuilder()
         builder.Server = Ser_localHost
         builder.Database = DBGlobal
-        builder.UserID = UserD3xDRoot
-        builder.Password = PassD3xDRoot
+        builder.UserID = UserDordaBexRoot
+        builder.Password = PassDordaBexRoot
         builder.ConnectionTimeout = 240
         Try
             Using conn As New MySqlConnection(builder.ToString())

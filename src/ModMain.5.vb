@@ -24,7 +24,7 @@ Partial Module ModMain
         ' connection fails and the function returns early.
         ventas.AutoSumaFac()
 
-        If Not ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then Return False
+        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then Return False
 
         EsMesa = False
 
@@ -312,8 +312,8 @@ Partial Module ModMain
         With a
             .Server = Ser_localHost
             .Database = DBGlobal
-            .UserID = UserD3xDRoot
-            .Password = PassD3xDRoot
+            .UserID = UserDordaBexRoot
+            .Password = PassDordaBexRoot
             .ConnectionTimeout = 240
         End With
         Dim b As MySqlConnectionStringBuilder = a
@@ -346,8 +346,8 @@ Partial Module ModMain
         With a
             .Server = Ser_localHost
             .Database = DBGlobal
-            .UserID = UserD3xDRoot
-            .Password = PassD3xDRoot
+            .UserID = UserDordaBexRoot
+            .Password = PassDordaBexRoot
             .ConnectionTimeout = 240
         End With
         Dim b As MySqlConnectionStringBuilder = a
@@ -382,8 +382,8 @@ Partial Module ModMain
         With a
             .Server = Ser_localHost
             .Database = DBGlobal
-            .UserID = UserD3xDRoot
-            .Password = PassD3xDRoot
+            .UserID = UserDordaBexRoot
+            .Password = PassDordaBexRoot
             .ConnectionTimeout = 240
         End With
         Dim b As MySqlConnectionStringBuilder = a

@@ -37,7 +37,7 @@ Partial Module ModMain
     ''' <returns></returns>
     ''' <remarks></remarks>
     Friend Function ReportePorDepartamento(nfile As String, HP1 As Short) As Boolean
-        If Not ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then Return False
+        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then Return False
         Dim cantdeptos As Integer
         Dim CodDepto As String
         Dim NomDepto As String
@@ -94,7 +94,7 @@ Partial Module ModMain
         End If
         FileOpen(1, RutaExpSaldos, OpenMode.Output)
         Dim i As Integer
-        If Not ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then Return False
+        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then Return False
         Dim grantot, totv1, tde_vtasxdep, totiva1, tcosto, iva1, Tentrax As Double
         MyData = New DataTable
         MyCommand.Connection = CoN
@@ -154,7 +154,7 @@ Partial Module ModMain
             CN_Close(CoN)
             ' The services and CTRL+S lines are added only for the HP1=0 report.
             If HP1 = 0 Then
-                If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then
+                If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then
                     MyData = New DataTable
                     MyCommand.Connection = CoN
                     MyCommand.CommandText = "select ssalidasx, stotalsalidas, scosto, siva FROM servicios where ssalidasx>0"

@@ -9,7 +9,7 @@ Partial Module ModMain
     ''' </summary>
     Friend Function ReportedeInventarios(ByVal nfile As String, Optional ByVal Nestadictica As Boolean = False) As Boolean
         ' No file is written when the connection fails.
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then Return False
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Return False
         Dim reportefile As String = RutaMain.ToString & EmpFolder & "Data\fR-IN" & nfile & ".Res"
         Dim dline As Text.StringBuilder = New Text.StringBuilder
         ' A new table on every call, so rows from an earlier report never carry over.
@@ -165,7 +165,7 @@ Partial Module ModMain
     ''' Data\RTRRFS-IN&lt;nfile&gt;.Res, ordered by order id.
     ''' </summary>
     Friend Function ReportedeTrasladosRecibido(ByVal nfile As String) As Boolean
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then Return False
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Return False
         Dim reportefile As String = RutaMain.ToString & EmpFolder & "Data\RTRRFS-IN" & nfile & ".Res"
         MyData = New DataTable
         MyCommand.Connection = CoN

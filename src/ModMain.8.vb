@@ -6,7 +6,7 @@ Partial Module ModMain
 
     Friend Function ReportedeProduccionInventarios(ByVal nfile As String) As Boolean
 
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then Return False
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Return False
 
         Dim hfile As String = RutaMain.ToString & EmpFolder & "Data\" & "fPRDcc-IN" & nfile & ".Res"
 
@@ -121,7 +121,7 @@ Partial Module ModMain
         Dim dbTotalValor, dbTotalIva As Double
 
         ' Exit Function returns False without creating the file.
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then
             Exit Function
         End If
 
@@ -184,7 +184,7 @@ Partial Module ModMain
         Dim Dba, DbaX As String
         Dim hFam As Short = 0
 
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then Exit Function
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Exit Function
         MyData = New DataTable
         MyCommand.Connection = CoN
 
@@ -245,7 +245,7 @@ Partial Module ModMain
 
         FileOpen(1, hfile, OpenMode.Output)
 
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then
             Exit Function
         End If
         MyData = New DataTable
@@ -314,7 +314,7 @@ Partial Module ModMain
 
             ' The services line and the control line are written only for the cash-date report.
             If hp1 = 0 Then
-                If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = True Then
+                If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = True Then
                     MyData = New DataTable
                     MyCommand.Connection = CoN
                     MyCommand.CommandText = "select shoy, stotalhoy, scosto, siva FROM servicios where shoy > 0;"

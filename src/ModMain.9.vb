@@ -20,7 +20,7 @@ Partial Module ModMain
 
         ' If the connection fails, the function exits without a Return and so yields False,
         ' and no file is written.
-        If Not ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then
+        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then
             Exit Function
 
         Else
@@ -130,7 +130,7 @@ Partial Module ModMain
         Dim linea As New System.Text.StringBuilder
 
 
-        If Not ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then
+        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then
             Exit Function
 
         Else
@@ -205,7 +205,7 @@ Partial Module ModMain
         Dim RutaSave As String = RutaMain.ToString & EmpFolder & "Data\fP-EN" & nfile & ".Res"
         Dim linea As New System.Text.StringBuilder
 
-        If Not ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then
+        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then
             Exit Function
 
         Else
@@ -284,7 +284,7 @@ Partial Module ModMain
         Dim linea As New System.Text.StringBuilder
 
 
-        If Not ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then
+        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then
             Exit Function
 
         Else

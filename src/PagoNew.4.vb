@@ -42,7 +42,7 @@ Partial Public Class PagoNew
         End If
     End Sub
     Private Sub Llamarvende()
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then Exit Sub
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Exit Sub
         MyData = New DataTable
         MyCommand.Connection = CoN
         MyCommand.CommandText = "Select vidvende, vnombre from vendedores;"

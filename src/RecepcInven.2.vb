@@ -397,7 +397,7 @@ Partial Public Class RecepcInven
     Friend Function LocalProveedores(ByVal bfind As String) As Boolean
         ' An empty tax ID reaches End Function with no Return, so the result is False.
         If bfind = "" Then
-        ElseIf ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then
+        ElseIf ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then
             Return False
         Else
             MyData = New DataTable

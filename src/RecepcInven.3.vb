@@ -129,7 +129,7 @@ Partial Public Class RecepcInven
     End Function
     Friend Function BuscarPorProductosOC(bfind As String) As Boolean
         ' If the connection fails, the function returns False.
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then Exit Function
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Exit Function
         MyData = New DataTable 'Allocated in Memory!
         MyCommand.Connection = CoN
         MyCommand.CommandText = "select pcode, pdescribe, pdepartamento, pcostoreal, pempaque, pmedida, pmedempaque, piva, pden,pmoneydif FROM productos where pcode=@pcode;"
@@ -200,7 +200,7 @@ Partial Public Class RecepcInven
             CrearOrdenesOCandMore(1, Val(lblrecepnro.Text), lbldate.Text, Val(txtidprov.Text), txtrifprov.Text, txtprov.Text, 0, nstatush, TipoDocCompraGastosINT(cmbtipodoc.Text))
         Else
             'modifing order:
-            If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = True Then
+            If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = True Then
                 Try
                     MyCommand.Connection = CoN
                     MyCommand.CommandText = "update ordencyr Set odate=@odate,oidprov=@oidprov,orifprov=@orifprov,onombreprov=@onombreprov,omoneda=@omoneda,ostatus=@ostatus,oidea=@oidea where otipo=1 and oidlist=@oidlist;"
@@ -409,7 +409,7 @@ Partial Public Class RecepcInven
         dbhistoric.Columns.Add(7, "TipoDoc")
         dbhistoric.Columns(0).DefaultCellStyle.Format = "dd/MM/yyyy" : dbhistoric.Columns(0).Width = 100 : dbhistoric.Columns(2).Width = 300
         dbhistoric.Columns(6).Visible = False
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then Return False
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Return False
         MyData = New DataTable
         MyCommand.Connection = CoN
         Dim opcBuscasUseby As String = ""

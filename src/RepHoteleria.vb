@@ -117,7 +117,7 @@ Public Class RepHoteleria
         Db1.Columns(7).Width = 100
         ' Columns, and with them all rows, are rebuilt before connecting. A failed connection
         ' leaves an empty grid with these headers and returns False.
-        If Not ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then Return False
+        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then Return False
         Try
             MyData = New DataTable
             MyCommand.Connection = CoN
@@ -195,7 +195,7 @@ Public Class RepHoteleria
         Db1.Columns(1).Width = 100
         Db1.Columns(2).Width = 80
         Db1.Columns(3).Width = 80
-        If Not ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then Return False
+        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then Return False
         Try
             MyData = New DataTable
             MyCommand.Connection = CoN
@@ -287,7 +287,7 @@ Public Class RepHoteleria
         Db1.Columns(3).Width = 150
         Db1.Columns(4).Width = 150
         Db1.Columns(2).Width = 80
-        If Not ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then Return False
+        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then Return False
         Try
             MyData = New DataTable
             MyCommand.Connection = CoN
@@ -380,7 +380,7 @@ Public Class RepHoteleria
         Db1.Columns(3).Width = 150
         Db1.Columns(4).Width = 150
         Db1.Columns(2).Width = 80
-        If Not ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then Return False
+        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then Return False
         Try
             MyData = New DataTable
             MyCommand.Connection = CoN
@@ -501,7 +501,7 @@ Public Class RepHoteleria
         Db1.Columns(0).Width = 150
         Db1.Columns(6).Width = 150
 
-        If Not ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then Return False
+        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then Return False
         Try
             MyData = New DataTable
             MyCommand.Connection = CoN
@@ -619,7 +619,7 @@ Public Class RepHoteleria
 
         Db1.Columns(1).Width = 150
         Db1.Columns(7).Width = 150
-        If Not ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then Return False
+        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then Return False
         Try
             MyData = New DataTable
             MyCommand.Connection = CoN
@@ -749,7 +749,7 @@ Public Class RepHoteleria
         Db1.Rows.Clear()
         ' Exit Function returns False, the Boolean default. Rows were cleared just above, so the
         ' grid is left empty.
-        If Not ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then Exit Function
+        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then Exit Function
         Try
             MyData = New DataTable
             MyCommand.Connection = CoN
@@ -846,7 +846,7 @@ Public Class RepHoteleria
         Db1.Columns(3).Width = 150
         Db1.Columns(4).Width = 150
         Db1.Columns(2).Width = 80
-        If Not ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then Return False
+        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then Return False
         Try
             MyData = New DataTable
             MyCommand.Connection = CoN

@@ -100,7 +100,7 @@ Partial Public Class Reservaciones
 
     Friend Function FindReservaX(ByVal bfind As Integer) As Boolean
         If bfind = 0 Then Exit Function
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then Exit Function
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Exit Function
         MyData = New DataTable
         MyCommand.Connection = CoN
         MyCommand.CommandText = "select * FROM prereserv where prid=" & bfind & ";"

@@ -453,7 +453,7 @@ Partial Public Class Reservaciones
         End If
     End Sub
     Function ObtieneNroHabitdisponible(ByVal ntipo As Integer, ByVal nespacio As Integer, ByVal Nfechadesde As String, ByVal Nfechahasta As String, ByVal Nhoradesde As String, ByVal NhoraHasta As String) As Integer
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then
             Return 0
         End If
         Try

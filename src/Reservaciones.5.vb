@@ -9,7 +9,7 @@ Partial Public Class Reservaciones
     ''' connection or any error also returns 0, the same as having no bookings.
     ''' </summary>
     Public Function ObtieneReservasFecha(ndate1 As String, ndate2 As String, ntipo As Integer, nplan As Integer) As Integer
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then Return 0
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Return 0
         Try
             MyData = New DataTable
             MyCommand.Connection = CoN

@@ -89,7 +89,7 @@ Partial Public Class Reservaciones
     ''' throws.
     ''' </summary>
     Friend Function BuscaporinServicios(ByVal bfind As String) As Boolean
-        If Not ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then Return False
+        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then Return False
         MyData = New DataTable
         MyCommand.Connection = CoN
         MyCommand.CommandText = ("select scode, sdescribe, sdepartamento, scosto, sventa1, sporc1, sventa2, sporc2, smedida, siva, smoneydif FROM servicios where scode = @scode ")
@@ -231,7 +231,7 @@ Partial Public Class Reservaciones
         ' Totals are reset before connecting, so a failed load leaves zero totals and not stale
         ' ones.
         SumarServicios()
-        If Not ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then Return False
+        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then Return False
         ' This local Slrow4 hides the form field, so filling the grid never changes the row
         ' remembered for removal.
         Dim Slrow4, tipo_i As Integer

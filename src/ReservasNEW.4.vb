@@ -57,7 +57,7 @@ Partial Public Class ReservasNew
         SumarCuentasDone()
 
         If dinu = 0 Then Return
-        If Not ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then Return
+        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then Return
 
         Try
             MyData = New DataTable
@@ -174,7 +174,7 @@ Partial Public Class ReservasNew
         SumarHabitaciones()
 
         If dinu = 0 Then Return
-        If Not ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then Return
+        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then Return
 
         Try
             MyData = New DataTable

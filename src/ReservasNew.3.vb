@@ -143,7 +143,7 @@ Partial Public Class ReservasNew
     ''' </summary>
     Friend Function FindReservaLocal(bfind As Integer) As Boolean
         If bfind = 0 Then Exit Function
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then
             MyData = New DataTable
             MyCommand.Connection = CoN
             MyCommand.CommandText = "select * FROM prereserv where prid=" & bfind & ";"

@@ -341,7 +341,7 @@ Partial Public Class ReservasNew
     ''' error returns 0, which callers read as no rooms.
     ''' </summary>
     Public Function ObtieneNroHabitdisponible(ntipo As Integer, nespacio As Integer, Nfechadesde As String, Nfechahasta As String) As Integer
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then Return 0
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Return 0
         Try
             MyData = New DataTable
             MyCommand.Connection = CoN
@@ -413,7 +413,7 @@ Partial Public Class ReservasNew
         If bfind = 0 Then
             Exit Function
         End If
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then Exit Function
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Exit Function
         MyData = New DataTable
         MyCommand.Connection = CoN
         MyCommand.CommandText = "select * FROM planes where pidplan=" + CStr(bfind) + ";"

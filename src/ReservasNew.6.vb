@@ -214,7 +214,7 @@ Partial Public Class ReservasNew
     Public Function ObtieneReservasFechaNew(ByVal ndate1 As String, ByVal ndate2 As String, ByVal ntipo As Integer, ByVal nplan As Integer) As Integer
         ' Returns 0 on a failed connection or any error, which is the same value as "no
         ' overlapping bookings".
-        If Not ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then Return 0
+        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then Return 0
 
         Dim nTotRegistros As Integer = 0
         Try
@@ -440,7 +440,7 @@ Partial Public Class ReservasNew
 
     Private Function ObtenerCuentasVincReciclada() As Integer
         Dim IdCuenta As Integer = 0
-        If Not ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then Return 0
+        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then Return 0
         Try
             MyData = New DataTable
             MyCommand.Connection = CoN

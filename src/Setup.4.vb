@@ -162,7 +162,7 @@ Partial Public Class Setup
     ''' </summary>
     Private Sub CargarSetup()
         'Inicializamos la conexión deseada
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then
             Exit Sub
         Else
             MyData = New DataTable

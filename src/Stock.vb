@@ -5,7 +5,7 @@ Public Class Stock
     Dim Ldep8 As Double, Ldep9 As Double, Ldep10 As Double, Lcomprmtd As Double
     Dim Lapart As Double, Lprduc As Double, Lvmoney As Integer
     Private Function Set_RellenarExistenciasLocales(ByVal laidenti As String) As Boolean
-        If Not ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then
+        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then
             Set_RellenarExistenciasLocales = False
         Else
             MyData = New DataTable()
@@ -65,7 +65,7 @@ Public Class Stock
     End Function
     Friend Function GET_ExistenceInUbicaTry(ByVal laidenti As String, ByVal nubica As Short) As Double
         'si el ni ubica es cero, toma la existencia principal
-        If Not ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then
+        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then
             GET_ExistenceInUbicaTry = 0
         Else
             MyData = New DataTable()
@@ -123,7 +123,7 @@ Public Class Stock
         Get_ExisteProducts = venderbien
     End Function
     Friend Function Get_ExisteCombos(ByVal laIdenti As String, ByVal Lacantidad As Double, ByVal mSitio As String) As Integer
-        If Not ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then
+        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then
             Get_ExisteCombos = 3
         Else
             Dim rtz As New DataGridView
@@ -211,7 +211,7 @@ Public Class Stock
     End Function
     'sabe si existe servicios
     Friend Function Get_ExisteServicio(ByVal laIdenti As String) As Integer
-        If Not ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then
+        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then
             Exit Function
         End If
         MyData = New DataTable()
@@ -232,7 +232,7 @@ Public Class Stock
         End Try
     End Function
     Friend Function Get_SearchLote(ByVal bfind As String, ByVal other As String) As Boolean
-        If Not ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then
+        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then
             Exit Function
         End If
         MyData = New DataTable()
@@ -258,7 +258,7 @@ Public Class Stock
         End Try
     End Function
     Friend Function GET_TotalExisteLotes(ByVal bfind As String, ByVal other As String, ByVal nubica As Short) As Double
-        If Not ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then
+        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then
             Exit Function
         End If
         MyData = New DataTable()
@@ -537,7 +537,7 @@ Public Class Stock
         End If
     End Function
     Friend Function Get_SearchTallaColor(ByVal bfind As String, ByVal latalla As Integer, ByVal elcolor As Integer) As Boolean
-        If Not ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then
+        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then
             Exit Function
         End If
         MyData = New DataTable()
@@ -563,7 +563,7 @@ Public Class Stock
         End Try
     End Function
     Friend Function GET_TotalExisteTallaColor(ByVal bfind As String, ByVal latalla As Integer, ByVal elcolor As Integer, ByVal solocuenta As Boolean, ByVal nubica As Short) As Double
-        If Not ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then
+        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then
             Exit Function
         End If
         MyData = New DataTable()
@@ -882,7 +882,7 @@ Public Class Stock
 
     End Function
     Friend Function Set_ComBO_ProducirINI(ByVal laIdenti As String, ByVal Lacantidad As Double, ByVal FromWhere As Integer) As Integer
-        If Not ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then
+        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then
             Set_ComBO_ProducirINI = 3
         Else
             Dim rtz As New DataGridView
@@ -980,7 +980,7 @@ Public Class Stock
         End If
     End Function
     Friend Function Des_ComBO_ProducirINI(ByVal laIdenti As String, ByVal Lacantidad As Double, ByVal FromWhere As Integer, Optional ByVal SinExistencia As Boolean = False) As Integer
-        If Not ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then
+        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then
             Des_ComBO_ProducirINI = 3
         Else
             Dim rtz As New DataGridView
@@ -1063,7 +1063,7 @@ Public Class Stock
     End Function
     Friend Function Set_ComBO_ProducirFIN(ByVal laIdenti As String, ByVal Lacantidad As Double, ByVal ldetproduce As String) As Integer
 
-        If Not ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then
+        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then
             Set_ComBO_ProducirFIN = 3
         Else
             Dim rtz As New DataGridView
@@ -1181,8 +1181,8 @@ Public Class Stock
         Dim conString As New MySql.Data.MySqlClient.MySqlConnectionStringBuilder
         conString.Server = Ser_localHost
         conString.Database = DBGlobal
-        conString.UserID = UserD3xDRoot
-        conString.Password = PassD3xDRoot
+        conString.UserID = UserDordaBexRoot
+        conString.Password = PassDordaBexRoot
         conString.ConnectionTimeout = 240
         With conString
             Try
@@ -1271,8 +1271,8 @@ Public Class Stock
         Dim conString As New MySql.Data.MySqlClient.MySqlConnectionStringBuilder
         conString.Server = Ser_localHost
         conString.Database = DBGlobal
-        conString.UserID = UserD3xDRoot
-        conString.Password = PassD3xDRoot
+        conString.UserID = UserDordaBexRoot
+        conString.Password = PassDordaBexRoot
         conString.ConnectionTimeout = 240
         With conString
 
@@ -1366,8 +1366,8 @@ Public Class Stock
         Dim conString As New MySql.Data.MySqlClient.MySqlConnectionStringBuilder
         conString.Server = Ser_localHost
         conString.Database = DBGlobal
-        conString.UserID = UserD3xDRoot
-        conString.Password = PassD3xDRoot
+        conString.UserID = UserDordaBexRoot
+        conString.Password = PassDordaBexRoot
         conString.ConnectionTimeout = 240
         With conString
             Try
@@ -1446,8 +1446,8 @@ Public Class Stock
         Dim conString As New MySql.Data.MySqlClient.MySqlConnectionStringBuilder
         conString.Server = Ser_localHost
         conString.Database = DBGlobal
-        conString.UserID = UserD3xDRoot
-        conString.Password = PassD3xDRoot
+        conString.UserID = UserDordaBexRoot
+        conString.Password = PassDordaBexRoot
         conString.ConnectionTimeout = 240
         With conString
             Try
@@ -1582,8 +1582,8 @@ Public Class Stock
         Dim conString As New MySql.Data.MySqlClient.MySqlConnectionStringBuilder
         conString.Server = Ser_localHost
         conString.Database = DBGlobal
-        conString.UserID = UserD3xDRoot
-        conString.Password = PassD3xDRoot
+        conString.UserID = UserDordaBexRoot
+        conString.Password = PassDordaBexRoot
         conString.ConnectionTimeout = 240
         With conString
             Try
@@ -1637,8 +1637,8 @@ Public Class Stock
         Dim conString As New MySql.Data.MySqlClient.MySqlConnectionStringBuilder
         conString.Server = Ser_localHost
         conString.Database = DBGlobal
-        conString.UserID = UserD3xDRoot
-        conString.Password = PassD3xDRoot
+        conString.UserID = UserDordaBexRoot
+        conString.Password = PassDordaBexRoot
         conString.ConnectionTimeout = 240
         With conString
             Try
@@ -1697,8 +1697,8 @@ Public Class Stock
         Dim conString As New MySql.Data.MySqlClient.MySqlConnectionStringBuilder
         conString.Server = Ser_localHost
         conString.Database = DBGlobal
-        conString.UserID = UserD3xDRoot
-        conString.Password = PassD3xDRoot
+        conString.UserID = UserDordaBexRoot
+        conString.Password = PassDordaBexRoot
         conString.ConnectionTimeout = 240
         With conString
             Try
@@ -1892,7 +1892,7 @@ Public Class Stock
         End If
     End Function
     Friend Function Set_TRasladosEnviados_CombosLocal(ByVal laIdenti As String, ByVal Lacantidad As Double, ByVal mSitio As String) As Integer
-        If Not ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then
+        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then
             Set_TRasladosEnviados_CombosLocal = 3
         Else
             Dim rtz As New DataGridView
@@ -2010,8 +2010,8 @@ Public Class Stock
         Dim conString As New MySql.Data.MySqlClient.MySqlConnectionStringBuilder
         conString.Server = Ser_localHost
         conString.Database = DBGlobal
-        conString.UserID = UserD3xDRoot
-        conString.Password = PassD3xDRoot
+        conString.UserID = UserDordaBexRoot
+        conString.Password = PassDordaBexRoot
         conString.ConnectionTimeout = 240
         With conString
             Try
@@ -2076,7 +2076,7 @@ Public Class Stock
 
 #Region "permiter historialslanzamiento manual"
     Private Function Set_RellenarExistenciasRemotas(ByVal laidenti As String) As Boolean
-        If Not ConectaLe3(Suc_localHost.ToString(), UserD3xDRoot, PassD3xDRoot, Suc_Global.ToString()) Then
+        If Not ConectaLe3(Suc_localHost.ToString(), UserDordaBexRoot, PassDordaBexRoot, Suc_Global.ToString()) Then
             Exit Function
         End If
         MyCommandsUS.Connection = CoNsus
@@ -2143,7 +2143,7 @@ Public Class Stock
             ts_fechalote = "1999-01-01"
         End If
         Dim insertcontrolcreated As String = "INSERT INTO trasladomain(ts_idorder,ts_dateorder,ts_tipotras,ts_code,ts_describe,ts_quanty,ts_costofct,ts_costodirecto,ts_costoindirecto,ts_costofull,ts_ubicfrom,ts_ubiclocal,ts_lotes,ts_fechalote,ts_talla,ts_color,ts_tipodoc,ts_userfrom,ts_pcfrom,ts_userlocal,ts_pclocal,ts_dateprocess,ts_pv1,ts_pr1,ts_pv2,ts_pr2,ts_pv3,ts_pr3,ts_pv4,ts_pr4,ts_pv5,ts_pr5,ts_moneda,ts_d0,ts_d1,ts_d2,ts_d3,ts_d4,ts_d5,ts_d6,ts_d7,ts_d8,ts_d9,ts_d10,ts_fail) VALUES(" & ts_idorder & ",'" & FechaFormatedYMD(ts_dateorder) & "'," & ts_tipotras & ",'" & ts_code & "','" & Left(ts_describe, 100) & "'," & PrepararMontosDBLparaDB(ts_quanty) & "," & PrepararMontosDBLparaDB(ts_costoFCT) & "," & PrepararMontosDBLparaDB(ts_costodirecto) & "," & PrepararMontosDBLparaDB(ts_costoIndirecto) & "," & PrepararMontosDBLparaDB(ts_costofull) & "," & ts_ubicfrom & "," & ts_ubiclocal & ",'" & ts_lotes & "','" & FechaFormatedYMD(ts_fechalote) & "'," & ts_talla & "," & ts_color & "," & ts_tipodoc & ",'" & Left(ts_userfrom, 50) & "','" & Left(ts_pcfrom, 50) & "','" & Left(ts_userlocal, 50) & "','" & Left(ts_pclocal, 50) & "','" & FechaFormatedYMD(ts_dateprocess) & "'," & PrepararMontosDBLparaDB(ts_pv1) & "," & PrepararMontosDBLparaDB(ts_pr1) & "," & PrepararMontosDBLparaDB(ts_pv2) & "," & PrepararMontosDBLparaDB(ts_pr2) & "," & PrepararMontosDBLparaDB(ts_pv3) & "," & PrepararMontosDBLparaDB(ts_pr3) & "," & PrepararMontosDBLparaDB(ts_pv4) & "," & PrepararMontosDBLparaDB(ts_pr4) & "," & PrepararMontosDBLparaDB(ts_pv5) & "," & PrepararMontosDBLparaDB(ts_pr5) & "," & ts_moneda & "," & PrepararMontosDBLparaDB(ts_d0) & "," & PrepararMontosDBLparaDB(ts_d1) & "," & PrepararMontosDBLparaDB(ts_d2) & "," & PrepararMontosDBLparaDB(ts_d3) & "," & PrepararMontosDBLparaDB(ts_d4) & "," & PrepararMontosDBLparaDB(ts_d5) & "," & PrepararMontosDBLparaDB(ts_d6) & "," & PrepararMontosDBLparaDB(ts_d7) & "," & PrepararMontosDBLparaDB(ts_d8) & "," & PrepararMontosDBLparaDB(ts_d9) & "," & PrepararMontosDBLparaDB(ts_d10) & "," & PrepararMontosDBLparaDB(ts_fail) & ")"
-        If CrearVariosSuc(Suc_localHost.ToString(), UserD3xDRoot, PassD3xDRoot, Suc_Global.ToString(), insertcontrolcreated, 1) Then
+        If CrearVariosSuc(Suc_localHost.ToString(), UserDordaBexRoot, PassDordaBexRoot, Suc_Global.ToString(), insertcontrolcreated, 1) Then
 
             CrearVarios("UPDATE productos SET ptrasladoenviado=ptrasladoenviado+" & PrepararMontosDBLparaDB(ts_quanty) & " WHERE pcode='" & ts_code & "'", 0)
             Return 1
@@ -2246,7 +2246,7 @@ Public Class Stock
         If Set_RellenarExistenciasRemotas(elcodigo) Then
 
             Dim Suma As Double = CDbl(My_Formati(Lexist + Ldep1 + Ldep2 + Ldep3 + Ldep4 + Ldep5 + Ldep6 + Ldep7 + Ldep8 + Ldep9 + Ldep10 + Lcomprmtd + Lapart + Lprduc, 3, 0))
-            If CrearVariosSuc(Suc_localHost.ToString(), UserD3xDRoot, PassD3xDRoot, Suc_Global.ToString(), "INSERT INTO moveproducts(mcode,mdate,mdescribe,mdoc,mcantidad,mcosto,mmoney,mlink,mprser,mexistefinal,mdocinternal) VALUES('" & elcodigo & "','" & FechaFormatedYMD(lafecha1) & "','" & Replace(descrip, "'", "") & "','" & NroDoc & "'," & Replace(SuCantidad, ",", ".") & "," & Replace(SuPrecio, ",", ".") & "," & Lvmoney & "," & EntraSaleInt & "," & 0 & "," & Replace(Suma, ",", ".") & "," & InternalCode & ")", 0) Then
+            If CrearVariosSuc(Suc_localHost.ToString(), UserDordaBexRoot, PassDordaBexRoot, Suc_Global.ToString(), "INSERT INTO moveproducts(mcode,mdate,mdescribe,mdoc,mcantidad,mcosto,mmoney,mlink,mprser,mexistefinal,mdocinternal) VALUES('" & elcodigo & "','" & FechaFormatedYMD(lafecha1) & "','" & Replace(descrip, "'", "") & "','" & NroDoc & "'," & Replace(SuCantidad, ",", ".") & "," & Replace(SuPrecio, ",", ".") & "," & Lvmoney & "," & EntraSaleInt & "," & 0 & "," & Replace(Suma, ",", ".") & "," & InternalCode & ")", 0) Then
                 HistoricoMovimientosProductosDiarioSucursal = True
             End If
 

@@ -13,7 +13,7 @@ Partial Public Class iServicios
         ' Reset before the lookup so a save after finding an existing code runs UPDATE, not
         ' INSERT.
         esnuevo = 0
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then Return
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Return
         MyData = New DataTable
         MyCommand.Connection = CoN
         MyCommand.CommandText = "select * FROM servicios where scode ='" & MySqlHelper.EscapeString(Bfind) & "' "

@@ -173,7 +173,7 @@ Partial Public Class iServicios
     End Function
     Friend Function GetHist_MoveS(ByVal ncode As String, ByVal ProdoServ As Short, ByVal itipounid As Integer) As Boolean
         ' If the connection fails, the grid is not touched.
-        If Not ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then
+        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then
             Return False : Exit Function
         End If
 

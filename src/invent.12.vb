@@ -139,7 +139,7 @@ Partial Public Class invent
     Private Sub DescomprometerTodosLosPToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DescomprometerTodosLosPToolStripMenuItem.Click
         ' Like the reports, this does nothing while the save button is enabled.
         If cmdsalvar.Enabled = True Then Exit Sub
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then
             Exit Sub
         End If
         MyData = New DataTable

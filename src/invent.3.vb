@@ -305,7 +305,7 @@ Partial Public Class invent
         Bfind = Replace(Bfind, "'", "")
         Esnuevo = 0
         ' If the connection fails, the method ends without a message.
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then
             Exit Sub
         End If
 

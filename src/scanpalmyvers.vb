@@ -68,7 +68,7 @@ Partial Public Class scanpalm
     ''' </summary>
     Private Function CargarDataMainAll() As Boolean
 
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then
         Else
             Dim ExistGlobal As Double
             Dim ExistByUbica As Double

@@ -16,7 +16,7 @@ Partial Public Class ventas
         End If
 
         ' A return of 0 means no connection, so the lookup fails.
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = 0 Then
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = 0 Then
             BuscaporinServicios = False
             Exit Function
         End If
