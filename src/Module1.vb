@@ -13,7 +13,7 @@ Module Module1
     Friend CoNsus As New MySqlConnection
     Friend MyCommandsUS As New MySqlCommand
 
-    Private Function CadenaConexion(ByVal servidor As String, ByVal usuario As String, ByVal clave As String, ByVal baseDatos As String) As String
+    Friend Function CadenaConexion(ByVal servidor As String, ByVal usuario As String, ByVal clave As String, ByVal baseDatos As String) As String
         Dim b As New MySqlConnectionStringBuilder
         b.Server = servidor
         b.UserID = usuario

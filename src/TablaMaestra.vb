@@ -1,0 +1,72 @@
+Imports MySql.Data.MySqlClient
+
+''' <summary>
+''' Shared by the master-data windows: lists the rows of one table (Consulta) in the grid dbtabla,
+''' and Guardar writes back what was added, edited or deleted there. A window that inherits it
+''' sets Tabla (and Consulta when it lists less than the whole table) before it is shown.
+''' </summary>
+Public Class TablaMaestra
+    Protected Tabla As String = ""
+    Protected Consulta As String = ""
+    Private Adaptador As MySqlDataAdapter
+    Private Datos As DataTable
+
+    ''' <summary>
+    ''' Reads the rows again; a connection or query failure shows the program's message and leaves
+    ''' the grid empty.
+    ''' </summary>
+    Protected Overridable Sub Cargar()
+        Dim sql As String = IIf(Consulta = "", "SELECT * FROM " & Tabla, Consulta)
+        Try
+            Adaptador = New MySqlDataAdapter(sql, CadenaConexion(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal))
+            Dim cb As New MySqlCommandBuilder(Adaptador)
+            Datos = New DataTable
+            Adaptador.Fill(Datos)
+            dbtabla.DataSource = Datos
+        Catch ex As Exception
+            dbtabla.DataSource = Nothing
+            MsgBox("¡Imposible conectarse con la Base de Datos!" & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, Me.Text)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Writes the grid's added, edited and deleted rows to the table. Returns False, with the
+    ''' reason shown, when the database refuses them.
+    ''' </summary>
+    Protected Overridable Function Guardar() As Boolean
+        If Adaptador Is Nothing OrElse Datos Is Nothing Then Return False
+        Try
+            dbtabla.EndEdit()
+            Me.Validate()
+            Adaptador.Update(Datos)
+            Return True
+        Catch ex As Exception
+            MsgBox("¡No se pudo guardar!" & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, Me.Text)
+            Return False
+        End Try
+    End Function
+
+    Private Sub TablaMaestra_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        If Tabla <> "" Or Consulta <> "" Then Cargar()
+    End Sub
+
+    Private Sub tlguardar_Click(sender As Object, e As EventArgs) Handles tlguardar.Click
+        If Guardar() Then Cargar()
+    End Sub
+
+    Private Sub tleliminar_Click(sender As Object, e As EventArgs) Handles tleliminar.Click
+        If dbtabla.CurrentRow Is Nothing OrElse dbtabla.CurrentRow.IsNewRow Then Exit Sub
+        If MsgBox("¿Eliminar el registro seleccionado?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, Me.Text) = MsgBoxResult.Yes Then
+            dbtabla.Rows.Remove(dbtabla.CurrentRow)
+            If Guardar() Then Cargar()
+        End If
+    End Sub
+
+    Private Sub tlrefrescar_Click(sender As Object, e As EventArgs) Handles tlrefrescar.Click
+        Cargar()
+    End Sub
+
+    Private Sub tlsalir_Click(sender As Object, e As EventArgs) Handles tlsalir.Click
+        Me.Close()
+    End Sub
+End Class
