@@ -596,4 +596,17 @@ Partial Public Class Pagos
     Private Sub PorMembresíaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PorMembresíaToolStripMenuItem.Click
         AjustarPOrdondeBusco(1)
     End Sub
+    ''' <summary>
+    ''' The transfer and foreign-currency dialogs, which this screen calls as its own members.
+    ''' </summary>
+    Friend ReadOnly Property tpay_others As Global.Hotel.tpay_others
+        Get
+            Return My.Forms.tpay_others
+        End Get
+    End Property
+    Friend ReadOnly Property tpay_moneydif As Global.Hotel.tpay_moneydif
+        Get
+            Return My.Forms.tpay_moneydif
+        End Get
+    End Property
 End Class
