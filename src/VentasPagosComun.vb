@@ -149,4 +149,48 @@ Partial Module ModMain
         End Sub
     End Class
 
+    ''' <summary>
+    ''' Address of an outside service (card gateway, web store) that a window talks to: a setting
+    ''' kept in the file "name.url" beside the local settings. Empty when none was set.
+    ''' </summary>
+    Friend Function ServicioUrlLeer(ByVal nombre As String) As String
+        Dim f As String = RutaLocal.ToString & nombre & ".url"
+        Try
+            If My.Computer.FileSystem.FileExists(f) Then Return My.Computer.FileSystem.ReadAllText(f).Trim
+        Catch ex As Exception
+        End Try
+        Return ""
+    End Function
+
+    Friend Function ServicioUrlGuardar(ByVal nombre As String, ByVal url As String) As Boolean
+        Try
+            My.Computer.FileSystem.WriteAllText(RutaLocal.ToString & nombre & ".url", url.Trim, False)
+            Return True
+        Catch ex As Exception
+            Return False
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Sends text to an outside service and returns its answer; Nothing when the address is empty
+    ''' or the service does not answer (the reason goes to ndetalle).
+    ''' </summary>
+    Friend Function ServicioEnviar(ByVal url As String, ByVal cuerpo As String, ByVal tipo As String, ByRef ndetalle As String) As String
+        ndetalle = ""
+        If url = "" Then
+            ndetalle = "No está configurada la dirección del servicio"
+            Return Nothing
+        End If
+        Try
+            Using wc As New System.Net.WebClient
+                wc.Encoding = System.Text.Encoding.UTF8
+                wc.Headers(System.Net.HttpRequestHeader.ContentType) = tipo
+                Return wc.UploadString(url, cuerpo)
+            End Using
+        Catch ex As Exception
+            ndetalle = ex.Message
+            Return Nothing
+        End Try
+    End Function
+
 End Module
