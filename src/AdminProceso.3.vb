@@ -4,7 +4,7 @@ Partial Public Class AdminProceso
     Inherits System.Windows.Forms.Form
 
     Private Sub AdminProceso_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        lblstatusreserva.BackColor = ModMain.MyColorD3xD
+        lblstatusreserva.BackColor = ModMain.MyColorDordaBex
         lblindica.Text = "Sin indicaciones"
         CargarSetupValues()
         CONF_LOCAL_open()

@@ -98,7 +98,7 @@ Partial Public Class AjustesAll
         cmborigena.Text = ""
         cmbtipoajuste.Text = ""
         txtcant.Text = ""
-        Label8.BackColor = MyColorD3xD
+        Label8.BackColor = MyColorDordaBex
         Label8.Text = "Preparación de Ajustes de Egresos e Ingresos"
         txtbuscarajuste.Text = ""
         ' An adjustment number of 0 means a new adjustment, which turns off the applied-line
@@ -239,7 +239,7 @@ Partial Public Class AjustesAll
             ' is re-enabled as "Terminar Ajuste" so the rest can be applied.
             If Val(lblPorcentualAjusteHecho.Text) = dbajuste.RowCount Then
                 Label8.Text = "Ajustes Aplicado Satisfactoriamente " & Val(lblPorcentualAjusteHecho.Text) & " de " & dbajuste.RowCount
-                Label8.BackColor = MyColorD3xD
+                Label8.BackColor = MyColorDordaBex
             Else
                 Label8.Text = "Ajuste incompleto " & Val(lblPorcentualAjusteHecho.Text) & " de " & dbajuste.RowCount
                 Label8.BackColor = Color.Red

@@ -47,7 +47,7 @@ Partial Public Class AutoPagoPedido
         IniciarGridBusqueda()
         ConfiguraGridPagos()
         ComprobarEnusoResturantes()
-        lbladd.BackColor = MyColorD3xD
+        lbladd.BackColor = MyColorDordaBex
         ' Val returns 0 for empty or non-numeric text, so a blank order number also leads to the
         ' welcome panel. Because And does not short-circuit, both conditions are always evaluated.
         If db1.RowCount > 0 And Val(lblPedido.Text) > 0 Then

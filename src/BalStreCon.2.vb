@@ -10,7 +10,7 @@ Partial Class BalStreCon
     End Sub
 
     Private Sub BalStreCon_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        LblProfile.BackColor = MyColorD3xD
+        LblProfile.BackColor = MyColorDordaBex
         LblProfile.Text = "Perfil 1"
         ' The profile must be set before RecargarAll, because every load reads
         ' Val(LblProfile.Tag).

@@ -15,8 +15,8 @@ Public Class Busqueda
         Me.Dispose()
     End Sub
     Private Sub busqueda_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Label14.BackColor = MyColorD3xD
-        Panel3.BackColor = MyColorD3xD
+        Label14.BackColor = MyColorDordaBex
+        Panel3.BackColor = MyColorDordaBex
         lblopcionbuscar.Text = "Que contenga"
         If SucurYes > 0 Or FilialEYes > 0 Then
             TlSeeSucursal.Visible = True

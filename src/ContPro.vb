@@ -120,7 +120,7 @@ Public Class ContPro
     End Sub
     Private Sub backprote_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Label33.Text = "Contornos en Producto"
-        Label33.BackColor = MyColorD3xD
+        Label33.BackColor = MyColorDordaBex
         LlenarContornos()
     End Sub
     Sub LlenarContornos()

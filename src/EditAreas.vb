@@ -130,7 +130,7 @@ Public Class EditAreas
 
     End Sub
     Private Sub frmbase_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Label44.BackColor = MyColorD3xD
+        Label44.BackColor = MyColorDordaBex
         RellenarCosas()
         CArgaLinea()
     End Sub

@@ -10,7 +10,7 @@ Public Class EditChangeHabit
     End Sub
 
     Private Sub EditTables_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Label1.BackColor = MyColorD3xD
+        Label1.BackColor = MyColorDordaBex
         LlenarReservasHabit(Val(lblidcta.Text))
     End Sub
     Sub SumarReservacion()

@@ -412,7 +412,7 @@ Partial Public Class Emisiones
         If Me.lcondicion.Text <> "CONTADO" Then TlSeePayWay.Enabled = False
 
         TodoFctToThrid()
-        Me.TblTop.BackColor = MyColorD3xD
+        Me.TblTop.BackColor = MyColorDordaBex
 
         ConfiguraGridPagos()
 

@@ -198,7 +198,7 @@ Partial Public Class Pagos
         RellenarBotonesText()
         CargarProfilePagos(LosMediosCobros.ToString)
 
-        If YesVpos > 0 Then
+        If ModVpos > 0 Then
             SienlaceVpos = 1
         End If
 

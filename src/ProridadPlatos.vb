@@ -24,7 +24,7 @@ Public Class ProridadPlatos
     End Sub
 
     Private Sub ProridadPlatos_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Label33.BackColor = MyColorD3xD
+        Label33.BackColor = MyColorDordaBex
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click

@@ -41,8 +41,8 @@ Partial Public Class RecepcInven
     End Sub
 
     Private Sub Recepción_Load(sender As Object, e As EventArgs)
-        lblstatusret.BackColor = ModMain.MyColorD3xD
-        Label4.BackColor = ModMain.MyColorD3xD
+        lblstatusret.BackColor = ModMain.MyColorDordaBex
+        Label4.BackColor = ModMain.MyColorDordaBex
         Label19.Text = ModMain.IDpais.ToString
         Label1.Text = "Sub Total"
         lbltotalarfail.Text = "Total " + IVApais.ToString

@@ -6,7 +6,7 @@ Public Class Renovar
     End Sub
 
     Private Sub Renovar_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Label1.BackColor = MyColorD3xD
+        Label1.BackColor = MyColorDordaBex
     End Sub
     Friend Sub Haberlo(ByVal inott As Integer)
         If inott = 1 Then
