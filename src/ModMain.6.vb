@@ -128,7 +128,7 @@ Partial Module ModMain
                             End If
                             ' Rows with pden=1 add no cost.
                             If Val(MyData.Rows(s)("pden").ToString) = 1 Then tcosto = 0
-                            iva1 = DevTaxNowValorDbl(MyData.Rows(s)("piva").ToString)
+                            iva1 = DevTaxNowValorDbl(DevTaxNameSTR(Val(MyData.Rows(s)("piva").ToString)))
                             tde_vtasxdep += totv1
                             ' This adds to the cost column, the fifth field of the line.
                             totiva1 += tcosto
@@ -182,7 +182,7 @@ Partial Module ModMain
                                 End If
                                 Tentrax += ss1
                                 tcosto1 = ss1 * Reemplazardecimales(MyData.Rows(ii)("scosto").ToString)
-                                ivaServ = DevTaxNowValorDbl(MyData.Rows(ii)("siva").ToString)
+                                ivaServ = DevTaxNowValorDbl(DevTaxNameSTR(Val(MyData.Rows(ii)("siva").ToString)))
                                 tde_vtasxdep += tot1
                                 totiva1 += tcosto1
                                 grantot += My_Formati(tot1 * Format(ivaServ, "00.00") / 100, decTot, 0)
