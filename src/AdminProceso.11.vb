@@ -145,7 +145,7 @@ Partial Public Class AdminProceso
         Dim rutero As String = RutaMain.ToString & EmpFolder & "Cuentas\Hist\Cta_" & Idcta & ".xml"
         ' The writer is created outside the Try, so a path or permission error escapes the
         ' function instead of returning False; an existing file with the same id is overwritten.
-        Dim AccesoDB As New XmlTextWriter(rutero, Text.Encoding.Default)
+        Dim AccesoDB As New XmlTextWriter(rutero, System.Text.Encoding.Default)
         Try
             AccesoDB.WriteStartDocument()
             AccesoDB.Formatting = Formatting.Indented

@@ -231,7 +231,7 @@ Partial Public Class AdminProceso
             ' The departure is date1 at the current time of day plus the hours for the stay type,
             ' e.g. 10:00:00 with addhour 3 gives 13:00:00; a sum past midnight moves date2 to the
             ' next day.
-            Dim MDta As Date = DateAdd(DateInterval.Hour, addhour, Mhis)
+            Dim MDta As Date = DateAdd(DateInterval.Hour, addhour, CDate(Mhis))
             ' Mhis is cut down to the time only after it has been used to build MDta.
             Mhis = Format(TimeOfDay, "HH:mm:ss")
             Dim datesal As String = Format(MDta.Day, "00") & "/" & Format(MDta.Month, "00") & "/" & Format(MDta.Year, "0000")

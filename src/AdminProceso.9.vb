@@ -77,8 +77,8 @@ Partial Public Class AdminProceso
 
     Sub MostrarImagen()
         If lblnrohab.Text = "" Then Exit Sub
-        If My.Computer.FileSystem.FileExists(RutaMain & EmpFolder & "Places\" & lblnrohab.Text & ".jpg") = False Then Exit Sub
-        invImagenB.pb1.Image = Returnimage(lblnrohab.Text, RutaMain & EmpFolder & "Places\", ".jpg")
+        If My.Computer.FileSystem.FileExists(RutaMain.ToString & EmpFolder & "Places\" & lblnrohab.Text & ".jpg") = False Then Exit Sub
+        invImagenB.pb1.Image = Returnimage(lblnrohab.Text, RutaMain.ToString & EmpFolder & "Places\", ".jpg")
         invImagenB.Text = cmbtipo.Text & " - " & UCase(lblnrohab.Text)
         invImagenB.Show()
     End Sub

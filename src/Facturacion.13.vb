@@ -70,31 +70,31 @@ Partial Public Class Facturacion
         If Plt_Opciones(8) = 1 Then
             ' Right-aligned text is anchored at x = MaxChar with far alignment. The line space is
             ' consumed even when the number is not printed, so the layout below does not shift.
-            ev.Graphics.DrawString(Left("Orden de Entrega # " & NNotadeEntrega, MaxCaracterXLine), f, Brushes.Black, MaxChar, Cory, AnchoR)
+            ev.Graphics.DrawString(Strings.Left("Orden de Entrega # " & NNotadeEntrega, MaxCaracterXLine), f, Brushes.Black, MaxChar, Cory, AnchoR)
         End If
         Cory += f.GetHeight(ev.Graphics) + 2
         f = New Font(Letra, 8, FontStyle.Regular)
-        ev.Graphics.DrawString(Left("Fecha: " & FechaEmite1.ToString, MaxCaracterXLine), f, Brushes.Black, MaxChar, Cory, AnchoR)
+        ev.Graphics.DrawString(Strings.Left("Fecha: " & FechaEmite1.ToString, MaxCaracterXLine), f, Brushes.Black, MaxChar, Cory, AnchoR)
         Cory += f.GetHeight(ev.Graphics) + 2
         If Cond_pago1 Then
-            ev.Graphics.DrawString(Left("  CREDITO - Vence: " & FechaVence1.ToString, MaxCaracterXLine), f, Brushes.Black, MaxChar, Cory, AnchoR)
+            ev.Graphics.DrawString(Strings.Left("  CREDITO - Vence: " & FechaVence1.ToString, MaxCaracterXLine), f, Brushes.Black, MaxChar, Cory, AnchoR)
         Else
-            ev.Graphics.DrawString(Left("  CONTADO", MaxCaracterXLine), f, Brushes.Black, MaxChar, Cory, AnchoR)
+            ev.Graphics.DrawString(Strings.Left("  CONTADO", MaxCaracterXLine), f, Brushes.Black, MaxChar, Cory, AnchoR)
         End If
         Cory += f.GetHeight(ev.Graphics) + 2
         ' The whole customer block is printed only when a customer name is set.
         If clinti1.ToString <> vbNullString Then
             f = New Font(Letra, 7, FontStyle.Bold)
-            ev.Graphics.DrawString(Left(ClienteSTR.ToString, MaxCaracterXLine), f, Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString(Strings.Left(ClienteSTR.ToString, MaxCaracterXLine), f, Brushes.Black, 0, Cory)
             Cory += f.GetHeight(ev.Graphics) + 2
             f = New Font(Letra, 8, FontStyle.Regular)
-            ev.Graphics.DrawString(Left(clinti1.ToString.ToUpper, MaxCaracterXLine), f, Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString(Strings.Left(clinti1.ToString.ToUpper, MaxCaracterXLine), f, Brushes.Black, 0, Cory)
             Cory += f.GetHeight(ev.Graphics) + 2
-            ev.Graphics.DrawString(Left(IDpais.ToString & " " & cii1.ToString.ToUpper, MaxCaracterXLine), f, Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString(Strings.Left(IDpais.ToString & " " & cii1.ToString.ToUpper, MaxCaracterXLine), f, Brushes.Black, 0, Cory)
             Cory += f.GetHeight(ev.Graphics) + 2
             If diri1.ToString <> vbNullString Then
                 f = New Font(Letra, 7, FontStyle.Regular)
-                ev.Graphics.DrawString(Left("DIRECCION: " & diri1.ToString, MaxCaracterXLine), f, Brushes.Black, 0, Cory)
+                ev.Graphics.DrawString(Strings.Left("DIRECCION: " & diri1.ToString, MaxCaracterXLine), f, Brushes.Black, 0, Cory)
                 Cory += f.GetHeight(ev.Graphics) + 2
                 ' The first line holds "DIRECCION: " (11 characters) plus MaxCaracterXLine - 11
                 ' address characters. The second line resumes at the next character. At 40
@@ -107,7 +107,7 @@ Partial Public Class Facturacion
             End If
             If tili1.ToString <> vbNullString Then
                 f = New Font(Letra, 8, FontStyle.Regular)
-                ev.Graphics.DrawString(Left("TELEFONO: " & tili1.ToString, MaxCaracterXLine), f, Brushes.Black, 0, Cory)
+                ev.Graphics.DrawString(Strings.Left("TELEFONO: " & tili1.ToString, MaxCaracterXLine), f, Brushes.Black, 0, Cory)
                 Cory += f.GetHeight(ev.Graphics) + 2
             End If
         End If
@@ -125,11 +125,11 @@ Partial Public Class Facturacion
         End If
         f = New Font(Letra, 8, FontStyle.Regular)
         If Vendedor1.ToString <> vbNullString And Plt_Opciones(5) = 1 Then
-            ev.Graphics.DrawString(Left("Vendedor: " & Vendedor1.ToString, MaxCaracterXLine), f, Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString(Strings.Left("Vendedor: " & Vendedor1.ToString, MaxCaracterXLine), f, Brushes.Black, 0, Cory)
             Cory += f.GetHeight(ev.Graphics) + 2
         End If
         If OperadorDiariodeTurno <> vbNullString Then
-            ev.Graphics.DrawString(Left("Operador: " & OperadorDiariodeTurno, MaxCaracterXLine), f, Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString(Strings.Left("Operador: " & OperadorDiariodeTurno, MaxCaracterXLine), f, Brushes.Black, 0, Cory)
             Cory += f.GetHeight(ev.Graphics) + 2
         End If
         Dim siz As New Rectangle(0, Cory, MaxChar, 5)
@@ -184,7 +184,7 @@ Partial Public Class Facturacion
             ' therefore 26 on wide tickets and 16 on narrow ones. The description is space-padded
             ' or cut to exactly that width.
             Dim CompletText As Int16 = MaxCaracterXLine - 14
-            Dim FinalStr As String = Left(DESc & Space(CompletText), CompletText)
+            Dim FinalStr As String = Strings.Left(DESc & Space(CompletText), CompletText)
             ev.Graphics.DrawString(FinalStr, f, Brushes.Black, 0, Cory)
             dec = ""
             ' The tax mark applies only to rows with a positive quantity. " G" marks a row whose

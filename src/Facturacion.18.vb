@@ -81,7 +81,7 @@ Partial Public Class Facturacion
             Cory += saltoDeLinea1
             If Transportes1.ToString <> Nothing Then
                 ev.Graphics.DrawString("Transporte: ", New Font("Arial", Plt_Opciones(47), FontStyle.Regular), Brushes.Black, Plt_Opciones(22), Cory)
-                ev.Graphics.DrawString(Left(Transportes1.ToString, 50), New Font("Arial", Plt_Opciones(47), FontStyle.Bold), Brushes.Black, Plt_Opciones(22) + 130, Cory)
+                ev.Graphics.DrawString(Strings.Left(Transportes1.ToString, 50), New Font("Arial", Plt_Opciones(47), FontStyle.Bold), Brushes.Black, Plt_Opciones(22) + 130, Cory)
                 band1 = True
             End If
         End If
@@ -136,7 +136,7 @@ Partial Public Class Facturacion
 
             ev.Graphics.DrawString(objtt.Item(2, ItemsImpresos).Value, productsFont, Brushes.Black, Plt_Opciones(33), Cory, strformat)
             If Plt_Opciones(27) = 1 Then
-                ev.Graphics.DrawString(Left(objtt.Item(0, ItemsImpresos).Value, 15), productsFont, Brushes.Black, Plt_Opciones(34), Cory)
+                ev.Graphics.DrawString(Strings.Left(objtt.Item(0, ItemsImpresos).Value, 15), productsFont, Brushes.Black, Plt_Opciones(34), Cory)
             End If
             Dim prodlote As String = ""
             ' The lot suffix is added only when both column 12 and column 13 are non-empty.
@@ -144,7 +144,7 @@ Partial Public Class Facturacion
             Dim prodctex As String = objtt.Item(1, ItemsImpresos).Value & prodlote
             ' The "total" replacement applies only to this first line and not to the continuation
             ' line.
-            ev.Graphics.DrawString(Left(prodctex.Replace("total", "t*tal").Replace("TOTAL", "T*TAL"), Plt_Opciones(42)), productsFont, Brushes.Black, Plt_Opciones(35), Cory)
+            ev.Graphics.DrawString(Strings.Left(prodctex.Replace("total", "t*tal").Replace("TOTAL", "T*TAL"), Plt_Opciones(42)), productsFont, Brushes.Black, Plt_Opciones(35), Cory)
 
             ' Only one continuation line is printed. With Plt_Opciones(42) = 40, a 95-character
             ' text shows characters 1-40 and 41-80, and 81-95 are not printed. This check uses the

@@ -278,7 +278,7 @@ Partial Public Class Facturacion
             CorX += 20
             ' Only the first 15 characters of the code are printed, so it stays inside the
             ' 100-unit gap before the description.
-            ev.Graphics.DrawString(Left(objtt.Item(1, ItemsImpresos).Value, 15), fntx, Brushes.Black, CorX, Cory)
+            ev.Graphics.DrawString(Strings.Left(objtt.Item(1, ItemsImpresos).Value, 15), fntx, Brushes.Black, CorX, Cory)
             CorX += 100
             ' Descriptions longer than 55 characters get a two-line box 290 wide. The row then
             ' advances by one line height plus 13 instead of plus 1, to make room for the wrapped

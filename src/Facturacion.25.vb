@@ -70,13 +70,13 @@ Partial Public Class Facturacion
         FuenteBold = New System.Drawing.Font(FuenteNormal, 9, FontStyle.Bold)
         ' With right alignment the x position is the right edge, so the text ends at
         ' mayorAncho. Left cuts the text to mayorAnchoText characters.
-        ev.Graphics.DrawString(Left("Orden de Servicio # " + PedNum1, mayorAnchoText), FuenteBold, Brushes.Black, mayorAncho, Cory, drawFormat1)
+        ev.Graphics.DrawString(Strings.Left("Orden de Servicio # " + PedNum1, mayorAnchoText), FuenteBold, Brushes.Black, mayorAncho, Cory, drawFormat1)
         'REPETIMOS ESTRUCTURA PARA CADA ZONA QUE QUERAMOS IMPRIMIR
         'LO IMPORTANTE ES ACTUALCIOR LA CoY
         Cory += (FuenteBold.GetHeight(ev.Graphics) + 2)
         '=============
         FuenteBold = New System.Drawing.Font(FuenteNormal, 8, FontStyle.Regular)
-        ev.Graphics.DrawString(Left("Fecha: " + FechaEmite1.ToString, mayorAnchoText), FuenteBold, Brushes.Black, mayorAncho, Cory, drawFormat1)
+        ev.Graphics.DrawString(Strings.Left("Fecha: " + FechaEmite1.ToString, mayorAnchoText), FuenteBold, Brushes.Black, mayorAncho, Cory, drawFormat1)
         'REPETIMOS ESTRUCTURA PARA CADA ZONA QUE QUERAMOS IMPRIMIR
         'LO IMPORTANTE ES ACTUALCIOR LA CoY
         Cory += (FuenteBold.GetHeight(ev.Graphics) + 2)
@@ -90,26 +90,26 @@ Partial Public Class Facturacion
         End If
 
         FuenteBold = New System.Drawing.Font(FuenteNormal, 7, FontStyle.Bold)
-        ev.Graphics.DrawString(Left(ClienteSTR.ToString, mayorAnchoText), FuenteBold, Brushes.Black, 0, Cory)
+        ev.Graphics.DrawString(Strings.Left(ClienteSTR.ToString, mayorAnchoText), FuenteBold, Brushes.Black, 0, Cory)
         'REPETIMOS ESTRUCTURA PARA CADA ZONA QUE QUERAMOS IMPRIMIR
         'LO IMPORTANTE ES ACTUALCIOR LA CoY
         Cory += (FuenteBold.GetHeight(ev.Graphics) + 2)
         '=============
 
         FuenteBold = New System.Drawing.Font(FuenteNormal, 8, FontStyle.Regular)
-        ev.Graphics.DrawString(Left(clinti1.ToString().ToUpper, mayorAnchoText), FuenteBold, Brushes.Black, 0, Cory)
+        ev.Graphics.DrawString(Strings.Left(clinti1.ToString().ToUpper, mayorAnchoText), FuenteBold, Brushes.Black, 0, Cory)
         'REPETIMOS ESTRUCTURA PARA CADA ZONA QUE QUERAMOS IMPRIMIR
         'LO IMPORTANTE ES ACTUALCIOR LA CoY
         Cory += (FuenteBold.GetHeight(ev.Graphics) + 2)
         '=============
-        ev.Graphics.DrawString(Left(IDpais.ToString + " " + cii1.ToString.ToUpper, mayorAnchoText), FuenteBold, Brushes.Black, 0, Cory)
+        ev.Graphics.DrawString(Strings.Left(IDpais.ToString + " " + cii1.ToString.ToUpper, mayorAnchoText), FuenteBold, Brushes.Black, 0, Cory)
         'REPETIMOS ESTRUCTURA PARA CADA ZONA QUE QUERAMOS IMPRIMIR
         'LO IMPORTANTE ES ACTUALCIOR LA CoY
         Cory += (FuenteBold.GetHeight(ev.Graphics) + 2)
         '=============
         If diri1.ToString <> Nothing Then
             FuenteBold = New System.Drawing.Font(FuenteNormal, 7, FontStyle.Regular)
-            ev.Graphics.DrawString(Left("Dirección: " + diri1.ToString, mayorAnchoText), FuenteBold, Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString(Strings.Left("Dirección: " + diri1.ToString, mayorAnchoText), FuenteBold, Brushes.Black, 0, Cory)
             'REPETIMOS ESTRUCTURA PARA CADA ZONA QUE QUERAMOS IMPRIMIR
             'LO IMPORTANTE ES ACTUALCIOR LA CoY
             Cory += (FuenteBold.GetHeight(ev.Graphics) + 2)

@@ -60,7 +60,7 @@ Partial Public Class Facturacion
                 ' Each line is cut to its first 40 characters and drawn at the left edge. Cory
                 ' advances 12 units per line and is not reset in this handler, so printing starts
                 ' wherever the last value left it.
-                ev.Graphics.DrawString(Left(Linrs(g4), ACor2), _Font, Brushes.Black, 0, Cory)
+                ev.Graphics.DrawString(Strings.Left(Linrs(g4), ACor2), _Font, Brushes.Black, 0, Cory)
                 Cory += Acor
             Next
         Catch ex As Exception

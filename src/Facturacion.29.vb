@@ -131,7 +131,7 @@ Partial Public Class Facturacion
             End If
 
 
-            If Plt_Opciones(27) = 1 Then ev.Graphics.DrawString(Left(objtt(1, ItemsImpresos).Value, 15), printFont, System.Drawing.Brushes.Black, Plt_Opciones(34), Cory)
+            If Plt_Opciones(27) = 1 Then ev.Graphics.DrawString(Strings.Left(objtt(1, ItemsImpresos).Value, 15), printFont, System.Drawing.Brushes.Black, Plt_Opciones(34), Cory)
 
             Dim DemoStr As String = ""
             If Ltrue = False And LdemoX <> 2 Then DemoStr = "VERSIÓN DEMOSTRATIVA "
@@ -141,7 +141,7 @@ Partial Public Class Facturacion
             ' Descriptions may not show "total" or "TOTAL". Those two spellings become
             ' "t*tal"/"T*TAL", but a mixed form such as "Total" is printed as it is. Each row
             ' holds Plt_Opciones(42) characters.
-            ev.Graphics.DrawString(Left(Textoproducto.Replace("total", "t*tal").Replace("TOTAL", "T*TAL"), Plt_Opciones(42)), printFont, System.Drawing.Brushes.Black, Plt_Opciones(35), Cory)
+            ev.Graphics.DrawString(Strings.Left(Textoproducto.Replace("total", "t*tal").Replace("TOTAL", "T*TAL"), Plt_Opciones(42)), printFont, System.Drawing.Brushes.Black, Plt_Opciones(35), Cory)
 
             ' A long description takes a second row, which counts against the page's rows. Text
             ' past twice Plt_Opciones(42) characters is not printed.
@@ -370,7 +370,7 @@ Partial Public Class Facturacion
             ' Up to 200 characters of the message print over two rows, and anything longer is cut.
             If mensajePre.ToString <> Nothing Then
                 Cory = Cory + 20
-                ev.Graphics.DrawString(Left(mensajePre.ToString, 100), New Font("Arial", 8, FontStyle.Regular), System.Drawing.Brushes.Black, Plt_Opciones(24), Cory)
+                ev.Graphics.DrawString(Strings.Left(mensajePre.ToString, 100), New Font("Arial", 8, FontStyle.Regular), System.Drawing.Brushes.Black, Plt_Opciones(24), Cory)
                 If mensajePre.Length > 101 Then
                     Cory = Cory + 18
                     ev.Graphics.DrawString(Mid(mensajePre.ToString, 101, 100), New Font("Arial", 8, FontStyle.Regular), System.Drawing.Brushes.Black, Plt_Opciones(24), Cory)

@@ -198,7 +198,7 @@ Partial Public Class Facturacion
         If OperadorDiariodeTurno <> Nothing Then
 
             ' The operator line is cut to one line width.
-            ev.Graphics.DrawString(Left("Operador: " + OperadorDiariodeTurno, CHaracter), penFont, Brushes.Black, CorX, Cory)
+            ev.Graphics.DrawString(Strings.Left("Operador: " + OperadorDiariodeTurno, CHaracter), penFont, Brushes.Black, CorX, Cory)
 
             Cory += ffsi
         End If
@@ -272,7 +272,7 @@ Partial Public Class Facturacion
 
                     ' The quantity is right-aligned in 5 characters: "2" becomes "    2". A longer
                     ' value keeps only its last 5 characters, so "123456" becomes "23456".
-                    CadeticComanda = Right(Space(5) + objtt.Item(0, i2).Value, 5) & "  (" & objtt.Item(1, i2).Value & ") -" & objtt.Item(2, i2).Value
+                    CadeticComanda = Strings.Right(Space(5) + objtt.Item(0, i2).Value, 5) & "  (" & objtt.Item(1, i2).Value & ") -" & objtt.Item(2, i2).Value
 
                     Dim i As Object
                     Dim s As String
@@ -297,7 +297,7 @@ Partial Public Class Facturacion
                             Cory += ffsi
                             fuentetype = "Arial"
                             penFont = New Font(fuentetype, TamLetra(1), FontStyle.Regular)
-                            ev.Graphics.DrawString("  *** " + Left("(" & DesCmd(0) & ")" & DesCmd(1), CHaracter), penFont, Brushes.Black, CorX, Cory)
+                            ev.Graphics.DrawString("  *** " + Strings.Left("(" & DesCmd(0) & ")" & DesCmd(1), CHaracter), penFont, Brushes.Black, CorX, Cory)
                         End If
                     End If
 
@@ -308,7 +308,7 @@ Partial Public Class Facturacion
                             Cory += ffsi
                             fuentetype = "Arial"
                             penFont = New Font(fuentetype, TamLetra(1), FontStyle.Regular)
-                            ev.Graphics.DrawString("  *** " + Left("(" & DesCmd(0) & ")" & DesCmd(1), CHaracter), penFont, Brushes.Black, CorX, Cory)
+                            ev.Graphics.DrawString("  *** " + Strings.Left("(" & DesCmd(0) & ")" & DesCmd(1), CHaracter), penFont, Brushes.Black, CorX, Cory)
                         End If
                     End If
 
@@ -319,7 +319,7 @@ Partial Public Class Facturacion
                             Cory += ffsi
                             fuentetype = "Arial"
                             penFont = New Font(fuentetype, TamLetra(1), FontStyle.Regular)
-                            ev.Graphics.DrawString("  *** " + Left("(" & DesCmd(0) & ")" & DesCmd(1), CHaracter), penFont, Brushes.Black, CorX, Cory)
+                            ev.Graphics.DrawString("  *** " + Strings.Left("(" & DesCmd(0) & ")" & DesCmd(1), CHaracter), penFont, Brushes.Black, CorX, Cory)
                         End If
                     End If
                     If objtt.Item(15, i2).Value <> "" Then

@@ -56,7 +56,7 @@ Partial Public Class Facturacion
         ' In VB a string compared to Nothing also matches "", so an empty operator name prints no
         ' line.
         If OperadorDiariodeTurno <> Nothing Then
-            ev.Graphics.DrawString(Left("Operador: " & OperadorDiariodeTurno, AnchoLinea), MiFont, Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString(Strings.Left("Operador: " & OperadorDiariodeTurno, AnchoLinea), MiFont, Brushes.Black, 0, Cory)
             Cory += NextLinea
         End If
 
@@ -273,7 +273,7 @@ Partial Public Class Facturacion
         End If
 
         If OperadorDiariodeTurno <> Nothing Then
-            ev.Graphics.DrawString(Left("Operador: " & OperadorDiariodeTurno, AnchoLinea), MiFont, Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString(Strings.Left("Operador: " & OperadorDiariodeTurno, AnchoLinea), MiFont, Brushes.Black, 0, Cory)
             Cory += NextLinea
         End If
 

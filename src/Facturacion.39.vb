@@ -21,23 +21,23 @@ Partial Public Class Facturacion
         ElseIf tipoTicket = 1 Then
             ancho_linea = 30
         End If
-        ev.Graphics.DrawString(Left(fantasia.ToString, ancho_linea), fuente, Brushes.Blue, 0, Cory)
+        ev.Graphics.DrawString(Strings.Left(fantasia.ToString, ancho_linea), fuente, Brushes.Blue, 0, Cory)
         Cory += tam_espacio
         ' mensajeNuevo1 must hold at least seven "|"-separated fields here. Fields 0, 2, 3 and 6
         ' are read, and fewer raise an index error inside the print handler.
         Dim Ramita As String() = Split(mensajeNuevo1.ToString, "|")
         'INICIO DEL ENCABEZADO
-        ev.Graphics.DrawString(Left("[:: DELIVERY - DESPACHO A DOMICILIO ::]", ancho_linea), fuente, Brushes.Black, 0, Cory)
+        ev.Graphics.DrawString(Strings.Left("[:: DELIVERY - DESPACHO A DOMICILIO ::]", ancho_linea), fuente, Brushes.Black, 0, Cory)
         Cory += tam_espacio
         ev.Graphics.DrawString(StrDup(ancho_linea, "-"), fuente, Brushes.Black, 0, Cory)
         Cory += tam_espacio
-        ev.Graphics.DrawString(Left(" Fecha: " & FechaEmite1.ToString, ancho_linea), fuente, Brushes.Black, 0, Cory)
+        ev.Graphics.DrawString(Strings.Left(" Fecha: " & FechaEmite1.ToString, ancho_linea), fuente, Brushes.Black, 0, Cory)
         Cory += tam_espacio
-        ev.Graphics.DrawString(Left("  Hora: " & PrepararFormatoTimeFree(Main.LblHora.Text), ancho_linea), fuente, Brushes.Black, 0, Cory)
+        ev.Graphics.DrawString(Strings.Left("  Hora: " & PrepararFormatoTimeFree(Main.LblHora.Text), ancho_linea), fuente, Brushes.Black, 0, Cory)
         Cory += tam_espacio
-        ev.Graphics.DrawString(Left("Recibe: " & Ramita(0), ancho_linea), fuente, Brushes.Black, 0, Cory)
+        ev.Graphics.DrawString(Strings.Left("Recibe: " & Ramita(0), ancho_linea), fuente, Brushes.Black, 0, Cory)
         Cory += tam_espacio
-        ev.Graphics.DrawString(Left("Telef: " & Ramita(6), ancho_linea), fuente, Brushes.Black, 0, Cory)
+        ev.Graphics.DrawString(Strings.Left("Telef: " & Ramita(6), ancho_linea), fuente, Brushes.Black, 0, Cory)
         Cory += tam_espacio
         ' "Recibe: " takes 8 of the ancho_linea characters, so a longer name continues on its own
         ' line from position ancho_linea - 8.
@@ -46,7 +46,7 @@ Partial Public Class Facturacion
             Cory += tam_espacio
         End If
         Cory += tam_espacio
-        ev.Graphics.DrawString(Left("Despachar en: ", ancho_linea), fuente, Brushes.Black, 0, Cory)
+        ev.Graphics.DrawString(Strings.Left("Despachar en: ", ancho_linea), fuente, Brushes.Black, 0, Cory)
         Cory += tam_espacio
         'FIN DEL ENCABEZADO
         Dim largo_mensaje As Integer = Len(Ramita(2))
@@ -62,30 +62,30 @@ Partial Public Class Facturacion
         'FIN DEL MENSAJE INICIAL
         ev.Graphics.DrawString(StrDup(ancho_linea, "-"), fuente, Brushes.Black, 0, Cory)
         Cory += tam_espacio
-        ev.Graphics.DrawString(Left("[- Productos Despachados en Pedido -]", ancho_linea), fuente, Brushes.Black, 0, Cory)
+        ev.Graphics.DrawString(Strings.Left("[- Productos Despachados en Pedido -]", ancho_linea), fuente, Brushes.Black, 0, Cory)
         Cory += tam_espacio
 
         'inicio contenido
         Do While ItemsImpresos <= maximoTotal
-            ev.Graphics.DrawString(Left(objtt.Item(0, ItemsImpresos).Value & "-" & objtt.Item(2, ItemsImpresos).Value & Space(ancho_linea - 14), ancho_linea), fuente, Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString(Strings.Left(objtt.Item(0, ItemsImpresos).Value & "-" & objtt.Item(2, ItemsImpresos).Value & Space(ancho_linea - 14), ancho_linea), fuente, Brushes.Black, 0, Cory)
             Cory += tam_espacio
             ' A non-empty note in columns 12 to 14 must contain "|". Only the second "|" field
             ' prints, cut at 40 characters whatever ancho_linea is.
             If objtt.Item(12, ItemsImpresos).Value <> "" Then
                 Dim Ramita12() As String = Split(objtt.Item(12, ItemsImpresos).Value, "|")
-                ev.Graphics.DrawString("*** " & Left(Ramita12(1), 40), fuente, Brushes.Black, 0, Cory)
+                ev.Graphics.DrawString("*** " & Strings.Left(Ramita12(1), 40), fuente, Brushes.Black, 0, Cory)
                 Cory += tam_espacio
             End If
 
             If objtt.Item(13, ItemsImpresos).Value <> "" Then
                 Dim Ramita13() As String = Split(objtt.Item(13, ItemsImpresos).Value, "|")
-                ev.Graphics.DrawString("*** " & Left(Ramita13(1), 40), fuente, Brushes.Black, 0, Cory)
+                ev.Graphics.DrawString("*** " & Strings.Left(Ramita13(1), 40), fuente, Brushes.Black, 0, Cory)
                 Cory += tam_espacio
             End If
 
             If objtt.Item(14, ItemsImpresos).Value <> "" Then
                 Dim Ramita13() As String = Split(objtt.Item(14, ItemsImpresos).Value, "|")
-                ev.Graphics.DrawString("*** " & Left(Ramita13(1), 40), fuente, Brushes.Black, 0, Cory)
+                ev.Graphics.DrawString("*** " & Strings.Left(Ramita13(1), 40), fuente, Brushes.Black, 0, Cory)
                 Cory += tam_espacio
             End If
             ItemsImpresos += 1
@@ -95,13 +95,13 @@ Partial Public Class Facturacion
         If ItemsImpresos >= maximoTotal Then
             ev.Graphics.DrawString(StrDup(ancho_linea, "-"), fuente, Brushes.Black, 0, Cory)
             Cory += tam_espacio
-            ev.Graphics.DrawString(Left("Total Pedido " & Mone.ToString & " " & montoApagar1.ToString, ancho_linea), fuente, Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString(Strings.Left("Total Pedido " & Mone.ToString & " " & montoApagar1.ToString, ancho_linea), fuente, Brushes.Black, 0, Cory)
             Cory += tam_espacio
             ' Leaves a blank of ancho_linea - 24 underscores (16 at width 40) for writing the
             ' delivery cost by hand.
-            ev.Graphics.DrawString(Left("Costo del Despacho " & Mone.ToString & StrDup(ancho_linea - 24, "_"), ancho_linea), fuente, Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString(Strings.Left("Costo del Despacho " & Mone.ToString & StrDup(ancho_linea - 24, "_"), ancho_linea), fuente, Brushes.Black, 0, Cory)
             Cory += tam_espacio
-            ev.Graphics.DrawString(Left("Despachado por: " & Ramita(3).ToUpper, ancho_linea), fuente, Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString(Strings.Left("Despachado por: " & Ramita(3).ToUpper, ancho_linea), fuente, Brushes.Black, 0, Cory)
             Cory += tam_espacio
             ' The blank lines and the lone dash extend the printed area below the last text line.
             Cory += 4 * tam_espacio
@@ -177,25 +177,25 @@ Partial Public Class Facturacion
         End If
 
         'INICIO DEL ENCABEZADO
-        ev.Graphics.DrawString(Left("[:: RECIBI UNA PROPINA ::]", ancho_linea), fuente, Brushes.Black, 0, Cory)
+        ev.Graphics.DrawString(Strings.Left("[:: RECIBI UNA PROPINA ::]", ancho_linea), fuente, Brushes.Black, 0, Cory)
         Cory += tam_espacio
         ev.Graphics.DrawString(StrDup(ancho_linea, "-"), fuente, Brushes.Black, 0, Cory)
         Cory += tam_espacio
-        ev.Graphics.DrawString(Left(" Fecha: " & FechaEmite1.ToString, ancho_linea), fuente, Brushes.Black, 0, Cory)
+        ev.Graphics.DrawString(Strings.Left(" Fecha: " & FechaEmite1.ToString, ancho_linea), fuente, Brushes.Black, 0, Cory)
         Cory += tam_espacio
-        ev.Graphics.DrawString(Left("  Hora: " & PrepararFormatoTimeFree(Main.LblHora.Text), ancho_linea), fuente, Brushes.Black, 0, Cory)
+        ev.Graphics.DrawString(Strings.Left("  Hora: " & PrepararFormatoTimeFree(Main.LblHora.Text), ancho_linea), fuente, Brushes.Black, 0, Cory)
         Cory += tam_espacio
-        ev.Graphics.DrawString(Left("Recibe: " & mensajeNuevo1.ToString, ancho_linea), fuente, Brushes.Black, 0, Cory)
+        ev.Graphics.DrawString(Strings.Left("Recibe: " & mensajeNuevo1.ToString, ancho_linea), fuente, Brushes.Black, 0, Cory)
         Cory += tam_espacio
         'FIN DEL ENCABEZADO
 
-        ev.Graphics.DrawString(Left("- Propina en " & Mone.ToString & " " & prdes1.ToString, ancho_linea), fuente, Brushes.Black, 0, Cory)
+        ev.Graphics.DrawString(Strings.Left("- Propina en " & Mone.ToString & " " & prdes1.ToString, ancho_linea), fuente, Brushes.Black, 0, Cory)
         Cory += tam_espacio
-        ev.Graphics.DrawString(Left("- Propina en " & Monex1.ToString & " " & prRec1.ToString, ancho_linea), fuente, Brushes.Black, 0, Cory)
+        ev.Graphics.DrawString(Strings.Left("- Propina en " & Monex1.ToString & " " & prRec1.ToString, ancho_linea), fuente, Brushes.Black, 0, Cory)
         Cory += tam_espacio
-        ev.Graphics.DrawString(Left("Total Propinas " & Mone.ToString & " " & montoApagar1.ToString, ancho_linea), fuente, Brushes.Black, 0, Cory)
+        ev.Graphics.DrawString(Strings.Left("Total Propinas " & Mone.ToString & " " & montoApagar1.ToString, ancho_linea), fuente, Brushes.Black, 0, Cory)
         Cory += tam_espacio
-        ev.Graphics.DrawString(Left("Por documento # " & cajasbulticos1.ToString, ancho_linea), fuente, Brushes.Black, 0, Cory)
+        ev.Graphics.DrawString(Strings.Left("Por documento # " & cajasbulticos1.ToString, ancho_linea), fuente, Brushes.Black, 0, Cory)
         Cory += tam_espacio
 
         Cory += 4 * tam_espacio
@@ -297,7 +297,7 @@ Partial Public Class Facturacion
 
         Dim fuente_nombre As String = "Arial"
         Dim fuente As New Font(fuente_nombre, 8, FontStyle.Regular)
-        ev.Graphics.DrawString(Left(NombreEmpresa.ToString, isizes), fuente, Brushes.Black, 0, corey)
+        ev.Graphics.DrawString(Strings.Left(NombreEmpresa.ToString, isizes), fuente, Brushes.Black, 0, corey)
         ' Name and address wrap to at most two lines of isizes characters; anything past 2 ×
         ' isizes is dropped.
         If NombreEmpresa.ToString.Length > isizes Then
@@ -306,9 +306,9 @@ Partial Public Class Facturacion
         End If
 
         corey = corey + tam_espaciado
-        ev.Graphics.DrawString(Left(IDpais.ToString + ": " + RifEmpresa.ToString, isizes), fuente, Brushes.Black, 0, corey)
+        ev.Graphics.DrawString(Strings.Left(IDpais.ToString + ": " + RifEmpresa.ToString, isizes), fuente, Brushes.Black, 0, corey)
         corey = corey + tam_espaciado
-        ev.Graphics.DrawString(Left(DirEmpresa.ToString, isizes), fuente, Brushes.Black, 0, corey)
+        ev.Graphics.DrawString(Strings.Left(DirEmpresa.ToString, isizes), fuente, Brushes.Black, 0, corey)
         If DirEmpresa.ToString.Length > isizes Then
             corey = corey + tam_espaciado
             ev.Graphics.DrawString(Mid(DirEmpresa.ToString, isizes + 1, isizes), fuente, Brushes.Black, 0, corey)
@@ -316,11 +316,11 @@ Partial Public Class Facturacion
         corey = corey + tam_espaciado
 
 
-        ev.Graphics.DrawString(Left(TelEmpresa.ToString, isizes), fuente, Brushes.Black, 0, corey)
+        ev.Graphics.DrawString(Strings.Left(TelEmpresa.ToString, isizes), fuente, Brushes.Black, 0, corey)
         corey = corey + tam_espaciado
 
         If mensajeOtro.Length > 1 Then
-            ev.Graphics.DrawString(Left(mensajeOtro.ToString, isizes), fuente, Brushes.Black, 0, corey)
+            ev.Graphics.DrawString(Strings.Left(mensajeOtro.ToString, isizes), fuente, Brushes.Black, 0, corey)
             corey = corey + tam_espaciado
         End If
 
@@ -333,7 +333,7 @@ Partial Public Class Facturacion
         End If
 
         If MensajeINAlldocs.ToString.Length > 0 Then
-            ev.Graphics.DrawString(Left(MensajeINAlldocs.ToString, isizes), fuente, Brushes.Black, 0, corey)
+            ev.Graphics.DrawString(Strings.Left(MensajeINAlldocs.ToString, isizes), fuente, Brushes.Black, 0, corey)
             corey = corey + tam_espaciado
         End If
 

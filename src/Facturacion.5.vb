@@ -95,18 +95,18 @@ Partial Public Class Facturacion
             If Plt_Opciones(8) = 1 Then
                 ' NFact is empty unless option 12 is set. It is joined to the number with no
                 ' separator, and the whole line is cut to LongiCaracter.
-                ev.Graphics.DrawString(Left("Nota de Crédito # " & NFact & NCreditoGeneral, LongiCaracter), printFont, Brushes.Black, XInicioMonedas, Cory, SF1)
+                ev.Graphics.DrawString(Strings.Left("Nota de Crédito # " & NFact & NCreditoGeneral, LongiCaracter), printFont, Brushes.Black, XInicioMonedas, Cory, SF1)
             End If
 
         ElseIf tipoTicket = 4 Or tipoTicket = 5 Then
             If Plt_Opciones(8) = 1 Then
-                ev.Graphics.DrawString(Left("Nota de Dédito # " & NFact & NDebitogeneral, LongiCaracter), printFont, Brushes.Black, XInicioMonedas, Cory, SF1)
+                ev.Graphics.DrawString(Strings.Left("Nota de Dédito # " & NFact & NDebitogeneral, LongiCaracter), printFont, Brushes.Black, XInicioMonedas, Cory, SF1)
             End If
 
         Else
 
             If Plt_Opciones(8) = 1 Then
-                ev.Graphics.DrawString(Left(DocSTR.ToString & " " & NFact & NFacturaGeneral, LongiCaracter), printFont, Brushes.Black, XInicioMonedas, Cory, SF1)
+                ev.Graphics.DrawString(Strings.Left(DocSTR.ToString & " " & NFact & NFacturaGeneral, LongiCaracter), printFont, Brushes.Black, XInicioMonedas, Cory, SF1)
             End If
 
         End If
@@ -116,7 +116,7 @@ Partial Public Class Facturacion
 
         printFont = New System.Drawing.Font(MyDrawingFont, 8, FontStyle.Regular)
 
-        ev.Graphics.DrawString(Left("Fecha: " & FechaEmite1.ToString, LongiCaracter), printFont, Brushes.Black, XInicioMonedas, Cory, SF1)
+        ev.Graphics.DrawString(Strings.Left("Fecha: " & FechaEmite1.ToString, LongiCaracter), printFont, Brushes.Black, XInicioMonedas, Cory, SF1)
         Cory += printFont.GetHeight(ev.Graphics) + 2
 
 
@@ -137,10 +137,10 @@ Partial Public Class Facturacion
         Else
 
             If Cond_pago1 = True Then
-                ev.Graphics.DrawString(Left("  CREDITO - Vence: " & FechaVence1.ToString, LongiCaracter), printFont, Brushes.Black, XInicioMonedas, Cory, SF1)
+                ev.Graphics.DrawString(Strings.Left("  CREDITO - Vence: " & FechaVence1.ToString, LongiCaracter), printFont, Brushes.Black, XInicioMonedas, Cory, SF1)
 
             Else
-                ev.Graphics.DrawString(Left("  CONTADO", LongiCaracter), printFont, Brushes.Black, XInicioMonedas, Cory, SF1)
+                ev.Graphics.DrawString(Strings.Left("  CONTADO", LongiCaracter), printFont, Brushes.Black, XInicioMonedas, Cory, SF1)
             End If
         End If
 
@@ -150,17 +150,17 @@ Partial Public Class Facturacion
         ' fields are skipped too.
         If clinti1.ToString <> Nothing Then
             printFont = New System.Drawing.Font(MyDrawingFont, 7, FontStyle.Bold)
-            ev.Graphics.DrawString(Left(ClienteSTR.ToString, LongiCaracter), printFont, Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString(Strings.Left(ClienteSTR.ToString, LongiCaracter), printFont, Brushes.Black, 0, Cory)
             Cory += printFont.GetHeight(ev.Graphics) + 2
             printFont = New System.Drawing.Font(MyDrawingFont, 8, FontStyle.Regular)
-            ev.Graphics.DrawString(Left(clinti1.ToString.ToUpper, LongiCaracter), printFont, Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString(Strings.Left(clinti1.ToString.ToUpper, LongiCaracter), printFont, Brushes.Black, 0, Cory)
             Cory += printFont.GetHeight(ev.Graphics) + 2
-            ev.Graphics.DrawString(Left(IDpais.ToString & " " & cii1.ToString.ToUpper, LongiCaracter), printFont, Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString(Strings.Left(IDpais.ToString & " " & cii1.ToString.ToUpper, LongiCaracter), printFont, Brushes.Black, 0, Cory)
             Cory += printFont.GetHeight(ev.Graphics) + 2
 
             If diri1.ToString <> Nothing Then
                 printFont = New System.Drawing.Font(MyDrawingFont, 7, FontStyle.Regular)
-                ev.Graphics.DrawString(Left("DIRECCION: " & diri1.ToString, LongiCaracter), printFont, Brushes.Black, 0, Cory)
+                ev.Graphics.DrawString(Strings.Left("DIRECCION: " & diri1.ToString, LongiCaracter), printFont, Brushes.Black, 0, Cory)
                 Cory += printFont.GetHeight(ev.Graphics) + 2
                 ' "DIRECCION: " takes 11 characters, so the first line holds LongiCaracter-11
                 ' characters of the address, and Mid resumes at the next one. With 40, that is
@@ -173,7 +173,7 @@ Partial Public Class Facturacion
 
             If tili1.ToString <> Nothing Then
                 printFont = New System.Drawing.Font(MyDrawingFont, 8, FontStyle.Regular)
-                ev.Graphics.DrawString(Left("TELEFONO: " & tili1.ToString, LongiCaracter), printFont, Brushes.Black, 0, Cory)
+                ev.Graphics.DrawString(Strings.Left("TELEFONO: " & tili1.ToString, LongiCaracter), printFont, Brushes.Black, 0, Cory)
                 Cory += printFont.GetHeight(ev.Graphics) + 2
             End If
         End If
@@ -184,22 +184,22 @@ Partial Public Class Facturacion
         Cory += printFont.GetHeight(ev.Graphics) + 2
         printFont = New System.Drawing.Font(MyDrawingFont, 8, FontStyle.Regular)
         If mensajeNuevo1.ToString <> Nothing Then
-            ev.Graphics.DrawString(Left(mensajeNuevo1.ToString, LongiCaracter), printFont, Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString(Strings.Left(mensajeNuevo1.ToString, LongiCaracter), printFont, Brushes.Black, 0, Cory)
             Cory += printFont.GetHeight(ev.Graphics) + 2
         End If
 
         If Vendedor1.ToString <> Nothing And Plt_Opciones(6) = 1 Then
-            ev.Graphics.DrawString(Left(MesoneroName.ToString & " " & Vendedor1.ToString.ToUpper, LongiCaracter), printFont, Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString(Strings.Left(MesoneroName.ToString & " " & Vendedor1.ToString.ToUpper, LongiCaracter), printFont, Brushes.Black, 0, Cory)
             Cory += printFont.GetHeight(ev.Graphics) + 2
         End If
 
         If Transportes1.ToString <> Nothing Then
-            ev.Graphics.DrawString(Left("Huesped:" & Transportes1.ToString & "-" & cajasbulticos1.ToString, LongiCaracter), printFont, Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString(Strings.Left("Huesped:" & Transportes1.ToString & "-" & cajasbulticos1.ToString, LongiCaracter), printFont, Brushes.Black, 0, Cory)
             Cory += printFont.GetHeight(ev.Graphics) + 2
         End If
 
         If OperadorDiariodeTurno <> Nothing Then
-            ev.Graphics.DrawString(Left("Operador: " & OperadorDiariodeTurno, LongiCaracter), printFont, Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString(Strings.Left("Operador: " & OperadorDiariodeTurno, LongiCaracter), printFont, Brushes.Black, 0, Cory)
             Cory += printFont.GetHeight(ev.Graphics) + 2
         End If
 
@@ -249,7 +249,7 @@ Partial Public Class Facturacion
             ' The description column leaves 19 characters for the amount, so 40 gives 21 and 30
             ' gives 11. Padding before Left makes Cad exactly LenP characters long.
             Dim LenP As Short = LongiCaracter - 19
-            Dim Cad As String = Left(CadenaD & Space(LenP), LenP)
+            Dim Cad As String = Strings.Left(CadenaD & Space(LenP), LenP)
             ev.Graphics.DrawString(Cad, printFont, Brushes.Black, 0, Cory)
 
             'MONTO
@@ -292,21 +292,21 @@ Partial Public Class Facturacion
             ' is out of range.
             If CStr(objtt(12, ItemsImpresos).Value) <> "" Then
                 Dim RA As String() = Split(objtt(12, ItemsImpresos).Value, "|")
-                ev.Graphics.DrawString("*** " & Left(RA(1), 40), printFont, Brushes.Black, 0, Cory)
+                ev.Graphics.DrawString("*** " & Strings.Left(RA(1), 40), printFont, Brushes.Black, 0, Cory)
                 Cory += printFont.GetHeight(ev.Graphics)
 
             End If
 
             If CStr(objtt(13, ItemsImpresos).Value) <> "" Then
                 Dim RA As String() = Split(objtt(13, ItemsImpresos).Value, "|")
-                ev.Graphics.DrawString("*** " & Left(RA(1), 40), printFont, Brushes.Black, 0, Cory)
+                ev.Graphics.DrawString("*** " & Strings.Left(RA(1), 40), printFont, Brushes.Black, 0, Cory)
                 Cory += printFont.GetHeight(ev.Graphics)
 
             End If
 
             If CStr(objtt(14, ItemsImpresos).Value) <> "" Then
                 Dim RA As String() = Split(objtt(14, ItemsImpresos).Value, "|")
-                ev.Graphics.DrawString("*** " & Left(RA(1), 40), printFont, Brushes.Black, 0, Cory)
+                ev.Graphics.DrawString("*** " & Strings.Left(RA(1), 40), printFont, Brushes.Black, 0, Cory)
                 Cory += printFont.GetHeight(ev.Graphics)
 
             End If

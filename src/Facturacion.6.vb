@@ -42,7 +42,7 @@ Partial Public Class Facturacion
             Cory = TituloFacturaTicket(ev, Cory, CorX, nchr, altolinea)
         End If
         Cory += altolinea
-        ev.Graphics.DrawString(Left(mensajeNuevo1.ToString(), nchr), FEncabezado, Brushes.Black, 0,
+        ev.Graphics.DrawString(Strings.Left(mensajeNuevo1.ToString(), nchr), FEncabezado, Brushes.Black, 0,
                          Cory)
         If Plt_Opciones(0) = 1 Then
             Cory += altolinea
@@ -58,27 +58,27 @@ Partial Public Class Facturacion
         If tipoTicket = 2 Or tipoTicket = 3 Then
             If Plt_Opciones(8) = 1 Then
                 Cory += altolinea
-                ev.Graphics.DrawString(Left("  Nota de Crédito # " & TipoDOCCC & NCreditoGeneral, nchr), FEncabezado, Brushes.Black, 0,
+                ev.Graphics.DrawString(Strings.Left("  Nota de Crédito # " & TipoDOCCC & NCreditoGeneral, nchr), FEncabezado, Brushes.Black, 0,
                              Cory)
             End If
         ElseIf tipoTicket = 4 Or tipoTicket = 5 Then
             If Plt_Opciones(8) = 1 Then
                 Cory += altolinea
-                ev.Graphics.DrawString(Left("  Nota de Débito # " & TipoDOCCC & NDebitogeneral, nchr), FEncabezado, Brushes.Black, 0,
+                ev.Graphics.DrawString(Strings.Left("  Nota de Débito # " & TipoDOCCC & NDebitogeneral, nchr), FEncabezado, Brushes.Black, 0,
                              Cory)
             End If
         Else
             If Plt_Opciones(8) = 1 Then
                 Cory += altolinea
-                ev.Graphics.DrawString(Left("  " & DocSTR.ToString() & " " & TipoDOCCC & NFacturaGeneral, nchr), FEncabezado, Brushes.Black, 0,
+                ev.Graphics.DrawString(Strings.Left("  " & DocSTR.ToString() & " " & TipoDOCCC & NFacturaGeneral, nchr), FEncabezado, Brushes.Black, 0,
                              Cory)
             End If
         End If
         Cory += altolinea
-        ev.Graphics.DrawString(Left("  Fecha: " & FechaEmite1.ToString(), nchr), FEncabezado, Brushes.Black, 0,
+        ev.Graphics.DrawString(Strings.Left("  Fecha: " & FechaEmite1.ToString(), nchr), FEncabezado, Brushes.Black, 0,
                                 Cory)
         Cory += altolinea
-        ev.Graphics.DrawString(Left("  Hora: " & Lahora1.ToString(), nchr), FEncabezado, Brushes.Black, 0,
+        ev.Graphics.DrawString(Strings.Left("  Hora: " & Lahora1.ToString(), nchr), FEncabezado, Brushes.Black, 0,
                                     Cory)
 
 
@@ -97,10 +97,10 @@ Partial Public Class Facturacion
                                     Cory)
         Else
             If Cond_pago1 Then
-                ev.Graphics.DrawString(Left("  CREDITO - Vence: " & FechaVence1.ToString(), nchr), FEncabezado, Brushes.Black, 0,
+                ev.Graphics.DrawString(Strings.Left("  CREDITO - Vence: " & FechaVence1.ToString(), nchr), FEncabezado, Brushes.Black, 0,
                                         Cory)
             Else
-                ev.Graphics.DrawString(Left("  CONTADO", nchr), FEncabezado, Brushes.Black, 0,
+                ev.Graphics.DrawString(Strings.Left("  CONTADO", nchr), FEncabezado, Brushes.Black, 0,
                                                         Cory)
             End If
         End If
@@ -109,16 +109,16 @@ Partial Public Class Facturacion
         ' Comparing a String with Nothing in VB treats Nothing as "", so these checks skip empty
         ' values as well as unset ones.
         If clinti1.ToString() <> Nothing Then
-            ev.Graphics.DrawString(Left(ClienteSTR.ToString(), nchr), FEncabezado, Brushes.Black, 0,
+            ev.Graphics.DrawString(Strings.Left(ClienteSTR.ToString(), nchr), FEncabezado, Brushes.Black, 0,
                         Cory)
             Cory += altolinea
-            ev.Graphics.DrawString(Left(clinti1.ToString().ToUpper(), nchr), FEncabezado, Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString(Strings.Left(clinti1.ToString().ToUpper(), nchr), FEncabezado, Brushes.Black, 0, Cory)
             Cory += altolinea
-            ev.Graphics.DrawString(Left(IDpais.ToString() & " " & cii1.ToString().ToUpper(), nchr), FEncabezado, Brushes.Black, 0,
+            ev.Graphics.DrawString(Strings.Left(IDpais.ToString() & " " & cii1.ToString().ToUpper(), nchr), FEncabezado, Brushes.Black, 0,
                          Cory)
             Cory += altolinea
             If diri1.ToString() <> Nothing Then
-                ev.Graphics.DrawString(Left("DIRECCION: " & diri1.ToString(), nchr), FEncabezado, Brushes.Black, 0,
+                ev.Graphics.DrawString(Strings.Left("DIRECCION: " & diri1.ToString(), nchr), FEncabezado, Brushes.Black, 0,
                             Cory)
                 Cory += altolinea
                 ' The first address line holds only nchr - 11 characters after the 11-character
@@ -131,32 +131,32 @@ Partial Public Class Facturacion
                 End If
             End If
             If tili1.ToString() <> Nothing Then
-                ev.Graphics.DrawString(Left("TELEFONO: " & tili1.ToString(), nchr), FEncabezado, Brushes.Black, 0,
+                ev.Graphics.DrawString(Strings.Left("TELEFONO: " & tili1.ToString(), nchr), FEncabezado, Brushes.Black, 0,
                             Cory)
                 Cory += altolinea
             End If
         End If
 
         If mensajeNuevo1.ToString() <> Nothing Then
-            ev.Graphics.DrawString(Left(mensajeNuevo1.ToString(), nchr), FEncabezado, Brushes.Black, 0,
+            ev.Graphics.DrawString(Strings.Left(mensajeNuevo1.ToString(), nchr), FEncabezado, Brushes.Black, 0,
                             Cory)
             ' This block advances by the font's own line height plus 2 rather than by altolinea.
             Cory += (FEncabezado.GetHeight(ev.Graphics) + 2)
         End If
         If Vendedor1.ToString() <> Nothing And Plt_Opciones(6) = 1 Then
-            ev.Graphics.DrawString(Left(MesoneroName.ToString() & " " & Vendedor1.ToString().ToUpper(), nchr), FEncabezado, Brushes.Black, 0,
+            ev.Graphics.DrawString(Strings.Left(MesoneroName.ToString() & " " & Vendedor1.ToString().ToUpper(), nchr), FEncabezado, Brushes.Black, 0,
                              Cory)
             Cory += altolinea
         End If
 
         If Transportes1.ToString <> Nothing Then
-            ev.Graphics.DrawString(Left("Huesped:" & Transportes1.ToString() & "-" & cajasbulticos1.ToString(), nchr), FEncabezado, Brushes.Black, 0,
+            ev.Graphics.DrawString(Strings.Left("Huesped:" & Transportes1.ToString() & "-" & cajasbulticos1.ToString(), nchr), FEncabezado, Brushes.Black, 0,
                          Cory)
             Cory += altolinea
         End If
 
         If OperadorDiariodeTurno <> Nothing Then
-            ev.Graphics.DrawString(Left("Operador: " & OperadorDiariodeTurno, nchr), FEncabezado, Brushes.Black, 0,
+            ev.Graphics.DrawString(Strings.Left("Operador: " & OperadorDiariodeTurno, nchr), FEncabezado, Brushes.Black, 0,
                          Cory)
             Cory += altolinea
         End If
@@ -165,7 +165,7 @@ Partial Public Class Facturacion
         Cory += altolinea
         ' "PRECIOS" is 7 characters, so the label is cut to nchr - 7 and the header fills exactly
         ' nchr.
-        ev.Graphics.DrawString(Left("Descripción " & Space(nchr - 7), nchr - 7) & "PRECIOS", FEncabezado, Brushes.Black, 0,
+        ev.Graphics.DrawString(Strings.Left("Descripción " & Space(nchr - 7), nchr - 7) & "PRECIOS", FEncabezado, Brushes.Black, 0,
                              Cory)
         Cory += altolinea
         ev.Graphics.DrawString(StrDup(nchr, "-"), FEncabezado, Brushes.Black, 0,
@@ -208,7 +208,7 @@ Partial Public Class Facturacion
                 ' The price is right-aligned in 20 characters after one space, so 21 columns are
                 ' reserved. That leaves mxx = nchr - 21 for the description, which is 19 when nchr
                 ' = 40. The " E" or " G" mark goes after those columns.
-                mPrx = " " & Right(Space(19) & My_Formati(LTmonedaCH(LocalVmoneda1, objtt(4, ItemsImpresos).Value, MonedaSe.ToString()), decTot, 1), 20) & LiTipoItem
+                mPrx = " " & Strings.Right(Space(19) & My_Formati(LTmonedaCH(LocalVmoneda1, objtt(4, ItemsImpresos).Value, MonedaSe.ToString()), decTot, 1), 20) & LiTipoItem
                 mxx = nchr - 21
             End If
             Dim Linea1 As String = ""
@@ -216,7 +216,7 @@ Partial Public Class Facturacion
             ' Without a price column the description wraps onto at most two lines of mxx
             ' characters, and the rest is dropped.
             If mPrx = "" Then
-                Linea1 = Left(rStr, mxx)
+                Linea1 = Strings.Left(rStr, mxx)
                 If rStr.Length > mxx Then
                     Linea2 = Mid(rStr, mxx + 1, mxx)
                 End If
@@ -227,11 +227,11 @@ Partial Public Class Facturacion
                 ' 1-40 go on the first line and 41-59 on the second; anything after 59 is not
                 ' printed.
                 If rStr.Length > mxx Then
-                    Linea1 = Left(rStr, nchr)
+                    Linea1 = Strings.Left(rStr, nchr)
                     Linea2 = Mid(rStr & Space(nchr), nchr + 1, mxx) & mPrx
                 Else
                     ' Padding to mxx keeps the prices of short descriptions in one column.
-                    Linea1 = Left(rStr & Space(mxx), mxx) & mPrx
+                    Linea1 = Strings.Left(rStr & Space(mxx), mxx) & mPrx
                 End If
             End If
             If Linea1 <> "" Then
@@ -250,17 +250,17 @@ Partial Public Class Facturacion
                 ' cut to 40 characters whatever nchr is, and a value without "|" makes Proms(1)
                 ' throw.
                 Dim Proms() As String = Split(objtt(12, ItemsImpresos).Value, "|")
-                ev.Graphics.DrawString("*** " & Left(Proms(1), 40), FEncabezado, Brushes.Black, 0, Cory)
+                ev.Graphics.DrawString("*** " & Strings.Left(Proms(1), 40), FEncabezado, Brushes.Black, 0, Cory)
                 Cory += altolinea
             End If
             If CStr(objtt(13, ItemsImpresos).Value) <> "" Then
                 Dim Proms() As String = Split(objtt(13, ItemsImpresos).Value, "|")
-                ev.Graphics.DrawString("*** " & Left(Proms(1), 40), FEncabezado, Brushes.Black, 0, Cory)
+                ev.Graphics.DrawString("*** " & Strings.Left(Proms(1), 40), FEncabezado, Brushes.Black, 0, Cory)
                 Cory += altolinea
             End If
             If CStr(objtt(14, ItemsImpresos).Value) <> "" Then
                 Dim Proms() As String = Split(objtt(14, ItemsImpresos).Value, "|")
-                ev.Graphics.DrawString("*** " & Left(Proms(1), 40), FEncabezado, Brushes.Black, 0, Cory)
+                ev.Graphics.DrawString("*** " & Strings.Left(Proms(1), 40), FEncabezado, Brushes.Black, 0, Cory)
                 Cory += altolinea
             End If
             ItemsImpresos += 1
@@ -285,49 +285,49 @@ Partial Public Class Facturacion
 
             ' Each total line is a label padded or cut to nchr - 15, then the amount right-aligned
             ' in 15 characters, so the line is exactly nchr wide. With nchr = 30 that is 15 + 15.
-            ev.Graphics.DrawString(Left(" SUB TOTAL " & Space(nchr - 15), nchr - 15) & Right(Space(15) & My_Formati(montoSub, decTot, 1), 15), FEncabezado, Brushes.Black, 0,
+            ev.Graphics.DrawString(Strings.Left(" SUB TOTAL " & Space(nchr - 15), nchr - 15) & Strings.Right(Space(15) & My_Formati(montoSub, decTot, 1), 15), FEncabezado, Brushes.Black, 0,
                                            Cory)
             Cory += altolinea
             If Tot_Desc1 > 0 Then
-                ev.Graphics.DrawString(Left("  DESCUENTOS " & prdes1 & " % " & Space(nchr - 15), nchr - 15) & Right(Space(15) & My_Formati(Tot_Desc1, decTot, 1), 15), FEncabezado, Brushes.Black, 0,
+                ev.Graphics.DrawString(Strings.Left("  DESCUENTOS " & prdes1 & " % " & Space(nchr - 15), nchr - 15) & Strings.Right(Space(15) & My_Formati(Tot_Desc1, decTot, 1), 15), FEncabezado, Brushes.Black, 0,
                                            Cory)
                 Cory += altolinea
 
             End If
 
             If Tot_Recargo1 > 0 Then
-                ev.Graphics.DrawString(Left("  RECARGOS " & prRec1 & " % " & Space(nchr - 15), nchr - 15) & Right(Space(15) & My_Formati(Tot_Recargo1, decTot, 1), 15), FEncabezado, Brushes.Black, 0,
+                ev.Graphics.DrawString(Strings.Left("  RECARGOS " & prRec1 & " % " & Space(nchr - 15), nchr - 15) & Strings.Right(Space(15) & My_Formati(Tot_Recargo1, decTot, 1), 15), FEncabezado, Brushes.Black, 0,
                                            Cory)
                 Cory += altolinea
 
             End If
             If be > 0 Then
-                ev.Graphics.DrawString(Left(" TOTAL EXENTO " & Space(nchr - 15), nchr - 15) & Right(Space(15) & My_Formati(be, decTot, 1), 15), FEncabezado, Brushes.Black, 0,
+                ev.Graphics.DrawString(Strings.Left(" TOTAL EXENTO " & Space(nchr - 15), nchr - 15) & Strings.Right(Space(15) & My_Formati(be, decTot, 1), 15), FEncabezado, Brushes.Black, 0,
                                            Cory)
                 Cory += altolinea
             End If
             If i1 > 0 Then
-                ev.Graphics.DrawString(Left(" BASE IMPONIBLE " & Iva1 & " % " & Space(nchr - 15), nchr - 15) & Right(Space(15) & My_Formati(b1, decTot, 1), 15), FEncabezado, Brushes.Black, 0,
+                ev.Graphics.DrawString(Strings.Left(" BASE IMPONIBLE " & Iva1 & " % " & Space(nchr - 15), nchr - 15) & Strings.Right(Space(15) & My_Formati(b1, decTot, 1), 15), FEncabezado, Brushes.Black, 0,
                                            Cory)
                 Cory += altolinea
-                ev.Graphics.DrawString(Left(" " & IVApais.ToString() & " " & Iva1 & " % " & Space(nchr - 15), nchr - 15) & Right(Space(15) & My_Formati(i1, decTot, 1), 15), FEncabezado, Brushes.Black, 0,
+                ev.Graphics.DrawString(Strings.Left(" " & IVApais.ToString() & " " & Iva1 & " % " & Space(nchr - 15), nchr - 15) & Strings.Right(Space(15) & My_Formati(i1, decTot, 1), 15), FEncabezado, Brushes.Black, 0,
                                            Cory)
                 Cory += altolinea
 
             End If
             If i2 > 0 Then
-                ev.Graphics.DrawString(Left(" BASE IMPONIBLE " & Iva2 & " % " & Space(nchr - 15), nchr - 15) & Right(Space(15) & My_Formati(b2, decTot, 1), 15), FEncabezado, Brushes.Black, 0,
+                ev.Graphics.DrawString(Strings.Left(" BASE IMPONIBLE " & Iva2 & " % " & Space(nchr - 15), nchr - 15) & Strings.Right(Space(15) & My_Formati(b2, decTot, 1), 15), FEncabezado, Brushes.Black, 0,
                                            Cory)
                 Cory += altolinea
-                ev.Graphics.DrawString(Left(" " & IVApais.ToString() & " " & Iva2 & " % " & Space(nchr - 15), nchr - 15) & Right(Space(15) & My_Formati(i2, decTot, 1), 15), FEncabezado, Brushes.Black, 0,
+                ev.Graphics.DrawString(Strings.Left(" " & IVApais.ToString() & " " & Iva2 & " % " & Space(nchr - 15), nchr - 15) & Strings.Right(Space(15) & My_Formati(i2, decTot, 1), 15), FEncabezado, Brushes.Black, 0,
                                            Cory)
                 Cory += altolinea
             End If
             If i3 > 0 Then
-                ev.Graphics.DrawString(Left(" BASE IMPONIBLE " & Iva3 & " % " & Space(nchr - 15), nchr - 15) & Right(Space(15) & My_Formati(b3, decTot, 1), 15), FEncabezado, Brushes.Black, 0,
+                ev.Graphics.DrawString(Strings.Left(" BASE IMPONIBLE " & Iva3 & " % " & Space(nchr - 15), nchr - 15) & Strings.Right(Space(15) & My_Formati(b3, decTot, 1), 15), FEncabezado, Brushes.Black, 0,
                                            Cory)
                 Cory += altolinea
-                ev.Graphics.DrawString(Left(" " & IVApais.ToString() & " " & Iva3 & " % " & Space(nchr - 15), nchr - 15) & Right(Space(15) & My_Formati(i3, decTot, 1), 15), FEncabezado, Brushes.Black, 0,
+                ev.Graphics.DrawString(Strings.Left(" " & IVApais.ToString() & " " & Iva3 & " % " & Space(nchr - 15), nchr - 15) & Strings.Right(Space(15) & My_Formati(i3, decTot, 1), 15), FEncabezado, Brushes.Black, 0,
                                            Cory)
                 Cory += altolinea
             End If
@@ -335,12 +335,12 @@ Partial Public Class Facturacion
             If b4 > 0 Then
                 ' Unlike the other totals, this line uses a space plus a 15-character amount field
                 ' and converts b4 with LTmonedaCH first.
-                ev.Graphics.DrawString(Left("BASE IMPONIBLE " & DevTaxNameSTR(4) & Space(nchr), nchr - 16) & " " & Right(Space(19) & My_Formati(LTmonedaCH(LocalVmoneda1, b4, MonedaSe.ToString()), decTot, 1), 15), FEncabezado, Brushes.Black, 0,
+                ev.Graphics.DrawString(Strings.Left("BASE IMPONIBLE " & DevTaxNameSTR(4) & Space(nchr), nchr - 16) & " " & Strings.Right(Space(19) & My_Formati(LTmonedaCH(LocalVmoneda1, b4, MonedaSe.ToString()), decTot, 1), 15), FEncabezado, Brushes.Black, 0,
                  Cory)
                 Cory += altolinea
             End If
 
-            ev.Graphics.DrawString(Left(" TOTAL    " & Space(nchr - 15), nchr - 15) & Right(Space(15) & My_Formati(montoApagar1, decTot, 1), 15), FEncabezado, Brushes.Black, 0,
+            ev.Graphics.DrawString(Strings.Left(" TOTAL    " & Space(nchr - 15), nchr - 15) & Strings.Right(Space(15) & My_Formati(montoApagar1, decTot, 1), 15), FEncabezado, Brushes.Black, 0,
                                            Cory)
             Cory += altolinea
             ev.Graphics.DrawString(StrDup(nchr, "*"), FEncabezado, Brushes.Black, 0,
@@ -353,7 +353,7 @@ Partial Public Class Facturacion
                 ' messages below print at 7 points, or in bold 8 points once FisMsgDynamic is
                 ' drawn.
                 FEncabezado = New Font("Arial", 7.0!, FontStyle.Regular)
-                ev.Graphics.DrawString(Left(TextoBSFAC, nchr), FEncabezado, Brushes.Black, 0,
+                ev.Graphics.DrawString(Strings.Left(TextoBSFAC, nchr), FEncabezado, Brushes.Black, 0,
                                            Cory)
                 Cory += altolinea
                 ' Only the first 2 * nchr characters of the exchange-rate text are printed. Mid
@@ -364,7 +364,7 @@ Partial Public Class Facturacion
             End If
 
             If Plt_Opciones(2) = 1 Then
-                ev.Graphics.DrawString(Left("Son " & Mone.ToString() & " " & Num2Text(CStr(montoApagar1)), nchr), FEncabezado, Brushes.Black, 0,
+                ev.Graphics.DrawString(Strings.Left("Son " & Mone.ToString() & " " & Num2Text(CStr(montoApagar1)), nchr), FEncabezado, Brushes.Black, 0,
                                       Cory)
                 Cory += altolinea + 5
             End If
@@ -373,7 +373,7 @@ Partial Public Class Facturacion
             If Plt_Opciones(1) = 1 Then
                 ' The payment breakdown is printed only when eTipoDoc is 0.
                 If eTipoDoc = 0 Then
-                    ev.Graphics.DrawString(Left("Pagado en: " & MontosPagos1.ToString(), nchr), New Font("Arial", 6.0!, FontStyle.Bold), Brushes.Black, 0,
+                    ev.Graphics.DrawString(Strings.Left("Pagado en: " & MontosPagos1.ToString(), nchr), New Font("Arial", 6.0!, FontStyle.Bold), Brushes.Black, 0,
                                       Cory)
                     Cory += altolinea
                 End If
@@ -388,7 +388,7 @@ Partial Public Class Facturacion
 
             If MensajeEnFacturayNotas.ToString <> "" Then
 
-                ev.Graphics.DrawString(Left(MensajeEnFacturayNotas.ToString(), nchr), FEncabezado, Brushes.Black, 0,
+                ev.Graphics.DrawString(Strings.Left(MensajeEnFacturayNotas.ToString(), nchr), FEncabezado, Brushes.Black, 0,
                                         Cory)
                 'En caso de un mensaje extenso
                 Cory += altolinea
@@ -401,7 +401,7 @@ Partial Public Class Facturacion
                     ' drawn each time z reaches nchr - 1, and the last partial chunk is drawn when
                     ' x reaches the end. With nchr = 40 and a 95-character message, the lines are
                     ' characters 1-40 (drawn above), then 41-80, then 81-95.
-                    For x = nchr + 1 To MensajeEnFacturayNotas.ToString.Length
+                    For x As Integer = nchr + 1 To MensajeEnFacturayNotas.ToString.Length
                         If z = nchr - 1 Or x = MensajeEnFacturayNotas.ToString.Length Then
                             y = 1
                             z = 0

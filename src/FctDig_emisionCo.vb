@@ -745,7 +745,7 @@ Public Class FctDig_emisionCo
         ' minimum of 1. A due date 30 days after issue gives 30; the same day or earlier gives 1.
         ' DateDiff converts both date strings using the current culture.
         If Cond_pago = True Then
-            Dim dias As Integer = DateDiff(DateInterval.Day, Femisiona, FVencimiento)
+            Dim dias As Integer = DateDiff(DateInterval.Day, CDate(Femisiona), CDate(FVencimiento))
             If dias <= 0 Then
                 dias = 1
             End If
@@ -1146,7 +1146,7 @@ Public Class FctDig_emisionCo
 
 
         If Cond_pago = True Then
-            Dim dias As Integer = DateDiff(DateInterval.Day, Femisiona, FVencimiento)
+            Dim dias As Integer = DateDiff(DateInterval.Day, CDate(Femisiona), CDate(FVencimiento))
             If dias <= 0 Then
                 dias = 1
             End If

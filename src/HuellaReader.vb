@@ -131,7 +131,7 @@ Public Class HuellaReader
             Try
                 Dim datareader As MySqlDataReader = mysqlT.ExecuteReader
                 While datareader.Read
-                    Dim stream As New MemoryStream(datareader(Ocampo(0)))
+                    Dim stream As New MemoryStream(CType(datareader(Ocampo(0)), Byte()))
                     ' The same UTemplate is reused, and each row overwrites it before Verify.
                     UTemplate.DeSerialize(stream.ToArray())
                     Verificador.Verify(Caracteristicas, UTemplate, result)

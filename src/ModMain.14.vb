@@ -237,7 +237,7 @@ Partial Module ModMain
 
     End Sub
 
-    Friend Function My_Formati(ByVal elvalor As Double, ByVal enumdec As Short, Optional ef As Short = 0) As String
+    Friend Function My_Formati(ByVal elvalor As Double, Optional ByVal enumdec As Short = 0, Optional ef As Short = 0) As String
         Dim numero_temp As Double
         Dim numero_real As String, texto As String
         ' The value is rounded away from zero before formatting. For example, 1234.565 with 2

@@ -354,7 +354,14 @@ Partial Module ModMain
         End If
         Return Kresultado
     End Function
-    Friend Function AddHabitacInReservai(ByVal Nidreserva As Integer, ByVal NroHab As String, ByVal NfechaReserva As String, ByVal NdateIngreso As String, ByVal NdateEgreso As String, ByVal NtipoHab As Integer, ByVal NcategoriaHab As Integer, ByVal Nplan As Integer, ByVal Nprice1 As Double, ByVal Nmoneda As String, ByVal Ntax As Integer, ByVal Nnoches As Integer, ByVal Nidhuesped As Integer, ByVal NidCliente As Integer, ByVal Npfact As Integer, ByVal Pnfood As Integer, ByVal PtotalFood As Double, ByVal PTaxOris As Double, ByVal pitemcode As String) As Boolean
+    ''' <summary>
+    ''' The lock with its check-in and check-out times: each date takes the time of day given
+    ''' beside it.
+    ''' </summary>
+    Friend Function AddReservHabLocki(ByVal Nidreserva As Integer, ByVal NroHab As String, ByVal NdateIngreso As String, ByVal NdateEgreso As String, ByVal NhoraIngreso As String, ByVal NhoraEgreso As String, ByVal NtiresroCuta As Short) As Boolean
+        Return AddReservHabLocki(Nidreserva, NroHab, CalcularFechayHoraMas(NdateIngreso, NhoraIngreso, 0).ToString("yyyy-MM-dd HH:mm:ss"), CalcularFechayHoraMas(NdateEgreso, NhoraEgreso, 0).ToString("yyyy-MM-dd HH:mm:ss"), NtiresroCuta)
+    End Function
+    Friend Function AddHabitacInReservai(ByVal Nidreserva As Integer, ByVal NroHab As String, ByVal NfechaReserva As String, ByVal NdateIngreso As String, ByVal NdateEgreso As String, ByVal NtipoHab As Integer, ByVal NcategoriaHab As Integer, ByVal Nplan As Integer, ByVal Nprice1 As Double, ByVal Nmoneda As String, ByVal Ntax As Integer, ByVal Nnoches As Integer, ByVal Nidhuesped As Integer, ByVal NidCliente As Integer, ByVal Npfact As Integer, ByVal Pnfood As Integer, ByVal PtotalFood As Double, ByVal PTaxOris As Double, Optional ByVal pitemcode As String = "") As Boolean
         Dim Kresultado As Boolean = False
 
         ' These dates keep only the day, unlike the lock rows, which keep the time. pinter and
@@ -463,6 +470,13 @@ Partial Module ModMain
         End Try
 Saltocompleto:
         Return kresultado
+    End Function
+    ''' <summary>
+    ''' The same search with the arrival and departure times: each date takes the time of day
+    ''' given beside it.
+    ''' </summary>
+    Friend Function FindReservaTimes(ByVal Nhabita As String, ByVal Nfechadesde As String, ByVal Nfechahasta As String, ByVal Nhoradesde As String, ByVal NhoraHasta As String) As Boolean
+        Return FindReservaTimes(Nhabita, CalcularFechayHoraMas(Nfechadesde, Nhoradesde, 0).ToString("yyyy-MM-dd HH:mm:ss"), CalcularFechayHoraMas(Nfechahasta, NhoraHasta, 0).ToString("yyyy-MM-dd HH:mm:ss"))
     End Function
 
 

@@ -438,7 +438,7 @@ Partial Module ModMain
         Nclear = Replace(Nclear, "'", "")
         Return Nclear
     End Function
-    Friend Function ColetillaTasaCambioFiscal(NmontoTotal As Double, NtaxA As Double) As String
+    Friend Function ColetillaTasaCambioFiscal(NmontoTotal As Double, Optional NtaxA As Double = 0) As String
         ColetillaTasaCambioFiscal = ""
         ' A zero rate falls back to the collection rate of Monex1.
         If NtaxA = 0.0 Then NtaxA = DevMonedaValorcambioDeCobroDBL(Monex1.ToString)

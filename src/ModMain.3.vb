@@ -67,7 +67,7 @@ Partial Module ModMain
         If PermiteSMS Then Main.EnviarSMSMasivoToolStripMenuItem.Visible = True
     End Sub
 
-    Friend Function Seguro(ByVal CodEA As Short, ByVal edescribe As String) As Boolean
+    Friend Function Seguro(ByVal CodEA As Short, Optional ByVal edescribe As String = "") As Boolean
         ' Cleared first so that a value left by an earlier check does not carry into this one.
         HRespA = False
         Dim eRol As String = Left(Quien_es, 2) ' Valor a buscar

@@ -37,7 +37,7 @@ Partial Public Class Reservaciones
 
             ' minutesum is added in hours, not minutes. If the current time is 22:00 and minutesum
             ' is 3, obj falls at 01:00 on the next day, and date2 moves to that day.
-            Dim obj As DateTime = DateAdd(DateInterval.Hour, minutesum, MinTiempoEX_As_String)
+            Dim obj As DateTime = DateAdd(DateInterval.Hour, minutesum, CDate(MinTiempoEX_As_String))
             ' For short and medium stays, check-in becomes the current time of day instead of a
             ' fixed hour.
             MinTiempoEX_As_String = Format(Microsoft.VisualBasic.TimeOfDay, "HH:mm:ss")

@@ -101,7 +101,7 @@ Partial Public Class iServicios
                             AddHandler imprimedoc.PrintPage, AddressOf Imprimirhacer
                             ' StandardPrintController sends the job without showing a progress
                             ' window.
-                            imprimedoc.PrintController = New StandardPrintController()
+                            imprimedoc.PrintController = New System.Drawing.Printing.StandardPrintController()
                             imprimedoc.Print()
                         End If
                         CN_Close(CoN)
