@@ -84,9 +84,9 @@ Partial Public Class iServicios
             End If
             ' There is one file per code and year. If it is missing, the file step is skipped
             ' without an error.
-            If My.Computer.FileSystem.FileExists(RutaMain.ToString & EmpFolder & "Data\inh\s" & icode & yearwork & ".d3x") Then
+            If My.Computer.FileSystem.FileExists(RutaMain.ToString & EmpFolder & "Data\inh\s\" & icode & yearwork & ".d3x") Then
                 Try
-                    FileOpen(1, RutaMain.ToString & EmpFolder & "Data\inh\s" & icode & yearwork & ".d3x", OpenMode.Input)
+                    FileOpen(1, RutaMain.ToString & EmpFolder & "Data\inh\s\" & icode & yearwork & ".d3x", OpenMode.Input)
                     Do Until EOF(1)
                         Dim rrhh() As String
                         Dim agrega As Boolean = False
