@@ -1347,35 +1347,4 @@ Public Class FctDig_CGImprenta
 
     End Function
 
-    Private Class RootObject
-        Public Property hasErrors As Boolean
-        ''' <summary>
-        ''' Property names follow the keys of the series list reply.
-        ''' </summary>
-        Public Property result As List(Of RecResultx)
-        Public Property information As Object
-        Public Property success As Object
-    End Class
-    Private Class RecResultx
-        Property internalId As Integer
-        Property companyRif As String
-        Property name As String
-        Property strongId As String
-        Property serie_strongId As String
-        Property value As Integer
-        Property serieName As String
-        Property delegatedByCivilProvider As Boolean
-        Property calculatedByCompany As Boolean
-        Property lastControlNumberUsed As Object
-    End Class
-    Private Class RootObjectx
-        Property hasErrors As Boolean
-        ''' <summary>
-        ''' result is read as text; the create reply is expected to carry a string there.
-        ''' </summary>
-        Property result As String
-        Property information As List(Of String)
-        Property success As List(Of Object)
-    End Class
-
 End Class

@@ -34,6 +34,7 @@ Public Class FctDig_emisionCo
     Dim NemailTrash As String
     Dim PrefijoNAjuste As String
     Dim nxprofilCountry As New COL_Datas
+    Dim nxListados As New Prod_listados
 
 
     Const LlinkkDefault As String = "https://test.endpoint.emision.co/"
@@ -696,10 +697,10 @@ Public Class FctDig_emisionCo
         End If
 
         Dim COdeidentifica As Byte
-        COdeidentifica = nxprofilCountry.DevTipoIdentificationInt(iIdentifica)
+        COdeidentifica = nxListados.DevIdentificaINT(iIdentifica)
 
         Dim COdeTipoPersona As Byte
-        COdeTipoPersona = nxprofilCountry.DevTipoPersonaColInt(iTipoPer)
+        COdeTipoPersona = nxListados.DevjuridicoINT(iTipoPer)
         '''''''''''''''''''''''''''''''''''''''''''''''
         Ntelefcliente = Ntelefcliente.Replace("/", "").Replace(",", "")
 
@@ -1101,10 +1102,10 @@ Public Class FctDig_emisionCo
         End If
 
         Dim COdeidentifica As Byte
-        COdeidentifica = nxprofilCountry.DevTipoIdentificationInt(iIdentifica)
+        COdeidentifica = nxListados.DevIdentificaINT(iIdentifica)
 
         Dim COdeTipoPersona As Byte
-        COdeTipoPersona = nxprofilCountry.DevTipoPersonaColInt(iTipoPer)
+        COdeTipoPersona = nxListados.DevjuridicoINT(iTipoPer)
         '''''''''''''''''''''''''''''''''''''''''''''''
         Ntelefcliente = Ntelefcliente.Replace("/", "").Replace(",", "")
 
