@@ -131,6 +131,15 @@ Partial Public Class FiscalPrinters_TheFactory
     End Sub
 
     ''' <summary>
+    ''' The amount pattern chosen by BIO_Checkflagf21, e.g. "00000000.00".
+    ''' </summary>
+    Friend ReadOnly Property BIO_FormatoMonto As String
+        Get
+            Return IdBsFormat
+        End Get
+    End Property
+
+    ''' <summary>
     ''' This differs from IdBsFormat when the flag is 11 or 12: here both keep two decimals. For 12
     ''' this gives "000000000000.00" instead of "0000000000". VlFlag21 is used as last loaded,
     ''' because this function does not reread the flags.
