@@ -215,12 +215,12 @@ Public Class FctDig_TheFhkaVE
     End Function
 
     ''' <summary>
-    ''' Downloads a document file. Returns True only when the transport status is "201" and the
+    ''' Downloads a document file into RutaArchivo. Returns True only when the transport status is "201" and the
     ''' service codigo is 200. Any exception, including a reply body that is not JSON, returns False
     ''' without a message box.
     ''' </summary>
     Friend Function DescargarDocInvoice(ByVal Nserie As String, ByVal IDTipoc As String,
-                                       ByVal NroControl As String, Nrodoc As String, TipoArchivo As String) As Boolean
+                                       ByVal NroControl As String, Nrodoc As String, TipoArchivo As String, Optional RutaArchivo As String = "") As Boolean
         Try
 
 
@@ -264,7 +264,8 @@ Public Class FctDig_TheFhkaVE
             If siderealizado(0) = "201" Then
                 Dim archivoBase64 As String = LoccalDecodeResult.archivo
                 If LoccalDecodeResult.codigo = 200 Then
-
+                    ' The file comes in Base64 and is written where the caller asked.
+                    If RutaArchivo <> "" Then File.WriteAllBytes(RutaArchivo, Convert.FromBase64String(archivoBase64))
                     SiDocumtenoOk = True
 
                 Else
