@@ -65,9 +65,8 @@ Partial Public Class BalStreCon
     ''' </summary>
     Dim NtipoPlant As Boolean
     ''' <summary>
-    ''' This stays Nothing until it is assigned, and any member access before then throws
-    ''' NullReferenceException.
+    ''' The scales driver that every send, receive and export of this window goes through.
     ''' </summary>
-    Dim Nf As Balanzas_all
+    Dim Nf As New Balanzas_all
 
 End Class
