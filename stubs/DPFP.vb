@@ -50,6 +50,7 @@ End Namespace
 Namespace DPFP.Processing
     Public Enum DataPurpose
         Verification
+        Enrollment
     End Enum
 
     Public Class FeatureExtraction
