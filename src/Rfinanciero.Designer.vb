@@ -90,14 +90,14 @@ Partial Class Rfinanciero
         Me.Dbcaja.RowHeadersVisible = False
         Me.Dbcaja.Columns.Add("Dbcaja0", "ID")
         Me.Dbcaja.Columns.Add("Dbcaja1", "Medio")
-        Me.Dbcaja.Columns.Add("Dbcaja2", "" & Mone.ToString & "da")
+        Me.Dbcaja.Columns.Add("Dbcaja2", "Moneda")
         Me.Dbcaja.Columns.Add("Dbcaja3", "Monto")
         Me.Dbcaja.Columns.Add("Dbcaja4", "Tasa")
         Me.Dbcaja.Columns.Add("Dbcaja5", "Fecha")
         Me.Dbcaja.Columns.Add("Dbcaja6", "Hora")
         Me.Dbcaja.Columns.Add("Dbcaja7", "Tipo Doc.")
         Me.Dbcaja.Columns.Add("Dbcaja8", "Pedido")
-        Me.Dbcaja.Columns.Add("Dbcaja9", "Monto " & Mone.ToString & "")
+        Me.Dbcaja.Columns.Add("Dbcaja9", "Monto " & Mone.ToString)
         Me.Dbcaja.Columns.Add("Dbcaja10", "Categoría")
         Me.Dbcaja.Columns.Add("Dbcaja11", "ID Medio")
         Me.Dbcaja.Columns.Add("Dbcaja12", "Banco")
@@ -121,7 +121,7 @@ Partial Class Rfinanciero
         Me.DbTotalMedios.Columns.Add("DbTotalMedios0", "ID Medio")
         Me.DbTotalMedios.Columns.Add("DbTotalMedios1", "Medio")
         Me.DbTotalMedios.Columns.Add("DbTotalMedios2", "Total Medio")
-        Me.DbTotalMedios.Columns.Add("DbTotalMedios3", "Total " & Mone.ToString & "")
+        Me.DbTotalMedios.Columns.Add("DbTotalMedios3", "Total " & Mone.ToString)
         '
         'Rfinanciero
         '
