@@ -3,7 +3,8 @@
 ''' routine puts the rows in Dbh, the totals in lblp1 to lblp22 and, when a report has detail
 ''' rows, those in DbDetalle with the key of their Dbh row in column 0; the caller sets the title
 ''' in lbltitulor, the report code in Label1 and, when there is detail, a Tag above 0 and a hint in
-''' lblmor. The window shows them and prints, previews or exports the grid.
+''' lblmor. The window shows them (also a report sent to it while open) and prints, previews or
+''' exports the grid.
 ''' </summary>
 Public Class Lreports
 
@@ -15,16 +16,37 @@ Public Class Lreports
     End Function
 
     Private Sub Lreports_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Preparar()
+        ' The detail pane opens on a double click only.
+        SplitContainer1.Panel2Collapsed = True
+        For Each l As Label In Totales()
+            AddHandler l.TextChanged, AddressOf Etiqueta_TextChanged
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' A report sent to the window while it is open shows its own title, totals and hint.
+    ''' </summary>
+    Private Sub Etiqueta_TextChanged(sender As Object, e As EventArgs) Handles lbltitulor.TextChanged, lblmor.TextChanged
+        If Me.IsHandleCreated Then Preparar()
+    End Sub
+
+    Private Sub Preparar()
         Me.Text = lbltitulor.Text
         For Each l As Label In Totales()
             l.Visible = (l.Text <> "")
         Next
         pnltotales.Visible = Totales().Any(Function(l) l.Text <> "")
         lblmor.Visible = (lblmor.Text <> "")
-        ' The detail pane opens on a double click only.
-        SplitContainer1.Panel2Collapsed = True
-        tldetalle.Visible = (Val(lblmor.Tag) > 0 And DbDetalle.RowCount > 0)
+        tldetalle.Visible = HayDetalle()
     End Sub
+
+    ''' <summary>
+    ''' The caller announces detail rows with a hint in lblmor and a Tag above 0.
+    ''' </summary>
+    Private Function HayDetalle() As Boolean
+        Return lblmor.Text <> "" And Val(lblmor.Tag) > 0 And DbDetalle.ColumnCount > 0
+    End Function
 
     Private Function Subtitulo() As String
         Return String.Join("   ", Totales().Where(Function(l) l.Text <> "").Select(Function(l) l.Text).ToArray())
@@ -55,8 +77,7 @@ Public Class Lreports
     ''' column 0 holds the same value as column 0 of the clicked row.
     ''' </summary>
     Private Sub Dbh_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles Dbh.CellDoubleClick
-        If e.RowIndex < 0 Or Val(lblmor.Tag) <= 0 Then Exit Sub
-        If DbDetalle.ColumnCount = 0 Then Exit Sub
+        If e.RowIndex < 0 Or Not HayDetalle() Then Exit Sub
         Dim clave As String = Convert.ToString(Dbh.Item(0, e.RowIndex).Value).Trim
         Dim hay As Integer = 0
         Dim tabla As DataTable = TryCast(DbDetalle.DataSource, DataTable)

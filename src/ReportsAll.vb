@@ -453,21 +453,32 @@ Public Class ReportsAll
     End Function
 
     ''' <summary>
-    ''' Checks that the product lines behind the grouped rows now in Lreports.Dbh are at hand for
-    ''' the detail of a selected row: at least one product line with quantity of the file carries
-    ''' the department (field 2) or the supplier (field 4) of a listed row.
+    ''' Puts the product lines behind the grouped rows now in Lreports.Dbh into Lreports.DbDetalle,
+    ''' for the detail of a selected row: each product line with quantity of the file whose
+    ''' department (field 2) or supplier (field 4) is a listed row, under that row's key in column
+    ''' 0. True when there is at least one.
     ''' </summary>
     Private Function DetalleDeGrupos(ByVal ruta As String, ByVal campoCantidad As Integer) As Boolean
         Dim ids As New HashSet(Of String)
         For Each r As DataGridViewRow In Grid().Rows
             ids.Add(Txt(r.Cells(0).Value))
         Next
+        Dim g As DataGridView = Lreports.DbDetalle
+        g.DataSource = Nothing
+        g.Rows.Clear()
+        g.Columns.Clear()
         If ids.Count = 0 Then Return False
+        g.Columns.Add("d0", "Grupo")
+        g.Columns.Add("d1", "Código")
+        g.Columns.Add("d2", "Descripción")
+        g.Columns.Add("d3", "Cantidad")
+        g.Columns(3).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         For Each c As String() In Lineas(ruta, vbTab)
             If NumTx(F(c, campoCantidad)) <= 0 Then Continue For
-            If ids.Contains(F(c, 2)) OrElse ids.Contains(F(c, 4)) Then Return True
+            If ids.Contains(F(c, 2)) Then g.Rows.Add(F(c, 2), F(c, 0), F(c, 1), F(c, campoCantidad))
+            If F(c, 4) <> F(c, 2) AndAlso ids.Contains(F(c, 4)) Then g.Rows.Add(F(c, 4), F(c, 0), F(c, 1), F(c, campoCantidad))
         Next
-        Return False
+        Return g.Rows.Count > 0
     End Function
 
     ''' <summary>
