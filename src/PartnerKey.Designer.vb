@@ -2,84 +2,77 @@
 Partial Class PartnerKey
     Inherits System.Windows.Forms.Form
 
-    'Form reemplaza a Dispose para limpiar la lista de componentes.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-        Try
-            If disposing AndAlso components IsNot Nothing Then
-                components.Dispose()
-            End If
-        Finally
-            MyBase.Dispose(disposing)
-        End Try
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
     End Sub
 
-    'Requerido por el Diseñador de Windows Forms
     Private components As System.ComponentModel.IContainer
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.txtclave = New System.Windows.Forms.TextBox()
-        Me.BtnAceptar = New System.Windows.Forms.Button()
-        Me.BtnCancelar = New System.Windows.Forms.Button()
+        Me.btnaceptar = New System.Windows.Forms.Button()
+        Me.btncerrar = New System.Windows.Forms.Button()
         Me.SuspendLayout()
         '
         'Label1
         '
+        Me.Label1.Location = New System.Drawing.Point(12, 18)
         Me.Label1.Name = "Label1"
-        Me.Label1.Text = "Clave de soporte del distribuidor"
-        Me.Label1.Location = New System.Drawing.Point(12, 12)
-        Me.Label1.Size = New System.Drawing.Size(296, 20)
-        Me.Label1.Font = New System.Drawing.Font("Segoe UI", 10.0!, System.Drawing.FontStyle.Bold)
+        Me.Label1.Size = New System.Drawing.Size(110, 18)
+        Me.Label1.Text = "Clave de soporte:"
         '
         'txtclave
         '
+        Me.txtclave.Location = New System.Drawing.Point(128, 15)
         Me.txtclave.Name = "txtclave"
-        Me.txtclave.Location = New System.Drawing.Point(12, 38)
-        Me.txtclave.Size = New System.Drawing.Size(296, 20)
         Me.txtclave.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
+        Me.txtclave.Size = New System.Drawing.Size(220, 22)
+        Me.txtclave.TabIndex = 0
         '
-        'BtnAceptar
+        'btnaceptar
         '
-        Me.BtnAceptar.Name = "BtnAceptar"
-        Me.BtnAceptar.Location = New System.Drawing.Point(98, 88)
-        Me.BtnAceptar.Size = New System.Drawing.Size(102, 30)
-        Me.BtnAceptar.Text = "Aceptar"
-        Me.BtnAceptar.UseVisualStyleBackColor = True
+        Me.btnaceptar.Location = New System.Drawing.Point(162, 50)
+        Me.btnaceptar.Name = "btnaceptar"
+        Me.btnaceptar.Size = New System.Drawing.Size(90, 28)
+        Me.btnaceptar.TabIndex = 1
+        Me.btnaceptar.Text = "Aceptar"
         '
-        'BtnCancelar
+        'btncerrar
         '
-        Me.BtnCancelar.Name = "BtnCancelar"
-        Me.BtnCancelar.Location = New System.Drawing.Point(206, 88)
-        Me.BtnCancelar.Size = New System.Drawing.Size(102, 30)
-        Me.BtnCancelar.Text = "Cancelar"
-        Me.BtnCancelar.UseVisualStyleBackColor = True
-        Me.BtnCancelar.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.btncerrar.Location = New System.Drawing.Point(258, 50)
+        Me.btncerrar.Name = "btncerrar"
+        Me.btncerrar.Size = New System.Drawing.Size(90, 28)
+        Me.btncerrar.TabIndex = 2
+        Me.btncerrar.Text = "Cerrar"
         '
         'PartnerKey
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(320, 130)
-        Me.Controls.Add(Me.BtnCancelar)
-        Me.Controls.Add(Me.BtnAceptar)
-        Me.Controls.Add(Me.txtclave)
+        Me.AcceptButton = Me.btnaceptar
+        Me.CancelButton = Me.btncerrar
+        Me.ClientSize = New System.Drawing.Size(362, 92)
         Me.Controls.Add(Me.Label1)
-        Me.AcceptButton = Me.BtnAceptar
-        Me.CancelButton = Me.BtnCancelar
+        Me.Controls.Add(Me.txtclave)
+        Me.Controls.Add(Me.btnaceptar)
+        Me.Controls.Add(Me.btncerrar)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.MaximizeBox = False
         Me.MinimizeBox = False
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Name = "PartnerKey"
-        Me.Text = "Clave de Soporte"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Soporte"
         Me.ResumeLayout(False)
         Me.PerformLayout()
+
     End Sub
 
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents txtclave As System.Windows.Forms.TextBox
-    Friend WithEvents BtnAceptar As System.Windows.Forms.Button
-    Friend WithEvents BtnCancelar As System.Windows.Forms.Button
+    Friend WithEvents btnaceptar As System.Windows.Forms.Button
+    Friend WithEvents btncerrar As System.Windows.Forms.Button
 End Class

@@ -1,18 +1,27 @@
+Imports LicenciasDordaBex
+
 ''' <summary>
-''' Asks for the distributor's support key that unlocks the support functions of the
-''' configuration (SopDeclneNot). The key is verified by the distributor only; none is accepted
-''' here, so SopDeclneNot stays as it is.
+''' Support partner's key (Setup, "Soporte"): a key the licence server accepts for the company
+''' opens the support actions of Setup (SopDeclneNot); any other leaves them closed.
 ''' </summary>
 Public Class PartnerKey
 
-    Private Sub BtnAceptar_Click(sender As Object, e As EventArgs) Handles BtnAceptar.Click
-        If txtclave.Text = "" Then txtclave.Focus() : Exit Sub
-        MsgBox("¡La clave de soporte no pudo ser verificada!" & vbCrLf & "Comuníquese con su distribuidor.", MsgBoxStyle.Exclamation, Me.Text)
+    Private Sub PartnerKey_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         txtclave.Text = ""
-        Me.Close()
     End Sub
 
-    Private Sub BtnCancelar_Click(sender As Object, e As EventArgs) Handles BtnCancelar.Click
+    Private Sub btnaceptar_Click(sender As Object, e As EventArgs) Handles btnaceptar.Click
+        Dim servidor As New ServidorLicencias
+        SopDeclneNot = servidor.ValidarSocio(RifEmpresa.ToString, Trim(txtclave.Text))
+        If SopDeclneNot Then
+            Me.Close()
+        Else
+            MsgBox("¡Clave de soporte no válida!", MsgBoxStyle.Exclamation, "Soporte")
+            txtclave.Focus()
+        End If
+    End Sub
+
+    Private Sub btncerrar_Click(sender As Object, e As EventArgs) Handles btncerrar.Click
         Me.Close()
     End Sub
 End Class

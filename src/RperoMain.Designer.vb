@@ -2,81 +2,114 @@
 Partial Class RperoMain
     Inherits System.Windows.Forms.Form
 
-    'Form reemplaza a Dispose para limpiar la lista de componentes.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-        Try
-            If disposing AndAlso components IsNot Nothing Then
-                components.Dispose()
-            End If
-        Finally
-            MyBase.Dispose(disposing)
-        End Try
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
     End Sub
 
-    'Requerido por el Diseñador de Windows Forms
     Private components As System.ComponentModel.IContainer
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.lblestado = New System.Windows.Forms.Label()
+        Me.lblempresa = New System.Windows.Forms.Label()
+        Me.lblrif = New System.Windows.Forms.Label()
         Me.lblequipo = New System.Windows.Forms.Label()
-        Me.lblinfo = New System.Windows.Forms.Label()
-        Me.BtnCerrar = New System.Windows.Forms.Button()
+        Me.lblestado = New System.Windows.Forms.Label()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.txtclave = New System.Windows.Forms.TextBox()
+        Me.btnactivar = New System.Windows.Forms.Button()
+        Me.btncerrar = New System.Windows.Forms.Button()
         Me.SuspendLayout()
         '
-        'lblestado
+        'lblempresa
         '
-        Me.lblestado.Name = "lblestado"
-        Me.lblestado.Location = New System.Drawing.Point(12, 12)
-        Me.lblestado.Size = New System.Drawing.Size(376, 44)
-        Me.lblestado.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Bold)
-        Me.lblestado.ForeColor = System.Drawing.Color.Navy
+        Me.lblempresa.Font = New System.Drawing.Font("Segoe UI", 11.0!, System.Drawing.FontStyle.Bold)
+        Me.lblempresa.Location = New System.Drawing.Point(12, 12)
+        Me.lblempresa.Name = "lblempresa"
+        Me.lblempresa.Size = New System.Drawing.Size(400, 22)
+        '
+        'lblrif
+        '
+        Me.lblrif.Location = New System.Drawing.Point(12, 40)
+        Me.lblrif.Name = "lblrif"
+        Me.lblrif.Size = New System.Drawing.Size(400, 18)
         '
         'lblequipo
         '
-        Me.lblequipo.Name = "lblequipo"
         Me.lblequipo.Location = New System.Drawing.Point(12, 62)
-        Me.lblequipo.Size = New System.Drawing.Size(376, 40)
+        Me.lblequipo.Name = "lblequipo"
+        Me.lblequipo.Size = New System.Drawing.Size(400, 18)
         '
-        'lblinfo
+        'lblestado
         '
-        Me.lblinfo.Name = "lblinfo"
-        Me.lblinfo.Location = New System.Drawing.Point(12, 108)
-        Me.lblinfo.Size = New System.Drawing.Size(376, 60)
-        Me.lblinfo.ForeColor = System.Drawing.Color.Maroon
+        Me.lblestado.ForeColor = System.Drawing.Color.DarkRed
+        Me.lblestado.Location = New System.Drawing.Point(12, 84)
+        Me.lblestado.Name = "lblestado"
+        Me.lblestado.Size = New System.Drawing.Size(400, 18)
         '
-        'BtnCerrar
+        'Label1
         '
-        Me.BtnCerrar.Name = "BtnCerrar"
-        Me.BtnCerrar.Location = New System.Drawing.Point(286, 188)
-        Me.BtnCerrar.Size = New System.Drawing.Size(102, 30)
-        Me.BtnCerrar.Text = "Cerrar"
-        Me.BtnCerrar.UseVisualStyleBackColor = True
-        Me.BtnCerrar.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.Label1.Location = New System.Drawing.Point(12, 114)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(130, 18)
+        Me.Label1.Text = "Clave de activación:"
+        '
+        'txtclave
+        '
+        Me.txtclave.Location = New System.Drawing.Point(148, 111)
+        Me.txtclave.Name = "txtclave"
+        Me.txtclave.Size = New System.Drawing.Size(264, 22)
+        Me.txtclave.TabIndex = 0
+        '
+        'btnactivar
+        '
+        Me.btnactivar.Location = New System.Drawing.Point(226, 146)
+        Me.btnactivar.Name = "btnactivar"
+        Me.btnactivar.Size = New System.Drawing.Size(90, 28)
+        Me.btnactivar.TabIndex = 1
+        Me.btnactivar.Text = "Activar"
+        '
+        'btncerrar
+        '
+        Me.btncerrar.Location = New System.Drawing.Point(322, 146)
+        Me.btncerrar.Name = "btncerrar"
+        Me.btncerrar.Size = New System.Drawing.Size(90, 28)
+        Me.btncerrar.TabIndex = 2
+        Me.btncerrar.Text = "Cerrar"
         '
         'RperoMain
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(400, 230)
-        Me.Controls.Add(Me.BtnCerrar)
-        Me.Controls.Add(Me.lblinfo)
+        Me.AcceptButton = Me.btnactivar
+        Me.CancelButton = Me.btncerrar
+        Me.ClientSize = New System.Drawing.Size(426, 188)
+        Me.Controls.Add(Me.lblempresa)
+        Me.Controls.Add(Me.lblrif)
         Me.Controls.Add(Me.lblequipo)
         Me.Controls.Add(Me.lblestado)
-        Me.CancelButton = Me.BtnCerrar
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.txtclave)
+        Me.Controls.Add(Me.btnactivar)
+        Me.Controls.Add(Me.btncerrar)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.MaximizeBox = False
         Me.MinimizeBox = False
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Name = "RperoMain"
-        Me.Text = "Licencia del Programa"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Activar Programa"
         Me.ResumeLayout(False)
         Me.PerformLayout()
+
     End Sub
 
-    Friend WithEvents lblestado As System.Windows.Forms.Label
+    Friend WithEvents lblempresa As System.Windows.Forms.Label
+    Friend WithEvents lblrif As System.Windows.Forms.Label
     Friend WithEvents lblequipo As System.Windows.Forms.Label
-    Friend WithEvents lblinfo As System.Windows.Forms.Label
-    Friend WithEvents BtnCerrar As System.Windows.Forms.Button
+    Friend WithEvents lblestado As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txtclave As System.Windows.Forms.TextBox
+    Friend WithEvents btnactivar As System.Windows.Forms.Button
+    Friend WithEvents btncerrar As System.Windows.Forms.Button
 End Class
