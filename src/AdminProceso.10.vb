@@ -5,7 +5,6 @@ Imports System.Windows.Forms.ComponentModel.Com2Interop
 Imports ZXing
 Imports ZXing.QrCode
 Imports ZXing.Common
-Imports iTextSharp
 
 Partial Class AdminProceso
     Inherits System.Windows.Forms.Form

@@ -1,9 +1,6 @@
 Imports System.Data.SqlClient
 Imports System.Drawing.Printing
 Imports System.Drawing.Printing.PrinterSettings
-Imports iTextSharp
-Imports iTextSharp.text
-Imports iTextSharp.text.pdf
 Imports System.Threading
 Imports System.Runtime.InteropServices
 Imports ZXing

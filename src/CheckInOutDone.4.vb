@@ -4,8 +4,6 @@ Imports System.Drawing
 Imports System.Data.SqlClient
 Imports System.Net.Mail
 Imports System.Drawing.Printing
-Imports iTextSharp.text
-Imports iTextSharp.text.pdf
 Imports System.Web.UI.WebControls
 Imports Microsoft.VisualBasic.ApplicationServices
 Imports System.Web.UI

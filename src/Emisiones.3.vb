@@ -1,7 +1,5 @@
 Imports System.Data.Common
 Imports MySql.Data.MySqlClient
-Imports iTextSharp
-Imports iTextSharp.text.pdf
 Imports System.Security.Cryptography
 
 Partial Public Class Emisiones

@@ -4,9 +4,6 @@ Imports System.Data.OleDb
 Imports System.Windows.Forms
 Imports System.Drawing.Printing
 Imports System.Runtime.InteropServices
-Imports iTextSharp.text
-Imports iTextSharp.text.pdf
-Imports iTextSharp.text.html
 Imports System.Web
 Partial Public Class Espreports
     ''' <summary>

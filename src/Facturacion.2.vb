@@ -4,7 +4,6 @@ Imports System.Drawing.Printing
 Imports merchant
 Imports System.Text
 Imports System.Drawing.Font
-Imports iTextSharp.text.pdf
 Imports System.Windows.Forms
 Imports System.Web
 

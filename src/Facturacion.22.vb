@@ -16,12 +16,6 @@ Imports System.Security.Cryptography
 
 Imports Microsoft.Win32
 Imports Merchant
-Imports iTextSharp
-Imports iTextSharp.xmp
-Imports iTextSharp.text
-Imports iTextSharp.text.pdf
-Imports iTextSharp.text.html
-Imports iTextSharp.text.html.simpleparser
 
 
 Partial Public Class Facturacion

@@ -2,8 +2,6 @@ Imports System.Data.SqlClient
 Imports System.Math
 Imports MySql.Data.MySqlClient
 Imports System.Data.Odbc
-Imports iTextSharp.text
-Imports iTextSharp.text.pdf
 Imports System.Text
 Imports Hotel.ModMain
 Imports System.Drawing.Printing

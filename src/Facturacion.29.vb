@@ -175,7 +175,7 @@ Partial Public Class Facturacion
                         ' The smaller font stays in use for the foreign-currency prices drawn
                         ' below whenever a discount was shown. It is reset just before the
                         ' subtotal.
-                        printFont = New Font("Arial", Val(Plt_Opciones(48)) / 2 + 2, FontStyle.Regular)
+                        printFont = New Font("Arial", CSng(Val(Plt_Opciones(48)) / 2 + 2), FontStyle.Regular)
                         ev.Graphics.DrawString("" & TdescLineaStr & "", printFont, System.Drawing.Brushes.Black, Plt_Opciones(51), Cory, formato)
                     End If
 
@@ -263,10 +263,10 @@ Partial Public Class Facturacion
 
                 If Tot_Desc1 > 0 Then
 
-                    printFont = New Font("Arial", Val(Plt_Opciones(53)), FontStyle.Regular)
+                    printFont = New Font("Arial", CSng(Val(Plt_Opciones(53))), FontStyle.Regular)
                     ev.Graphics.DrawString("DESCUENTOS " & prdes1 & " % ", printFont, System.Drawing.Brushes.Black, Plt_Opciones(54), Cory)
 
-                    printFont = New Font("Arial", Val(Plt_Opciones(53)), FontStyle.Bold)
+                    printFont = New Font("Arial", CSng(Val(Plt_Opciones(53))), FontStyle.Bold)
                     ev.Graphics.DrawString(My_Formati(LTmonedaCH(LocalVmoneda1, Tot_Desc1, MonedaSe.ToString), decTot, 1), printFont, System.Drawing.Brushes.Black, Plt_Opciones(25), Cory, formato)
                     Cory = Cory + 20
 
@@ -274,10 +274,10 @@ Partial Public Class Facturacion
 
                 If Tot_Recargo1 > 0 Then
 
-                    printFont = New Font("Arial", Val(Plt_Opciones(53)), FontStyle.Regular)
+                    printFont = New Font("Arial", CSng(Val(Plt_Opciones(53))), FontStyle.Regular)
                     ev.Graphics.DrawString("RECARGOS " & prRec1 & " % ", printFont, System.Drawing.Brushes.Black, Plt_Opciones(54), Cory)
 
-                    printFont = New Font("Arial", Val(Plt_Opciones(53)), FontStyle.Bold)
+                    printFont = New Font("Arial", CSng(Val(Plt_Opciones(53))), FontStyle.Bold)
                     ev.Graphics.DrawString(My_Formati(LTmonedaCH(LocalVmoneda1, Tot_Recargo1, MonedaSe.ToString), decTot, 1), printFont, System.Drawing.Brushes.Black, Plt_Opciones(25), Cory, formato)
                     Cory = Cory + 20
 

@@ -7,9 +7,6 @@ Imports System.Drawing.Text
 Imports System.Text
 Imports System.Net.Mail
 Imports System.Math
-Imports iTextSharp.text
-Imports iTextSharp.text.pdf
-Imports iTextSharp.text.html
 Imports System.Web
 
 Partial Public Class Facturacion

@@ -5,8 +5,6 @@ Imports TfhkaNet
 Imports System.Windows.Forms
 Imports System.Web.UI.WebControls
 Imports System.Text
-Imports iTextSharp.text
-Imports iTextSharp.text.pdf
 Imports ZXing
 
 Partial Public Class Facturacion

@@ -6,8 +6,6 @@ Imports System.Net.Security
 Imports System.Text
 Imports System.Security.Cryptography.X509Certificates
 Imports System.Web.Script.Serialization
-Imports iTextSharp.text
-Imports iTextSharp.text.pdf
 Imports MySql.Data.MySqlClient
 Imports Hotel.CLS
 Imports System.Windows.Forms.DataVisualization.Charting

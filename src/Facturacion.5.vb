@@ -5,10 +5,6 @@ Imports System.Drawing.Printing
 Imports System.Data.Odbc
 Imports System.Drawing
 Imports System.Windows.Forms
-Imports iTextSharp
-Imports iTextSharp.text.pdf
-Imports iTextSharp.text.xml
-Imports iTextSharp.text
 
 Partial Public Class Facturacion
 

@@ -7,7 +7,6 @@ Imports Hotel.ModComprobarBD
 Imports Hotel.Mensajes
 Imports Hotel.Conexion
 Imports MySql.Data.MySqlClient
-Imports itextsharp
 Imports System.Drawing.Printing
 Imports DFiscalCOM
 Imports Hotel.Funciones.Edo_Habitacion

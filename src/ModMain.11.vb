@@ -8,10 +8,7 @@ Imports System.Net.Mail
 Imports Microsoft.VisualBasic
 Imports System.IO
 
-Imports iTextSharp
 
-Imports iTextSharp.text.pdf
-Imports iTextSharp.text
 
 Partial Module ModMain
 

@@ -11,8 +11,6 @@ Imports System.Threading
 Imports System.Web.HttpServerUtility
 Imports System.Data.Common
 Imports System.Web.Script.Serialization
-Imports iTextSharp.text
-Imports iTextSharp.text.pdf
 Imports System.Data.SqlClient
 Imports System.Collections.Generic
 Imports System.Data.OleDb

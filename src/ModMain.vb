@@ -7,8 +7,6 @@ Imports System.Reflection
 Imports DTPDFiscalCOM
 Imports System.IO
 Imports System.Xml
-Imports itextsharp.text.pdf
-Imports itextsharp.text
 Imports System.IO.Ports
 Imports Vmaxcom
 Imports System.Text

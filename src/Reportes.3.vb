@@ -12,8 +12,6 @@ Imports PrtFiscal_DevPrSeInst
 Imports System.Text.Encoding
 Imports TfhkaNet.IF
 Imports DPFPDevNET
-Imports iTextSharp.text.pdf
-Imports iTextSharp.text
 Imports VmaxComVe
 Imports System.Net.Mail
 

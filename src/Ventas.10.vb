@@ -9,8 +9,6 @@ Imports DFiscalCOM
 Imports DTPDFiscalCOM
 Imports System.Drawing.Imaging
 Imports com.famar.pda.dispositivos
-Imports itextsharp.text
-Imports itextsharp.text.pdf
 Imports VmaxComVe.Venezuela
 
 Partial Public Class ventas

@@ -3,10 +3,6 @@ Imports ZXing.Common
 Imports ZXing.Rendering
 Imports System.Drawing
 Imports System.Drawing.Drawing2D
-Imports iTextSharp
-Imports iTextSharp.text
-Imports iTextSharp.text.pdf
-Imports iTextSharp.text.html
 Imports System.Web.UI.WebControls
 
 Partial Public Class invent

@@ -1,6 +1,4 @@
 Imports System.Drawing.Printing
-Imports iTextSharp.text
-Imports iTextSharp.text.pdf
 Imports merchant
 
 

@@ -10,8 +10,6 @@ Imports ZXing
 Imports ZXing.Common
 Imports System.Printing
 Imports System.Security.Cryptography
-Imports iTextSharp
-Imports iTextSharp.text.pdf
 Imports VB = Microsoft.VisualBasic
 Partial Public Class ventas
     Inherits System.Windows.Forms.Form

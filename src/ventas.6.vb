@@ -1,6 +1,4 @@
 Imports MySql.Data.MySqlClient
-Imports iTextSharp.text.pdf
-Imports iTextSharp.text
 Imports ZXing
 
 Partial Public Class ventas
