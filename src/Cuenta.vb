@@ -76,8 +76,10 @@ Public Class Cuenta
         For Each par In titulos
             If dbcuentas.Columns.Contains(par.Key) Then dbcuentas.Columns(par.Key).HeaderText = par.Value
         Next
-        dbcuentas.Columns("Documento").DisplayIndex = 3
-        dbcuentas.Columns("Moneda").DisplayIndex = 4
+        If dbcuentas.Columns.Count > 4 Then
+            dbcuentas.Columns("Documento").DisplayIndex = 3
+            dbcuentas.Columns("Moneda").DisplayIndex = 4
+        End If
         lbltotales.Text = t.Rows.Count & " documento(s)   Total: " & My_Formati(deuda, decTot, 1) & "   Pagado: " & My_Formati(pagado, decTot, 1) &
                           "   Saldo: " & My_Formati(deuda - pagado, decTot, 1)
     End Sub

@@ -10,8 +10,12 @@ Public Class proveedor
         Consulta = "SELECT * FROM proveedores ORDER BY snombre"
     End Sub
 
-    Private Sub proveedor_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        tlseleccionar.Visible = (Val(lblaccion.Text) = 10 Or Val(lblaccion.Text) = 2)
+    Private Sub proveedor_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
+        If Me.Visible Then tlseleccionar.Visible = (Val(lblaccion.Text) = 10 Or Val(lblaccion.Text) = 2)
+    End Sub
+
+    Private Sub proveedor_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        lblaccion.Text = "0"
     End Sub
 
     Private Sub dbtabla_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dbtabla.CellDoubleClick
@@ -41,7 +45,6 @@ Public Class proveedor
                 invent.txtidprovee.Text = nid
                 invent.txtprovee.Text = nnombre
         End Select
-        lblaccion.Text = "0"
         Me.Close()
     End Sub
 End Class
