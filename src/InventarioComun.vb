@@ -32,6 +32,22 @@ Partial Module ModMain
     End Function
 
     ''' <summary>
+    ''' Rate of the currency a product is priced in (pmoneydif); 0 for the main currency.
+    ''' </summary>
+    Friend Function TasaMonedaProducto(ByVal r As DataRow) As Double
+        Dim moneda As Integer = CInt(Val(r("pmoneydif").ToString))
+        If moneda = 0 Then Return 0
+        Return DevMonedaValorcambioInternaDBL(DevMonedaSTR(moneda))
+    End Function
+
+    ''' <summary>
+    ''' A cost or price column of a product row in the main currency.
+    ''' </summary>
+    Friend Function ValorEnMonedaPrincipal(ByVal r As DataRow, ByVal campo As String) As Double
+        Return PriceInDifMoneyUPS(NumeroDe(r(campo)), TasaMonedaProducto(r))
+    End Function
+
+    ''' <summary>
     ''' The supplier (sproid, snombre, srif) whose tax id is rif, dots and dashes left out on both
     ''' sides; Nothing when there is none.
     ''' </summary>

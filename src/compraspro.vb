@@ -76,15 +76,6 @@ Public Class compraspro
     End Sub
 
     ''' <summary>
-    ''' Rate of the currency a product is priced in (0 for the main currency).
-    ''' </summary>
-    Private Shared Function TasaProducto(ByVal r As DataRow) As Double
-        Dim moneda As Integer = CInt(Val(r("pmoneydif").ToString))
-        If moneda = 0 Then Return 0
-        Return DevMonedaValorcambioInternaDBL(DevMonedaSTR(moneda))
-    End Function
-
-    ''' <summary>
     ''' Takes the product of the code as the one to add, with its invoice cost in the main
     ''' currency; a composite product is refused. False when there is no such product.
     ''' </summary>
@@ -102,7 +93,7 @@ Public Class compraspro
         txtsearch.Text = r("pcode").ToString
         LblProducto.Text = r("pdescribe").ToString.ToUpper
         LblProducto.Tag = r("pcode").ToString
-        txtcosto.Text = My_Formati(PriceInDifMoneyUPS(NumeroDe(r("pcostoreal")), TasaProducto(r)), decTot, 0)
+        txtcosto.Text = My_Formati(ValorEnMonedaPrincipal(r, "pcostoreal"), decTot, 0)
         txtcant.Focus()
         Return True
     End Function
@@ -363,7 +354,7 @@ Public Class compraspro
             ' which is how the product's history finds this purchase again.
             If stk.Set_IncluirExcluirExistProducts(l(1), cantidad, 1, costo, dep(0), dep(1), dep(2), dep(3), dep(4), dep(5), dep(6), dep(7), dep(8), dep(9), dep(10),
                                                    "Compra de " & proveedor, numero, 0, nro) Then
-                Dim costoProd As Double = PriceInDifMoneyDownS(costo, TasaProducto(productos(i)))
+                Dim costoProd As Double = PriceInDifMoneyDownS(costo, TasaMonedaProducto(productos(i)))
                 EjecutaParam("UPDATE productos SET pchistoric=pcosto, pcostoreal=@cr, pcosto=@cr*(1+(pgastos+pdesc1)/100) WHERE pcode=@c", "@cr", costoProd, "@c", l(1))
             Else
                 fallos += 1
