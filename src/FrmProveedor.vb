@@ -86,16 +86,7 @@ Public Class FrmProveedor
     End Sub
 
     Private Sub BtnExportar_Click(sender As Object, e As EventArgs) Handles BtnExportar.Click
-        If DbFormulario.Rows.Count = 0 Then Exit Sub
-        Dim sfd As New SaveFileDialog
-        sfd.Title = "Exportar " & Text
-        sfd.Filter = "Archivo de Excel (*.csv) |*.csv|Archivo de texto delimitado por tabulaciones (*.txt) |*.txt"
-        If sfd.ShowDialog <> DialogResult.OK Then Exit Sub
-        If ExportarReporteS(DbFormulario, Titulo, sfd.FileName, "", vbTab, False) Then
-            MsgBox("¡Exportado satisfactoriamente!", vbInformation, Text)
-        Else
-            MsgBox("Imposible Exportar archivo", vbExclamation, Text)
-        End If
+        ExportarListado(DbFormulario, Titulo)
     End Sub
 
     Private Sub BtnCerrar_Click(sender As Object, e As EventArgs) Handles BtnCerrar.Click

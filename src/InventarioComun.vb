@@ -121,6 +121,22 @@ Partial Module ModMain
     End Sub
 
     ''' <summary>
+    ''' Asks for a file and exports the grid's rows to it, tab separated, as the report windows do.
+    ''' </summary>
+    Friend Sub ExportarListado(ByVal grid As DataGridView, ByVal titulo As String)
+        If grid.Rows.Count = 0 Then Exit Sub
+        Dim sfd As New SaveFileDialog
+        sfd.Title = "Exportar " & titulo
+        sfd.Filter = "Archivo de Excel (*.csv) |*.csv|Archivo de texto delimitado por tabulaciones (*.txt) |*.txt"
+        If sfd.ShowDialog <> DialogResult.OK Then Exit Sub
+        If ExportarReporteS(grid, titulo, sfd.FileName, "", vbTab, False) Then
+            MsgBox("¡Exportado satisfactoriamente!", vbInformation, "Exportar")
+        Else
+            MsgBox("Imposible Exportar archivo", vbExclamation, "Exportar")
+        End If
+    End Sub
+
+    ''' <summary>
     ''' Next control number of purchases and expenses, which share one sequence: one more than
     ''' the highest used in lista_compras and lista_gastos.
     ''' </summary>

@@ -1,0 +1,9 @@
+''' <summary>
+''' The simultaneous actions of Accmore over the services (table servicios).
+''' </summary>
+Public Class accservi
+    Public Sub New()
+        InitializeComponent()
+        EsServicios = True
+    End Sub
+End Class
