@@ -61,14 +61,14 @@ Public Class Accmore
         Dim valor As Object = Nothing
         Dim sql As String
         If EsServicios Then
-            sql = "select scode as codigo, sdescribe as describe, sdepartamento as depto, scosto as costo, sventa1 as p1, sventa2 as p2, siva as iva, 0 as bloqueo from servicios"
+            sql = "select scode as codigo, sdescribe as descripcion, sdepartamento as depto, scosto as costo, sventa1 as p1, sventa2 as p2, siva as iva, 0 as bloqueo from servicios"
         Else
-            sql = "select pcode as codigo, pdescribe as describe, pdepartamento as depto, pcosto as costo, pventa1 as p1, pventa2 as p2, piva as iva, plock as bloqueo from productos"
+            sql = "select pcode as codigo, pdescribe as descripcion, pdepartamento as depto, pcosto as costo, pventa1 as p1, pventa2 as p2, piva as iva, plock as bloqueo from productos"
         End If
-        Dim t As DataTable = ConsultaParam(sql & Filtro(valor) & " order by describe", "@d", valor)
+        Dim t As DataTable = ConsultaParam(sql & Filtro(valor) & " order by descripcion", "@d", valor)
         DbAfectados.Rows.Clear()
         For Each r As DataRow In t.Rows
-            DbAfectados.Rows.Add(r("codigo").ToString, r("describe").ToString, r("depto").ToString, My_Formati(NumeroDe(r("costo")), decTot, 1),
+            DbAfectados.Rows.Add(r("codigo").ToString, r("descripcion").ToString, r("depto").ToString, My_Formati(NumeroDe(r("costo")), decTot, 1),
                                  My_Formati(NumeroDe(r("p1")), decTot, 1), My_Formati(NumeroDe(r("p2")), decTot, 1), DevTaxNameSTR(CInt(Val(r("iva").ToString))),
                                  If(Val(r("bloqueo").ToString) = 1, "Sí", ""))
         Next
@@ -91,7 +91,7 @@ Public Class Accmore
         If EsServicios Then
             Select Case CmbAccion.SelectedIndex
                 Case 0, 1 : cambio = "sventa1=round(sventa1*@f,@dec), sventa2=round(sventa2*@f,@dec), " &
-                                     "sporc1=if(scosto>0,(sventa1-scosto)/scosto*100,sporc1), sporc2=if(scosto>0,(sventa2-scosto)/scosto*100,sporc2)"
+                                     "sporc1=if(scosto>0 and sventa1>0,round((sventa1-scosto)/scosto*100,2),sporc1), sporc2=if(scosto>0 and sventa2>0,round((sventa2-scosto)/scosto*100,2),sporc2)"
                 Case Else : cambio = "siva=@i"
             End Select
         Else
@@ -102,7 +102,7 @@ Public Class Accmore
                         partes.Add("pventa" & n & "=round(pventa" & n & "*@f,@dec)")
                     Next
                     For n As Integer = 1 To 5
-                        partes.Add("pporc" & n & "=if(pcosto>0,(pventa" & n & "-pcosto)/pcosto*100,pporc" & n & ")")
+                        partes.Add("pporc" & n & "=if(pcosto>0 and pventa" & n & ">0,round((pventa" & n & "-pcosto)/pcosto*100,2),pporc" & n & ")")
                     Next
                     cambio = String.Join(", ", partes)
                 Case 2 : cambio = "piva=@i"

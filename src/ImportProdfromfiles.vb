@@ -50,7 +50,7 @@ Public Class ImportProdfromfiles
     End Function
 
     Private Shared Function Margen(ByVal costo As Double, ByVal precio As Double) As Double
-        If costo <= 0 Then Return 0
+        If costo <= 0 Or precio <= 0 Then Return 0
         Return Math.Round((precio - costo) / costo * 100, 2)
     End Function
 
