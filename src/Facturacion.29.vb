@@ -39,36 +39,36 @@ Partial Public Class Facturacion
 
 
         Cory = Cory + Blanco
-        printFont = New Font("Arial", Val(Plt_Opciones(47)), FontStyle.Regular)
+        printFont = New Font("Arial", CSng(Val(Plt_Opciones(47))), FontStyle.Regular)
         ev.Graphics.DrawString("Fecha: " & FechaEmite1.ToString, printFont, System.Drawing.Brushes.Black, Plt_Opciones(23), Cory, formato)
         Cory = Cory + Blanco
         Col1 = Cory
 
         Cory = Cory + 2
-        ev.Graphics.DrawString(ClienteSTR.ToString, New Font("Arial", Val(Plt_Opciones(47)), FontStyle.Regular), System.Drawing.Brushes.Black, Plt_Opciones(22) + 75, Cory)
-        ev.Graphics.DrawString(clinti1.ToString, New Font("Arial", Val(Plt_Opciones(47)) + 1, FontStyle.Bold), System.Drawing.Brushes.Black, Plt_Opciones(22) + 80, Cory)
+        ev.Graphics.DrawString(ClienteSTR.ToString, New Font("Arial", CSng(Val(Plt_Opciones(47))), FontStyle.Regular), System.Drawing.Brushes.Black, Plt_Opciones(22) + 75, Cory)
+        ev.Graphics.DrawString(clinti1.ToString, New Font("Arial", CSng(Val(Plt_Opciones(47)) + 1), FontStyle.Bold), System.Drawing.Brushes.Black, Plt_Opciones(22) + 80, Cory)
 
         Cory = Cory + 15
 
-        ev.Graphics.DrawString(IDpais.ToString, New Font("Arial", Val(Plt_Opciones(47)) + 3, FontStyle.Bold), System.Drawing.Brushes.Black, Plt_Opciones(22) + 75, Cory, formato)
-        ev.Graphics.DrawString(cii1.ToString, New Font("Arial", Val(Plt_Opciones(47)) + 1, FontStyle.Regular), System.Drawing.Brushes.Black, Plt_Opciones(22) + 80, Cory)
+        ev.Graphics.DrawString(IDpais.ToString, New Font("Arial", CSng(Val(Plt_Opciones(47)) + 3), FontStyle.Bold), System.Drawing.Brushes.Black, Plt_Opciones(22) + 75, Cory, formato)
+        ev.Graphics.DrawString(cii1.ToString, New Font("Arial", CSng(Val(Plt_Opciones(47)) + 1), FontStyle.Regular), System.Drawing.Brushes.Black, Plt_Opciones(22) + 80, Cory)
 
         ' The seller label and name print only when the seller name is not empty.
         If Vendedor1.ToString <> "" And Vendedor1.ToString <> Nothing Then
-            ev.Graphics.DrawString("Vendedor:", New Font("Arial", Val(Plt_Opciones(47)), FontStyle.Regular), System.Drawing.Brushes.Black, Plt_Opciones(22) + 325, Cory, formato)
-            ev.Graphics.DrawString(Vendedor1.ToString, New Font("Arial", Val(Plt_Opciones(47)), FontStyle.Bold), System.Drawing.Brushes.Black, Plt_Opciones(22) + 330, Cory)
+            ev.Graphics.DrawString("Vendedor:", New Font("Arial", CSng(Val(Plt_Opciones(47))), FontStyle.Regular), System.Drawing.Brushes.Black, Plt_Opciones(22) + 325, Cory, formato)
+            ev.Graphics.DrawString(Vendedor1.ToString, New Font("Arial", CSng(Val(Plt_Opciones(47))), FontStyle.Bold), System.Drawing.Brushes.Black, Plt_Opciones(22) + 330, Cory)
         End If
 
         Cory = Cory + 19
-        ev.Graphics.DrawString("Dirección:", New Font("Arial", Val(Plt_Opciones(47)) - 1, FontStyle.Bold), System.Drawing.Brushes.Black, Plt_Opciones(22) + 75, Cory, formato)
+        ev.Graphics.DrawString("Dirección:", New Font("Arial", CSng(Val(Plt_Opciones(47)) - 1), FontStyle.Bold), System.Drawing.Brushes.Black, Plt_Opciones(22) + 75, Cory, formato)
         ' The address box is two font sizes tall so a long address wraps to a second row. It spans
         ' from the label column to Plt_Opciones(23).
         Dim objrec As Rectangle = New Rectangle(Plt_Opciones(22) + 80, Cory, Val(Plt_Opciones(23)) - Val(Plt_Opciones(22) + 80), Val(Plt_Opciones(47)) * 2)
-        ev.Graphics.DrawString(diri1.ToString, New Font("Arial", Val(Plt_Opciones(47)) - 1, FontStyle.Regular), System.Drawing.Brushes.Black, objrec, FormatC2)
+        ev.Graphics.DrawString(diri1.ToString, New Font("Arial", CSng(Val(Plt_Opciones(47)) - 1), FontStyle.Regular), System.Drawing.Brushes.Black, objrec, FormatC2)
 
         Cory = Cory + 20
-        ev.Graphics.DrawString("Teléfono:", New Font("Arial", Val(Plt_Opciones(47)) - 1, FontStyle.Bold), System.Drawing.Brushes.Black, Plt_Opciones(22) + 75, Cory, formato)
-        ev.Graphics.DrawString(tili1.ToString, New Font("Arial", Val(Plt_Opciones(47)) - 1, FontStyle.Regular), System.Drawing.Brushes.Black, Plt_Opciones(22) + 80, Cory)
+        ev.Graphics.DrawString("Teléfono:", New Font("Arial", CSng(Val(Plt_Opciones(47)) - 1), FontStyle.Bold), System.Drawing.Brushes.Black, Plt_Opciones(22) + 75, Cory, formato)
+        ev.Graphics.DrawString(tili1.ToString, New Font("Arial", CSng(Val(Plt_Opciones(47)) - 1), FontStyle.Regular), System.Drawing.Brushes.Black, Plt_Opciones(22) + 80, Cory)
 
         Cory = Cory + 5
 
