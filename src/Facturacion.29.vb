@@ -283,33 +283,33 @@ Partial Public Class Facturacion
 
                 End If
 
-                If montoExe > 0 Then
+                If be > 0 Then
                     ev.Graphics.DrawString("TOTAL EXENTO ", New Font("Arial", 8, FontStyle.Regular), System.Drawing.Brushes.Black, Plt_Opciones(54), Cory)
-                    ev.Graphics.DrawString(My_Formati(montoExe, decTot, 1), New Font("Arial", 8, FontStyle.Bold), System.Drawing.Brushes.Black, Plt_Opciones(25), Cory, formato)
+                    ev.Graphics.DrawString(My_Formati(be, decTot, 1), New Font("Arial", 8, FontStyle.Bold), System.Drawing.Brushes.Black, Plt_Opciones(25), Cory, formato)
                     Cory = Cory + 20
                 End If
 
-                If montoIva1 > 0 Then
-                    ev.Graphics.DrawString("" & IVApais.ToString & " " & Iva1 & " % Sobre B.I. " & My_Formati(montoIva1, decTot, 1), New Font("Arial", 8, FontStyle.Regular), System.Drawing.Brushes.Black, Plt_Opciones(54), Cory)
-                    ev.Graphics.DrawString(My_Formati(IvAcause1, decTot, 1), New Font("Arial", 8, FontStyle.Bold), System.Drawing.Brushes.Black, Plt_Opciones(25), Cory, formato)
+                If b1 > 0 Then
+                    ev.Graphics.DrawString("" & IVApais.ToString & " " & Iva1 & " % Sobre B.I. " & My_Formati(b1, decTot, 1), New Font("Arial", 8, FontStyle.Regular), System.Drawing.Brushes.Black, Plt_Opciones(54), Cory)
+                    ev.Graphics.DrawString(My_Formati(i1, decTot, 1), New Font("Arial", 8, FontStyle.Bold), System.Drawing.Brushes.Black, Plt_Opciones(25), Cory, formato)
                     Cory = Cory + 20
                 End If
 
-                If montoIva2 > 0 Then
-                    ev.Graphics.DrawString("" & IVApais.ToString & " " & Iva2 & " % Sobre B.I. " & My_Formati(montoIva2, decTot, 1), New Font("Arial", 8, FontStyle.Regular), System.Drawing.Brushes.Black, Plt_Opciones(54), Cory)
-                    ev.Graphics.DrawString(My_Formati(IvAcause2, decTot, 1), New Font("Arial", 8, FontStyle.Bold), System.Drawing.Brushes.Black, Plt_Opciones(25), Cory, formato)
+                If b2 > 0 Then
+                    ev.Graphics.DrawString("" & IVApais.ToString & " " & Iva2 & " % Sobre B.I. " & My_Formati(b2, decTot, 1), New Font("Arial", 8, FontStyle.Regular), System.Drawing.Brushes.Black, Plt_Opciones(54), Cory)
+                    ev.Graphics.DrawString(My_Formati(i2, decTot, 1), New Font("Arial", 8, FontStyle.Bold), System.Drawing.Brushes.Black, Plt_Opciones(25), Cory, formato)
                     Cory = Cory + 20
                 End If
 
-                If montoIva3 > 0 Then
-                    ev.Graphics.DrawString("" & IVApais.ToString & " " & Iva3 & " % Sobre B.I. " & My_Formati(montoIva3, decTot, 1), New Font("Arial", 8, FontStyle.Regular), System.Drawing.Brushes.Black, Plt_Opciones(54), Cory)
-                    ev.Graphics.DrawString(My_Formati(IvAcause3, decTot, 1), New Font("Arial", 8, FontStyle.Bold), System.Drawing.Brushes.Black, Plt_Opciones(25), Cory, formato)
+                If b3 > 0 Then
+                    ev.Graphics.DrawString("" & IVApais.ToString & " " & Iva3 & " % Sobre B.I. " & My_Formati(b3, decTot, 1), New Font("Arial", 8, FontStyle.Regular), System.Drawing.Brushes.Black, Plt_Opciones(54), Cory)
+                    ev.Graphics.DrawString(My_Formati(i3, decTot, 1), New Font("Arial", 8, FontStyle.Bold), System.Drawing.Brushes.Black, Plt_Opciones(25), Cory, formato)
                     Cory = Cory + 20
                 End If
 
-                ' The fourth tax is printed as a single amount, with no base.
-                If IvAcause4 > 0 Then
-                    ev.Graphics.DrawString("Total " & DevTaxNameSTR(4) & " " & My_Formati(IvAcause4, decTot, 1), New Font("Arial", 8, FontStyle.Regular), System.Drawing.Brushes.Black, Plt_Opciones(54), Cory)
+                ' The fourth band prints its base alone, as ElpresuPuesto does.
+                If b4 > 0 Then
+                    ev.Graphics.DrawString("Total " & DevTaxNameSTR(4) & " " & My_Formati(b4, decTot, 1), New Font("Arial", 8, FontStyle.Regular), System.Drawing.Brushes.Black, Plt_Opciones(54), Cory)
                     Cory = Cory + 20
                 End If
 
@@ -331,12 +331,12 @@ Partial Public Class Facturacion
                 Cory = Cory + (20 * Plt_Opciones(60))
                 If Plt_Opciones(56) = 1 Then 'opcion para imprimir las tasas de cambio 
                     Dim TotalP = montoApagar1
-                    Dim TotalIva = montoIva1
-                    Dim TotalIVA2 = montoIva2
+                    Dim TotalIva = b1
+                    Dim TotalIVA2 = b2
 
-                    Dim TotalIVA3 = montoIva3
+                    Dim TotalIVA3 = b3
 
-                    Dim TotalE = montoExe
+                    Dim TotalE = be
 
                     ' The exchange-rate note always shows amounts in Mone. When the quote is in
                     ' another currency, the totals are converted first, so a total of 100 at a
