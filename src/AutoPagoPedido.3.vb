@@ -45,7 +45,7 @@ Partial Public Class AutoPagoPedido
         IiniciaConfigPublicity()
         IniciarGridPedido()
         IniciarGridBusqueda()
-        ConfiguraGridPagos()
+        ConfiguraGridPagos(DbPagos)
         ComprobarEnusoResturantes()
         lbladd.BackColor = MyColorDordaBex
         ' Val returns 0 for empty or non-numeric text, so a blank order number also leads to the

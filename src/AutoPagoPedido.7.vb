@@ -244,7 +244,7 @@ Partial Public Class AutoPagoPedido
         ' final step must unlock it.
         BloquearPantalla(True)
         ' EsquemadePagoFacturar runs first, and the payment labels below are read only after it.
-        EsquemadePagoFacturar()
+        EsquemadePagoFacturar(DbPagos, ElValorMontosDBL, ElValorPagoDetallesSTR)
 
         ' These conversions depend on the labels holding numbers in the current culture. Text that
         ' is not numeric throws here.

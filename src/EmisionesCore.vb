@@ -414,7 +414,7 @@ Partial Public Class Emisiones
         TodoFctToThrid()
         Me.TblTop.BackColor = MyColorDordaBex
 
-        ConfiguraGridPagos()
+        ConfiguraGridPagos(DbPagos)
 
     End Sub
     Private Sub btnAplicar_Click(sender As Object, e As EventArgs) Handles btnAplicar.Click

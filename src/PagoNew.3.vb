@@ -10,78 +10,7 @@ Partial Public Class PagoNew
     End Sub
 
     Public Function ConfiguraGridPagos() As Boolean
-        Dim respuesta As Boolean
-        Dim columnImagenPaym As New DataGridViewImageColumn()
-
-        columnImagenPaym.Name = "0"
-        columnImagenPaym.HeaderText = ""
-
-
-        ' Columns are named "0" to "26", so Columns(n) by index and by name are the same column.
-        ' Rows added elsewhere depend on this order.
-        DbPagos.Columns.Clear()
-        DbPagos.Columns.Add(columnImagenPaym)
-
-        DbPagos.Columns.Add(CStr(1), "Medio")
-        DbPagos.Columns.Add(CStr(2), "Moneda")
-        DbPagos.Columns.Add(CStr(3), "Monto ")
-        DbPagos.Columns.Add(CStr(4), "Monto " & Mone.ToString)
-        DbPagos.Columns.Add(CStr(5), "Referencia")
-        DbPagos.Columns.Add(CStr(6), "ID Medio")
-        DbPagos.Columns.Add(CStr(7), "Id Interno")
-        DbPagos.Columns.Add(CStr(8), "ID Pedido")
-        DbPagos.Columns.Add(CStr(9), "Categoría")
-        DbPagos.Columns.Add(CStr(10), "Tasa de Cambio " & Mone.ToString)
-        DbPagos.Columns.Add(CStr(11), "Fecha")
-        DbPagos.Columns.Add(CStr(12), "Hora")
-        DbPagos.Columns.Add(CStr(13), "ID Banco")
-        DbPagos.Columns.Add(CStr(14), "DebeHaber")
-        DbPagos.Columns.Add(CStr(15), "Status")
-        DbPagos.Columns.Add(CStr(16), "Ambito")
-        DbPagos.Columns.Add(CStr(17), "Fecha Operación")
-        DbPagos.Columns.Add(CStr(18), "ID Bank Recip")
-        DbPagos.Columns.Add(CStr(19), "Telef. from")
-        DbPagos.Columns.Add(CStr(20), "Detalle")
-        DbPagos.Columns.Add(CStr(21), "IGTF")
-        DbPagos.Columns.Add(CStr(22), "Libre")
-        DbPagos.Columns.Add(CStr(23), "Inborrable")
-        DbPagos.Columns.Add(CStr(24), "TipoDoc")
-        DbPagos.Columns.Add(CStr(25), "ID Complemnt")
-        DbPagos.Columns.Add(CStr(26), "ID MetaValor")
-
-        DbPagos.Columns(0).Width = 65
-        DbPagos.Columns(1).Width = 200
-        DbPagos.Columns(2).Width = 70
-        DbPagos.Columns(3).Width = 130
-        DbPagos.Columns(4).Width = 130
-        DbPagos.Columns(5).Width = 100
-
-        DbPagos.Columns(3).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        DbPagos.Columns(4).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        ' Columns 6 onward, except Categoría (9), hold internal data and are hidden.
-        DbPagos.Columns(6).Visible = False
-        DbPagos.Columns(7).Visible = False
-        DbPagos.Columns(8).Visible = False
-        DbPagos.Columns(10).Visible = False
-        DbPagos.Columns(11).Visible = False
-        DbPagos.Columns(12).Visible = False
-        DbPagos.Columns(13).Visible = False
-        DbPagos.Columns(14).Visible = False
-        DbPagos.Columns(15).Visible = False
-        DbPagos.Columns(16).Visible = False
-        DbPagos.Columns(17).Visible = False
-        DbPagos.Columns(18).Visible = False
-        DbPagos.Columns(19).Visible = False
-        DbPagos.Columns(20).Visible = False
-        DbPagos.Columns(21).Visible = False
-        DbPagos.Columns(22).Visible = False
-        DbPagos.Columns(23).Visible = False
-        DbPagos.Columns(24).Visible = False
-        DbPagos.Columns(25).Visible = False
-        DbPagos.Columns(26).Visible = False
-
-        DbPagos.Rows.Clear()
-        Return respuesta
+        Return ModMain.ConfiguraGridPagos(DbPagos)
     End Function
 
     Private Sub CargarPagosMaked(idpedido As Integer, stipoDocumento As Byte)
