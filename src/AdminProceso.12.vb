@@ -76,10 +76,10 @@ Partial Public Class AdminProceso
     End Function
 
     Private Sub thabitacion_Enter(sender As Object, e As EventArgs) Handles thabitacion.Enter
-        VerificalValidarGuardar()
+        VerificalValidarGuardar(tlsave, tab2)
     End Sub
     Private Sub thuespedes_Enter(sender As Object, e As EventArgs) Handles thuespedes.Enter
-        VerificalValidarGuardar()
+        VerificalValidarGuardar(tlsave, tab2)
     End Sub
 
     Private Sub tlrenovar_Click(sender As Object, e As EventArgs) Handles tlrenovar.Click

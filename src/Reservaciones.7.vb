@@ -63,10 +63,7 @@ Partial Public Class Reservaciones
     ''' user back to the first tab.
     ''' </summary>
     Sub VerificalValidarGuardar()
-        If tlsave.Enabled Then
-            MsgBox("Antes de ir a los siguientes pasos de la Reserva es necesario Guardar en el Paso 1", MsgBoxStyle.Exclamation, "3 Pasos para Generar reservaciones")
-            tab2.SelectTab(0)
-        End If
+        ModMain.VerificalValidarGuardar(tlsave, tab2)
     End Sub
     Private Sub TabReserva3_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabReserva3.Enter
         VerificalValidarGuardar()
