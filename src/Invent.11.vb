@@ -254,10 +254,10 @@ Partial Public Class invent
             CN_Close(CoN)
             Return True
         Catch ex As Exception
-            ' The match is on the exact error text. After ValidateTablas the call still returns
-            ' False, so the listing must be requested again.
+            ' The match is on the exact error text. After the missing tables are made from the
+            ' shipped schema the call still returns False, so the listing must be requested again.
             If ex.Message = "Table 'dordabex_dbase.inproducts' doesn't exist" Then
-                ValidateTablas()
+                ActualizarBasedeDatos(MyDBersion)
             End If
             CN_Close(CoN)
             Return False
