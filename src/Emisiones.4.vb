@@ -191,35 +191,37 @@ Partial Public Class Emisiones
         End If
     End Function
 
-    Friend Sub AnularListo(ByVal Vencimiento1 As String, ByVal Vendeid1 As String, ByVal vende1 As String, ByVal tipodoc As String)
+    Friend Sub AnularListo(ByVal Vencimiento1 As String, ByVal Vendeid1 As String, ByVal vende1 As String, ByVal tipodoc As String, Optional ByVal grid As DataGridView = Nothing)
         Dim OKST As Boolean = False
         ' Only FCT and NTE return stock and services. Other types exit without touching inventory
         ' or money.
         If tipodoc = "FCT" Then OKST = True
         If tipodoc = "NTE" Then OKST = True
         If OKST = False Then Exit Sub
+        ' The whole document when voiding; the lines of a credit note when one is issued.
+        If grid Is Nothing Then grid = db1
 
         Dim PGCL As Double = lblPorcenDescGlogalNCD.Text
         Dim DBCommand As New Stock
         Dim MisFallas As Integer
         Dim intI As Integer
-        For intI = 0 To Me.db1.Rows.Count - 1 Step 1
+        For intI = 0 To grid.Rows.Count - 1 Step 1
             ' The global discount percentage is taken off each line amount: 200 with a 10 percent
             ' discount gives 200 - 20 = 180.
-            Dim MontoTotCadaItem As Double = Me.db1.Item(4, intI).Value - CDbl((Me.db1.Item(4, intI).Value * PGCL) / 100)
+            Dim MontoTotCadaItem As Double = grid.Item(4, intI).Value - CDbl((grid.Item(4, intI).Value * PGCL) / 100)
 
             ' A non-numeric value in column 9 is written back as 0 in the grid before it is used.
-            If Not IsNumeric(Me.db1.Item(9, intI).Value) Then Me.db1.Item(9, intI).Value = 0
+            If Not IsNumeric(grid.Item(9, intI).Value) Then grid.Item(9, intI).Value = 0
             Dim AvanceDevolutivo As Integer = 0
             ' Column 8 chooses the return path: 1, 4, 5, or any other value for the regular path.
-            Dim TipoProducto As Short = Val(Me.db1.Item(8, intI).Value)
+            Dim TipoProducto As Short = Val(grid.Item(8, intI).Value)
 
             If TipoProducto = 1 Then
-                AvanceDevolutivo = DBCommand.Des_Combo_Vender(Me.db1.Item(1, intI).Value, Me.db1.Item(0, intI).Value, My_Formati(MontoTotCadaItem, decTot, 0), "Anulación " & Me.ltipo.Text, ldoc.Text, 1, 0)
+                AvanceDevolutivo = DBCommand.Des_Combo_Vender(grid.Item(1, intI).Value, grid.Item(0, intI).Value, My_Formati(MontoTotCadaItem, decTot, 0), "Anulación " & Me.ltipo.Text, ldoc.Text, 1, 0)
                 ' The grid is adjusted only when the return succeeds. A failed row is counted and
                 ' the loop goes on, and earlier rows are not undone.
                 If AvanceDevolutivo = 1 Then
-                    DesVende_ContorneaR(Me.db1, intI, "Anulación " & Me.ltipo.Text, ldoc.Text, 0) 'resta en la grilla los productos devueltos
+                    DesVende_ContorneaR(grid, intI, "Anulación " & Me.ltipo.Text, ldoc.Text, 0) 'resta en la grilla los productos devueltos
                 Else
                     MisFallas = MisFallas + 1
                 End If
@@ -227,12 +229,12 @@ Partial Public Class Emisiones
 
                 ' Rows whose column 1 is "SERVICIO" are reported through the services control,
                 ' with tax from column 5: 180 at 16 percent gives 28.8.
-                If UCase(Me.db1.Item(1, intI).Value) = "SERVICIO" Then 'Es un Servicio que factura y liquida el monto a cobrar
-                    Dim PorcTaxServ As Double = DevTaxNowValorDbl(Me.db1.Item(5, intI).Value)
+                If UCase(grid.Item(1, intI).Value) = "SERVICIO" Then 'Es un Servicio que factura y liquida el monto a cobrar
+                    Dim PorcTaxServ As Double = DevTaxNowValorDbl(grid.Item(5, intI).Value)
                     Dim MontoDelTaxServ As Double = (MontoTotCadaItem * PorcTaxServ) / 100
-                    AvanceDevolutivo = DBCommand.Reportar_ServiciosCtrls(Main.lblfecaja.Text, Me.db1.Item(1, intI).Value, Me.db1.Item(2, intI).Value, "Anulación " & ltipo.Text, ldoc.Text, Me.db1.Item(0, intI).Value, My_Formati(MontoTotCadaItem, decTot, 0), 1, My_Formati(MontoDelTaxServ, decTot, 0))
+                    AvanceDevolutivo = DBCommand.Reportar_ServiciosCtrls(Main.lblfecaja.Text, grid.Item(1, intI).Value, grid.Item(2, intI).Value, "Anulación " & ltipo.Text, ldoc.Text, grid.Item(0, intI).Value, My_Formati(MontoTotCadaItem, decTot, 0), 1, My_Formati(MontoDelTaxServ, decTot, 0))
                 Else
-                    AvanceDevolutivo = DBCommand.Des_VenderIServicios(Me.db1.Item(1, intI).Value, Me.db1.Item(0, intI).Value, My_Formati(MontoTotCadaItem, decTot, 0), My_Formati(Me.db1.Item(9, intI).Value, decTot, 0), "Anulación " & Me.ltipo.Text, ldoc.Text, 0)
+                    AvanceDevolutivo = DBCommand.Des_VenderIServicios(grid.Item(1, intI).Value, grid.Item(0, intI).Value, My_Formati(MontoTotCadaItem, decTot, 0), My_Formati(grid.Item(9, intI).Value, decTot, 0), "Anulación " & Me.ltipo.Text, ldoc.Text, 0)
                 End If
 
                 ' Service rows never adjust the grid, success or failure.
@@ -241,17 +243,17 @@ Partial Public Class Emisiones
                 End If
             ElseIf TipoProducto = 5 Then ' Servicios con Tax GLP
                 ' Type 5 always uses the services control path, whatever column 1 holds.
-                Dim PorcTaxServ As Double = DevTaxNowValorDbl(Me.db1.Item(5, intI).Value)
+                Dim PorcTaxServ As Double = DevTaxNowValorDbl(grid.Item(5, intI).Value)
                 Dim MontoDelTaxServ As Double = (MontoTotCadaItem * PorcTaxServ) / 100
-                AvanceDevolutivo = DBCommand.Reportar_ServiciosCtrls(Main.lblfecaja.Text, Me.db1.Item(1, intI).Value, Me.db1.Item(2, intI).Value, "Anulación " & ltipo.Text, ldoc.Text, Me.db1.Item(0, intI).Value, My_Formati(MontoTotCadaItem, decTot, 0), 1, My_Formati(MontoDelTaxServ, decTot, 0))
+                AvanceDevolutivo = DBCommand.Reportar_ServiciosCtrls(Main.lblfecaja.Text, grid.Item(1, intI).Value, grid.Item(2, intI).Value, "Anulación " & ltipo.Text, ldoc.Text, grid.Item(0, intI).Value, My_Formati(MontoTotCadaItem, decTot, 0), 1, My_Formati(MontoDelTaxServ, decTot, 0))
 
                 If AvanceDevolutivo <> 1 Then
                     MisFallas = MisFallas + 1
                 End If
             Else
-                AvanceDevolutivo = DBCommand.Des_Vender(Me.db1.Item(1, intI).Value, Me.db1.Item(0, intI).Value, My_Formati(MontoTotCadaItem, decTot, 0), 0, "Anulación " & Me.ltipo.Text, ldoc.Text, 1, 0)
+                AvanceDevolutivo = DBCommand.Des_Vender(grid.Item(1, intI).Value, grid.Item(0, intI).Value, My_Formati(MontoTotCadaItem, decTot, 0), 0, "Anulación " & Me.ltipo.Text, ldoc.Text, 1, 0)
                 If AvanceDevolutivo = 1 Then
-                    DesVende_ContorneaR(Me.db1, intI, "Anulación " & Me.ltipo.Text, ldoc.Text, 0) 'resta en la grilla los productos devueltos
+                    DesVende_ContorneaR(grid, intI, "Anulación " & Me.ltipo.Text, ldoc.Text, 0) 'resta en la grilla los productos devueltos
                 Else
                     MisFallas = MisFallas + 1
                 End If

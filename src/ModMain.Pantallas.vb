@@ -237,4 +237,20 @@ Partial Module ModMain
     End Sub
 #End Region
 
+#Region "Documentos de venta"
+    ''' <summary>
+    ''' The header row of an issued sales document in ventas (invoice, credit note, delivery
+    ''' note...), from its column names and values; the values go as parameters.
+    ''' </summary>
+    Friend Function GuardarDocumentoVenta(ByVal campos As Dictionary(Of String, Object)) As Boolean
+        Dim nombres As New List(Of String)
+        Dim pares As New List(Of Object)
+        For Each kv As KeyValuePair(Of String, Object) In campos
+            nombres.Add(kv.Key)
+            pares.Add("@" & kv.Key) : pares.Add(If(kv.Value, ""))
+        Next
+        Return EjecutaParam("INSERT INTO ventas(" & String.Join(",", nombres) & ") VALUES(@" & String.Join(",@", nombres) & ")", pares.ToArray)
+    End Function
+#End Region
+
 End Module
