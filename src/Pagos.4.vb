@@ -385,7 +385,7 @@ Partial Public Class Pagos
         Else
             lbltotalreal.Text = ventas.lbltotalVenta.Text
 
-            lblsub.Text = My_Formati(ventas.lblsub.Text, decTot, 1)
+            lblsub.Text = My_Formati(ventas.lblsubTotal.Text, decTot, 1)
             lblb1.Text = CDbl(ventas.lblb1.Text)
             lblb2.Text = CDbl(ventas.lblb2.Text)
             lblb3.Text = CDbl(ventas.lblb3.Text)
@@ -420,7 +420,7 @@ Partial Public Class Pagos
 
             End If
 
-            lbliva.Text = My_Formati(ventas.lblIva1.Text, decTot, 1)
+            lbliva.Text = My_Formati(ventas.LblTotalImpuestos.Text, decTot, 1)
             Label8.Text = OtrImpuesto.ToString & " %"
             lblotriva.Text = Format(CDbl(Iva4), "0.00")
 
