@@ -144,9 +144,7 @@ Partial Public Class AutoPagoPedido
 
 #Region "VerificadorDeDisponibilidad"
     Private Sub ReportarInicidencia()
-        Errores_locales("Ventas", "Error al incluir el " & lbltipe1.Text & " )" & LblCode.Text & " " & lblfind.Text & " x " & txtcant.Text & ")",
-                        "Al incluir producto al pedido " & lblPedido.Text & " sinexiste:" & VenderSinExiste)
-        MsgBox("¡Ha ocurrido un Error al Incluir el " & lbltipe1.Text & " )" & LblCode.Text & " " & lblfind.Text & " x " & txtcant.Text & ")", MsgBoxStyle.Critical, "Error al procesar")
+        ModMain.ReportarInicidencia(lbltipe1.Text, LblCode.Text, lblfind.Text, txtcant.Text, lblPedido.Text)
     End Sub
 
 #End Region

@@ -251,6 +251,151 @@ Partial Module ModMain
         Next
         Return EjecutaParam("INSERT INTO ventas(" & String.Join(",", nombres) & ") VALUES(@" & String.Join(",@", nombres) & ")", pares.ToArray)
     End Function
+
+    ''' <summary>
+    ''' The records of a sale just issued (number in NFacturaGeneral): its ventas header (the
+    ''' screen's totals in cabecera, plus number, date, time, station and operator), its
+    ''' docventas lines, its payments marked as used, the customer's debt when part of it is on
+    ''' credit, the customer's purchases and the waiter's commission on the service charge.
+    ''' </summary>
+    Friend Function RegistrarVentaCerrada(ByVal grid As DataGridView, ByVal pedido As Integer, ByVal tipoDoc As String, ByVal cabecera As Dictionary(Of String, Object),
+                                          ByVal totalCredito As Double, ByVal vence As String, ByVal idVende As Integer, ByVal comisionServicio As Double) As Boolean
+        Dim fecha As String = Main.lblfecaja.Text
+        cabecera("fpedid") = CStr(pedido)
+        cabecera("fnumero") = NFacturaGeneral
+        cabecera("ftipo") = tipoDoc
+        cabecera("fdate") = FechaFormatedYMD(fecha)
+        cabecera("fhora") = PrepararFormatoTimeFree(Main.LblHora.Text)
+        cabecera("fequipo") = EstacionDiarioTurno
+        cabecera("fuser") = OperadorDiariodeTurno
+        cabecera("fvencimiento") = FechaFormatedYMD(If(vence = "", fecha, vence))
+        Dim total As Double = NumeroDe(cabecera("ftotal"))
+        Dim tasa As Double = If(cabecera.ContainsKey("fameri"), NumeroDe(cabecera("fameri")), 0)
+        Dim idCliente As Integer = If(cabecera.ContainsKey("fclienteid"), CInt(NumeroDe(cabecera("fclienteid"))), 0)
+        ' A customer known only by its RIF (made by the payment window) takes its clientes id.
+        If idCliente = 0 AndAlso cabecera.ContainsKey("fclienterif") AndAlso CStr(cabecera("fclienterif")) <> "" Then
+            idCliente = CInt(Val(Split(ObtenerDatosdeClientes(CStr(cabecera("fclienterif")), 1) & "|", "|")(0)))
+            cabecera("fclienteid") = idCliente
+        End If
+        If Not GuardarDocumentoVenta(cabecera) Then Return False
+        GuardaVenta_New(grid, pedido, tipoDoc, fecha, If(cabecera.ContainsKey("fdescuento"), NumeroDe(cabecera("fdescuento")), 0), tasa)
+        Inst_Marcar_PagosPorPedidos(pedido, fecha, True, DevTipoDocumentoSoloPagosByte(tipoDoc))
+        If idCliente > 0 Then
+            If totalCredito > 0 Then
+                Inst_CrearEditarDeudaClientexDocs(0, 1, idCliente, pedido, DevTipoDocumentoSoloPagosByte(tipoDoc), NFacturaGeneral, fecha, vence, 0, totalCredito, 0, tasa, 0,
+                                                  idVende, "", GetIdNombreCaja(EstacionDiarioTurno), OperadorDiariodeTurno, 0, "Venta a crédito " & tipoDoc)
+            End If
+            EjecutaParam("UPDATE clientes SET ccompras=ccompras+@t, cfechaulcompra=@f WHERE cid=@id", "@t", total, "@f", FechaFormatedYMD(fecha), "@id", idCliente)
+        End If
+        If idVende > 0 Then ComisionMesoneros(idVende, comisionServicio, total)
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' The items of a sold document (grid of ELocal_inicia) leave stock or are reported by their
+    ''' kind (column 8): combos, services, service reports and products; the cost of their side
+    ''' items is added to CostoContornos. False when any row could not be posted.
+    ''' </summary>
+    Friend Function ListoItemsFin(ByVal dbItems As DataGridView, ByVal Npedido As Integer, ByRef CostoContornos As Double) As Boolean
+
+        Dim SINV As New Stock
+
+        Dim intI As Integer
+
+        Dim dbCantCom As Double = 0
+        Dim dbTotalServicios As Double = 0
+        Dim intCant As Double = 0
+
+        For intNU = 0 To dbItems.Rows.Count - 1
+            ' This is the line value less dbCantCom percent of it. For example, 200 with 10 gives
+            ' 180.
+            dbTotalServicios = (dbItems.Item(4, intNU).Value - ((dbItems.Item(4, intNU).Value * dbCantCom) / 100))
+            intCant = 0
+            If IsNumeric(dbItems.Item(9, intNU).Value) Then
+                ' This quantity is used only in the error text and stays 0 when not numeric.
+                intCant = My_Formati((dbItems.Item(9, intNU).Value), decTot)
+
+            End If
+            Dim IntSet As Integer = 0
+            ' Column 8 selects how the row is posted: 1 is a combo, 4 a service, 5 a service
+            ' report, and anything else a stock sale. Val turns non-numeric text into 0, so such
+            ' rows are posted as stock sales.
+            Select Case CShort(Val(dbItems.Item(8, intNU).Value))
+                Case 1
+                    IntSet = SINV.Set_Combo_Vender(dbItems.Item(1, intNU).Value, dbItems.Item(0, intNU).Value, My_Formati(dbTotalServicios, decTot), NFacturaGeneral, 1, Npedido)
+                    If IntSet = 1 Then
+                        ' Contour cost is added only after the sale reports 1, so failed rows add
+                        ' nothing.
+                        CostoContornos += Vende_ContorneaR(dbItems, intNU, Npedido)
+                    Else
+                        intI = intI + 1
+                    End If
+                Case 4
+                    Select Case UCase(dbItems.Item(1, intNU).Value)
+                        Case "SERVICIO"  'Si esta instalada la clase que genera las comisiones de servicios el sistema trabajara con esas opciones
+                            Dim TaxOk As Double
+                            Dim TaxVer As Double
+                            TaxOk = DevTaxNowValorDbl(dbItems.Item(5, intNU).Value)
+                            ' The tax is the line amount times the rate over 100. For example, 200
+                            ' at 16 gives 32.
+                            TaxVer = (dbTotalServicios * TaxOk) / 100
+                            IntSet = SINV.Reportar_ServiciosCtrls(Main.lblfecaja.Text, dbItems.Item(1, intNU).Value, dbItems.Item(2, intNU).Value, "Venta", NFacturaGeneral, dbItems.Item(0, intNU).Value, My_Formati(dbTotalServicios, decTot), 0, My_Formati(TaxVer, decTot))
+                        Case Else   'De lo contrario sera con el metodo normal de venta
+                            IntSet = SINV.Set_VenderIServicios(dbItems.Item(1, intNU).Value, dbItems.Item(0, intNU).Value, NFacturaGeneral, My_Formati(dbTotalServicios, decTot), Npedido)
+                    End Select
+                    If IntSet <> 1 Then
+                        intI = intI + 1
+                    End If
+                Case 5
+                    Dim TaxOk As Double
+                    Dim TaxVer As Double
+                    TaxOk = DevTaxNowValorDbl(dbItems.Item(5, intNU).Value)
+                    TaxVer = (dbTotalServicios * TaxOk) / 100
+                    IntSet = SINV.Reportar_ServiciosCtrls(Main.lblfecaja.Text, dbItems.Item(1, intNU).Value, dbItems.Item(2, intNU).Value, "Venta", NFacturaGeneral, dbItems.Item(0, intNU).Value, My_Formati(dbTotalServicios, decTot), 0, My_Formati(TaxVer, decTot))
+
+
+                    If IntSet <> 1 Then
+                        intI = intI + 1
+                    End If
+                Case Else
+                    '--------Reportar Venta
+                    IntSet = SINV.Set_Vender(dbItems.Item(1, intNU).Value, dbItems.Item(0, intNU).Value, My_Formati(dbTotalServicios, decTot), NFacturaGeneral, 1, Npedido)
+
+                    If IntSet = 1 Then
+                        CostoContornos += Vende_ContorneaR(dbItems, intNU, Npedido)
+                    Else
+                        intI = intI + 1
+                    End If
+            End Select
+
+
+
+
+            If intI > 0 Then
+                Errores_locales(0, "No se proceso la salida de inventario", "En " & dbItems.Item(1, intNU).Value & "-" & dbItems.Item(0, intNU).Value & "-" & My_Formati(dbTotalServicios, decTot) & "-" & intCant)
+            End If
+        Next
+
+        ' One failed row makes the result False, but the loop still posts every other row.
+        If intI > 0 Then
+            ListoItemsFin = False
+        Else
+            ListoItemsFin = True
+        End If
+
+    End Function
+#End Region
+
+#Region "Ventas"
+    ''' <summary>
+    ''' An item that could not be added to an order: logged as a local error of Ventas and told
+    ''' to the user.
+    ''' </summary>
+    Friend Sub ReportarInicidencia(ByVal tipo As String, ByVal codigo As String, ByVal descripcion As String, ByVal cantidad As String, ByVal pedido As String)
+        Errores_locales("Ventas", "Error al incluir el " & tipo & " )" & codigo & " " & descripcion & " x " & cantidad & ")",
+                        "Al incluir producto al pedido " & pedido & " sinexiste:" & VenderSinExiste)
+        MsgBox("¡Ha ocurrido un Error al Incluir el " & tipo & " )" & codigo & " " & descripcion & " x " & cantidad & ")", MsgBoxStyle.Critical, "Error al procesar")
+    End Sub
 #End Region
 
 End Module
