@@ -166,7 +166,7 @@ Partial Public Class AutoPagoPedido
             If lblOopciones.Text = "Script" Then
                 MostrarInvent(ListBox1.Items(ficha1).ToString())
             Else
-                MostrarImagenRuta(ListBox1.Items(ficha1).ToString())
+                Call New efectVisuales().MostrarImagenRuta(Pb1, lblruta.Text, ListBox1.Items(ficha1).ToString())
             End If
             ficha1 += 1
         End If
