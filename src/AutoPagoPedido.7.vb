@@ -166,7 +166,7 @@ Partial Public Class AutoPagoPedido
             If lblOopciones.Text = "Script" Then
                 MostrarInvent(ListBox1.Items(ficha1).ToString())
             Else
-                MostrarImagenRuta(ListBox1.Items(ficha1).ToString())
+                Call New efectVisuales().MostrarImagenRuta(Pb1, lblruta.Text, ListBox1.Items(ficha1).ToString())
             End If
             ficha1 += 1
         End If
@@ -244,7 +244,7 @@ Partial Public Class AutoPagoPedido
         ' final step must unlock it.
         BloquearPantalla(True)
         ' EsquemadePagoFacturar runs first, and the payment labels below are read only after it.
-        EsquemadePagoFacturar()
+        EsquemadePagoFacturar(DbPagos, ElValorMontosDBL, ElValorPagoDetallesSTR)
 
         ' These conversions depend on the labels holding numbers in the current culture. Text that
         ' is not numeric throws here.
