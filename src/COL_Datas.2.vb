@@ -186,4 +186,26 @@ Partial Public Class COL_Datas
         End Select
         Return ""
     End Function
+
+    ''' <summary>
+    ''' Municipality mmm of department dd as "name|ddmmm|dd", read from the DANE list that the
+    ''' program keeps in Data\Municipios_COL.txt beside it (one "dd|mmm|name" line each); "" when
+    ''' the list or the municipality is not there.
+    ''' </summary>
+    Friend Function MunicipSett_COL(ByVal dd As String, ByVal mmm As String) As String
+        If ListaMunicipios Is Nothing Then
+            ListaMunicipios = New Dictionary(Of String, String)
+            Dim archivo As String = IO.Path.Combine(My.Application.Info.DirectoryPath, "Data", "Municipios_COL.txt")
+            If IO.File.Exists(archivo) Then
+                For Each linea As String In IO.File.ReadAllLines(archivo)
+                    Dim c() As String = Split(linea, "|")
+                    If c.Length >= 3 Then ListaMunicipios(c(0).Trim & c(1).Trim) = c(2).Trim & "|" & c(0).Trim & c(1).Trim & "|" & c(0).Trim
+                Next
+            End If
+        End If
+        Dim r As String = ""
+        ListaMunicipios.TryGetValue(dd & mmm, r)
+        Return r
+    End Function
+    Private Shared ListaMunicipios As Dictionary(Of String, String)
 End Class

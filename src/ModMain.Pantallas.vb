@@ -1,8 +1,8 @@
 Imports MySql.Data.MySqlClient
 
 ''' <summary>
-''' Pieces that several screens share: purchase orders and receptions (ordencyr and their item
-''' files), the payments grid, and the closing of a sale.
+''' Pieces that several screens share: the reservation steps, the payments grid, and the closing
+''' of a sale.
 ''' </summary>
 Partial Module ModMain
 
@@ -17,58 +17,6 @@ Partial Module ModMain
             pasos.SelectTab(0)
         End If
     End Sub
-#End Region
-
-#Region "Ordenes de compra y recepciones"
-    ''' <summary>
-    ''' Folder of the item files of ordencyr: otipo 1 (reception of goods) in RecpMer, otipo 0
-    ''' (purchase order) in OrdenC.
-    ''' </summary>
-    Friend Function CarpetaOrdenCyR(ByVal ntipo As Integer) As String
-        Dim carpeta As String = RutaMain.ToString & EmpFolder & If(ntipo = 1, "RecpMer\", "OrdenC\")
-        If Not My.Computer.FileSystem.DirectoryExists(carpeta) Then My.Computer.FileSystem.CreateDirectory(carpeta)
-        Return carpeta
-    End Function
-
-    ''' <summary>
-    ''' The header row of a new purchase order (ntipo 0) or reception (ntipo 1) in ordencyr,
-    ''' with the columns the screens update and list.
-    ''' </summary>
-    Friend Function CrearOrdenesOCandMore(ByVal ntipo As Integer, ByVal nlista As Integer, ByVal nfecha As String, ByVal idprov As Integer, ByVal nrif As String,
-                                          ByVal nnombre As String, ByVal nmoneda As Integer, ByVal nstatus As Integer, ByVal ntipodoc As Integer) As Boolean
-        Return EjecutaParam("INSERT INTO ordencyr(otipo,oidlist,odate,oidprov,orifprov,onombreprov,omoneda,ostatus,oidea) VALUES(@t,@l,@f,@p,@r,@n,@m,@s,@d)",
-                            "@t", ntipo, "@l", nlista, "@f", FechaFormatedYMD(nfecha), "@p", idprov, "@r", Replace(nrif, "'", ""),
-                            "@n", Left(Replace(nnombre, "'", ""), 70), "@m", nmoneda, "@s", nstatus, "@d", ntipodoc)
-    End Function
-
-    ''' <summary>
-    ''' Writes the item file of an order or reception (numero.Ddo in its folder): a "*" line with
-    ''' the header fields, a "~" line with the extra header and foot data, and one "{" line per
-    ''' grid row with its cells separated by tabs, as AbrirRecepciones reads them back.
-    ''' </summary>
-    Friend Function GuardaOrdenCompraoRecepction(ByVal ntipo As Integer, ByVal grid As DataGridView, ByVal numero As Integer, ByVal headera As String,
-                                                 ByVal headerb As String, ByVal pie As String, ByVal otrasCabeceras As String) As Boolean
-        If numero = 0 Then Return False
-        Try
-            Using sw As New System.IO.StreamWriter(CarpetaOrdenCyR(ntipo) & numero & ".Ddo", False)
-                sw.WriteLine("*" & headera & headerb)
-                sw.WriteLine("~" & otrasCabeceras & "~" & pie)
-                For r As Integer = 0 To grid.Rows.Count - 1
-                    If grid.Rows(r).IsNewRow Then Continue For
-                    Dim celdas As New List(Of String)
-                    For c As Integer = 0 To grid.ColumnCount - 1
-                        Dim v As Object = grid.Item(c, r).Value
-                        celdas.Add(If(v Is Nothing OrElse IsDBNull(v), "", v.ToString.Replace(vbTab, " ")))
-                    Next
-                    sw.WriteLine("{" & String.Join(vbTab, celdas))
-                Next
-            End Using
-            Return True
-        Catch ex As Exception
-            MsgBox("¡No se pudo guardar el documento " & numero & "!" & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, "Orden o recepción")
-            Return False
-        End Try
-    End Function
 #End Region
 
 #Region "Pagos"

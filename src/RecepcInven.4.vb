@@ -31,7 +31,7 @@ Partial Public Class RecepcInven
         LblMonedaOrden.Text = DevMonedaSTR(CInt(Val(r("omoneda").ToString)))
         txtobservadoc.Text = "Orden de Compra # " & nro
         PrepararColumnas()
-        Dim archivo As String = CarpetaOrdenCyR(0) & nro & ".Ddo"
+        Dim archivo As String = CarpetaDocCompra(0) & nro & ".Ddo"
         If My.Computer.FileSystem.FileExists(archivo) Then
             For Each linea As String In IO.File.ReadAllLines(archivo)
                 If Strings.Left(linea, 1) <> "{" Then Continue For

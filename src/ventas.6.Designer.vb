@@ -172,6 +172,9 @@ Partial Class ventas
         Me.lbli1 = New System.Windows.Forms.Label()
         Me.lbli2 = New System.Windows.Forms.Label()
         Me.lbli3 = New System.Windows.Forms.Label()
+        Me.lblb5 = New System.Windows.Forms.Label()
+        Me.lbliva4 = New System.Windows.Forms.Label()
+        Me.lblotroimp = New System.Windows.Forms.Label()
         Me.LblPedido = New System.Windows.Forms.Label()
         Me.LblRenglon = New System.Windows.Forms.Label()
         Me.dbchanges = New System.Windows.Forms.DataGridView()
@@ -1409,6 +1412,9 @@ Partial Class ventas
         Me.Panel2.Controls.Add(Me.lbli1)
         Me.Panel2.Controls.Add(Me.lbli2)
         Me.Panel2.Controls.Add(Me.lbli3)
+        Me.Panel2.Controls.Add(Me.lblb5)
+        Me.Panel2.Controls.Add(Me.lbliva4)
+        Me.Panel2.Controls.Add(Me.lblotroimp)
         Me.Panel2.Controls.Add(Me.LblPedido)
         Me.Panel2.Controls.Add(Me.LblRenglon)
         Me.Panel2.Controls.Add(Me.dbchanges)
@@ -1680,6 +1686,24 @@ Partial Class ventas
         Me.lbli3.AutoSize = True
         Me.lbli3.Text = "0"
         Me.lbli3.Name = "lbli3"
+        '
+        'lblb5
+        '
+        Me.lblb5.AutoSize = True
+        Me.lblb5.Text = "0"
+        Me.lblb5.Name = "lblb5"
+        '
+        'lbliva4
+        '
+        Me.lbliva4.AutoSize = True
+        Me.lbliva4.Text = "0"
+        Me.lbliva4.Name = "lbliva4"
+        '
+        'lblotroimp
+        '
+        Me.lblotroimp.AutoSize = True
+        Me.lblotroimp.Text = "0"
+        Me.lblotroimp.Name = "lblotroimp"
         '
         'LblPedido
         '
@@ -2377,4 +2401,7 @@ Partial Class ventas
         Me.PerformLayout()
 
     End Sub
+    Friend WithEvents lblb5 As System.Windows.Forms.Label
+    Friend WithEvents lbliva4 As System.Windows.Forms.Label
+    Friend WithEvents lblotroimp As System.Windows.Forms.Label
 End Class
