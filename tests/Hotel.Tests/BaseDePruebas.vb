@@ -1,0 +1,47 @@
+Imports MySql.Data.MySqlClient
+
+''' <summary>
+''' A database of the tests' own, made from the shipped schema on the MariaDB that .ci/run starts,
+''' with the program's connection globals pointed at it. Dropped when the tests end.
+''' </summary>
+Public Class BaseDePruebas
+    Implements IDisposable
+
+    Public ReadOnly Nombre As String = "hotel_pruebas_" & Process.GetCurrentProcess().Id
+
+    Public Sub New()
+        Ser_localHost = If(Environment.GetEnvironmentVariable("HOTEL_TEST_SERVER"), "localhost")
+        UserDordaBexRoot = If(Environment.GetEnvironmentVariable("HOTEL_TEST_USER"), "hotel_pruebas")
+        PassDordaBexRoot = If(Environment.GetEnvironmentVariable("HOTEL_TEST_PASS"), "pruebas")
+        Using cn As New MySqlConnection(CadenaConexion(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, ""))
+            cn.Open()
+            Call New MySqlCommand("CREATE DATABASE `" & Nombre & "`", cn).ExecuteNonQuery()
+            cn.ChangeDatabase(Nombre)
+            Dim esquema As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(BaseDePruebas).Assembly.Location), "Database", "schema.sql")
+            Call New MySqlScript(cn, IO.File.ReadAllText(esquema)).Execute()
+        End Using
+        DBGlobal = Nombre
+    End Sub
+
+    ''' <summary>
+    ''' Runs one statement on the test database and returns the first column of its first row.
+    ''' </summary>
+    Public Function Valor(ByVal sql As String) As Object
+        Using cn As New MySqlConnection(CadenaConexion(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, Nombre))
+            cn.Open()
+            Return New MySqlCommand(sql, cn).ExecuteScalar()
+        End Using
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Using cn As New MySqlConnection(CadenaConexion(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, ""))
+            cn.Open()
+            Call New MySqlCommand("DROP DATABASE IF EXISTS `" & Nombre & "`", cn).ExecuteNonQuery()
+        End Using
+    End Sub
+End Class
+
+<CollectionDefinition("BaseDeDatos")>
+Public Class ColeccionBaseDeDatos
+    Implements ICollectionFixture(Of BaseDePruebas)
+End Class
