@@ -105,15 +105,8 @@ Partial Public Class AdminProceso
     Dim slrow2 As Integer
     Dim slrow3 As Integer
     Dim slrow4 As Integer
-    ''' <summary>
-    ''' Declared without New, so this field is Nothing until some code assigns it. Any member access
-    ''' before that throws NullReferenceException.
-    ''' </summary>
-    Dim Esther As Prod_listados
-    ''' <summary>
-    ''' Like Esther, this starts as Nothing, so whatever assigns it has to run before its first use.
-    ''' </summary>
-    Dim Amor As Funcioncitas_Htl
+    Dim Esther As New Prod_listados
+    Dim Amor As New Funcioncitas_Htl
     ''' <summary>
     ''' Double is binary floating point, so amounts are held only approximately: 0.1 + 0.2 gives
     ''' 0.30000000000000004. An equality test on a summed cost can therefore fail where the decimal
