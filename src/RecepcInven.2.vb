@@ -40,7 +40,7 @@ Partial Public Class RecepcInven
         SumaRecepción()
     End Sub
 
-    Private Sub Recepción_Load(sender As Object, e As EventArgs)
+    Private Sub Recepción_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         lblstatusret.BackColor = ModMain.MyColorDordaBex
         Label4.BackColor = ModMain.MyColorDordaBex
         Label19.Text = ModMain.IDpais.ToString
@@ -453,7 +453,7 @@ Partial Public Class RecepcInven
         txtcant.BackColor = SystemColors.Window
     End Sub
 
-    Private Sub Recepción_Shown(sender As Object, e As EventArgs)
+    Private Sub Recepción_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         ToolStrip1.Focus()
     End Sub
 
