@@ -34,7 +34,7 @@ Partial Public Class Emisiones
     Private totalpag As Double
     Private CostoContornos As Double
 
-    Private Esther As Prod_listados
+    Private Esther As New Prod_listados
     ''' <summary>
     ''' MotivoNota starts at 0 until assigned, so 0 is what the form holds before any value is set.
     ''' </summary>
@@ -44,12 +44,11 @@ Partial Public Class Emisiones
     ''' </summary>
     Private MostrarReconvertido As Boolean
     ''' <summary>
-    ''' These arrays are declared with no size, so they are Nothing until something assigns them or
-    ''' ReDims them. Reading an element or Length first throws a NullReferenceException. ReDim
-    ''' without Preserve drops the values already held.
+    ''' The amounts and details of the payments in the printed payment slots (0 to 14), as
+    ''' EsquemadePagoFacturar lays them out.
     ''' </summary>
-    Private ElValorMontosDBL() As Double
-    Private ElValorPagoDetallesSTR() As String
+    Private ElValorMontosDBL(14) As Double
+    Private ElValorPagoDetallesSTR(14) As String
     ''' <summary>
     ''' Byte holds only 0 to 255 and starts at 0. With the default overflow checking, assigning or
     ''' computing a value outside that range raises an OverflowException instead of wrapping.

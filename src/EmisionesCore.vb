@@ -313,7 +313,7 @@ Partial Public Class Emisiones
 
 
     End Sub
-    Private Sub Emisiones_FormClosing(sender As Object, e As FormClosingEventArgs)
+    Private Sub Emisiones_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' Closing is refused while any payment row is pending. AnulacionesLocales empties this
         ' grid before it closes the form for that reason.
         If DbPagos.RowCount > 0 Then
@@ -325,7 +325,7 @@ Partial Public Class Emisiones
             Me.Dispose()
         End If
     End Sub
-    Private Sub Emisiones_Load(sender As Object, e As EventArgs)
+    Private Sub Emisiones_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ELocal_inicia(db1)
         ELocal_inicia(Db2)
 
