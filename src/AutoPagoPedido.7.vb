@@ -176,7 +176,7 @@ Partial Public Class AutoPagoPedido
         MontarPanelMain(False)
     End Sub
 
-    Private Sub BtnFacturar_Click(sender As Object, e As EventArgs)
+    Private Sub BtnFacturar_Click(sender As Object, e As EventArgs) Handles BtnFacturar.Click
         ' Both labels are parsed with CDbl. Paying more than the total passes, paying less stops
         ' here.
         If CDbl(LblPagadoDev.Text) < CDbl(lblTotalVenta.Text) Then

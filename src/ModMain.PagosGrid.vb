@@ -1,0 +1,37 @@
+Partial Module ModMain
+
+    ''' <summary>
+    ''' Loads the active payments (ispagos, sstatuspayme 0) of an order and document type into a
+    ''' payments grid laid out by ConfiguraGridPagos, in the same columns PagoNew fills: a line
+    ''' going out (sdebehaber) shows its amounts with a leading minus, and each method shows its
+    ''' picture (Servicios\ppayp&lt;id&gt;.png, or the default one).
+    ''' </summary>
+    Friend Sub CargarPagosEnGrid(ByVal grid As DataGridView, ByVal idpedido As Integer, ByVal stipoDocumento As Byte)
+        Dim t As DataTable = ConsultaParam("select * from ispagos WHERE sidped=@p and stipodoc=@t and sstatuspayme=0", "@p", idpedido, "@t", stipoDocumento)
+        Dim listados As New Prod_listados
+        grid.Rows.Clear()
+        For Each r As DataRow In t.Rows
+            Dim ideMonmeta As Byte = CByte(Val(r("sidvinccpay").ToString))
+            Dim debe As Boolean = CBool(r("sdebehaber").ToString)
+            Dim signo As String = If(debe, "-", "")
+            grid.Rows.Add(New Object() {Nothing, r("sdeta").ToString, DevMonedaSTR(CInt(Val(r("smoneda").ToString))),
+                                        signo & My_Formati(NumeroDe(r("smontob")), decTot, 1), signo & My_Formati(NumeroDe(r("smontoa")), decTot, 1),
+                                        r("sref").ToString, ideMonmeta, CInt(Val(r("sidpayme").ToString)), CInt(Val(r("sidped").ToString)),
+                                        listados.DevCategoriaMedioPagoSTR(CByte(Val(r("stipopago").ToString))), My_Formati(NumeroDe(r("stcambio")), decTot, 1),
+                                        FechaFormatedCustomFromYMD(r("sdatepayme").ToString), FechaFormatedCustomFromYMD(r("stime_reg").ToString),
+                                        CInt(Val(r("sidbank").ToString)), debe, CBool(r("sstatuspayme").ToString), CBool(r("sambito").ToString),
+                                        FechaFormatedCustomFromYMD(r("sdatepay").ToString), CInt(Val(r("sidbankget").ToString)), r("sphone").ToString,
+                                        r("sdetb").ToString, CInt(Val(r("scontar").ToString)), CInt(Val(r("sfree").ToString)), CBool(r("sinborrable").ToString),
+                                        CInt(Val(r("stipodoc").ToString)), CInt(Val(r("sidcomplent").ToString)), CInt(Val(r("sidrelation").ToString))})
+            grid.Rows(grid.RowCount - 1).Height = 60
+            Dim imagen As String = RutaMain.ToString & EmpFolder & "Servicios\ppayp" & ideMonmeta & ".png"
+            If Not My.Computer.FileSystem.FileExists(imagen) Then imagen = RutaLocal.ToString & "Others\xidefault.png"
+            Try
+                grid.Rows(grid.RowCount - 1).Cells(0).Value = Image.FromFile(imagen)
+            Catch ex As Exception
+                grid.Rows(grid.RowCount - 1).Cells(0).Value = Nothing
+            End Try
+        Next
+    End Sub
+
+End Module
