@@ -18,13 +18,8 @@ Partial Public Class Reservaciones
     ''' above. Toacc and Page1 start at 0.
     ''' </summary>
     Dim Toacc As Integer
-    ''' <summary>
-    ''' Esther and Amor start as Nothing. This declaration never creates them, so each needs an
-    ''' instance assigned before any member is used through it, or the call throws
-    ''' NullReferenceException.
-    ''' </summary>
-    Dim Esther As Prod_listados
-    Dim Amor As Funcioncitas_Htl
+    Dim Esther As New Prod_listados
+    Dim Amor As New Funcioncitas_Htl
     Dim Page1 As Integer
     ''' <summary>
     ''' Iscambiado starts False and stays False until code sets it.
