@@ -1,0 +1,161 @@
+Imports MySql.Data.MySqlClient
+
+''' <summary>
+''' Pieces shared by the hotel and restaurant windows: the list columns that show a stored code
+''' by its text in a master-data grid, and the room schedule (which rooms are reserved or
+''' occupied on which days) that the schedule windows show.
+''' </summary>
+Partial Module ModMain
+
+    ''' <summary>
+    ''' Swaps the grid column bound to campo for a drop-down list column that shows each code by
+    ''' its text (texto) and stores the code. The codes offered are desde to hasta, plus any other
+    ''' code the rows already hold.
+    ''' </summary>
+    Friend Sub ColumnaDeCodigos(ByVal grid As DataGridView, ByVal campo As String, ByVal titulo As String, ByVal desde As Integer, ByVal hasta As Integer, ByVal texto As Func(Of Integer, String))
+        Dim datos As DataTable = TryCast(grid.DataSource, DataTable)
+        If datos Is Nothing OrElse Not datos.Columns.Contains(campo) Then Exit Sub
+        Dim vieja As DataGridViewColumn = Nothing
+        For Each c As DataGridViewColumn In grid.Columns
+            If String.Equals(c.DataPropertyName, campo, StringComparison.OrdinalIgnoreCase) Then vieja = c
+        Next
+        If vieja Is Nothing Then Exit Sub
+        Dim tipo As Type = datos.Columns(campo).DataType
+        Dim lista As New DataTable
+        lista.Columns.Add("codigo", tipo)
+        lista.Columns.Add("texto", GetType(String))
+        Dim codigos As New List(Of Integer)
+        For i As Integer = desde To hasta
+            codigos.Add(i)
+        Next
+        For Each r As DataRow In datos.Rows
+            If r.RowState <> DataRowState.Deleted AndAlso Not IsDBNull(r(campo)) Then
+                Dim n As Integer = CInt(Val(Convert.ToString(r(campo), Globalization.CultureInfo.InvariantCulture)))
+                If Not codigos.Contains(n) Then codigos.Add(n)
+            End If
+        Next
+        For Each n As Integer In codigos
+            Try
+                lista.Rows.Add(Convert.ChangeType(n, tipo), texto(n))
+            Catch ex As Exception
+            End Try
+        Next
+        Dim col As New DataGridViewComboBoxColumn
+        col.Name = campo
+        col.DataPropertyName = campo
+        col.HeaderText = titulo
+        col.DataSource = lista
+        col.ValueMember = "codigo"
+        col.DisplayMember = "texto"
+        col.DisplayStyleForCurrentCellOnly = True
+        col.FlatStyle = FlatStyle.Flat
+        Dim pos As Integer = vieja.Index
+        grid.Columns.Remove(vieja)
+        grid.Columns.Insert(pos, col)
+    End Sub
+
+    ''' <summary>
+    ''' Gives the grid columns bound to the named fields the titles that follow each field:
+    ''' TitulosDeColumnas(grid, "pdes", "Descripción", "pt1", "Precio 1").
+    ''' </summary>
+    Friend Sub TitulosDeColumnas(ByVal grid As DataGridView, ByVal ParamArray pares() As String)
+        For i As Integer = 0 To pares.Length - 2 Step 2
+            For Each c As DataGridViewColumn In grid.Columns
+                If String.Equals(c.DataPropertyName, pares(i), StringComparison.OrdinalIgnoreCase) Then c.HeaderText = pares(i + 1)
+            Next
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Every stay of a room that overlaps desde..hasta: the room locks of habitalockin (hstatcta
+    ''' 1 occupied, 0 reserved; hidreserva is the account or reservation) and the rooms assigned in
+    ''' the reservations of reservlstin (reserved). Columns: hab, entra, sale, cuenta, estado.
+    ''' </summary>
+    Friend Function LeerCronogramaHab(ByVal desde As Date, ByVal hasta As Date) As DataTable
+        Return ConsultaParam("SELECT hnrohab AS hab, hfechain AS entra, hfechaout AS sale, hidreserva AS cuenta, hstatcta AS estado FROM habitalockin" &
+                             " WHERE hfechaout>=@d1 AND hfechain<=@d2" &
+                             " UNION ALL SELECT ptnrohab, pdatestart, pdatefinish, pidpresereva, 0 FROM reservlstin" &
+                             " WHERE ptnrohab<>'' AND pdatefinish>=@d1 AND pdatestart<=@d2",
+                             "@d1", desde.Date, "@d2", hasta.Date.AddDays(1).AddSeconds(-1))
+    End Function
+
+    ''' <summary>
+    ''' Fills the grid with the room schedule: one row per room of habitas (only the type ntipo
+    ''' when above 0, only the room nhabita when given), one column per day from desde for dias
+    ''' days. A day a stay holds (from its check-in day up to the day before its check-out, as
+    ''' FindReservaTimes counts it) shows "R" with the account number on a reserved colour, or "O"
+    ''' on an occupied colour. Returns False when no stay falls in those days.
+    ''' </summary>
+    Friend Function MostrarCronogramaHab(ByVal grid As DataGridView, ByVal desde As Date, ByVal dias As Integer, ByVal ntipo As Integer, ByVal nhabita As String) As Boolean
+        desde = desde.Date
+        If dias < 1 Then dias = 1
+        grid.Rows.Clear()
+        grid.Columns.Clear()
+        grid.AllowUserToAddRows = False
+        grid.AllowUserToDeleteRows = False
+        grid.ReadOnly = True
+        grid.RowHeadersVisible = False
+        grid.Columns.Add("hab", "Habitación")
+        grid.Columns.Add("tipo", "Tipo / Categoría")
+        grid.Columns(0).Frozen = True
+        grid.Columns(1).Frozen = True
+        grid.Columns(0).Width = 90
+        grid.Columns(1).Width = 150
+        For d As Integer = 0 To dias - 1
+            Dim dia As Date = desde.AddDays(d)
+            Dim n As Integer = grid.Columns.Add("d" & d, dia.ToString("dd") & vbCrLf & dia.ToString("ddd"))
+            grid.Columns(n).Width = 34
+            grid.Columns(n).SortMode = DataGridViewColumnSortMode.NotSortable
+            grid.Columns(n).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+            grid.Columns(n).ToolTipText = dia.ToString("dddd dd/MM/yyyy")
+            If dia.DayOfWeek = DayOfWeek.Saturday Or dia.DayOfWeek = DayOfWeek.Sunday Then grid.Columns(n).DefaultCellStyle.BackColor = Color.WhiteSmoke
+        Next
+        grid.ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.AutoSize
+
+        Dim sql As String = "SELECT hcode,htipo,hcat FROM habitas WHERE 1=1"
+        Dim pares As New List(Of Object)
+        If ntipo > 0 Then sql &= " AND htipo=@t" : pares.Add("@t") : pares.Add(ntipo)
+        If nhabita <> "" Then sql &= " AND hcode=@h" : pares.Add("@h") : pares.Add(nhabita)
+        Dim habs As DataTable = ConsultaParam(sql & " ORDER BY hcat,hcode", pares.ToArray)
+        Dim fila As New Dictionary(Of String, Integer)(StringComparer.OrdinalIgnoreCase)
+        For Each r As DataRow In habs.Rows
+            Dim n As Integer = grid.Rows.Add(r("hcode").ToString, TiposHabitacionesSTR(CInt(Val(r("htipo").ToString))) & " " & CategoriasHabitacionesSTR(CInt(Val(r("hcat").ToString))))
+            fila(r("hcode").ToString) = n
+        Next
+
+        Dim hay As Boolean = False
+        Dim estancias As DataTable = LeerCronogramaHab(desde, desde.AddDays(dias - 1))
+        For Each r As DataRow In estancias.Rows
+            Dim hab As String = r("hab").ToString
+            If Not fila.ContainsKey(hab) Then Continue For
+            If Not IsDate(r("entra").ToString) Or Not IsDate(r("sale").ToString) Then Continue For
+            Dim entra As Date = CDate(r("entra").ToString).Date
+            Dim sale As Date = CDate(r("sale").ToString).Date
+            Dim ocupada As Boolean = Val(r("estado").ToString) = 1
+            Dim ultimo As Date = If(sale > entra, sale.AddDays(-1), entra)
+            For d As Integer = 0 To dias - 1
+                Dim dia As Date = desde.AddDays(d)
+                If dia < entra Or dia > ultimo Then Continue For
+                Dim celda As DataGridViewCell = grid.Rows(fila(hab)).Cells(d + 2)
+                ' An occupied stay wins over a reservation of the same day.
+                If celda.Value IsNot Nothing AndAlso celda.Value.ToString = "O" And Not ocupada Then Continue For
+                celda.Value = If(ocupada, "O", "R")
+                celda.Style.BackColor = If(ocupada, Color.IndianRed, Color.LightSkyBlue)
+                celda.ToolTipText = If(ocupada, "Ocupada", "Reservada") & " - Cuenta/Reserva Nro. " & r("cuenta").ToString & vbCrLf &
+                                    CDate(r("entra").ToString).ToString("dd/MM/yyyy HH:mm") & " - " & CDate(r("sale").ToString).ToString("dd/MM/yyyy HH:mm")
+                celda.Tag = r("cuenta").ToString
+                hay = True
+            Next
+        Next
+        Return hay
+    End Function
+
+    ''' <summary>
+    ''' The cash date the program works on (Main's date), or today when it holds no date.
+    ''' </summary>
+    Friend Function FechaDeTrabajo() As Date
+        If IsDate(Main.lblfecaja.Text) Then Return CDate(Main.lblfecaja.Text).Date
+        Return Today
+    End Function
+
+End Module
