@@ -8,9 +8,11 @@ Imports MySql.Data.MySqlClient
 Partial Module ModMain
 
     ''' <summary>
-    ''' Swaps the grid column bound to campo for a drop-down list column that shows each code by
-    ''' its text (texto) and stores the code. The codes offered are desde to hasta, plus any other
-    ''' code the rows already hold.
+    ''' Shows the grid column bound to campo as a drop-down list of texts (texto of each code) and
+    ''' keeps the code in the bound column, which is hidden. The codes offered are desde to hasta,
+    ''' plus any other code the rows already hold. The list column is not bound: its text is drawn
+    ''' from the code (FormatoDeCodigo) and a text chosen in it writes its code back
+    ''' (CambioDeCodigo), which Mono's grid follows as the framework's does.
     ''' </summary>
     Friend Sub ColumnaDeCodigos(ByVal grid As DataGridView, ByVal campo As String, ByVal titulo As String, ByVal desde As Integer, ByVal hasta As Integer, ByVal texto As Func(Of Integer, String))
         Dim datos As DataTable = TryCast(grid.DataSource, DataTable)
@@ -20,38 +22,82 @@ Partial Module ModMain
             If String.Equals(c.DataPropertyName, campo, StringComparison.OrdinalIgnoreCase) Then vieja = c
         Next
         If vieja Is Nothing Then Exit Sub
-        Dim tipo As Type = datos.Columns(campo).DataType
-        Dim lista As New DataTable
-        lista.Columns.Add("codigo", tipo)
-        lista.Columns.Add("texto", GetType(String))
         Dim codigos As New List(Of Integer)
         For i As Integer = desde To hasta
             codigos.Add(i)
         Next
         For Each r As DataRow In datos.Rows
             If r.RowState <> DataRowState.Deleted AndAlso Not IsDBNull(r(campo)) Then
-                Dim n As Integer = CInt(Val(Convert.ToString(r(campo), Globalization.CultureInfo.InvariantCulture)))
+                Dim n As Integer = CodigoDe(r(campo))
                 If Not codigos.Contains(n) Then codigos.Add(n)
             End If
         Next
-        For Each n As Integer In codigos
-            Try
-                lista.Rows.Add(Convert.ChangeType(n, tipo), texto(n))
-            Catch ex As Exception
-            End Try
-        Next
         Dim col As New DataGridViewComboBoxColumn
-        col.Name = campo
-        col.DataPropertyName = campo
+        Dim info As New ColumnaCodigo With {.Campo = vieja.Name, .Tipo = datos.Columns(campo).DataType}
+        For Each n As Integer In codigos
+            Dim t As String = texto(n)
+            If t = "" Then t = CStr(n)
+            If Not col.Items.Contains(t) Then
+                info.Mapa(n) = t
+                col.Items.Add(t)
+            End If
+        Next
+        col.Name = campo & "_lista"
         col.HeaderText = titulo
-        col.DataSource = lista
-        col.ValueMember = "codigo"
-        col.DisplayMember = "texto"
+        col.ValueType = GetType(String)
+        col.Tag = info
         col.DisplayStyleForCurrentCellOnly = True
         col.FlatStyle = FlatStyle.Flat
-        Dim pos As Integer = vieja.Index
-        grid.Columns.Remove(vieja)
-        grid.Columns.Insert(pos, col)
+        grid.Columns.Insert(vieja.Index, col)
+        vieja.Visible = False
+        RemoveHandler grid.CellFormatting, AddressOf FormatoDeCodigo
+        AddHandler grid.CellFormatting, AddressOf FormatoDeCodigo
+        RemoveHandler grid.CellValueChanged, AddressOf CambioDeCodigo
+        AddHandler grid.CellValueChanged, AddressOf CambioDeCodigo
+    End Sub
+
+    Private Class ColumnaCodigo
+        Friend Campo As String
+        Friend Tipo As Type
+        Friend Mapa As New Dictionary(Of Integer, String)
+    End Class
+
+    Private Function CodigoDe(ByVal valor As Object) As Integer
+        If TypeOf valor Is Boolean Then Return If(CBool(valor), 1, 0)
+        Return CInt(Val(Convert.ToString(valor, Globalization.CultureInfo.InvariantCulture)))
+    End Function
+
+    Private Sub FormatoDeCodigo(ByVal sender As Object, ByVal e As DataGridViewCellFormattingEventArgs)
+        Dim grid As DataGridView = DirectCast(sender, DataGridView)
+        If e.ColumnIndex < 0 OrElse e.RowIndex < 0 OrElse e.RowIndex >= grid.Rows.Count Then Exit Sub
+        Dim info As ColumnaCodigo = TryCast(grid.Columns(e.ColumnIndex).Tag, ColumnaCodigo)
+        If info Is Nothing Then Exit Sub
+        Dim v As Object = grid.Rows(e.RowIndex).Cells(info.Campo).Value
+        If v Is Nothing OrElse IsDBNull(v) Then Exit Sub
+        Dim n As Integer = CodigoDe(v)
+        If info.Mapa.ContainsKey(n) Then
+            e.Value = info.Mapa(n)
+            e.FormattingApplied = True
+        End If
+    End Sub
+
+    Private Sub CambioDeCodigo(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs)
+        Dim grid As DataGridView = DirectCast(sender, DataGridView)
+        If e.ColumnIndex < 0 OrElse e.RowIndex < 0 Then Exit Sub
+        Dim info As ColumnaCodigo = TryCast(grid.Columns(e.ColumnIndex).Tag, ColumnaCodigo)
+        If info Is Nothing Then Exit Sub
+        Dim t As Object = grid.Rows(e.RowIndex).Cells(e.ColumnIndex).Value
+        If t Is Nothing Then Exit Sub
+        For Each par As KeyValuePair(Of Integer, String) In info.Mapa
+            If par.Value = t.ToString Then
+                If info.Tipo Is GetType(Boolean) Then
+                    grid.Rows(e.RowIndex).Cells(info.Campo).Value = (par.Key <> 0)
+                Else
+                    grid.Rows(e.RowIndex).Cells(info.Campo).Value = Convert.ChangeType(par.Key, info.Tipo)
+                End If
+                Exit Sub
+            End If
+        Next
     End Sub
 
     ''' <summary>
