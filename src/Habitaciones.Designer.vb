@@ -365,7 +365,7 @@ Partial Class Habitaciones
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 15.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(980, 560)
+        Me.ClientSize = New System.Drawing.Size(980, 600)
         Me.Font = New System.Drawing.Font("Segoe UI", 9!)
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Habitaciones"

@@ -55,6 +55,7 @@ Public Class Publicidad
     ''' </summary>
     Friend Sub ReOrdenarColumnas()
         If DbCuenta.Columns.Count < 3 Then Exit Sub
+        tl2.PerformLayout()
         Dim ancho As Integer = Math.Max(60, DbCuenta.ClientSize.Width - 4)
         DbCuenta.Columns(0).Width = CInt(ancho * 0.15)
         DbCuenta.Columns(2).Width = CInt(ancho * 0.25)

@@ -25,9 +25,9 @@ Public Class ticketinf
     Private Sub ticketinf_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         Me.Refresh()
         If TypeOf Llamador Is AutoPagoPedido Then
-            DesglosarEnAutoPago()
-        ElseIf Llamador IsNot Nothing Then
-            ventas.ActuaElTicketDesglose()
+            DesglosarEnAutoPago(DirectCast(Llamador, AutoPagoPedido))
+        ElseIf TypeOf Llamador Is ventas Then
+            DirectCast(Llamador, ventas).ActuaElTicketDesglose()
         End If
         If Not Me.IsDisposed Then Me.Close()
     End Sub
@@ -37,8 +37,7 @@ Public Class ticketinf
     ''' the ticket ("&lt;!--code|quantity in thousandths|..") is added to the order. The ticket is
     ''' deleted from the ticket data once every line went in.
     ''' </summary>
-    Private Sub DesglosarEnAutoPago()
-        Dim auto As AutoPagoPedido = AutoPagoPedido
+    Private Sub DesglosarEnAutoPago(ByVal auto As AutoPagoPedido)
         Dim ncodher As String = CStr(Val(Mid(auto.TxtSearch.Text, 2, 5)))
         If DesgloseMainSer_bal.ToString = "" Then
             auto.TxtSearch.Text = ""
