@@ -54,7 +54,8 @@ Public Class ContornosI
     Private Sub MostrarImagen()
         pbimagen.Image = Nothing
         If db1.CurrentRow Is Nothing Then Exit Sub
-        Dim code As String = db1.CurrentRow.Cells(0).Value.ToString
+        Dim code As String = If(db1.CurrentRow.Cells(0).Value, "").ToString
+        If code = "" Then Exit Sub
         If My.Computer.FileSystem.FileExists(RutaImagen(code)) Then pbimagen.Image = Returnimage(code, RutaMain.ToString & EmpFolder & "Data\", ".jpg")
     End Sub
 
