@@ -107,7 +107,7 @@ Partial Public Class ventas
                         Dim datos(dbcuenta.Columns.Count) As String
                         Dim NhhC As Integer
                         For NhhC = 0 To dbcuenta.Columns.Count - 1
-                            datos(NhhC) = dbcuenta.Columns(NhhC).HeaderText
+                            datos(NhhC) = CStr(dbcuenta.Item(NhhC, varr).Value)
                         Next
                         dbcomandasanul.Rows.Add(datos)
                     End If
@@ -127,7 +127,7 @@ Partial Public Class ventas
                             Dim datos(dbcuenta.Columns.Count) As String
                             Dim NhhC As Integer
                             For NhhC = 0 To dbcuenta.Columns.Count - 1
-                                datos(NhhC) = dbcuenta.Columns(NhhC).HeaderText
+                                datos(NhhC) = CStr(dbcuenta.Item(NhhC, varr).Value)
                             Next
                             ' The quantity to cancel replaces the first column of the collected
                             ' row.

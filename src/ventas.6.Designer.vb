@@ -356,13 +356,13 @@ Partial Class ventas
         '
         'ArchivoToolStripMenuItem
         '
-        Me.ArchivoToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AgregarClienteToolStripMenuItem, Me.ToolStripSeparator19, Me.VincularToolStripMenuItem, Me.ImprimirComoPedidoToolStripMenuItem})
+        Me.ArchivoToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AgregarClienteToolStripMenuItem, Me.ToolStripSeparator19, Me.ProcesarVentaFacturarToolStripMenuItem, Me.PrefacturaToolStripMenuItem, Me.ReservarLugarToolStripMenuItem, Me.CambiarLugarToolStripMenuItem, Me.UnirOFusionarAOtraMesaBarraToolStripMenuItem, Me.CambiarMesoneroToolStripMenuItem, Me.VincularToolStripMenuItem, Me.ImprimirComoPedidoToolStripMenuItem, Me.ModulosEspecialesToolStripMenuItem, Me.ToolStripSeparator1, Me.SalirToolStripMenuItem})
         Me.ArchivoToolStripMenuItem.Text = "&Archivo"
         Me.ArchivoToolStripMenuItem.Name = "ArchivoToolStripMenuItem"
         '
         'ToolStripMenuItem1
         '
-        Me.ToolStripMenuItem1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AgregarProductoGenericoToolStripMenuItem, Me.AgregarProductoGenericoGravadoToolStripMenuItem, Me.RepetirUltimoCódigoToolStripMenuItem, Me.EditarPrecioManualmenteToolStripMenuItem, Me.ActualizarTodosLosPreciosDelPedidoTarjetaToolStripMenuItem, Me.ToolStripMenuItem3, Me.ToolStripSeparator17, Me.mnuticketsQR, Me.mnuticketdes, Me.ModoBalanzaToolStripMenuItem, Me.ToolStripSeparator18, Me.EscogerCantidadToolStripMenuItem, Me.PredefinirPagosMultiplesToolStripMenuItem, Me.MnuEscogerPrecios, Me.mnushowmsgothers, Me.ToolStripSeparator3, Me.OpcionesDePreciosToolStripMenuItem, Me.EscogerMonedaParaFacturarToolStripMenuItem, Me.ToolStripMenuItem4})
+        Me.ToolStripMenuItem1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnubuscarlista, Me.mnubuscardeparta, Me.MostrarHiperTablaDeProductosToolStripMenuItem, Me.CambiarDeProductosToolStripMenuItem, Me.ProductoExtraToolStripMenuItem, Me.QuitarTodosLosProductosToolStripMenuItem, Me.ConfigurarTablaDeAccesoRapidoToolStripMenuItem, Me.ToolStripSeparator2, Me.AgregarProductoGenericoToolStripMenuItem, Me.AgregarProductoGenericoGravadoToolStripMenuItem, Me.RepetirUltimoCódigoToolStripMenuItem, Me.EditarPrecioManualmenteToolStripMenuItem, Me.ActualizarTodosLosPreciosDelPedidoTarjetaToolStripMenuItem, Me.ToolStripMenuItem3, Me.ToolStripSeparator17, Me.mnuticketsQR, Me.mnuticketdes, Me.ModoBalanzaToolStripMenuItem, Me.ToolStripSeparator18, Me.EscogerCantidadToolStripMenuItem, Me.PredefinirPagosMultiplesToolStripMenuItem, Me.MnuEscogerPrecios, Me.mnushowmsgothers, Me.ToolStripSeparator3, Me.OpcionesDePreciosToolStripMenuItem, Me.EscogerMonedaParaFacturarToolStripMenuItem, Me.ToolStripMenuItem4})
         Me.ToolStripMenuItem1.Text = "&Opciones"
         Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
         '
@@ -578,7 +578,7 @@ Partial Class ventas
         '
         'ToolStrip1
         '
-        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripLabel1, Me.lblcuenta, Me.ToolStripSeparator8, Me.ToolStripButton8, Me.TlPaqueteCombo, Me.TlQrctrlf6, Me.LblTasaMain, Me.LblVtasades})
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripLabel1, Me.lblcuenta, Me.ToolStripSeparator8, Me.ToolStripButton8, Me.TlPaqueteCombo, Me.TlQrctrlf6, Me.ToolStripSeparator5, Me.btndeparta, Me.btntabla, Me.ToolStripButton9, Me.ToolStripSeparator6, Me.ToolStripButton6, Me.tlsavepedido, Me.tlprefac, Me.ToolStripButton2, Me.ToolStripButton4, Me.ToolStripButton5, Me.ToolStripButton3, Me.tldelivery, Me.tlvincular, Me.ToolStripSeparator4, Me.ToolStripButton7, Me.LblTasaMain, Me.LblVtasades})
         Me.ToolStrip1.Location = New System.Drawing.Point(0, 24)
         Me.ToolStrip1.Size = New System.Drawing.Size(1024, 25)
         Me.ToolStrip1.TabIndex = 1
@@ -754,21 +754,24 @@ Partial Class ventas
         Me.dbcuenta.RowHeadersVisible = False
         Me.dbcuenta.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.dbcuenta.TabIndex = 3
+        Me.dbcuenta.ContextMenuStrip = Me.cmove
         Me.dbcuenta.Name = "dbcuenta"
         '
         'TableLayoutPanel3
         '
         Me.TableLayoutPanel3.ColumnCount = 1
         Me.TableLayoutPanel3.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
-        Me.TableLayoutPanel3.RowCount = 4
+        Me.TableLayoutPanel3.RowCount = 5
         Me.TableLayoutPanel3.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 22.0!))
         Me.TableLayoutPanel3.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
         Me.TableLayoutPanel3.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 22.0!))
         Me.TableLayoutPanel3.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
+        Me.TableLayoutPanel3.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 200.0!))
         Me.TableLayoutPanel3.Controls.Add(Me.lbltablecontrolA, 0, 0)
         Me.TableLayoutPanel3.Controls.Add(Me.tl1, 0, 1)
         Me.TableLayoutPanel3.Controls.Add(Me.lbltablecontrolB, 0, 2)
         Me.TableLayoutPanel3.Controls.Add(Me.tl2, 0, 3)
+        Me.TableLayoutPanel3.Controls.Add(Me.tlkey, 0, 4)
         Me.TableLayoutPanel3.Dock = System.Windows.Forms.DockStyle.Fill
         Me.TableLayoutPanel3.Margin = New System.Windows.Forms.Padding(0)
         Me.TableLayoutPanel3.TabIndex = 4
@@ -1727,9 +1730,11 @@ Partial Class ventas
         '
         'Timer1
         '
+        Me.Timer1.Interval = 500
         '
         'Timer2
         '
+        Me.Timer2.Interval = 1500
         '
         'tpl1
         '
@@ -1742,6 +1747,7 @@ Partial Class ventas
         '
         'ToolStripMenuItem2
         '
+        Me.ToolStripMenuItem2.Text = "Mensaje a Cocina"
         Me.ToolStripMenuItem2.Name = "ToolStripMenuItem2"
         '
         'QuitarToolStripMenuItem
@@ -1928,7 +1934,8 @@ Partial Class ventas
         '
         'btntabla
         '
-        Me.btntabla.Text = "Tabla"
+        Me.btntabla.Text = "HTable"
+        Me.btntabla.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
         Me.btntabla.Name = "btntabla"
         '
         'SalirToolStripMenuItem
@@ -1989,6 +1996,7 @@ Partial Class ventas
         'ModulosEspecialesToolStripMenuItem
         '
         Me.ModulosEspecialesToolStripMenuItem.Text = "Modulos Especiales"
+        Me.ModulosEspecialesToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ParkingControlToolStripMenuItem})
         Me.ModulosEspecialesToolStripMenuItem.Name = "ModulosEspecialesToolStripMenuItem"
         '
         'ParkingControlToolStripMenuItem
@@ -2011,6 +2019,7 @@ Partial Class ventas
         '
         'mnubuscarlista
         '
+        Me.mnubuscarlista.Text = "Buscar en Listado de Productos"
         Me.mnubuscarlista.Name = "mnubuscarlista"
         '
         'TableLayoutPanel6
@@ -2079,50 +2088,145 @@ Partial Class ventas
         '
         'tlkey
         '
+        Me.tlkey.ColumnCount = 1
+        Me.tlkey.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.tlkey.RowCount = 1
+        Me.tlkey.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.tlkey.Controls.Add(Me.TableLayoutPanel13, 0, 0)
+        Me.tlkey.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.tlkey.Margin = New System.Windows.Forms.Padding(0)
+        Me.tlkey.TabIndex = 5
         Me.tlkey.Name = "tlkey"
         '
         'TableLayoutPanel13
         '
+        Me.TableLayoutPanel13.ColumnCount = 3
+        Me.TableLayoutPanel13.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 33.33!))
+        Me.TableLayoutPanel13.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 33.33!))
+        Me.TableLayoutPanel13.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 33.33!))
+        Me.TableLayoutPanel13.RowCount = 5
+        Me.TableLayoutPanel13.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 20.0!))
+        Me.TableLayoutPanel13.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 20.0!))
+        Me.TableLayoutPanel13.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 20.0!))
+        Me.TableLayoutPanel13.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 20.0!))
+        Me.TableLayoutPanel13.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 20.0!))
+        Me.TableLayoutPanel13.Controls.Add(Me.Button1, 0, 0)
+        Me.TableLayoutPanel13.Controls.Add(Me.Button8, 1, 0)
+        Me.TableLayoutPanel13.Controls.Add(Me.Button9, 2, 0)
+        Me.TableLayoutPanel13.Controls.Add(Me.Button23, 0, 1)
+        Me.TableLayoutPanel13.Controls.Add(Me.Button24, 1, 1)
+        Me.TableLayoutPanel13.Controls.Add(Me.Button25, 2, 1)
+        Me.TableLayoutPanel13.Controls.Add(Me.Button26, 0, 2)
+        Me.TableLayoutPanel13.Controls.Add(Me.Button29, 1, 2)
+        Me.TableLayoutPanel13.Controls.Add(Me.Button33, 2, 2)
+        Me.TableLayoutPanel13.Controls.Add(Me.Button34, 0, 3)
+        Me.TableLayoutPanel13.Controls.Add(Me.Button35, 1, 3)
+        Me.TableLayoutPanel13.Controls.Add(Me.Button36, 2, 3)
+        Me.TableLayoutPanel13.Controls.Add(Me.Button37, 0, 4)
+        Me.TableLayoutPanel13.SetColumnSpan(Me.Button37, 3)
+        Me.TableLayoutPanel13.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TableLayoutPanel13.Margin = New System.Windows.Forms.Padding(0)
+        Me.TableLayoutPanel13.TabIndex = 0
         Me.TableLayoutPanel13.Name = "TableLayoutPanel13"
         '
         'Button35
         '
+        Me.Button35.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Button35.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Button35.Margin = New System.Windows.Forms.Padding(1)
+        Me.Button35.TabStop = False
+        Me.Button35.Text = "."
+        Me.Button35.UseVisualStyleBackColor = True
         Me.Button35.Name = "Button35"
         '
         'Button34
         '
+        Me.Button34.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Button34.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Button34.Margin = New System.Windows.Forms.Padding(1)
+        Me.Button34.TabStop = False
+        Me.Button34.Text = "0"
+        Me.Button34.UseVisualStyleBackColor = True
         Me.Button34.Name = "Button34"
         '
         'Button33
         '
+        Me.Button33.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Button33.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Button33.Margin = New System.Windows.Forms.Padding(1)
+        Me.Button33.TabStop = False
+        Me.Button33.Text = "3"
+        Me.Button33.UseVisualStyleBackColor = True
         Me.Button33.Name = "Button33"
         '
         'Button29
         '
+        Me.Button29.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Button29.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Button29.Margin = New System.Windows.Forms.Padding(1)
+        Me.Button29.TabStop = False
+        Me.Button29.Text = "2"
+        Me.Button29.UseVisualStyleBackColor = True
         Me.Button29.Name = "Button29"
         '
         'Button26
         '
+        Me.Button26.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Button26.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Button26.Margin = New System.Windows.Forms.Padding(1)
+        Me.Button26.TabStop = False
+        Me.Button26.Text = "1"
+        Me.Button26.UseVisualStyleBackColor = True
         Me.Button26.Name = "Button26"
         '
         'Button25
         '
+        Me.Button25.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Button25.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Button25.Margin = New System.Windows.Forms.Padding(1)
+        Me.Button25.TabStop = False
+        Me.Button25.Text = "6"
+        Me.Button25.UseVisualStyleBackColor = True
         Me.Button25.Name = "Button25"
         '
         'Button24
         '
+        Me.Button24.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Button24.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Button24.Margin = New System.Windows.Forms.Padding(1)
+        Me.Button24.TabStop = False
+        Me.Button24.Text = "5"
+        Me.Button24.UseVisualStyleBackColor = True
         Me.Button24.Name = "Button24"
         '
         'Button23
         '
+        Me.Button23.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Button23.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Button23.Margin = New System.Windows.Forms.Padding(1)
+        Me.Button23.TabStop = False
+        Me.Button23.Text = "4"
+        Me.Button23.UseVisualStyleBackColor = True
         Me.Button23.Name = "Button23"
         '
         'Button8
         '
+        Me.Button8.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Button8.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Button8.Margin = New System.Windows.Forms.Padding(1)
+        Me.Button8.TabStop = False
+        Me.Button8.Text = "8"
+        Me.Button8.UseVisualStyleBackColor = True
         Me.Button8.Name = "Button8"
         '
         'Button1
         '
+        Me.Button1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Button1.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Button1.Margin = New System.Windows.Forms.Padding(1)
+        Me.Button1.TabStop = False
+        Me.Button1.Text = "7"
+        Me.Button1.UseVisualStyleBackColor = True
         Me.Button1.Name = "Button1"
         '
         'ToolStripSeparator2
@@ -2135,6 +2239,8 @@ Partial Class ventas
         '
         'btndeparta
         '
+        Me.btndeparta.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
+        Me.btndeparta.Text = "Departamentos"
         Me.btndeparta.Name = "btndeparta"
         '
         'cmdprecio2
@@ -2147,6 +2253,8 @@ Partial Class ventas
         '
         'ToolStripButton6
         '
+        Me.ToolStripButton6.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
+        Me.ToolStripButton6.Text = "Facturar"
         Me.ToolStripButton6.Name = "ToolStripButton6"
         '
         'ToolStripSeparator6
@@ -2155,26 +2263,38 @@ Partial Class ventas
         '
         'ToolStripButton9
         '
+        Me.ToolStripButton9.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
+        Me.ToolStripButton9.Text = "Buscar"
         Me.ToolStripButton9.Name = "ToolStripButton9"
         '
         'ToolStripButton2
         '
+        Me.ToolStripButton2.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
+        Me.ToolStripButton2.Text = "Reservar"
         Me.ToolStripButton2.Name = "ToolStripButton2"
         '
         'tlprefac
         '
+        Me.tlprefac.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
+        Me.tlprefac.Text = "Pre-Factura"
         Me.tlprefac.Name = "tlprefac"
         '
         'ToolStripButton4
         '
+        Me.ToolStripButton4.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
+        Me.ToolStripButton4.Text = "Cambiar Lugar"
         Me.ToolStripButton4.Name = "ToolStripButton4"
         '
         'ToolStripButton5
         '
+        Me.ToolStripButton5.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
+        Me.ToolStripButton5.Text = "Unir"
         Me.ToolStripButton5.Name = "ToolStripButton5"
         '
         'ToolStripButton7
         '
+        Me.ToolStripButton7.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
+        Me.ToolStripButton7.Text = "Salir"
         Me.ToolStripButton7.Name = "ToolStripButton7"
         '
         'Panel8
@@ -2183,10 +2303,13 @@ Partial Class ventas
         '
         'mnubuscardeparta
         '
+        Me.mnubuscardeparta.Text = "Buscar por Departamentos"
         Me.mnubuscardeparta.Name = "mnubuscardeparta"
         '
         'ToolStripButton3
         '
+        Me.ToolStripButton3.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
+        Me.ToolStripButton3.Text = "Mesonero"
         Me.ToolStripButton3.Name = "ToolStripButton3"
         '
         'ToolStripSeparator4
@@ -2195,6 +2318,8 @@ Partial Class ventas
         '
         'tldelivery
         '
+        Me.tldelivery.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
+        Me.tldelivery.Text = "Delivery"
         Me.tldelivery.Name = "tldelivery"
         '
         'Lc1
@@ -2203,14 +2328,23 @@ Partial Class ventas
         '
         'ToolStrip3
         '
+        Me.ToolStrip3.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tlfirst, Me.tlnext, Me.ToolStripSeparator9, Me.tllistcuenta, Me.tltransfiere, Me.ToolStripSeparator10, Me.lblactivectas, Me.ToolStripSeparator11, Me.tlcontorno, Me.tlmsgkit, Me.tlquitar1})
+        Me.ToolStrip3.Location = New System.Drawing.Point(0, 49)
+        Me.ToolStrip3.Size = New System.Drawing.Size(1024, 25)
+        Me.ToolStrip3.TabIndex = 4
+        Me.ToolStrip3.Text = "ToolStrip3"
         Me.ToolStrip3.Name = "ToolStrip3"
         '
         'tlfirst
         '
+        Me.tlfirst.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
+        Me.tlfirst.Text = "Primera Cuenta"
         Me.tlfirst.Name = "tlfirst"
         '
         'tlnext
         '
+        Me.tlnext.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
+        Me.tlnext.Text = "Siguiente Cuenta"
         Me.tlnext.Name = "tlnext"
         '
         'ToolStripSeparator9
@@ -2223,6 +2357,7 @@ Partial Class ventas
         '
         'lblactivectas
         '
+        Me.lblactivectas.Text = "Cuentas activas: 0"
         Me.lblactivectas.Name = "lblactivectas"
         '
         'ToolStripSeparator11
@@ -2239,10 +2374,14 @@ Partial Class ventas
         '
         'tlcontorno
         '
+        Me.tlcontorno.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
+        Me.tlcontorno.Text = "Contornos"
         Me.tlcontorno.Name = "tlcontorno"
         '
         'tlquitar1
         '
+        Me.tlquitar1.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
+        Me.tlquitar1.Text = "Quitar"
         Me.tlquitar1.Name = "tlquitar1"
         '
         'tlquitartodo
@@ -2251,18 +2390,38 @@ Partial Class ventas
         '
         'tlmsgkit
         '
+        Me.tlmsgkit.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
+        Me.tlmsgkit.Text = "Mensaje a Cocina"
         Me.tlmsgkit.Name = "tlmsgkit"
         '
         'Button36
         '
+        Me.Button36.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Button36.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Button36.Margin = New System.Windows.Forms.Padding(1)
+        Me.Button36.TabStop = False
+        Me.Button36.Text = "<"
+        Me.Button36.UseVisualStyleBackColor = True
         Me.Button36.Name = "Button36"
         '
         'Button9
         '
+        Me.Button9.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Button9.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Button9.Margin = New System.Windows.Forms.Padding(1)
+        Me.Button9.TabStop = False
+        Me.Button9.Text = "9"
+        Me.Button9.UseVisualStyleBackColor = True
         Me.Button9.Name = "Button9"
         '
         'Button37
         '
+        Me.Button37.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Button37.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Button37.Margin = New System.Windows.Forms.Padding(1)
+        Me.Button37.TabStop = False
+        Me.Button37.Text = "Enter"
+        Me.Button37.UseVisualStyleBackColor = True
         Me.Button37.Name = "Button37"
         '
         'Panel6
@@ -2279,6 +2438,8 @@ Partial Class ventas
         '
         'tlsavepedido
         '
+        Me.tlsavepedido.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
+        Me.tlsavepedido.Text = "Guardar Pedido"
         Me.tlsavepedido.Name = "tlsavepedido"
         '
         'ToolStripSeparator14
@@ -2291,6 +2452,8 @@ Partial Class ventas
         '
         'tlvincular
         '
+        Me.tlvincular.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
+        Me.tlvincular.Text = "Vincular"
         Me.tlvincular.Name = "tlvincular"
         '
         'ToolStripSeparator16
@@ -2312,6 +2475,7 @@ Partial Class ventas
         Me.ClientSize = New System.Drawing.Size(1024, 700)
         Me.Controls.Add(Me.Panel2)
         Me.Controls.Add(Me.tblppal)
+        Me.Controls.Add(Me.ToolStrip3)
         Me.Controls.Add(Me.ToolStrip1)
         Me.Controls.Add(Me.MenuStrip1)
         Me.MainMenuStrip = Me.MenuStrip1
