@@ -205,7 +205,7 @@ Partial Public Class PagoNew
         '
         'ArchivoToolStripMenuItem
         '
-        Me.ArchivoToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FacturarToolStripMenuItem, Me.FacturarPorToolStripMenuItem, Me.ToolStripSeparator2, Me.SeleccionarClienteToolStripMenuItem, Me.OpcionesDeBusquedaDeClienteToolStripMenuItem, Me.ToolStripSeparator1, Me.RegresarAVentasToolStripMenuItem})
+        Me.ArchivoToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FacturarToolStripMenuItem, Me.FacturadoManualmenteToolStripMenuItem, Me.FacturarPorToolStripMenuItem, Me.ToolStripSeparator2, Me.SeleccionarClienteToolStripMenuItem, Me.OpcionesDeBusquedaDeClienteToolStripMenuItem, Me.tladjuntar, Me.ToolStripSeparator1, Me.RegresarAVentasToolStripMenuItem})
         Me.ArchivoToolStripMenuItem.Text = "&Archivo"
         Me.ArchivoToolStripMenuItem.Name = "ArchivoToolStripMenuItem"
         '
@@ -319,11 +319,13 @@ Partial Public Class PagoNew
         Me.Tbltop.Controls.Add(Me.Button7, 1, 0)
         Me.Tbltop.Controls.Add(Me.Button4, 2, 0)
         Me.Tbltop.Controls.Add(Me.Button1, 3, 0)
-        Me.Tbltop.ColumnCount = 4
+        Me.Tbltop.Controls.Add(Me.Button6, 4, 0)
+        Me.Tbltop.ColumnCount = 5
         Me.Tbltop.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
         Me.Tbltop.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 150.0!))
         Me.Tbltop.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 150.0!))
         Me.Tbltop.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 160.0!))
+        Me.Tbltop.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 120.0!))
         Me.Tbltop.RowCount = 1
         Me.Tbltop.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
         Me.Tbltop.Dock = System.Windows.Forms.DockStyle.Top
@@ -452,13 +454,15 @@ Partial Public Class PagoNew
         Me.TableLayoutPanel3.Controls.Add(Me.BtnAfavorCliente, 1, 0)
         Me.TableLayoutPanel3.Controls.Add(Me.Panel6, 2, 0)
         Me.TableLayoutPanel3.Controls.Add(Me.Panel3, 3, 0)
-        Me.TableLayoutPanel3.Controls.Add(Me.Btndeletepay, 4, 0)
-        Me.TableLayoutPanel3.ColumnCount = 5
-        Me.TableLayoutPanel3.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 20.0!))
-        Me.TableLayoutPanel3.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 20.0!))
-        Me.TableLayoutPanel3.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 20.0!))
-        Me.TableLayoutPanel3.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 20.0!))
-        Me.TableLayoutPanel3.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 20.0!))
+        Me.TableLayoutPanel3.Controls.Add(Me.Panel4, 4, 0)
+        Me.TableLayoutPanel3.Controls.Add(Me.Btndeletepay, 5, 0)
+        Me.TableLayoutPanel3.ColumnCount = 6
+        Me.TableLayoutPanel3.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 16.66!))
+        Me.TableLayoutPanel3.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 16.66!))
+        Me.TableLayoutPanel3.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 16.66!))
+        Me.TableLayoutPanel3.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 16.66!))
+        Me.TableLayoutPanel3.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 16.66!))
+        Me.TableLayoutPanel3.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 16.66!))
         Me.TableLayoutPanel3.RowCount = 1
         Me.TableLayoutPanel3.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
         Me.TableLayoutPanel3.Dock = System.Windows.Forms.DockStyle.Fill
@@ -1516,19 +1520,34 @@ Partial Public Class PagoNew
         '
         'Panel4
         '
+        Me.Panel4.Controls.Add(Me.Button3)
+        Me.Panel4.Controls.Add(Me.pirecargo)
+        Me.Panel4.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Panel4.TabIndex = 5
         Me.Panel4.Name = "Panel4"
         '
         'pirecargo
         '
+        Me.pirecargo.Dock = System.Windows.Forms.DockStyle.Right
+        Me.pirecargo.Size = New System.Drawing.Size(24, 40)
+        Me.pirecargo.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        Me.pirecargo.TabStop = False
         Me.pirecargo.Name = "pirecargo"
         '
         'Button3
         '
+        Me.Button3.Dock = System.Windows.Forms.DockStyle.Fill
         Me.Button3.Text = "Recargo"
+        Me.Button3.UseVisualStyleBackColor = True
+        Me.Button3.TabIndex = 0
         Me.Button3.Name = "Button3"
         '
         'Button6
         '
+        Me.Button6.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Button6.Text = "&Regresar"
+        Me.Button6.UseVisualStyleBackColor = True
+        Me.Button6.TabIndex = 4
         Me.Button6.Name = "Button6"
         '
         'Timer1
