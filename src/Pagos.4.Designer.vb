@@ -270,13 +270,13 @@ Partial Public Class Pagos
         '
         'MenuStrip1
         '
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ArchivoToolStripMenuItem})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ArchivoToolStripMenuItem, Me.AccesosRapidosAMediosDePagosToolStripMenuItem})
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.TabIndex = 0
         '
         'ArchivoToolStripMenuItem
         '
-        Me.ArchivoToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FacturarToolStripMenuItem, Me.mnuntesi, Me.ToolStripSeparator2, Me.SeleccionarClienteToolStripMenuItem, Me.OpcionesDeBusquedaDeClienteToolStripMenuItem, Me.tladjuntar, Me.ToolStripSeparator1, Me.RegresarAVentasToolStripMenuItem})
+        Me.ArchivoToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FacturarToolStripMenuItem, Me.FacturadoManualmenteToolStripMenuItem, Me.mnuntesi, Me.AlternarPagoExactoPagoMultipleToolStripMenuItem, Me.ToolStripSeparator2, Me.SeleccionarClienteToolStripMenuItem, Me.OpcionesDeBusquedaDeClienteToolStripMenuItem, Me.tladjuntar, Me.ToolStripSeparator1, Me.RegresarAVentasToolStripMenuItem})
         Me.ArchivoToolStripMenuItem.Text = "&Archivo"
         Me.ArchivoToolStripMenuItem.Name = "ArchivoToolStripMenuItem"
         '
@@ -738,6 +738,10 @@ Partial Public Class Pagos
         Me.TabPage4.Controls.Add(Me.lblultimafecha)
         Me.TabPage4.Controls.Add(Me.Label13)
         Me.TabPage4.Controls.Add(Me.lblfechabloq)
+        Me.TabPage4.Controls.Add(Me.r2)
+        Me.TabPage4.Controls.Add(Me.r3)
+        Me.TabPage4.Controls.Add(Me.r4)
+        Me.TabPage4.Controls.Add(Me.r5)
         Me.TabPage4.Text = "Crédito"
         Me.TabPage4.UseVisualStyleBackColor = True
         Me.TabPage4.Name = "TabPage4"
@@ -906,6 +910,7 @@ Partial Public Class Pagos
         Me.Panel2.Controls.Add(Me.Label34)
         Me.Panel2.Controls.Add(Me.LblPropinaMain)
         Me.Panel2.Controls.Add(Me.pbpicpropina)
+        Me.Panel2.Controls.Add(Me.btnpropina)
         Me.Panel2.Controls.Add(Me.Label37)
         Me.Panel2.Controls.Add(Me.lblavanceef)
         Me.Panel2.Controls.Add(Me.PnlIGTF)
@@ -1900,50 +1905,62 @@ Partial Public Class Pagos
         'AccesosRapidosAMediosDePagosToolStripMenuItem
         '
         Me.AccesosRapidosAMediosDePagosToolStripMenuItem.Text = "Accesos rápidos a medios de pago"
+        Me.AccesosRapidosAMediosDePagosToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnumedio1, Me.ToolStripSeparator3, Me.mnumedio2, Me.mnumedio3, Me.mnumedio4, Me.mnumedio5, Me.mnumedio6, Me.mnumedio7, Me.mnumedio8, Me.mnumedio9, Me.mnumedio10, Me.mnumedio11})
         Me.AccesosRapidosAMediosDePagosToolStripMenuItem.Name = "AccesosRapidosAMediosDePagosToolStripMenuItem"
         '
         'mnumedio1
         '
+        Me.mnumedio1.Text = "Efectivo"
         Me.mnumedio1.Name = "mnumedio1"
         '
         'mnumedio2
         '
+        Me.mnumedio2.Text = "Tarjeta de Débito"
         Me.mnumedio2.Name = "mnumedio2"
         '
         'mnumedio3
         '
+        Me.mnumedio3.Text = "Tarjeta de Crédito"
         Me.mnumedio3.Name = "mnumedio3"
         '
         'mnumedio4
         '
+        Me.mnumedio4.Text = "Transferencia / Otros"
         Me.mnumedio4.Name = "mnumedio4"
         '
         'mnumedio5
         '
+        Me.mnumedio5.Text = "Divisas"
         Me.mnumedio5.Name = "mnumedio5"
         '
         'mnumedio6
         '
+        Me.mnumedio6.Text = "Cheque"
         Me.mnumedio6.Name = "mnumedio6"
         '
         'mnumedio7
         '
+        Me.mnumedio7.Text = "Saldo a Favor"
         Me.mnumedio7.Name = "mnumedio7"
         '
         'mnumedio8
         '
+        Me.mnumedio8.Text = "Retención de Impuestos"
         Me.mnumedio8.Name = "mnumedio8"
         '
         'mnumedio9
         '
+        Me.mnumedio9.Text = "Pago Móvil"
         Me.mnumedio9.Name = "mnumedio9"
         '
         'mnumedio10
         '
+        Me.mnumedio10.Text = "Internacional"
         Me.mnumedio10.Name = "mnumedio10"
         '
         'mnumedio11
         '
+        Me.mnumedio11.Text = "Venta a Crédito"
         Me.mnumedio11.Name = "mnumedio11"
         '
         'ToolStripSeparator3
@@ -1952,18 +1969,38 @@ Partial Public Class Pagos
         '
         'r2
         '
+        Me.r2.Location = New System.Drawing.Point(12, 211)
+        Me.r2.Size = New System.Drawing.Size(85, 20)
+        Me.r2.Text = "15 días"
+        Me.r2.UseVisualStyleBackColor = True
+        Me.r2.TabIndex = 1
         Me.r2.Name = "r2"
         '
         'r3
         '
+        Me.r3.Location = New System.Drawing.Point(100, 211)
+        Me.r3.Size = New System.Drawing.Size(85, 20)
+        Me.r3.Text = "30 días"
+        Me.r3.UseVisualStyleBackColor = True
+        Me.r3.TabIndex = 2
         Me.r3.Name = "r3"
         '
         'r4
         '
+        Me.r4.Location = New System.Drawing.Point(188, 211)
+        Me.r4.Size = New System.Drawing.Size(85, 20)
+        Me.r4.Text = "45 días"
+        Me.r4.UseVisualStyleBackColor = True
+        Me.r4.TabIndex = 3
         Me.r4.Name = "r4"
         '
         'r5
         '
+        Me.r5.Location = New System.Drawing.Point(276, 211)
+        Me.r5.Size = New System.Drawing.Size(85, 20)
+        Me.r5.Text = "60 días"
+        Me.r5.UseVisualStyleBackColor = True
+        Me.r5.TabIndex = 4
         Me.r5.Name = "r5"
         '
         'Panel13
@@ -2008,6 +2045,11 @@ Partial Public Class Pagos
         '
         'btnpropina
         '
+        Me.btnpropina.Location = New System.Drawing.Point(345, 416)
+        Me.btnpropina.Size = New System.Drawing.Size(77, 24)
+        Me.btnpropina.Text = "Propina"
+        Me.btnpropina.UseVisualStyleBackColor = True
+        Me.btnpropina.TabIndex = 18
         Me.btnpropina.Name = "btnpropina"
         '
         'Label5
