@@ -11,6 +11,7 @@
 #                                                 joined, DORDABEX_HOTL1 (used while there is no
 #                                                 server data file; later the file's are used)
 #   HOTEL_DBUSER [dordabex]                       the program's database user
+#   HOTEL_ADMINPASS [made up]                     password of the first program user ADMIN
 #   HOTEL_DBPASS [made up]                        its password, set when the file is written (made
 #                                                 up and printed when not given); with an existing
 #                                                 file, only used to create a missing user
@@ -66,6 +67,14 @@ mysql -e "GRANT ALL PRIVILEGES ON \`$BASE\`.* TO '$USUARIO'@'localhost'"
 if [ -z "$(mysql -N "$BASE" -e "SHOW TABLES LIKE 'fijos'")" ]; then
     mysql "$BASE" < src/Database/schema.sql
     echo "Esquema cargado en $BASE."
+fi
+
+# The first user of the program (role 25, administrator), when there is none: the permission
+# prompt behind most menu jobs asks for a user and password of the usuarios table.
+if [ -z "$(mysql -N "$BASE" -e 'SELECT 1 FROM usuarios LIMIT 1')" ]; then
+    ADMINCLAVE=${HOTEL_ADMINPASS:-$(head -c 18 /dev/urandom | base64 | tr -dc 'A-Za-z0-9' | head -c 12)}
+    mysql "$BASE" -e "INSERT INTO usuarios(\`user\`,logsg,permisos,lclave) VALUES('ADMIN','25','',SHA2('$ADMINCLAVE',256))"
+    echo "Usuario del programa: ADMIN, clave $ADMINCLAVE."
 fi
 
 if [ ! -f "$DATOS" ]; then

@@ -4,7 +4,14 @@ Partial Class CajaInfp
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.tliniciar = New System.Windows.Forms.ToolStripButton()
         Me.SuspendLayout()
+        '
+        'tliniciar
+        '
+        Me.tliniciar.Name = "tliniciar"
+        Me.tliniciar.Text = "Iniciar Turno"
+        Me.ToolStrip1.Items.Insert(0, Me.tliniciar)
         '
         'CajaInfp
         '
@@ -14,4 +21,6 @@ Partial Class CajaInfp
         Me.PerformLayout()
 
     End Sub
+
+    Friend WithEvents tliniciar As System.Windows.Forms.ToolStripButton
 End Class
