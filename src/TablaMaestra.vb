@@ -38,6 +38,11 @@ Public Class TablaMaestra
         Try
             dbtabla.EndEdit()
             Me.Validate()
+            Me.BindingContext(Datos).EndCurrentEdit()
+            ' A new row the grid opened and nobody typed in is not a record.
+            For Each r As DataRow In Datos.Select("", "", DataViewRowState.Added)
+                If r.ItemArray.All(Function(v) IsDBNull(v)) Then Datos.Rows.Remove(r)
+            Next
             Adaptador.Update(Datos)
             Return True
         Catch ex As Exception
