@@ -6,6 +6,8 @@
 -- (FIJOS, VENTAS, Lotes), so the server needs lower_case_table_names=1.
 -- The start-up rows are at the end: the settings row of fijos, the day row of dailydat, the
 -- currency row of otrmoney and the document counters of correlos.
+-- ticketdesglose is the table of the scales' itemised tickets; the ticket data server named in
+-- the station's settings (it may be this database) is made from this file too.
 
 SET NAMES utf8mb4;
 
@@ -22,12 +24,24 @@ CREATE TABLE areatables (
 CREATE TABLE banco (
     bid INT NOT NULL AUTO_INCREMENT,
     btotal DOUBLE NOT NULL DEFAULT 0,
+    bnombre VARCHAR(255) NOT NULL DEFAULT '',
     PRIMARY KEY (bid)
 );
 
 CREATE TABLE checkinvoice (
     id INT NOT NULL AUTO_INCREMENT,
     PRIMARY KEY (id)
+);
+
+CREATE TABLE checklistdf (
+    clid INT NOT NULL AUTO_INCREMENT,
+    cldeber VARCHAR(255) NOT NULL DEFAULT '',
+    clperiodo VARCHAR(255) NOT NULL DEFAULT '',
+    clvence DATE NOT NULL DEFAULT '1999-01-01',
+    clcumplido TINYINT(1) NOT NULL DEFAULT 0,
+    clfechacumple DATE NOT NULL DEFAULT '1999-01-01',
+    clobserva VARCHAR(255) NOT NULL DEFAULT '',
+    PRIMARY KEY (clid)
 );
 
 CREATE TABLE clientes (
@@ -84,6 +98,18 @@ CREATE TABLE comboss (
     PRIMARY KEY (id)
 );
 
+CREATE TABLE conteomanual (
+    cm_fecha DATE NOT NULL DEFAULT '1999-01-01',
+    cm_code VARCHAR(255) NOT NULL DEFAULT '',
+    cm_describe VARCHAR(255) NOT NULL DEFAULT '',
+    cm_vendido DOUBLE NOT NULL DEFAULT 0,
+    cm_contado DOUBLE NOT NULL DEFAULT 0,
+    cm_usuario VARCHAR(255) NOT NULL DEFAULT '',
+    cm_equipo VARCHAR(255) NOT NULL DEFAULT '',
+    id INT NOT NULL AUTO_INCREMENT,
+    PRIMARY KEY (id)
+);
+
 CREATE TABLE correlos (
     corre1 INT NOT NULL DEFAULT 0,
     corre10 INT NOT NULL DEFAULT 0,
@@ -116,6 +142,16 @@ CREATE TABLE correlos (
     PRIMARY KEY (id)
 );
 
+CREATE TABLE costosfijos (
+    cdescribe VARCHAR(255) NOT NULL DEFAULT '',
+    cmonto DOUBLE NOT NULL DEFAULT 0,
+    cmoneda INT NOT NULL DEFAULT 0,
+    cperiodo VARCHAR(255) NOT NULL DEFAULT '',
+    cfechainicio DATE NOT NULL DEFAULT '1999-01-01',
+    id INT NOT NULL AUTO_INCREMENT,
+    PRIMARY KEY (id)
+);
+
 CREATE TABLE cuentavinc (
     cctaid INT NOT NULL AUTO_INCREMENT,
     cidreserva INT NOT NULL DEFAULT 0,
@@ -144,6 +180,17 @@ CREATE TABLE cuentavinc (
     cpedidopago DOUBLE NOT NULL DEFAULT 0,
     ctasacambio DOUBLE NOT NULL DEFAULT 0,
     PRIMARY KEY (cctaid)
+);
+
+CREATE TABLE cupones (
+    cucodigo VARCHAR(255) NOT NULL DEFAULT '',
+    cudescribe VARCHAR(255) NOT NULL DEFAULT '',
+    cuporcentaje DOUBLE NOT NULL DEFAULT 0,
+    cudesde DATE NOT NULL DEFAULT '1999-01-01',
+    cuhasta DATE NOT NULL DEFAULT '1999-01-01',
+    cuactivo TINYINT(1) NOT NULL DEFAULT 0,
+    id INT NOT NULL AUTO_INCREMENT,
+    PRIMARY KEY (id)
 );
 
 CREATE TABLE dailydat (
@@ -221,6 +268,18 @@ CREATE TABLE docventas (
     dv_qty DOUBLE NOT NULL DEFAULT 0,
     dv_taxid INT NOT NULL DEFAULT 0,
     dv_taxvalue DOUBLE NOT NULL DEFAULT 0,
+    id INT NOT NULL AUTO_INCREMENT,
+    PRIMARY KEY (id)
+);
+
+CREATE TABLE empleados (
+    ecedula VARCHAR(255) NOT NULL DEFAULT '',
+    enombre VARCHAR(255) NOT NULL DEFAULT '',
+    ecargo VARCHAR(255) NOT NULL DEFAULT '',
+    etelefono VARCHAR(255) NOT NULL DEFAULT '',
+    edireccion VARCHAR(255) NOT NULL DEFAULT '',
+    efechaingreso DATE NOT NULL DEFAULT '1999-01-01',
+    esueldo DOUBLE NOT NULL DEFAULT 0,
     id INT NOT NULL AUTO_INCREMENT,
     PRIMARY KEY (id)
 );
@@ -325,6 +384,17 @@ CREATE TABLE fijos (
     PRIMARY KEY (hdecov)
 );
 
+CREATE TABLE filiales (
+    fnombre VARCHAR(255) NOT NULL DEFAULT '',
+    frif VARCHAR(255) NOT NULL DEFAULT '',
+    fdireccion VARCHAR(255) NOT NULL DEFAULT '',
+    ftelefono VARCHAR(255) NOT NULL DEFAULT '',
+    fservidor VARCHAR(255) NOT NULL DEFAULT '',
+    fbasedatos VARCHAR(255) NOT NULL DEFAULT '',
+    id INT NOT NULL AUTO_INCREMENT,
+    PRIMARY KEY (id)
+);
+
 CREATE TABLE fmediospagos (
     mpidcode INT NOT NULL AUTO_INCREMENT,
     mpidbanco INT NOT NULL DEFAULT 0,
@@ -334,6 +404,20 @@ CREATE TABLE fmediospagos (
     mppredefine DOUBLE NOT NULL DEFAULT 0,
     mptipo VARCHAR(255) NOT NULL DEFAULT '',
     PRIMARY KEY (mpidcode)
+);
+
+CREATE TABLE formulasprod (
+    fcodfinal VARCHAR(255) NOT NULL DEFAULT '',
+    fcodprod VARCHAR(255) NOT NULL DEFAULT '',
+    fcantidad DOUBLE NOT NULL DEFAULT 0,
+    id INT NOT NULL AUTO_INCREMENT,
+    PRIMARY KEY (id)
+);
+
+CREATE TABLE grupos (
+    gnombre VARCHAR(255) NOT NULL DEFAULT '',
+    id INT NOT NULL AUTO_INCREMENT,
+    PRIMARY KEY (id)
 );
 
 CREATE TABLE habitalock (
@@ -480,6 +564,19 @@ CREATE TABLE inproducts (
     PRIMARY KEY (id)
 );
 
+CREATE TABLE insumos (
+    icode VARCHAR(255) NOT NULL DEFAULT '',
+    idescribe VARCHAR(255) NOT NULL DEFAULT '',
+    imedida VARCHAR(255) NOT NULL DEFAULT '',
+    iexiste DOUBLE NOT NULL DEFAULT 0,
+    iminimo DOUBLE NOT NULL DEFAULT 0,
+    icosto DOUBLE NOT NULL DEFAULT 0,
+    iubica VARCHAR(255) NOT NULL DEFAULT '',
+    iobserva VARCHAR(255) NOT NULL DEFAULT '',
+    id INT NOT NULL AUTO_INCREMENT,
+    PRIMARY KEY (id)
+);
+
 CREATE TABLE ispagos (
     sidpayme INT NOT NULL AUTO_INCREMENT,
     sidped INT NOT NULL DEFAULT 0,
@@ -546,6 +643,9 @@ CREATE TABLE lista_compras (
     buy_provnombre VARCHAR(255) NOT NULL DEFAULT '',
     buy_tasacambio DOUBLE NOT NULL DEFAULT 0,
     buy_total DOUBLE NOT NULL DEFAULT 0,
+    buy_exento DOUBLE NOT NULL DEFAULT 0,
+    buy_base DOUBLE NOT NULL DEFAULT 0,
+    buy_iva DOUBLE NOT NULL DEFAULT 0,
     PRIMARY KEY (buy_codigo)
 );
 
@@ -560,6 +660,11 @@ CREATE TABLE lista_gastos (
     gotrsaldoajustado DOUBLE NOT NULL DEFAULT 0,
     gpagado DOUBLE NOT NULL DEFAULT 0,
     gtasacambio DOUBLE NOT NULL DEFAULT 0,
+    gprovnombre VARCHAR(255) NOT NULL DEFAULT '',
+    gdescribe VARCHAR(255) NOT NULL DEFAULT '',
+    gdoc INT NOT NULL DEFAULT 0,
+    gbase DOUBLE NOT NULL DEFAULT 0,
+    giva DOUBLE NOT NULL DEFAULT 0,
     PRIMARY KEY (gref)
 );
 
@@ -627,6 +732,20 @@ CREATE TABLE moveproducts (
     mprser DOUBLE NOT NULL DEFAULT 0,
     mexistefinal DOUBLE NOT NULL DEFAULT 0,
     mdocinternal DOUBLE NOT NULL DEFAULT 0,
+    id INT NOT NULL AUTO_INCREMENT,
+    PRIMARY KEY (id)
+);
+
+CREATE TABLE muebles (
+    mcode VARCHAR(255) NOT NULL DEFAULT '',
+    mdescribe VARCHAR(255) NOT NULL DEFAULT '',
+    mubica VARCHAR(255) NOT NULL DEFAULT '',
+    mcantidad DOUBLE NOT NULL DEFAULT 0,
+    mcosto DOUBLE NOT NULL DEFAULT 0,
+    mfechacompra DATE NOT NULL DEFAULT '1999-01-01',
+    mestado VARCHAR(255) NOT NULL DEFAULT '',
+    mserial VARCHAR(255) NOT NULL DEFAULT '',
+    mobserva VARCHAR(255) NOT NULL DEFAULT '',
     id INT NOT NULL AUTO_INCREMENT,
     PRIMARY KEY (id)
 );
@@ -731,6 +850,20 @@ CREATE TABLE ordencyr (
     PRIMARY KEY (id)
 );
 
+CREATE TABLE ordenservicio (
+    osid INT NOT NULL AUTO_INCREMENT,
+    osfecha DATE NOT NULL DEFAULT '1999-01-01',
+    osservicio VARCHAR(255) NOT NULL DEFAULT '',
+    oscliente VARCHAR(255) NOT NULL DEFAULT '',
+    ostelefono VARCHAR(255) NOT NULL DEFAULT '',
+    osdescribe VARCHAR(255) NOT NULL DEFAULT '',
+    osresponsable VARCHAR(255) NOT NULL DEFAULT '',
+    osestado INT NOT NULL DEFAULT 0,
+    osmonto DOUBLE NOT NULL DEFAULT 0,
+    osentrega DATE NOT NULL DEFAULT '1999-01-01',
+    PRIMARY KEY (osid)
+);
+
 CREATE TABLE otrmoney (
     vdecov INT NOT NULL,
     otipo1 INT NOT NULL DEFAULT 0,
@@ -756,6 +889,26 @@ CREATE TABLE otrmoney (
     PRIMARY KEY (vdecov)
 );
 
+CREATE TABLE paquetes (
+    pqid INT NOT NULL AUTO_INCREMENT,
+    pqnombre VARCHAR(255) NOT NULL DEFAULT '',
+    pqcode VARCHAR(255) NOT NULL DEFAULT '',
+    pqcant DOUBLE NOT NULL DEFAULT 0,
+    PRIMARY KEY (pqid)
+);
+
+CREATE TABLE parking (
+    pkid INT NOT NULL AUTO_INCREMENT,
+    pkplaca VARCHAR(255) NOT NULL DEFAULT '',
+    pkentrada DATETIME NOT NULL DEFAULT '1999-01-01 00:00:00',
+    pksalida DATETIME NOT NULL DEFAULT '1999-01-01 00:00:00',
+    pkminutos INT NOT NULL DEFAULT 0,
+    pkmonto DOUBLE NOT NULL DEFAULT 0,
+    pkestado INT NOT NULL DEFAULT 0,
+    pkusuario VARCHAR(255) NOT NULL DEFAULT '',
+    PRIMARY KEY (pkid)
+);
+
 CREATE TABLE paysinvoice (
     pays_idpedidodoc DOUBLE NOT NULL DEFAULT 0,
     pays_vinculoidpay VARCHAR(255) NOT NULL DEFAULT '',
@@ -766,12 +919,25 @@ CREATE TABLE paysinvoice (
 CREATE TABLE peislr (
     peempty VARCHAR(255) NOT NULL DEFAULT '',
     pename VARCHAR(255) NOT NULL DEFAULT '',
+    petipo INT NOT NULL DEFAULT 0,
+    pefecha DATE NOT NULL DEFAULT '1999-01-01',
+    perif VARCHAR(255) NOT NULL DEFAULT '',
+    pedocumento VARCHAR(255) NOT NULL DEFAULT '',
+    pecomprobante VARCHAR(255) NOT NULL DEFAULT '',
+    pemonto DOUBLE NOT NULL DEFAULT 0,
     id INT NOT NULL AUTO_INCREMENT,
     PRIMARY KEY (id)
 );
 
 CREATE TABLE pivva (
     piname VARCHAR(255) NOT NULL DEFAULT '',
+    pitipo INT NOT NULL DEFAULT 0,
+    pifecha DATE NOT NULL DEFAULT '1999-01-01',
+    pirif VARCHAR(255) NOT NULL DEFAULT '',
+    pidocumento VARCHAR(255) NOT NULL DEFAULT '',
+    picomprobante VARCHAR(255) NOT NULL DEFAULT '',
+    pimonto DOUBLE NOT NULL DEFAULT 0,
+    piempty INT NOT NULL DEFAULT 0,
     id INT NOT NULL AUTO_INCREMENT,
     PRIMARY KEY (id)
 );
@@ -1042,6 +1208,12 @@ CREATE TABLE reservlstin (
 CREATE TABLE retmcpal (
     pename VARCHAR(255) NOT NULL DEFAULT '',
     pesite VARCHAR(255) NOT NULL DEFAULT '',
+    petipo INT NOT NULL DEFAULT 0,
+    pefecha DATE NOT NULL DEFAULT '1999-01-01',
+    perif VARCHAR(255) NOT NULL DEFAULT '',
+    pedocumento VARCHAR(255) NOT NULL DEFAULT '',
+    pecomprobante VARCHAR(255) NOT NULL DEFAULT '',
+    pemonto DOUBLE NOT NULL DEFAULT 0,
     id INT NOT NULL AUTO_INCREMENT,
     PRIMARY KEY (id)
 );
@@ -1118,18 +1290,33 @@ CREATE TABLE stadisplaces (
 );
 
 CREATE TABLE stations (
+    nid INT NOT NULL AUTO_INCREMENT,
     nequipo VARCHAR(255) NOT NULL DEFAULT '',
-    id INT NOT NULL AUTO_INCREMENT,
-    PRIMARY KEY (id)
+    PRIMARY KEY (nid)
 );
 
 CREATE TABLE sucursal (
+    suc_id INT NOT NULL AUTO_INCREMENT,
     suc_anun INT NOT NULL DEFAULT 0,
     suc_equipo VARCHAR(255) NOT NULL DEFAULT '',
     suc_folder VARCHAR(255) NOT NULL DEFAULT '',
     suc_ip VARCHAR(255) NOT NULL DEFAULT '',
-    id INT NOT NULL AUTO_INCREMENT,
-    PRIMARY KEY (id)
+    suc_nombre VARCHAR(255) NOT NULL DEFAULT '',
+    PRIMARY KEY (suc_id)
+);
+
+CREATE TABLE ticketdesglose (
+    tdid INT NOT NULL AUTO_INCREMENT,
+    tdticket INT NOT NULL DEFAULT 0,
+    tdcodigo VARCHAR(255) NOT NULL DEFAULT '',
+    tdcantidad DOUBLE NOT NULL DEFAULT 0,
+    tddescribe VARCHAR(255) NOT NULL DEFAULT '',
+    tdmedida VARCHAR(255) NOT NULL DEFAULT '',
+    tdprecio DOUBLE NOT NULL DEFAULT 0,
+    tdfecha DATE NOT NULL DEFAULT '1999-01-01',
+    tdhora VARCHAR(255) NOT NULL DEFAULT '',
+    tdtotal DOUBLE NOT NULL DEFAULT 0,
+    PRIMARY KEY (tdid)
 );
 
 CREATE TABLE trajustes (
@@ -1150,6 +1337,15 @@ CREATE TABLE trajustes (
 
 CREATE TABLE traslado (
     trasref INT NOT NULL DEFAULT 0,
+    tras_fecha DATE NOT NULL DEFAULT '1999-01-01',
+    trcode VARCHAR(255) NOT NULL DEFAULT '',
+    trdescribe VARCHAR(255) NOT NULL DEFAULT '',
+    trcant DOUBLE NOT NULL DEFAULT 0,
+    trcosto DOUBLE NOT NULL DEFAULT 0,
+    trorigen INT NOT NULL DEFAULT 0,
+    trdestino VARCHAR(255) NOT NULL DEFAULT '',
+    trresponsable VARCHAR(255) NOT NULL DEFAULT '',
+    trequipo VARCHAR(255) NOT NULL DEFAULT '',
     id INT NOT NULL AUTO_INCREMENT,
     PRIMARY KEY (id)
 );
@@ -1225,13 +1421,13 @@ CREATE TABLE tycolorfull (
 );
 
 CREATE TABLE usuarios (
+    lid INT NOT NULL AUTO_INCREMENT,
     lclave VARCHAR(255) NOT NULL DEFAULT '',
     lhuella BLOB NULL,
     logsg VARCHAR(255) NOT NULL DEFAULT '',
     permisos VARCHAR(255) NOT NULL DEFAULT '',
     user VARCHAR(255) NOT NULL DEFAULT '',
-    id INT NOT NULL AUTO_INCREMENT,
-    PRIMARY KEY (id)
+    PRIMARY KEY (lid)
 );
 
 CREATE TABLE vendedores (
