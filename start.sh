@@ -30,10 +30,11 @@ if [ ! -f "$EXE" ]; then
     exit 1
 fi
 
-# The program's SQL writes some table names in capitals (FIJOS, VENTAS, Lotes...).
-printf '[mysqld]\nlower_case_table_names=1\n' > /etc/mysql/mariadb.conf.d/60-hotel.cnf
+# The program's SQL writes some table names in capitals (FIJOS, VENTAS, Lotes...), and puts ''
+# into number and date columns as the older MySQL it was written for took without complaint.
+printf '[mysqld]\nlower_case_table_names=1\nsql_mode=NO_ENGINE_SUBSTITUTION\n' > /etc/mysql/mariadb.conf.d/60-hotel.cnf
 service mariadb start >/dev/null
-if [ "$(mysql -N -e 'SELECT @@lower_case_table_names')" != "1" ]; then
+if [ "$(mysql -N -e 'SELECT @@lower_case_table_names, @@sql_mode')" != "$(printf '1\tNO_ENGINE_SUBSTITUTION')" ]; then
     service mariadb restart >/dev/null
 fi
 
