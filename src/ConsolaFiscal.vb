@@ -8,43 +8,18 @@
 ''' </summary>
 Friend Class ConsolaFiscal
 
-    Private Enum Controlador
-        Ninguno
-        TheFactory
-        Bematech
-        Vmax
-        CorpEcrs
-    End Enum
-
-    Private Shared ReadOnly ModelosTheFactory() As String = {
-        "Impresora Fiscal ACLAS PP9", "Impresora Fiscal ACLAS PP9 PLUS", "Impresora Fiscal BIXOLON SRP-280",
-        "Impresora Fiscal BIXOLON SRP-350", "Impresora Fiscal BIXOLON SRP-812", "Impresora Fiscal HKA 80",
-        "Impresora Fiscal HKA 112", "Impresora Fiscal HKA 20", "Impresora Fiscal STAR HSP7000", "Impresora Fiscal OKI",
-        "Impresora Fiscal Dascom Tally 1125", "Impresora Fiscal Dascom Tally 1125_OLD", "Impresora Fiscal Dascom Tally 1140",
-        "Impresora Fiscal Dascom DT230", "Impresora Fiscal Custom Kube", "Impresora Fiscal Pantum 3100DL"}
-
-    Private ReadOnly Modelo As Controlador
+    Private ReadOnly Modelo As Fiscales.Controlador
 
     Friend Sub New(ByVal nimpresora As String)
-        If Strings.Left(nimpresora, 16) <> "Impresora Fiscal" Then
-            Modelo = Controlador.Ninguno
-        ElseIf nimpresora.Contains("Bematech") Then
-            Modelo = Controlador.Bematech
-        ElseIf nimpresora.Contains("Vmax") Then
-            Modelo = Controlador.Vmax
-        ElseIf Array.IndexOf(ModelosTheFactory, nimpresora) >= 0 Then
-            Modelo = Controlador.TheFactory
-        Else
-            Modelo = Controlador.CorpEcrs
-        End If
+        Modelo = Fiscales.Elegir(nimpresora)
     End Sub
 
     Friend Function ReporteX() As Boolean
         Select Case Modelo
-            Case Controlador.TheFactory : Return New FiscalPrinters_TheFactory().BIO_CierreX()
-            Case Controlador.Bematech : Return New FiscalPrinters_Bematech().BM_CierreX()
-            Case Controlador.Vmax : Return New FiscalPrinters_Vmax().Vx_CierreX()
-            Case Controlador.CorpEcrs : Return New FiscalPrinters_CorpEcrs().QUO_CierreX()
+            Case Fiscales.Controlador.TheFactory : Return New FiscalPrinters_TheFactory().BIO_CierreX()
+            Case Fiscales.Controlador.Bematech : Return New FiscalPrinters_Bematech().BM_CierreX()
+            Case Fiscales.Controlador.Vmax : Return New FiscalPrinters_Vmax().Vx_CierreX()
+            Case Fiscales.Controlador.CorpEcrs : Return New FiscalPrinters_CorpEcrs().QUO_CierreX()
         End Select
         Return False
     End Function
@@ -56,10 +31,10 @@ Friend Class ConsolaFiscal
         Dim d1 As String = Format(f1, "dd/MM/yyyy")
         Dim d2 As String = Format(f2, "dd/MM/yyyy")
         Select Case Modelo
-            Case Controlador.TheFactory : Return New FiscalPrinters_TheFactory().BIO_Report_FechasMF(d1, d2, "")
-            Case Controlador.Bematech : Return New FiscalPrinters_Bematech().BM_Auditoria(Format(f1, "ddMMyy"), Format(f2, "ddMMyy"), 2)
-            Case Controlador.Vmax : Return New FiscalPrinters_Vmax().Vx_Report_fECHas(d1, d2, "")
-            Case Controlador.CorpEcrs : Return New FiscalPrinters_CorpEcrs().QUO_Report_FechasMF(d1, d2, "")
+            Case Fiscales.Controlador.TheFactory : Return New FiscalPrinters_TheFactory().BIO_Report_FechasMF(d1, d2, "")
+            Case Fiscales.Controlador.Bematech : Return New FiscalPrinters_Bematech().BM_Auditoria(Format(f1, "ddMMyy"), Format(f2, "ddMMyy"), 2)
+            Case Fiscales.Controlador.Vmax : Return New FiscalPrinters_Vmax().Vx_Report_fECHas(d1, d2, "")
+            Case Fiscales.Controlador.CorpEcrs : Return New FiscalPrinters_CorpEcrs().QUO_Report_FechasMF(d1, d2, "")
         End Select
         Return False
     End Function
@@ -69,10 +44,10 @@ Friend Class ConsolaFiscal
     ''' </summary>
     Friend Function MemoriaPorZetas(ByVal z1 As String, ByVal z2 As String) As Boolean
         Select Case Modelo
-            Case Controlador.TheFactory : Return New FiscalPrinters_TheFactory().BIO_Report_NuZetaMF(z1, z2, "")
-            Case Controlador.Bematech : Return New FiscalPrinters_Bematech().BM_Auditoria(z1, z2, 1)
-            Case Controlador.Vmax : Return New FiscalPrinters_Vmax().Vx_Report_NuZeta(z1, z2, "")
-            Case Controlador.CorpEcrs : Return New FiscalPrinters_CorpEcrs().QUO_Report_NuZetaMF(z1, z2, "")
+            Case Fiscales.Controlador.TheFactory : Return New FiscalPrinters_TheFactory().BIO_Report_NuZetaMF(z1, z2, "")
+            Case Fiscales.Controlador.Bematech : Return New FiscalPrinters_Bematech().BM_Auditoria(z1, z2, 1)
+            Case Fiscales.Controlador.Vmax : Return New FiscalPrinters_Vmax().Vx_Report_NuZeta(z1, z2, "")
+            Case Fiscales.Controlador.CorpEcrs : Return New FiscalPrinters_CorpEcrs().QUO_Report_NuZetaMF(z1, z2, "")
         End Select
         Return False
     End Function
@@ -82,9 +57,9 @@ Friend Class ConsolaFiscal
     ''' </summary>
     Friend Function Encabezados(ByVal t() As String) As Boolean
         Select Case Modelo
-            Case Controlador.TheFactory : Return New FiscalPrinters_TheFactory().BIO_CambiarEncabezados(t(0), t(1), t(2), t(3), t(4), t(5), t(6), t(7))
-            Case Controlador.Vmax : Return New FiscalPrinters_Vmax().Vx_CambiarEncabezados(t(0), t(1), t(2), t(3), t(4), t(5), t(6), t(7), 40)
-            Case Controlador.CorpEcrs : Return New FiscalPrinters_CorpEcrs().QUO_CambiarEncabezados(t(0), t(1), t(2), t(3), t(4), t(5), t(6), t(7))
+            Case Fiscales.Controlador.TheFactory : Return New FiscalPrinters_TheFactory().BIO_CambiarEncabezados(t(0), t(1), t(2), t(3), t(4), t(5), t(6), t(7))
+            Case Fiscales.Controlador.Vmax : Return New FiscalPrinters_Vmax().Vx_CambiarEncabezados(t(0), t(1), t(2), t(3), t(4), t(5), t(6), t(7), 40)
+            Case Fiscales.Controlador.CorpEcrs : Return New FiscalPrinters_CorpEcrs().QUO_CambiarEncabezados(t(0), t(1), t(2), t(3), t(4), t(5), t(6), t(7))
         End Select
         Return False
     End Function
@@ -94,9 +69,9 @@ Friend Class ConsolaFiscal
     ''' </summary>
     Friend Function PiesDePagina(ByVal t() As String) As Boolean
         Select Case Modelo
-            Case Controlador.TheFactory : Return New FiscalPrinters_TheFactory().BIO_CambiarPiedePagina(t(0), t(1), t(2), t(3), t(4), t(5), t(6), t(7))
-            Case Controlador.Vmax : Return New FiscalPrinters_Vmax().Vx_CambiarPiedePagina(t(0), t(1), t(2), t(3), t(4), t(5), t(6), t(7), 40)
-            Case Controlador.CorpEcrs : Return New FiscalPrinters_CorpEcrs().QUO_CambiarPiedePagina(t(0), t(1), t(2), t(3), t(4), t(5), t(6), t(7))
+            Case Fiscales.Controlador.TheFactory : Return New FiscalPrinters_TheFactory().BIO_CambiarPiedePagina(t(0), t(1), t(2), t(3), t(4), t(5), t(6), t(7))
+            Case Fiscales.Controlador.Vmax : Return New FiscalPrinters_Vmax().Vx_CambiarPiedePagina(t(0), t(1), t(2), t(3), t(4), t(5), t(6), t(7), 40)
+            Case Fiscales.Controlador.CorpEcrs : Return New FiscalPrinters_CorpEcrs().QUO_CambiarPiedePagina(t(0), t(1), t(2), t(3), t(4), t(5), t(6), t(7))
         End Select
         Return False
     End Function
@@ -108,9 +83,9 @@ Friend Class ConsolaFiscal
         Dim d As String = Format(nfecha, "dd/MM/yyyy")
         Dim h As String = Format(nhora, "HH:mm:ss")
         Select Case Modelo
-            Case Controlador.TheFactory : Return New FiscalPrinters_TheFactory().BIO_CambiarFechaHora(d, h)
-            Case Controlador.Vmax : Return New FiscalPrinters_Vmax().Vx_CambiarFecha(d, h)
-            Case Controlador.CorpEcrs : Return New FiscalPrinters_CorpEcrs().QUO_CambiarFechaHora(d, h)
+            Case Fiscales.Controlador.TheFactory : Return New FiscalPrinters_TheFactory().BIO_CambiarFechaHora(d, h)
+            Case Fiscales.Controlador.Vmax : Return New FiscalPrinters_Vmax().Vx_CambiarFecha(d, h)
+            Case Fiscales.Controlador.CorpEcrs : Return New FiscalPrinters_CorpEcrs().QUO_CambiarFechaHora(d, h)
         End Select
         Return False
     End Function
@@ -119,7 +94,7 @@ Friend Class ConsolaFiscal
     ''' Programs the three tax rates (The Factory HKA models).
     ''' </summary>
     Friend Function TasasIva(ByVal t1 As Double, ByVal t2 As Double, ByVal t3 As Double) As Boolean
-        If Modelo = Controlador.TheFactory Then Return New FiscalPrinters_TheFactory().BIO_CambiarTasasIva(t1, t2, t3)
+        If Modelo = Fiscales.Controlador.TheFactory Then Return New FiscalPrinters_TheFactory().BIO_CambiarTasasIva(t1, t2, t3)
         Return False
     End Function
 
@@ -127,7 +102,7 @@ Friend Class ConsolaFiscal
     ''' Programs the payment method names (The Factory HKA models).
     ''' </summary>
     Friend Function MediosDePago() As Boolean
-        If Modelo = Controlador.TheFactory Then Return New FiscalPrinters_TheFactory().BIO_AsignarMediosDePago()
+        If Modelo = Fiscales.Controlador.TheFactory Then Return New FiscalPrinters_TheFactory().BIO_AsignarMediosDePago()
         Return False
     End Function
 End Class

@@ -7,7 +7,7 @@
 ''' </summary>
 Public Class Fiscales
 
-    Private Enum Controlador
+    Friend Enum Controlador
         Ninguno
         TheFactory
         Bematech
@@ -39,7 +39,7 @@ Public Class Fiscales
     ''' </summary>
     Private Const FormatoMontoBase As String = "00000000.00"
 
-    Private Function Elegir(ByVal nimpresora As String) As Controlador
+    Friend Shared Function Elegir(ByVal nimpresora As String) As Controlador
         If Strings.Left(nimpresora, 16) <> "Impresora Fiscal" Then Return Controlador.Ninguno
         If nimpresora.Contains("Bematech") Then Return Controlador.Bematech
         If nimpresora.Contains("Vmax") Then Return Controlador.Vmax
