@@ -8,18 +8,7 @@
 ''' </summary>
 Public Class Fact_digi_config
 
-    Private Enum ProveedorDig
-        Ninguno
-        CG
-        Novus
-        Smart
-        Serdimpre
-        TheFhkaVE
-        Unidigital
-        EmisionCo
-    End Enum
-
-    Private Proveedor As ProveedorDig = ProveedorDig.Ninguno
+    Private Proveedor As FctDigital.Proveedor = FctDigital.Proveedor.Ninguno
     Private Campos(19) As String
 
     ''' <summary>
@@ -27,34 +16,25 @@ Public Class Fact_digi_config
     ''' </summary>
     Friend Sub PreparaEntorno(ByVal nimpresora As String)
         LblProveedor.Text = nimpresora
-        Select Case nimpresora
-            Case "Factura Digital CG" : Proveedor = ProveedorDig.CG
-            Case "Factura Digital Novus" : Proveedor = ProveedorDig.Novus
-            Case "Factura Digital Smart" : Proveedor = ProveedorDig.Smart
-            Case "Factura Digital Serdimpre" : Proveedor = ProveedorDig.Serdimpre
-            Case "Factura Digital TheFHKA_VE" : Proveedor = ProveedorDig.TheFhkaVE
-            Case "Factura Digital Unidigital" : Proveedor = ProveedorDig.Unidigital
-            Case "Factura Digital E-mision" : Proveedor = ProveedorDig.EmisionCo
-            Case Else : Proveedor = ProveedorDig.Ninguno
-        End Select
-        BtnGuardar.Enabled = (Proveedor <> ProveedorDig.Ninguno)
-        GrpNumeracion.Visible = (Proveedor = ProveedorDig.EmisionCo)
+        Proveedor = FctDigital.Elegir(nimpresora)
+        BtnGuardar.Enabled = (Proveedor <> FctDigital.Proveedor.Ninguno)
+        GrpNumeracion.Visible = (Proveedor = FctDigital.Proveedor.EmisionCo)
         Dim leido As String = ""
         Dim enlace As String = ""
         Select Case Proveedor
-            Case ProveedorDig.CG
+            Case FctDigital.Proveedor.CG
                 Dim p As New FctDig_CGImprenta : p.ListarConfOptions() : leido = p.OpenConfDfacture() : enlace = p.GetLinkDefault()
-            Case ProveedorDig.Novus
+            Case FctDigital.Proveedor.Novus
                 Dim p As New FctDig_Novus : p.ListarConfOptions() : leido = p.OpenConfDfacture() : enlace = p.GetLinkDefault()
-            Case ProveedorDig.Smart
+            Case FctDigital.Proveedor.Smart
                 Dim p As New FctDig_smart : p.ListarConfOptions() : leido = p.OpenConfDfacture() : enlace = p.GetLinkDefault()
-            Case ProveedorDig.Serdimpre
+            Case FctDigital.Proveedor.Serdimpre
                 Dim p As New FctDig_Serdimpre : p.ListarConfOptions() : leido = p.OpenConfDfacture() : enlace = p.GetLinkDefault()
-            Case ProveedorDig.TheFhkaVE
+            Case FctDigital.Proveedor.TheFhkaVE
                 Dim p As New FctDig_TheFhkaVE : p.ListarConfOptions() : leido = p.OpenConfDfacture() : enlace = p.GetLinkDefault()
-            Case ProveedorDig.Unidigital
+            Case FctDigital.Proveedor.Unidigital
                 Dim p As New FctDig_Unidigital : p.ListarConfOptions() : leido = p.OpenConfDfacture() : enlace = p.GetLinkDefault()
-            Case ProveedorDig.EmisionCo
+            Case FctDigital.Proveedor.EmisionCo
                 Dim p As New FctDig_emisionCo : p.ListarConfOptions() : leido = p.OpenConfDfacture() : enlace = p.GetLinkDefault()
             Case Else
                 MsgBox("¡Proceso No Disponible para " & nimpresora & "!", MsgBoxStyle.Exclamation, "No Disponible")
@@ -121,13 +101,13 @@ Public Class Fact_digi_config
         End Try
         Dim ok As Boolean = False
         Select Case Proveedor
-            Case ProveedorDig.CG : ok = New FctDig_CGImprenta().Save_ConfDfacture(linea)
-            Case ProveedorDig.Novus : ok = New FctDig_Novus().Save_ConfDfacture(linea)
-            Case ProveedorDig.Smart : ok = New FctDig_smart().Save_ConfDfacture(linea)
-            Case ProveedorDig.Serdimpre : ok = New FctDig_Serdimpre().Save_ConfDfacture(linea)
-            Case ProveedorDig.TheFhkaVE : ok = New FctDig_TheFhkaVE().Save_ConfDfacture(linea)
-            Case ProveedorDig.Unidigital : ok = New FctDig_Unidigital().Save_ConfDfacture(linea)
-            Case ProveedorDig.EmisionCo : ok = New FctDig_emisionCo().Save_ConfDfacture(linea)
+            Case FctDigital.Proveedor.CG : ok = New FctDig_CGImprenta().Save_ConfDfacture(linea)
+            Case FctDigital.Proveedor.Novus : ok = New FctDig_Novus().Save_ConfDfacture(linea)
+            Case FctDigital.Proveedor.Smart : ok = New FctDig_smart().Save_ConfDfacture(linea)
+            Case FctDigital.Proveedor.Serdimpre : ok = New FctDig_Serdimpre().Save_ConfDfacture(linea)
+            Case FctDigital.Proveedor.TheFhkaVE : ok = New FctDig_TheFhkaVE().Save_ConfDfacture(linea)
+            Case FctDigital.Proveedor.Unidigital : ok = New FctDig_Unidigital().Save_ConfDfacture(linea)
+            Case FctDigital.Proveedor.EmisionCo : ok = New FctDig_emisionCo().Save_ConfDfacture(linea)
         End Select
         If ok Then
             MsgBox("¡Configuración guardada satisfactoriamente!", MsgBoxStyle.Information, LblProveedor.Text)

@@ -7,7 +7,7 @@
 ''' </summary>
 Public Class FctDigital
 
-    Private Enum Proveedor
+    Friend Enum Proveedor
         Ninguno
         CG
         Novus
@@ -18,7 +18,7 @@ Public Class FctDigital
         EmisionCo
     End Enum
 
-    Private Function Elegir(ByVal nimpresora As String) As Proveedor
+    Friend Shared Function Elegir(ByVal nimpresora As String) As Proveedor
         Select Case nimpresora
             Case "Factura Digital CG" : Return Proveedor.CG
             Case "Factura Digital Novus" : Return Proveedor.Novus
