@@ -314,11 +314,12 @@ Partial Module ModMain
 
     ''' <summary>
     ''' Writes an operation trace ("what|order|detail") to the month's trace file of the company,
-    ''' Cuentas\Trazas{MMyyyy}.log, with the cash date, time, user, operator and workstation, as
-    ''' the month's Log file of the same folder is written.
+    ''' Cuentas\Trz{M}{yyyy}7.log (month without a leading zero, as the trace reports read it), with
+    ''' the cash date, time, user, operator and workstation, as the month's Log file of the same
+    ''' folder is written.
     ''' </summary>
     Friend Sub TrazasLogs(ByVal texto As String)
-        GuardarCualquierDato_Append(RutaMain.ToString & EmpFolder & "Cuentas\Trazas" & Replace(Mid(Main.lblfecaja.Text, 4), "/", "") & ".log",
+        GuardarCualquierDato_Append(RutaMain.ToString & EmpFolder & "Cuentas\Trz" & Val(Mid(Main.lblfecaja.Text, 4, 2)) & Mid(Main.lblfecaja.Text, 7, 4) & "7.log",
                                    Main.lblfecaja.Text & vbTab & TimeOfDay & vbTab & UsuarioEnMemoriaTemporal & vbTab & OperadorDiariodeTurno & vbTab & YoSoy & vbTab & texto)
     End Sub
 #End Region
