@@ -1090,22 +1090,21 @@ Public Class ReportsAll
     End Function
 
     ''' <summary>
-    ''' Items of the broken-down scale tickets that stayed unprocessed (ticketsdesglose), of the
-    ''' month or of one day (dd/MM/yyyy).
+    ''' Items of the scales' itemised tickets not yet put on a sale (ticketdesglose on the ticket
+    ''' data server, quantities in thousandths), of the month or of one day (dd/MM/yyyy).
     ''' </summary>
     Public Function Inf_TicketsDesgloseSinProcesar(ByVal nmes As String, ByVal ndia As String) As Boolean
         Dim desde, hasta As Date
         Periodo(nmes, ndia, desde, hasta)
-        Dim tb As DataTable = Tabla("select * from ticketsdesglose where td_procesado=0 and td_fecha between @d1 and @d2 order by td_fecha, td_hora, td_ticket",
-                                    "@d1", SqlDia(desde), "@d2", SqlDia(hasta))
+        Dim tb As DataTable = New TicketCasMy().ListarTickets(desde, hasta)
         If tb Is Nothing Then Return False
         Columnas("Fecha", "Hora", "Ticket", "Código", "Descripción", ">Cantidad", ">Precio", ">Total")
         Dim tickets As New HashSet(Of String)
         Dim t As Double = 0
         For Each r As DataRow In tb.Rows
-            tickets.Add(Txt(r("td_ticket")))
-            Fila(VerDia(r("td_fecha")), Txt(r("td_hora")), Txt(r("td_ticket")), Txt(r("td_code")), Txt(r("td_describe")), Cnt(NumDB(r("td_qty"))), Mnt(NumDB(r("td_precio"))), Mnt(NumDB(r("td_total"))))
-            t += NumDB(r("td_total"))
+            tickets.Add(Txt(r("tdticket")))
+            Fila(VerDia(r("tdfecha")), Txt(r("tdhora")), Txt(r("tdticket")), Txt(r("tdcodigo")), Txt(r("tddescribe")), Cnt(NumDB(r("tdcantidad")) / 1000), Mnt(NumDB(r("tdprecio"))), Mnt(NumDB(r("tdtotal"))))
+            t += NumDB(r("tdtotal"))
         Next
         Totales(CStr(tickets.Count), Mnt(t))
         Return HayFilas()

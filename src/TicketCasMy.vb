@@ -40,6 +40,26 @@ Public Class TicketCasMy
     End Function
 
     ''' <summary>
+    ''' The products of the tickets dated desde to hasta that are still on the server (a ticket put
+    ''' on a sale is removed), by date, time and ticket. Nothing when the server does not answer.
+    ''' </summary>
+    Friend Function ListarTickets(ByVal desde As Date, ByVal hasta As Date) As DataTable
+        Try
+            Using cn As MySqlConnection = Conexion()
+                Using da As New MySqlDataAdapter("select tdfecha, tdhora, tdticket, tdcodigo, tddescribe, tdcantidad, tdmedida, tdprecio, tdtotal from ticketdesglose where tdfecha between @d1 and @d2 order by tdfecha, tdhora, tdticket, tdid", cn)
+                    da.SelectCommand.Parameters.AddWithValue("@d1", desde.Date)
+                    da.SelectCommand.Parameters.AddWithValue("@d2", hasta.Date)
+                    Dim t As New DataTable
+                    da.Fill(t)
+                    Return t
+                End Using
+            End Using
+        Catch ex As Exception
+            Return Nothing
+        End Try
+    End Function
+
+    ''' <summary>
     ''' Removes ticket ncode once its products are on the sale.
     ''' </summary>
     Friend Function PNDBAccess_DELETE_SOME(ByVal ncode As String) As Boolean
