@@ -173,16 +173,24 @@ Public Class ReportsAll
         Return RutaMain.ToString & EmpFolder & "Data\" & prefijo & nfile & ".Res"
     End Function
 
-    ''' <summary>The non-empty lines of a report file split on the separator; none when it is missing.</summary>
+    ''' <summary>
+    ''' The non-empty lines of a report file split on the separator; none when it is missing. The
+    ''' file is read as the program's writers (FileOpen and PrintLine) write it.
+    ''' </summary>
     Private Function Lineas(ByVal ruta As String, ByVal separador As String) As List(Of String())
         Dim r As New List(Of String())
         If Not My.Computer.FileSystem.FileExists(ruta) Then Return r
+        Dim canal As Integer = FreeFile()
         Try
-            For Each l As String In IO.File.ReadAllLines(ruta, System.Text.Encoding.Default)
+            FileOpen(canal, ruta, OpenMode.Input, OpenAccess.Read, OpenShare.Shared)
+            Do While Not EOF(canal)
+                Dim l As String = LineInput(canal)
                 If l.Trim <> "" Then r.Add(Split(l, separador))
-            Next
+            Loop
         Catch ex As Exception
             Errores_locales(Err.Number, ex.Message, "Leyendo el reporte " & ruta)
+        Finally
+            FileClose(canal)
         End Try
         Return r
     End Function
