@@ -114,7 +114,6 @@ Public Class RventasNew
         If ncliente <> "" Then sql &= " and (fclienterif=@c or fclienten like @cn)" : pares.AddRange({"@c", ncliente, "@cn", "%" & ncliente & "%"})
         If nvendedor <> "" Then sql &= " and fvende=@v" : pares.AddRange({"@v", nvendedor})
         If ncondicion <> "" Then sql &= " and fcondicion=@k" : pares.AddRange({"@k", ncondicion})
-        If Not nanulados Then sql &= " and fclienten<>'Anulado'"
         sql &= If(norden = 1, " order by ftipo,fdate,fhora", " order by fdate,fhora")
         If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then Return False
         CN_Close(CoN)
@@ -147,12 +146,16 @@ Public Class RventasNew
             Dim retiva As Double = NumeroDe(r("fretiva")) * factor
             Dim igtf As Double = NumeroDe(r("fespec")) * factor
             Dim tipo As String = r("ftipo").ToString
+            ' A voided document is counted; its row is listed only when nanulados asks for it.
+            Dim anulado As Boolean = r("fclienten").ToString.ToUpper = "ANULADO"
+            If anulado Then anulados += 1
+            If anulado And Not nanulados Then Continue For
             Db1.Rows.Add(FechaFormatedCustomFromYMD(r("fdate").ToString), tipo, r("fpedid").ToString, r("fnumero").ToString, r("fhora").ToString,
                          r("fclienten").ToString, r("fclienterif").ToString, r("fcondicion").ToString, Math.Round(total, decTot),
                          Math.Round(base1 + base2 + base3, decTot), Math.Round(iva1 + iva2 + iva3, decTot), Math.Round(exento, decTot),
                          Math.Round(desc, decTot), Math.Round(costo, decTot), Math.Round(propina, decTot), r("fuser").ToString,
                          r("fequipo").ToString, r("fvende").ToString, nmoneda)
-            If r("fclienten").ToString.ToUpper = "ANULADO" Then anulados += 1 : Continue For
+            If anulado Then Continue For
             ' Credit notes take away from the sales; receipts (COB) are money collected, not sales.
             Dim signo As Double = 1
             Select Case tipo
