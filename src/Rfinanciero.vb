@@ -41,7 +41,7 @@ Public Class Rfinanciero
             Dim moneda As String = DevMonedaSTR(Val(r("smoneda").ToString))
             Dim medio As String = r("sdeta").ToString
             Dbcaja.Rows.Add(r("sidpayme").ToString, medio, moneda, My_Formati(montoMedio, decTot, 1), My_Formati(Val(r("stcambio").ToString), decTot, 1),
-                            r("sdatepayme").ToString, r("stime_reg").ToString, r("stipodoc").ToString, r("sidped").ToString, My_Formati(montoMone, decTot, 1),
+                            FechaFormatedCustomFromYMD(r("sdatepayme")), r("stime_reg").ToString, r("stipodoc").ToString, r("sidped").ToString, My_Formati(montoMone, decTot, 1),
                             categorias.DevCategoriaMedioPagoSTR(Val(r("stipopago").ToString)), r("sidvinccpay").ToString, r("sidbank").ToString, r("sidbankget").ToString,
                             r("sphone").ToString, r("scontar").ToString, r("suser").ToString, r("sidequipo").ToString, If(signo < 0, "Egreso", "Ingreso"), r("sdetb").ToString, r("sref").ToString)
             Dim clave As String = medio & "|" & moneda
