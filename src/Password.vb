@@ -70,10 +70,12 @@ Public Class Password
                 Exit Sub
             End If
             Dim usuario As String = cmbusuario.Text
+            Me.Hide()
+            GuardarCualquierDato_Append(RutaMain.ToString & EmpFolder & "Cuentas\" & "Log" & Replace(Mid(Main.lblfecaja.Text, 4), "/", "") & ".log", Main.lblfecaja.Text & Chr(9) & TimeOfDay & Chr(9) & usuario & Chr(9) & OperadorDiariodeTurno & Chr(9) & YoSoy & Chr(9) & "** ¡Intento fallido de ingreso por clave ! (" & describe & ") **" & Chr(9) & UsuarioWin & Chr(9) & vbNullString)
+            ' As above, the message comes before the prompt is disposed.
+            MsgBox("¡Intentos agotados!", MsgBoxStyle.Exclamation, "Usuario no Autorizado")
             Me.Close()
             Me.Dispose()
-            GuardarCualquierDato_Append(RutaMain.ToString & EmpFolder & "Cuentas\" & "Log" & Replace(Mid(Main.lblfecaja.Text, 4), "/", "") & ".log", Main.lblfecaja.Text & Chr(9) & TimeOfDay & Chr(9) & usuario & Chr(9) & OperadorDiariodeTurno & Chr(9) & YoSoy & Chr(9) & "** ¡Intento fallido de ingreso por clave ! (" & describe & ") **" & Chr(9) & UsuarioWin & Chr(9) & vbNullString)
-            MsgBox("¡Intentos agotados!", MsgBoxStyle.Exclamation, "Usuario no Autorizado")
         End If
     End Sub
 
