@@ -87,7 +87,7 @@ Partial Module ModMain
 
                     ' Total stock is the sum of existence, the three deposits, committed and in
                     ' production. Its cost is pcosto times that sum.
-                    hModCant = Reemplazardecimales(MyData.Rows(iRec)("pexiste").ToString) + Reemplazardecimales(MyData.Rows(iRec)("pdeposito1").ToString) + Reemplazardecimales(MyData.Rows(iRec)("pdeposito2").ToString) + Reemplazardecimales(MyData.Rows(iRec)("pdeposito3").ToString) + Reemplazardecimales(MyData.Rows(iRec)("pcomprometido").ToString) + Reemplazardecimales(MyData.Rows(iRec)("pproduce").ToString)
+                    hModCant = CDbl(Reemplazardecimales(MyData.Rows(iRec)("pexiste").ToString)) + Reemplazardecimales(MyData.Rows(iRec)("pdeposito1").ToString) + Reemplazardecimales(MyData.Rows(iRec)("pdeposito2").ToString) + Reemplazardecimales(MyData.Rows(iRec)("pdeposito3").ToString) + Reemplazardecimales(MyData.Rows(iRec)("pcomprometido").ToString) + Reemplazardecimales(MyData.Rows(iRec)("pproduce").ToString)
                     hModCosto = Reemplazardecimales(MyData.Rows(iRec)("pcosto").ToString) * hModCant
                     hRecord.Append(hModCant & vbTab & My_Formati(hModCosto, decTot, 0) & vbTab & Val(MyData.Rows(iRec)("pden").ToString))
 
