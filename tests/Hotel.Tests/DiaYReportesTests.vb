@@ -74,7 +74,7 @@ Public Class DiaYReportesTests
         Dim cerrado As Date = Today.AddMonths(-1)
         DiaDelPrograma(cerrado, True)
         bd.Valor("INSERT INTO mlinea(lcodigo,llinea,ltipolinea) VALUES(901,'DEPTO INICIO',0)")
-        bd.Valor("INSERT INTO productos(pcode,pdescribe,pdepaid,pdepartamento,pcosto,phoy,ptotalhoy,psalidasx,ptotalsalidas) VALUES('INI-1','PRODUCTO INICIO',901,'DEPTO INICIO',4,3,30,5,50)")
+        bd.Valor("INSERT INTO productos(pcode,pdescribe,pdepaid,pdepartamento,pcosto,phoy,ptotalhoy,psalidasx,ptotalsalidas,pexiste,pdeposito1) VALUES('INI-1','PRODUCTO INICIO',901,'DEPTO INICIO',4,3,30,5,50,7,2)")
         claveBeginDay = True
         OperadorDiariodeTurno = "CAJERO1" : EstacionDiarioTurno = "CAJA1"
         Dim d As New Dialogos
@@ -85,7 +85,10 @@ Public Class DiaYReportesTests
         Assert.Equal(1, CInt(bd.Valor("select count(*) from stadisplaces where stdate='" & EnSql(Today) & "'")))
         ' The closed day's and month's reports, then the counters of the new day.
         Dim datos As String = Carpeta & EmpFolder & "Data\"
-        Assert.Contains("INI-1", IO.File.ReadAllText(datos & "fP-IN" & cerrado.ToString("dd-MM-yyyy") & ".Res"))
+        ' Sold products: code ... quantity, total, cost, type, stock (store and deposits), tax.
+        Dim vendido() As String = IO.File.ReadAllLines(datos & "fP-IN" & cerrado.ToString("dd-MM-yyyy") & ".Res").Single(Function(l) l.StartsWith("INI-1" & vbTab)).Split(CChar(vbTab))
+        Assert.Equal({My_Formati(3, 3, 0), My_Formati(30, decTot, 0), My_Formati(12, decTot, 0)}, vendido.Skip(7).Take(3).ToArray())
+        Assert.Equal("9", vendido(11))
         Assert.Contains("DEPTO INICIO", IO.File.ReadAllText(datos & "fDD-SA" & cerrado.ToString("MM-yyyy") & ".Res"))
         Assert.Equal(0.0, CDbl(bd.Valor("select phoy+psalidasx from productos where pcode='INI-1'")))
         Assert.Equal("", OperadorDiariodeTurno)
