@@ -516,8 +516,7 @@ Public Class ReportsAll
         Dim enTabla As Boolean = False
         Dim encabezado As Boolean = False
         Dim lineasLeidas As Integer = 0
-        For Each l As String In IO.File.ReadAllLines(ruta, System.Text.Encoding.Default)
-            If l.Trim = "" Then Continue For
+        For Each l As String In Lineas(ruta, "|").Select(Function(c) String.Join("|", c))
             lineasLeidas += 1
             If l.StartsWith("***") Then
                 If enTabla Then sb.Append("</table>")
