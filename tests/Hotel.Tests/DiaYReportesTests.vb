@@ -10,15 +10,19 @@ Public Class DiaYReportesTests
     Implements IDisposable
     Private ReadOnly bd As BaseDePruebas
     Private ReadOnly Carpeta As String = IO.Path.Combine(IO.Path.GetTempPath(), "hoteldia" & Guid.NewGuid.ToString("N")) & "\"
+    Private ReadOnly RutaLocalAntes As String = RutaLocal.ToString
 
     Public Sub New(ByVal bd As BaseDePruebas)
         Me.bd = bd
-        ' The company folders the jobs write their reports, logs and backups to.
+        ' The program's and the company's folders, where the jobs write their reports, logs and
+        ' backups.
+        RutaLocal.Length = 0 : RutaLocal.Append(Carpeta)
         RutaMain.Length = 0 : RutaMain.Append(Carpeta)
         EmpFolder = "Sede1\"
         For Each d As String In {"Data", "Cuentas", "Servicios", "Backup"}
             IO.Directory.CreateDirectory(Carpeta & EmpFolder & d)
         Next
+        IO.Directory.CreateDirectory(Carpeta & "Center")
         RutaBackup.Length = 0 : RutaBackup.Append(Carpeta & EmpFolder & "Backup\")
         soy_sucursal = False : WhereIam = False : WhitoutSafe = False
         ' No scheduled backup from the main window's clock, except where a test asks for it.
@@ -34,6 +38,7 @@ Public Class DiaYReportesTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         CerrarVentanas()
+        RutaLocal.Length = 0 : RutaLocal.Append(RutaLocalAntes)
         IO.Directory.Delete(Carpeta.TrimEnd("\"c), True)
     End Sub
 
@@ -349,28 +354,21 @@ Public Class DiaYReportesTests
         DiaDelPrograma(dia)
         bd.Valor("INSERT INTO ventas(fpedid,fnumero,ftipo,fdate,ftotal) VALUES('401','CON-1','FCT','" & EnSql(dia) & "',700),('402','CON-2','FCT','" & EnSql(dia) & "',300),('403','CON-3','NCD','" & EnSql(dia) & "',100)")
         ' The settings file lists the companies: this one, and one whose database is not there.
-        Dim antes As String = RutaLocal.ToString
-        RutaLocal.Length = 0 : RutaLocal.Append(Carpeta)
-        IO.Directory.CreateDirectory(Carpeta & "Center")
-        Try
-            Dim esta As Dictionary(Of String, String) = ConfRut.DatosPorDefecto(Carpeta)
-            esta("NAME") = "EMPRESA PRUEBA" : esta("SERVER") = Ser_localHost : esta("DBASE") = bd.Nombre : esta("PATH4") = ""
-            Dim otra As Dictionary(Of String, String) = ConfRut.DatosPorDefecto(Carpeta)
-            otra("NAME") = "EMPRESA AUSENTE" : otra("SERVER") = Ser_localHost : otra("DBASE") = "base_que_no_existe" : otra("PATH4") = ""
-            Assert.True(ConfRut.GuardarDatosServidor(Carpeta & Tnfileinfo, New List(Of Dictionary(Of String, String)) From {esta, otra}))
-            ' Behind the licence check of the menu item, the permission opens the window.
-            Seguridad(80, "")
-            Dim r As RepCempresas = Ventanas.RepCempresas
-            r.date1.Value = dia : r.date2.Value = dia
-            r.tlgenerar.PerformClick()
-            Assert.Equal(2, r.db1.Rows.Count)
-            Assert.Equal("EMPRESA PRUEBA", r.db1.Item(0, 0).Value)
-            Assert.Equal(My_Formati(900, decTot, 1), r.db1.Item(5, 0).Value)
-            Assert.Equal("Sin conexión", r.db1.Item(5, 1).Value)
-            Assert.Contains(My_Formati(900, decTot, 1), r.lbltotal.Text)
-        Finally
-            RutaLocal.Length = 0 : RutaLocal.Append(antes)
-        End Try
+        Dim esta As Dictionary(Of String, String) = ConfRut.DatosPorDefecto(Carpeta)
+        esta("NAME") = "EMPRESA PRUEBA" : esta("SERVER") = Ser_localHost : esta("DBASE") = bd.Nombre : esta("PATH4") = ""
+        Dim otra As Dictionary(Of String, String) = ConfRut.DatosPorDefecto(Carpeta)
+        otra("NAME") = "EMPRESA AUSENTE" : otra("SERVER") = Ser_localHost : otra("DBASE") = "base_que_no_existe" : otra("PATH4") = ""
+        Assert.True(ConfRut.GuardarDatosServidor(Carpeta & Tnfileinfo, New List(Of Dictionary(Of String, String)) From {esta, otra}))
+        ' Behind the licence check of the menu item, the permission opens the window.
+        Seguridad(80, "")
+        Dim r As RepCempresas = Ventanas.RepCempresas
+        r.date1.Value = dia : r.date2.Value = dia
+        r.tlgenerar.PerformClick()
+        Assert.Equal(2, r.db1.Rows.Count)
+        Assert.Equal("EMPRESA PRUEBA", r.db1.Item(0, 0).Value)
+        Assert.Equal(My_Formati(900, decTot, 1), r.db1.Item(5, 0).Value)
+        Assert.Equal("Sin conexión", r.db1.Item(5, 1).Value)
+        Assert.Contains(My_Formati(900, decTot, 1), r.lbltotal.Text)
     End Sub
 
     <Fact>
@@ -484,5 +482,22 @@ Public Class DiaYReportesTests
         Finally
             NBackYesHere1 = False
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub ElInformeGerencialDeHoySeEscribeYSeAbreEnWeb1()
+        DiaDelPrograma(Today)
+        bd.Valor("INSERT INTO productos(pcode,pdescribe,pcosto,pexiste) VALUES('GER-1','PRODUCTO GERENCIAL',3,5)")
+        Dim d As New Dialogos With {.OtraVentana = AddressOf Clave}
+        d.Ejecutar(Sub()
+                       Ventanas.Main.mnudetalles.PerformClick()
+                       DobleClic(Ventanas.Reportes, "Gerencial")
+                       DobleClic(Ventanas.Reportes, "Informe Gerencial de costo de Inventario")
+                   End Sub)
+        Dim w As web1 = Ventanas.web1
+        Assert.True(w.Visible)
+        Dim pagina As String = Net.WebUtility.HtmlDecode(IO.File.ReadAllText(w.wbro1.Direccion.Replace("\"c, IO.Path.DirectorySeparatorChar)))
+        Assert.Contains("Entradas por Producción", pagina)
+        Assert.Contains("<table", pagina)
     End Sub
 End Class
