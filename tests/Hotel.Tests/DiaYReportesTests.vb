@@ -84,8 +84,19 @@ Public Class DiaYReportesTests
         bd.Valor("INSERT INTO productos(pcode,pdescribe,pdepaid,pdepartamento,pcosto,phoy,ptotalhoy,psalidasx,ptotalsalidas,pexiste,pdeposito1) VALUES('INI-1','PRODUCTO INICIO',901,'DEPTO INICIO',4,3,30,5,50,7,2)")
         claveBeginDay = True
         OperadorDiariodeTurno = "CAJERO1" : EstacionDiarioTurno = "CAJA1"
+        ' The scales' itemised tickets of the closed day are emptied on their server.
+        bd.Valor("INSERT INTO ticketdesglose(tdticket,tdcodigo,tdcantidad,tdfecha) VALUES(6001,'QUESO',500,'" & EnSql(cerrado) & "')")
+        Hbaldesglose = True
+        DesgloseMainSer_bal.Append(Ser_localHost) : DesgloseMainDatabase_bal.Append(bd.Nombre) : DesgloseMainPassRoot_bal.Append(PassDordaBexRoot)
         Dim d As New Dialogos
-        d.Ejecutar(Sub() Ventanas.Main.mnuabrir.PerformClick())
+        Try
+            d.Ejecutar(Sub() Ventanas.Main.mnuabrir.PerformClick())
+        Finally
+            Hbaldesglose = False
+            DesgloseMainSer_bal.Length = 0 : DesgloseMainDatabase_bal.Length = 0 : DesgloseMainPassRoot_bal.Length = 0
+        End Try
+        Assert.Equal(0L, CLng(bd.Valor("select count(*) from ticketdesglose")))
+        Assert.Contains("Datos historicos de Ticket Desglosado Eliminados", d.Mensajes)
         Assert.Equal(0, CInt(bd.Valor("select destadodia from dailydat where ddecovi=10")))
         Assert.Equal(Today, CDate(bd.Valor("select dfecha1 from dailydat where ddecovi=10")))
         Assert.Equal("Iniciado", Ventanas.Main.lblestado.Text)
