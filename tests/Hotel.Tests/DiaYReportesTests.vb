@@ -117,7 +117,7 @@ Public Class DiaYReportesTests
 
     <Fact>
     Public Sub FinalizarDiaImprimeElCierreZElReporteDelDiaYLoMarcaFinalizado()
-        Dim diario As String = IO.Path.GetTempFileName()
+        Dim diario As String = IO.Path.Combine(Carpeta.TrimEnd("\"c), "diario-fiscal.txt")
         Environment.SetEnvironmentVariable("HOTEL_FISCAL_JOURNAL", diario)
         Dim hoy As Date = Today.AddDays(-2)
         DiaDelPrograma(hoy)
@@ -185,7 +185,7 @@ Public Class DiaYReportesTests
 
     <Fact>
     Public Sub AbrirCajonDeDineroLoAbreConLaImpresoraFiscal()
-        Dim diario As String = IO.Path.GetTempFileName()
+        Dim diario As String = IO.Path.Combine(Carpeta.TrimEnd("\"c), "diario-fiscal.txt")
         Environment.SetEnvironmentVariable("HOTEL_FISCAL_JOURNAL", diario)
         Pfiscal = True : ImpFact.Length = 0 : ImpFact.Append("Impresora Fiscal HKA 80")
         GavTipo.Length = 0 : GavTipo.Append("Genérica") : GavPuerto.Length = 0 : GavPuerto.Append("USB")
