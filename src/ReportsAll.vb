@@ -173,16 +173,24 @@ Public Class ReportsAll
         Return RutaMain.ToString & EmpFolder & "Data\" & prefijo & nfile & ".Res"
     End Function
 
-    ''' <summary>The non-empty lines of a report file split on the separator; none when it is missing.</summary>
+    ''' <summary>
+    ''' The non-empty lines of a report file split on the separator; none when it is missing. The
+    ''' file is read as the program's writers (FileOpen and PrintLine) write it.
+    ''' </summary>
     Private Function Lineas(ByVal ruta As String, ByVal separador As String) As List(Of String())
         Dim r As New List(Of String())
         If Not My.Computer.FileSystem.FileExists(ruta) Then Return r
+        Dim canal As Integer = FreeFile()
         Try
-            For Each l As String In IO.File.ReadAllLines(ruta, System.Text.Encoding.Default)
+            FileOpen(canal, ruta, OpenMode.Input, OpenAccess.Read, OpenShare.Shared)
+            Do While Not EOF(canal)
+                Dim l As String = LineInput(canal)
                 If l.Trim <> "" Then r.Add(Split(l, separador))
-            Next
+            Loop
         Catch ex As Exception
             Errores_locales(Err.Number, ex.Message, "Leyendo el reporte " & ruta)
+        Finally
+            FileClose(canal)
         End Try
         Return r
     End Function
@@ -508,8 +516,7 @@ Public Class ReportsAll
         Dim enTabla As Boolean = False
         Dim encabezado As Boolean = False
         Dim lineasLeidas As Integer = 0
-        For Each l As String In IO.File.ReadAllLines(ruta, System.Text.Encoding.Default)
-            If l.Trim = "" Then Continue For
+        For Each l As String In Lineas(ruta, "|").Select(Function(c) String.Join("|", c))
             lineasLeidas += 1
             If l.StartsWith("***") Then
                 If enTabla Then sb.Append("</table>")
@@ -1090,22 +1097,21 @@ Public Class ReportsAll
     End Function
 
     ''' <summary>
-    ''' Items of the broken-down scale tickets that stayed unprocessed (ticketsdesglose), of the
-    ''' month or of one day (dd/MM/yyyy).
+    ''' Items of the scales' itemised tickets not yet put on a sale (ticketdesglose on the ticket
+    ''' data server, quantities in thousandths), of the month or of one day (dd/MM/yyyy).
     ''' </summary>
     Public Function Inf_TicketsDesgloseSinProcesar(ByVal nmes As String, ByVal ndia As String) As Boolean
         Dim desde, hasta As Date
         Periodo(nmes, ndia, desde, hasta)
-        Dim tb As DataTable = Tabla("select * from ticketsdesglose where td_procesado=0 and td_fecha between @d1 and @d2 order by td_fecha, td_hora, td_ticket",
-                                    "@d1", SqlDia(desde), "@d2", SqlDia(hasta))
+        Dim tb As DataTable = New TicketCasMy().ListarTickets(desde, hasta)
         If tb Is Nothing Then Return False
         Columnas("Fecha", "Hora", "Ticket", "Código", "Descripción", ">Cantidad", ">Precio", ">Total")
         Dim tickets As New HashSet(Of String)
         Dim t As Double = 0
         For Each r As DataRow In tb.Rows
-            tickets.Add(Txt(r("td_ticket")))
-            Fila(VerDia(r("td_fecha")), Txt(r("td_hora")), Txt(r("td_ticket")), Txt(r("td_code")), Txt(r("td_describe")), Cnt(NumDB(r("td_qty"))), Mnt(NumDB(r("td_precio"))), Mnt(NumDB(r("td_total"))))
-            t += NumDB(r("td_total"))
+            tickets.Add(Txt(r("tdticket")))
+            Fila(VerDia(r("tdfecha")), Txt(r("tdhora")), Txt(r("tdticket")), Txt(r("tdcodigo")), Txt(r("tddescribe")), Cnt(NumDB(r("tdcantidad")) / 1000), Mnt(NumDB(r("tdprecio"))), Mnt(NumDB(r("tdtotal"))))
+            t += NumDB(r("tdtotal"))
         Next
         Totales(CStr(tickets.Count), Mnt(t))
         Return HayFilas()
