@@ -18,6 +18,8 @@
 # Run it as root (MariaDB's root logs in through the socket). Build the program first.
 set -euo pipefail
 cd "$(dirname "$0")"
+# The program's language and formats: dates dd/MM/yyyy, decimal comma.
+export LANG=es_VE.UTF-8
 
 PROGRAMA=src/bin/Debug/net48
 EXE=$PROGRAMA/Hotel.exe
