@@ -47,8 +47,8 @@ Partial Module ModMain
         Poner(BalTipo, v(13))
         Poner(BalPuerto, v(14))
         SerieNroUniqueA = v(15)
-        Poner(tipoFact, v(16))
-        Poner(ImpFact, v(17))
+        Poner(ImpFact, v(16))
+        Poner(tipoFact, v(17))
         Poner(tipoPres, v(18))
         Poner(Limpreremota, v(19))
         Poner(ImpPreFactura, v(20))
@@ -111,8 +111,8 @@ Partial Module ModMain
         If v(85) <> "" Then NBackTimeComp = Val(v(85))
         NBackYesHere1 = Val(v(86)) = 1
         NBackFullYesHere1 = Val(v(87)) = 1
-        Poner(tipoFactAlternative, v(88))
-        Poner(ImpFactAlternative, v(89))
+        Poner(ImpFactAlternative, v(88))
+        Poner(tipoFactAlternative, v(89))
         Poner(PFpuertoAlterno, v(91))
         Poner(NdataPrintIPFollowAlterna, v(92))
         Poner(TipoOrdenCompra, v(93))

@@ -356,7 +356,9 @@ Partial Public Class ventas
         lblmidesc.Text = 0
         lblcupnro.Text = ""
         AutoSumaFac()
-        Close()
+        ' Shown modal, the screen is disabled behind the payment window: its DialogResult ends it
+        ' (what Close does to a modal window), as Mono ignores a close sent to a disabled window.
+        If Modal Then DialogResult = DialogResult.Cancel Else Close()
     End Sub
 #End Region
 

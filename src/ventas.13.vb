@@ -594,6 +594,24 @@ Partial Public Class ventas
             Exit Sub
         End If
         If Not VerificarOperadoresEnTurno() Then Exit Sub
+        If Pfiscal Then
+            ' As Facturador does: the printer hands the next invoice number (NFacturaGeneral) and
+            ' its date must be the day's, once more after starting it.
+            PFNerror = False
+            Dim pf As New Fiscales
+            pf.Get_FuncionesPF(ImpFact.ToString, 0)
+            If Not pf.Get_fechayhoraPF(ImpFact.ToString) Then
+                pf.Set_IniciaPF(ImpFact.ToString)
+                If Not pf.Get_fechayhoraPF(ImpFact.ToString) Then
+                    MsgBox("¡No coinciden las fecha de la impresora y del día actual!", MsgBoxStyle.Exclamation, "Datos incorrectos")
+                    Exit Sub
+                End If
+            End If
+            If PFNerror Then
+                MsgBox("No hay comunicación con la Impresora", MsgBoxStyle.Critical, "Impresora Fiscal")
+                Exit Sub
+            End If
+        End If
         ValidarNumerodePedido()
         GuardarEstadoPuesto()
         AutoSumaFac()
@@ -698,7 +716,7 @@ Partial Public Class ventas
                 Exit Sub
             End If
             Dim doc As New Facturacion
-            If Not doc.PreFactura(tipoFact.ToString, ImpPreFactura.ToString, lblTipoPlace.Text & " " & lblNroPlace.Text, LblMesname.Text, dbcuenta,
+            If Not doc.PreFactura(ImpFact.ToString, ImpPreFactura.ToString, lblTipoPlace.Text & " " & lblNroPlace.Text, LblMesname.Text, dbcuenta,
                                   NumeroDe(lblsubTotal.Text), NumeroDe(lblexento.Text), NumeroDe(lblb1.Text), NumeroDe(lblb2.Text), NumeroDe(lblb3.Text), NumeroDe(lblb4.Text),
                                   NumeroDe(lbli1.Text), NumeroDe(lbli2.Text), NumeroDe(lbli3.Text), NumeroDe(lbltotalVenta.Text), NumeroDe(lblporser.Text),
                                   NumeroDe(lblserv1.Text), NumeroDe(Lblprd.Text), NumeroDe(LblDesc1.Text), Main.lblfecaja.Text, False, False) Then
