@@ -44,6 +44,8 @@ Public Class Presupuestos
         LblDescribe.Text = t.Rows(0)("pdescribe").ToString
         PrecioPendiente = NumeroDe(t.Rows(0)("pventa1"))
         TaxPendiente = DevTaxNowValorDbl(DevTaxNameSTR(Val(t.Rows(0)("piva").ToString)))
+        ' Sale prices that include the tax (YesIva) are quoted net of it, as the sale screen does.
+        If YesIva Then PrecioPendiente = CDbl(My_Formati(PrecioPendiente / (1 + TaxPendiente / 100), decTot, 0))
         Return True
     End Function
 

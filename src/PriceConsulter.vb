@@ -16,7 +16,8 @@ Public Class PriceConsulter
         LblDescribe.Text = "" : LblPrecio.Text = ""
         For Each r As DataRow In t.Rows
             Dim precio As Double = NumeroDe(r("pventa1"))
-            precio += precio * DevTaxNowValorDbl(DevTaxNameSTR(Val(r("piva").ToString))) / 100
+            ' A sale price that already includes the tax (YesIva) is shown as it is.
+            If Not YesIva Then precio += precio * DevTaxNowValorDbl(DevTaxNameSTR(Val(r("piva").ToString))) / 100
             Db1.Rows.Add(r("pcode").ToString, r("pdescribe").ToString, My_Formati(precio, decTot, 1))
         Next
         If t.Rows.Count = 0 Then
