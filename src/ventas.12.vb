@@ -235,10 +235,12 @@ Partial Public Class ventas
     End Sub
 
     ''' <summary>
-    ''' Reloads the current account of the place from npedido, with its totals.
+    ''' Reloads the current account of the place from npedido, with its totals and those of all its
+    ''' accounts.
     ''' </summary>
     Friend Sub RecargarPuestos()
         AbrirCuentaPLace(False, CByte(DevTiposPuestosINT(lblTipoPlace.Text)), CInt(Val(lblNroPlace.Text)), DevNumeroCuentaAjustadoInt(CInt(Val(lblcuenta.Text))))
+        ActualizarCuentasActivas()
     End Sub
 
     Private Sub ReportarInicidencia()
