@@ -1,4 +1,4 @@
-Imports MySql.Data.MySqlClient
+﻿Imports MySql.Data.MySqlClient
 
 ''' <summary>
 ''' Permission prompt behind Seguro: the caller puts the function code in Tag and its description

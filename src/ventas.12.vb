@@ -235,10 +235,12 @@ Partial Public Class ventas
     End Sub
 
     ''' <summary>
-    ''' Reloads the current account of the place from npedido, with its totals.
+    ''' Reloads the current account of the place from npedido, with its totals and those of all its
+    ''' accounts.
     ''' </summary>
     Friend Sub RecargarPuestos()
         AbrirCuentaPLace(False, CByte(DevTiposPuestosINT(lblTipoPlace.Text)), CInt(Val(lblNroPlace.Text)), DevNumeroCuentaAjustadoInt(CInt(Val(lblcuenta.Text))))
+        ActualizarCuentasActivas()
     End Sub
 
     Private Sub ReportarInicidencia()
@@ -356,7 +358,9 @@ Partial Public Class ventas
         lblmidesc.Text = 0
         lblcupnro.Text = ""
         AutoSumaFac()
-        Close()
+        ' Shown modal, the screen is disabled behind the payment window: its DialogResult ends it
+        ' (what Close does to a modal window), as Mono ignores a close sent to a disabled window.
+        If Modal Then DialogResult = DialogResult.Cancel Else Close()
     End Sub
 #End Region
 
