@@ -15,6 +15,7 @@ Partial Class TablaMaestra
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.ToolStrip1 = New System.Windows.Forms.ToolStrip()
+        Me.tlnuevo = New System.Windows.Forms.ToolStripButton()
         Me.tlguardar = New System.Windows.Forms.ToolStripButton()
         Me.tleliminar = New System.Windows.Forms.ToolStripButton()
         Me.tlrefrescar = New System.Windows.Forms.ToolStripButton()
@@ -26,8 +27,10 @@ Partial Class TablaMaestra
         '
         'ToolStrip1
         '
-        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tlguardar, Me.tleliminar, Me.tlrefrescar, Me.tlsalir})
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tlnuevo, Me.tlguardar, Me.tleliminar, Me.tlrefrescar, Me.tlsalir})
         Me.ToolStrip1.Name = "ToolStrip1"
+        Me.tlnuevo.Name = "tlnuevo"
+        Me.tlnuevo.Text = "Nuevo"
         Me.tlguardar.Name = "tlguardar"
         Me.tlguardar.Text = "Guardar"
         Me.tleliminar.Name = "tleliminar"
@@ -59,6 +62,7 @@ Partial Class TablaMaestra
     End Sub
 
     Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents tlnuevo As System.Windows.Forms.ToolStripButton
     Friend WithEvents tlguardar As System.Windows.Forms.ToolStripButton
     Friend WithEvents tleliminar As System.Windows.Forms.ToolStripButton
     Friend WithEvents tlrefrescar As System.Windows.Forms.ToolStripButton

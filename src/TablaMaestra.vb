@@ -22,6 +22,9 @@ Public Class TablaMaestra
             Dim cb As New MySqlCommandBuilder(Adaptador)
             Datos = New DataTable
             Adaptador.Fill(Datos)
+            ' Rows are added by tlnuevo: the grid's own new-row line, under Mono, puts two rows in
+            ' the view for each one it adds and sends the typing to the wrong cell.
+            Datos.DefaultView.AllowNew = False
             dbtabla.DataSource = Datos
         Catch ex As Exception
             dbtabla.DataSource = Nothing
@@ -55,6 +58,26 @@ Public Class TablaMaestra
         If Tabla <> "" Or Consulta <> "" Then Cargar()
     End Sub
 
+    ''' <summary>
+    ''' Adds an empty row for the user to fill and makes it the current row.
+    ''' </summary>
+    Private Sub tlnuevo_Click(sender As Object, e As EventArgs) Handles tlnuevo.Click
+        If Datos Is Nothing OrElse dbtabla.ReadOnly Then Exit Sub
+        Dim nueva As DataRow = Datos.NewRow()
+        Datos.Rows.Add(nueva)
+        For Each fila As DataGridViewRow In dbtabla.Rows
+            If TypeOf fila.DataBoundItem Is DataRowView AndAlso CType(fila.DataBoundItem, DataRowView).Row Is nueva Then
+                Dim celda As DataGridViewCell = fila.Cells.Cast(Of DataGridViewCell)().FirstOrDefault(Function(c) c.Visible)
+                If celda IsNot Nothing Then dbtabla.CurrentCell = celda
+                Exit For
+            End If
+        Next
+    End Sub
+
+    Private Sub dbtabla_ReadOnlyChanged(sender As Object, e As EventArgs) Handles dbtabla.ReadOnlyChanged
+        tlnuevo.Visible = Not dbtabla.ReadOnly
+    End Sub
+
     Private Sub tlguardar_Click(sender As Object, e As EventArgs) Handles tlguardar.Click
         If Guardar() Then Cargar()
     End Sub
@@ -62,7 +85,7 @@ Public Class TablaMaestra
     Private Sub tleliminar_Click(sender As Object, e As EventArgs) Handles tleliminar.Click
         If dbtabla.CurrentRow Is Nothing OrElse dbtabla.CurrentRow.IsNewRow Then Exit Sub
         If MsgBox("¿Eliminar el registro seleccionado?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, Me.Text) = MsgBoxResult.Yes Then
-            dbtabla.Rows.Remove(dbtabla.CurrentRow)
+            CType(dbtabla.CurrentRow.DataBoundItem, DataRowView).Row.Delete()
             If Guardar() Then Cargar()
         End If
     End Sub
