@@ -30,6 +30,6 @@ Public Class Bancos
             Next
         End If
         t.Rows.Add("", "Neto del mes", "", My_Formati(saldo, decTot, 1), "", "")
-        ImprimirListado("Movimientos " & dbtabla.CurrentRow.Cells(1).Value.ToString & " " & Format(mes, "MM/yyyy"), t)
+        ImprimirListado("Movimientos " & dbtabla.CurrentRow.Cells("bnombre").Value.ToString & " " & Format(mes, "MM/yyyy"), t)
     End Sub
 End Class
