@@ -144,8 +144,9 @@ Public Class Correo
         Try
             Using mensaje As New MailMessage()
                 mensaje.From = New MailAddress(usuario, NombreEmpresa.ToString)
-                mensaje.To.Add(destino)
-                If copia <> "" Then mensaje.CC.Add(copia)
+                ' Several addresses come separated by ";", as checkMail asks for them.
+                mensaje.To.Add(Replace(destino, ";", ","))
+                If copia <> "" Then mensaje.CC.Add(Replace(copia, ";", ","))
                 mensaje.Subject = asunto
                 mensaje.Body = cuerpo
                 mensaje.IsBodyHtml = True
