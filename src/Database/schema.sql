@@ -1508,6 +1508,9 @@ VALUES (10, 66, 2, 0, 15, 0, 0, 0,
 -- The business day: started on the day the database is made.
 INSERT INTO dailydat (ddecovi, destadodia, dfecha1, dotros, dstranscc) VALUES (10, 0, CURDATE(), '', '');
 
+-- The short reminder (Misceláneos, Colocar un Recordatorio Corto) is one row that it updates.
+INSERT INTO diario1 (stranscc) VALUES ('');
+
 -- Other currencies: none defined yet.
 INSERT INTO otrmoney (vdecov) VALUES (10);
 
