@@ -94,10 +94,14 @@ Module Module1
     End Sub
 
     ''' <summary>
-    ''' Dumps the database into the backup folder as RIF-yyyyMMdd-HHmm-Htl7.sql, with the dump
-    ''' tool in the MySQL folder of the settings when it is there, else the one on the path.
+    ''' Dumps the database into the backup folder (the settings' one when the path is empty) as
+    ''' RIF-yyyyMMdd-HHmm-Htl7.sql, with the dump tool in the MySQL folder of the settings when it
+    ''' is there, else the one on the path.
     ''' </summary>
     Friend Sub MakeAccionBackup(ByVal ruta As String, ByVal baseDatos As String, ByVal rif As String)
+        If ruta = "" Then ruta = RutaBackup.ToString
+        ' The dump tool gets the path as the system writes it.
+        ruta = ruta.Replace("\"c, IO.Path.DirectorySeparatorChar)
         Try
             If Not IO.Directory.Exists(ruta) Then IO.Directory.CreateDirectory(ruta)
             Dim archivo As String = IO.Path.Combine(ruta, rif & "-" & Format(Now, "yyyyMMdd-HHmm") & "-" & dataBback)
