@@ -10,6 +10,8 @@ Public Class BaseDePruebas
     Public ReadOnly Nombre As String = "hotel_pruebas_" & Process.GetCurrentProcess().Id
 
     Public Sub New()
+        ' The dates as the program's start leaves them (dd/MM/yyyy).
+        Hotel.My.MyApplication.FechasDeDosDigitos()
         Ser_localHost = If(Environment.GetEnvironmentVariable("HOTEL_TEST_SERVER"), "localhost")
         UserDordaBexRoot = If(Environment.GetEnvironmentVariable("HOTEL_TEST_USER"), "hotel_pruebas")
         PassDordaBexRoot = If(Environment.GetEnvironmentVariable("HOTEL_TEST_PASS"), "pruebas")
