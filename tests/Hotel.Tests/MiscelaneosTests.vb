@@ -14,6 +14,7 @@ Public Class MiscelaneosTests
     Implements IDisposable
     Private ReadOnly bd As BaseDePruebas
     Private ReadOnly Carpeta As String = IO.Path.Combine(IO.Path.GetTempPath(), "hotelmisc" & Guid.NewGuid.ToString("N")) & "\"
+    Private ReadOnly RutaLocalAntes As String = RutaLocal.ToString
 
     Public Sub New(ByVal bd As BaseDePruebas)
         Me.bd = bd
@@ -42,6 +43,7 @@ Public Class MiscelaneosTests
         GC.Collect()
         GC.WaitForPendingFinalizers()
         IO.Directory.Delete(Carpeta, True)
+        RutaLocal.Length = 0 : RutaLocal.Append(RutaLocalAntes)
     End Sub
 
     ''' <summary>
