@@ -17,6 +17,8 @@ Partial Module ModMain
     Friend Sub ColumnaDeCodigos(ByVal grid As DataGridView, ByVal campo As String, ByVal titulo As String, ByVal desde As Integer, ByVal hasta As Integer, ByVal texto As Func(Of Integer, String))
         Dim datos As DataTable = TryCast(grid.DataSource, DataTable)
         If datos Is Nothing OrElse Not datos.Columns.Contains(campo) Then Exit Sub
+        ' Read again, the table's columns are new: the list column of the earlier read goes.
+        If grid.Columns.Contains(campo & "_lista") Then grid.Columns.Remove(campo & "_lista")
         Dim vieja As DataGridViewColumn = Nothing
         For Each c As DataGridViewColumn In grid.Columns
             If String.Equals(c.DataPropertyName, campo, StringComparison.OrdinalIgnoreCase) Then vieja = c
@@ -71,7 +73,7 @@ Partial Module ModMain
         Dim grid As DataGridView = DirectCast(sender, DataGridView)
         If e.ColumnIndex < 0 OrElse e.RowIndex < 0 OrElse e.RowIndex >= grid.Rows.Count Then Exit Sub
         Dim info As ColumnaCodigo = TryCast(grid.Columns(e.ColumnIndex).Tag, ColumnaCodigo)
-        If info Is Nothing Then Exit Sub
+        If info Is Nothing OrElse Not grid.Columns.Contains(info.Campo) Then Exit Sub
         Dim v As Object = grid.Rows(e.RowIndex).Cells(info.Campo).Value
         If v Is Nothing OrElse IsDBNull(v) Then Exit Sub
         Dim n As Integer = CodigoDe(v)
@@ -85,7 +87,7 @@ Partial Module ModMain
         Dim grid As DataGridView = DirectCast(sender, DataGridView)
         If e.ColumnIndex < 0 OrElse e.RowIndex < 0 Then Exit Sub
         Dim info As ColumnaCodigo = TryCast(grid.Columns(e.ColumnIndex).Tag, ColumnaCodigo)
-        If info Is Nothing Then Exit Sub
+        If info Is Nothing OrElse Not grid.Columns.Contains(info.Campo) Then Exit Sub
         Dim t As Object = grid.Rows(e.RowIndex).Cells(e.ColumnIndex).Value
         If t Is Nothing Then Exit Sub
         For Each par As KeyValuePair(Of Integer, String) In info.Mapa

@@ -32,7 +32,7 @@ Public Class Planes
         tlguardar.Visible = Not selector
         tleliminar.Visible = Not selector
         dbtabla.ReadOnly = selector
-        dbtabla.AllowUserToAddRows = Not selector
+        dbtabla.AllowUserToAddRows = False
         dbtabla.AllowUserToDeleteRows = Not selector
         cmbaplicplan.Enabled = Not selector
         If selector Then Me.Text = "Seleccionar Plan de Precios (" & cmbaplicplan.Text & ")"
@@ -59,7 +59,24 @@ Public Class Planes
         ColumnaDeCodigos(dbtabla, "piva", "Impuesto", 0, 5, AddressOf DevTaxNameSTR)
         TitulosDeColumnas(dbtabla, "pidplan", "Nro.", "pdes", "Descripción", "pt1", "Precio Noche", "pt2", "Precio B",
                           "pt3", "Estadía Corta", "pt4", "Estadía Media")
+        ' Mono's grid, when typing starts in its own new row, adds two rows to the table and then
+        ' loses count of its rows: the master keeps instead a blank plan at the end to type into,
+        ' and another follows once it is typed in (Guardar leaves the untouched one out).
+        dbtabla.AllowUserToAddRows = False
+        If Not EsSelector() Then
+            datos.Rows.Add(datos.NewRow())
+            AddHandler datos.ColumnChanged, AddressOf PlanEnBlancoEscrito
+        End If
         Filtrar()
+    End Sub
+
+    Private Sub PlanEnBlancoEscrito(ByVal sender As Object, ByVal e As DataColumnChangeEventArgs)
+        Dim datos As DataTable = DirectCast(sender, DataTable)
+        If datos.Rows.Count = 0 OrElse datos.Rows(datos.Rows.Count - 1) IsNot e.Row Then Exit Sub
+        datos.Rows.Add(datos.NewRow())
+        For Each c As DataColumn In datos.Columns
+            If Not c.ReadOnly AndAlso IsDBNull(e.Row(c)) AndAlso Not IsDBNull(c.DefaultValue) Then e.Row(c) = c.DefaultValue
+        Next
     End Sub
 
     ''' <summary>
@@ -71,7 +88,7 @@ Public Class Planes
         If datos Is Nothing OrElse Not datos.Columns.Contains("paplica") Then Exit Sub
         Dim cat As Integer = CategoriasHabitacionesINT(cmbaplicplan.Text)
         If cat > 0 Then
-            datos.DefaultView.RowFilter = "paplica = " & cat
+            datos.DefaultView.RowFilter = "paplica = " & cat & " OR paplica IS NULL"
             Try
                 datos.Columns("paplica").DefaultValue = cat
             Catch ex As Exception

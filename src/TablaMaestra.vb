@@ -39,11 +39,14 @@ Public Class TablaMaestra
             dbtabla.EndEdit()
             Me.Validate()
             Me.BindingContext(Datos).EndCurrentEdit()
-            ' A new row the grid opened and nobody typed in is not a record.
-            For Each r As DataRow In Datos.Select("", "", DataViewRowState.Added)
-                If r.ItemArray.All(Function(v) IsDBNull(v)) Then Datos.Rows.Remove(r)
+            ' A new row the grid opened and nobody typed in (only nulls and the columns' defaults) is
+            ' not a record; it is left out of the update, not removed, as Mono's grid then loses
+            ' count of its rows.
+            Dim filas As New List(Of DataRow)
+            For Each r As DataRow In Datos.Rows
+                If r.RowState <> DataRowState.Added OrElse Not Datos.Columns.Cast(Of DataColumn)().All(Function(c) IsDBNull(r(c)) OrElse r(c).Equals(c.DefaultValue)) Then filas.Add(r)
             Next
-            Adaptador.Update(Datos)
+            Adaptador.Update(filas.ToArray)
             Return True
         Catch ex As Exception
             MsgBox("¡No se pudo guardar!" & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, Me.Text)
