@@ -629,8 +629,8 @@ Public Class Huespedes
 
     Private Shared Function EscaparTexto(ByVal valor As String) As String
         ' Runs after the quote replacement done by callers, so every text value passes through
-        ' both steps.
-        Return MySql.Data.MySqlClient.MySqlHelper.EscapeString(valor)
+        ' both steps. Replace gives Nothing for an empty field, which is written as empty.
+        Return MySql.Data.MySqlClient.MySqlHelper.EscapeString(If(valor, ""))
     End Function
 
     Private Sub cmdcancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdcancel.Click
