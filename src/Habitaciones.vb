@@ -282,7 +282,9 @@ Public Class Habitaciones
     Private Sub db1_DoubleClick(sender As Object, e As EventArgs) Handles db1.DoubleClick
         If db1.RowCount = 0 OrElse db1.CurrentRow Is Nothing Then Exit Sub
         slrow = db1.CurrentRow.Index
-        Laccion1()
+        ' After the grid's event: a picker closes and disposes this window, and Mono's grid still
+        ' uses its handle after the event.
+        BeginInvoke(New MethodInvoker(AddressOf Laccion1))
     End Sub
 
     Private Sub db1_KeyDown(sender As Object, e As KeyEventArgs) Handles db1.KeyDown
@@ -290,7 +292,7 @@ Public Class Habitaciones
             e.Handled = True
             If db1.RowCount = 0 OrElse db1.CurrentRow Is Nothing Then Exit Sub
             slrow = db1.CurrentRow.Index
-            Laccion1()
+            BeginInvoke(New MethodInvoker(AddressOf Laccion1))
         End If
     End Sub
 

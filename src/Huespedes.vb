@@ -206,13 +206,15 @@ Public Class Huespedes
     Private Sub db1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles db1.DoubleClick
         If db1.Rows.Count = 0 Then Exit Sub
 
-        laccion1()
+        ' Run after the grid has finished with its event: picking for a caller closes and
+        ' disposes this window, and Mono's grid still uses its handle after the event.
+        BeginInvoke(New MethodInvoker(AddressOf laccion1))
     End Sub
 
     Private Sub db1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles db1.KeyPress
         If e.KeyChar = Chr(13) Then
             If db1.Rows.Count = 0 Then Exit Sub
-            laccion1()
+            BeginInvoke(New MethodInvoker(AddressOf laccion1))
         End If
     End Sub
 

@@ -154,13 +154,15 @@ Public Class Planes
     End Sub
 
     Private Sub dbtabla_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dbtabla.CellDoubleClick
-        If e.RowIndex >= 0 Then Seleccionar()
+        ' After the grid's event: choosing closes and disposes this window, and Mono's grid still
+        ' uses its handle after the event.
+        If e.RowIndex >= 0 Then BeginInvoke(New MethodInvoker(AddressOf Seleccionar))
     End Sub
 
     Private Sub dbtabla_KeyDown(sender As Object, e As KeyEventArgs) Handles dbtabla.KeyDown
         If e.KeyCode = Keys.Enter And EsSelector() Then
             e.Handled = True
-            Seleccionar()
+            BeginInvoke(New MethodInvoker(AddressOf Seleccionar))
         End If
     End Sub
 

@@ -123,7 +123,7 @@ Partial Public Class ReservasNew
         Dim Nstatus As Byte = 1
         Dim nidprereserva As Integer = 0
         ' Returns 0 when the insert reports failure; otherwise returns the last created prid.
-        If Inst_AddEdit_PreservaNew(0, ndatereserva, nfcehain, nfechaout, nnoches, nnhahitaciones, nnadultos, nnkids, ninfantes, txtObservaciones.Text, txtRifTitular.Text, Val(lblidHuspedorCustomer.Text), txtNombreTitular.Text, 0, nmoneyINT, Nstatus, 0, 0, UsuarioEnMemoriaTemporal, "", "", "", 0, "", "", "", netasaCambio, 0, True) Then
+        If Inst_AddEdit_PreservaNew(0, ndatereserva, nfcehain, nfechaout, nnoches, nnhahitaciones, nnadultos, nnkids, ninfantes, txtObservaciones.Text, txtRifTitular.Text, Val(lblidHuspedorCustomer.Text), txtNombreTitular.Text, 0, nmoneyINT, Nstatus, 0, NroINternoEstadia, UsuarioEnMemoriaTemporal, "", "", "", 0, "", "", "", netasaCambio, 0, True) Then
             nidprereserva = ObtenerUltimoIDdeloqueSEACreado("prid", "prereserv")
         End If
         Return nidprereserva

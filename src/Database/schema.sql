@@ -1497,13 +1497,14 @@ CREATE TABLE ventas (
 );
 
 -- Settings row read by the start (VerificarVerDB, CargarSetupValues); the values are the ones
--- the setup window shows when no settings row exists.
+-- the setup window shows when no settings row exists, and the hotel's check-in and check-out
+-- times (HHmmss) that the stays take when none other is set.
 INSERT INTO fijos (hdecov, hdbmysqlversion, hndect, htipocontribuye, hiva1, hiva2, hiva3, hiva4,
     hservicio, hfmone1, hmesas, hbarras, hinv12, hse6, hse7, hse8, hinv1, hback2,
-    hcolormain, hcolorspace, hinv29)
+    hcolormain, hcolorspace, hinv29, chinel, choutel)
 VALUES (10, 66, 2, 0, 15, 0, 0, 0,
     10, 'Bs.', 20, 20, 0, 6, 10, 100, 1, 862,
-    -8355840, -5658199, -16777216);
+    -8355840, -5658199, -16777216, '130000', '110000');
 
 -- The business day: started on the day the database is made.
 INSERT INTO dailydat (ddecovi, destadodia, dfecha1, dotros, dstranscc) VALUES (10, 0, CURDATE(), '', '');
