@@ -45,11 +45,7 @@ Partial Public Class Facturador
     Friend WithEvents Lblpvpdesc1 As System.Windows.Forms.Label
     Friend WithEvents lblCtaRestaurant As System.Windows.Forms.Label
 
-    ''' <summary>
-    ''' A class-level Dim is Private to this form. The field stays Nothing until something assigns
-    ''' it, and calling a member through it before then throws NullReferenceException.
-    ''' </summary>
-    Dim Amor As Funcioncitas_Htl
+    Dim Amor As New Funcioncitas_Htl
 
     ''' <summary>
     ''' Like the fields below it, this Double starts at 0 when the form is created. It keeps its
