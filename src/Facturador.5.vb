@@ -90,7 +90,10 @@ Partial Public Class Facturador
             EjecutaParam("UPDATE cuentavinc SET cfacturado=ctotcuenta, cmontorestaurant=0, cpedidopago=@p, ctasacambio=@t WHERE cctaid=@id", "@p", pedido, "@t", tasa, "@id", idcta)
             EjecutaParam("DELETE FROM npedido WHERE lmesa=@m and ltipoi=@t and lcuenta=0", "@m", idcta, "@t", DevTiposPuestosINT("H"))
         Next
-        Close()
+        ' Called from the payment window, itself shown over this one: the result ends this
+        ' window's dialog once the payment window has closed (a Close from inside it is lost
+        ' under Mono).
+        DialogResult = DialogResult.OK
     End Sub
 
 End Class

@@ -35,6 +35,9 @@ Public Class Huespedes
         ' run before the first listing, or the list would be built with the wrong filter and then
         ' wiped.
         Colorletra(1)
+        ' Mono's tool strip sizes a text box by the text it holds: the designer's width is kept as
+        ' its least width, or the empty search box would not show.
+        txtsearch.TextBox.MinimumSize = New Size(200, 0)
         txtsearch.Focus()
         ' When picking for check-in, the form starts in mode 6 so only guests not staying now are
         ' listed.

@@ -23,6 +23,9 @@ Public Class Vehiculos
         amor.ListarCaracVehiculos("color", cmbcolor)
         amor.ListarCaracVehiculos("ayear", cmbyear)
         mi_carga(False)
+        ' Mono's tool strip sizes a text box by the text it holds: the designer's width is kept as
+        ' its least width, or the empty plate box would not show.
+        txtsearch.TextBox.MinimumSize = New Size(150, 0)
         txtsearch.Focus()
     End Sub
     Private Sub txtsearch_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtsearch.KeyPress
@@ -43,12 +46,14 @@ Public Class Vehiculos
 
     Private Sub db1_DoubleClick(sender As Object, e As EventArgs) Handles db1.DoubleClick
         If db1.Rows.Count = 0 Then Exit Sub
-        Laccion1()
+        ' After the grid's event: picking for check-in closes and disposes this window, and Mono's
+        ' grid still uses its handle after the event.
+        BeginInvoke(New MethodInvoker(AddressOf Laccion1))
     End Sub
     Private Sub db1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles db1.KeyPress
         If e.KeyChar = Chr(13) Then
             If db1.Rows.Count = 0 Then Exit Sub
-            Laccion1()
+            BeginInvoke(New MethodInvoker(AddressOf Laccion1))
         End If
     End Sub
     Private Sub db1_KeyUp(sender As Object, e As KeyEventArgs) Handles db1.KeyUp
