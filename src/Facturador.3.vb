@@ -156,6 +156,7 @@ Partial Public Class Facturador
         My.Forms.PagoNew.lbltotalreal.Text = Me.lblTotalCuenta.Text
         ' Blocks until the payment dialog closes.
         My.Forms.PagoNew.ShowDialog()
+        If FacturaCerrada Then Close()
 
 
     End Sub

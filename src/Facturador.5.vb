@@ -57,6 +57,11 @@ Partial Public Class Facturador
     ''' accounts record what was billed (the whole stay, or the advance) and the restaurant
     ''' consumption billed with them is cleared.
     ''' </summary>
+    ''' <summary>
+    ''' Set once the payment window has closed the bill (ListoHotelII).
+    ''' </summary>
+    Dim FacturaCerrada As Boolean = False
+
     Friend Sub ListoHotelII(ByVal TipoDoc As String, ByVal Condicion1 As String, ByVal TotalaCredito As Double, ByVal FVencimiento1 As String,
                             ByVal IDVendedor As Integer, ByVal NombreVendedor As String, ByVal NmontoIGTF As Double, ByVal MetValCredit As Boolean,
                             ByVal PropinBs As Double, ByVal PropinaUSD As Double)
@@ -90,10 +95,9 @@ Partial Public Class Facturador
             EjecutaParam("UPDATE cuentavinc SET cfacturado=ctotcuenta, cmontorestaurant=0, cpedidopago=@p, ctasacambio=@t WHERE cctaid=@id", "@p", pedido, "@t", tasa, "@id", idcta)
             EjecutaParam("DELETE FROM npedido WHERE lmesa=@m and ltipoi=@t and lcuenta=0", "@m", idcta, "@t", DevTiposPuestosINT("H"))
         Next
-        ' Called from the payment window, itself shown over this one: the result ends this
-        ' window's dialog once the payment window has closed (a Close from inside it is lost
-        ' under Mono).
-        DialogResult = DialogResult.OK
+        ' Called from the payment window, itself shown over this one: this window closes once the
+        ' payment window has (ProcesarPagoNuevo), as a Close from inside it is lost under Mono.
+        FacturaCerrada = True
     End Sub
 
 End Class

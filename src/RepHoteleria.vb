@@ -202,7 +202,8 @@ Public Class RepHoteleria
             Dim fecha1, fecha2 As String
             Dim LeWhere, LaOrden As String
             fecha1 = FechaFormatedYMD(fechaInicio).ToString
-            fecha2 = FechaFormatedYMD(fechaFin)
+            ' The last day is taken whole, as the stays' dates carry their hour.
+            fecha2 = FechaFormatedYMD(fechaFin) & " 23:59:59"
             ' MyCommand is reused by every report here. Clearing before adding stops parameters
             ' from an earlier query piling up, and clearing after Fill leaves it empty for the
             ' next query.
@@ -294,7 +295,7 @@ Public Class RepHoteleria
             Dim fecha1, fecha2 As String
             Dim LeWhere, LaOrden As String
             fecha1 = FechaFormatedYMD(fechaInicio).ToString
-            fecha2 = FechaFormatedYMD(fechaFin)
+            fecha2 = FechaFormatedYMD(fechaFin) & " 23:59:59"
             MyCommand.Parameters.Clear()
             MyCommand.Parameters.AddWithValue("@fecha1", fecha1)
             MyCommand.Parameters.AddWithValue("@fecha2", fecha2)
@@ -387,7 +388,7 @@ Public Class RepHoteleria
             Dim fecha1, fecha2 As String
             Dim LeWhere, LaOrden As String
             fecha1 = FechaFormatedYMD(fechaInicio).ToString
-            fecha2 = FechaFormatedYMD(fechaFin)
+            fecha2 = FechaFormatedYMD(fechaFin) & " 23:59:59"
             MyCommand.Parameters.Clear()
             MyCommand.Parameters.AddWithValue("@fecha1", fecha1)
             MyCommand.Parameters.AddWithValue("@fecha2", fecha2)
@@ -509,7 +510,7 @@ Public Class RepHoteleria
             Dim LeWhere, LaOrden As String
             Dim Efectos As String = "Salidas"
             fecha1 = FechaFormatedYMD(fechaInicio).ToString
-            fecha2 = FechaFormatedYMD(fechaFin)
+            fecha2 = FechaFormatedYMD(fechaFin) & " 23:59:59"
             MyCommand.Parameters.Clear()
             MyCommand.Parameters.AddWithValue("@fecha1", fecha1)
             MyCommand.Parameters.AddWithValue("@fecha2", fecha2)
@@ -627,7 +628,7 @@ Public Class RepHoteleria
             Dim LeWhere, LaOrden As String
             Dim Efectos As String = ""
             fecha1 = FechaFormatedYMD(fechaInicio).ToString
-            fecha2 = FechaFormatedYMD(fechaFin)
+            fecha2 = FechaFormatedYMD(fechaFin) & " 23:59:59"
             MyCommand.Parameters.Clear()
             MyCommand.Parameters.AddWithValue("@fecha1", fecha1)
             MyCommand.Parameters.AddWithValue("@fecha2", fecha2)
@@ -756,7 +757,7 @@ Public Class RepHoteleria
             Dim fecha1, fecha2 As String
             Dim LeWhere, LaOrden As String
             fecha1 = FechaFormatedYMD(fechaInicio).ToString
-            fecha2 = FechaFormatedYMD(fechaFin)
+            fecha2 = FechaFormatedYMD(fechaFin) & " 23:59:59"
             MyCommand.Parameters.Clear()
             MyCommand.Parameters.AddWithValue("@fecha1", fecha1)
             MyCommand.Parameters.AddWithValue("@fecha2", fecha2)
@@ -853,7 +854,7 @@ Public Class RepHoteleria
             Dim fecha1, fecha2 As String
             Dim LeWhere, LaOrden As String
             fecha1 = FechaFormatedYMD(fechaInicio).ToString
-            fecha2 = FechaFormatedYMD(fechaFin)
+            fecha2 = FechaFormatedYMD(fechaFin) & " 23:59:59"
             MyCommand.Parameters.Clear()
             MyCommand.Parameters.AddWithValue("@fecha1", fecha1)
             MyCommand.Parameters.AddWithValue("@fecha2", fecha2)
