@@ -35,6 +35,9 @@ Public Class Huespedes
         ' run before the first listing, or the list would be built with the wrong filter and then
         ' wiped.
         Colorletra(1)
+        ' Mono's tool strip sizes a text box by the text it holds: the designer's width is kept as
+        ' its least width, or the empty search box would not show.
+        txtsearch.TextBox.MinimumSize = New Size(200, 0)
         txtsearch.Focus()
         ' When picking for check-in, the form starts in mode 6 so only guests not staying now are
         ' listed.
@@ -206,13 +209,15 @@ Public Class Huespedes
     Private Sub db1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles db1.DoubleClick
         If db1.Rows.Count = 0 Then Exit Sub
 
-        laccion1()
+        ' Run after the grid has finished with its event: picking for a caller closes and
+        ' disposes this window, and Mono's grid still uses its handle after the event.
+        BeginInvoke(New MethodInvoker(AddressOf laccion1))
     End Sub
 
     Private Sub db1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles db1.KeyPress
         If e.KeyChar = Chr(13) Then
             If db1.Rows.Count = 0 Then Exit Sub
-            laccion1()
+            BeginInvoke(New MethodInvoker(AddressOf laccion1))
         End If
     End Sub
 
@@ -629,8 +634,8 @@ Public Class Huespedes
 
     Private Shared Function EscaparTexto(ByVal valor As String) As String
         ' Runs after the quote replacement done by callers, so every text value passes through
-        ' both steps.
-        Return MySql.Data.MySqlClient.MySqlHelper.EscapeString(valor)
+        ' both steps. Replace gives Nothing for an empty field, which is written as empty.
+        Return MySql.Data.MySqlClient.MySqlHelper.EscapeString(If(valor, ""))
     End Function
 
     Private Sub cmdcancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdcancel.Click

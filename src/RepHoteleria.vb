@@ -202,14 +202,14 @@ Public Class RepHoteleria
             Dim fecha1, fecha2 As String
             Dim LeWhere, LaOrden As String
             fecha1 = FechaFormatedYMD(fechaInicio).ToString
+            ' The last day is taken whole, as the stays' dates carry their hour.
             fecha2 = FechaFormatedYMD(fechaFin) & " 23:59:59"
             ' MyCommand is reused by every report here. Clearing before adding stops parameters
             ' from an earlier query piling up, and clearing after Fill leaves it empty for the
             ' next query.
             MyCommand.Parameters.Clear()
             ' Both bounds are inclusive under BETWEEN. The values are sent as the strings
-            ' FechaFormatedYMD returns for the picker text; the end runs to the last second of
-            ' its day, as the dates are stored with their time.
+            ' FechaFormatedYMD returns for the picker text.
             MyCommand.Parameters.AddWithValue("@fecha1", fecha1)
             MyCommand.Parameters.AddWithValue("@fecha2", fecha2)
             LaOrden = "hnombre"
