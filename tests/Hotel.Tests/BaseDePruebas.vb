@@ -23,6 +23,9 @@ Public Class BaseDePruebas
             Call New MySqlScript(cn, IO.File.ReadAllText(esquema)).Execute()
         End Using
         DBGlobal = Nombre
+        ' The workstation folder beside the program, as the start sets it.
+        RutaLocal.Length = 0 : RutaLocal.Append(IO.Path.Combine(IO.Path.GetTempPath(), Nombre) & "\")
+        IO.Directory.CreateDirectory(RutaLocal.ToString)
     End Sub
 
     ''' <summary>

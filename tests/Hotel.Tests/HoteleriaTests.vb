@@ -17,6 +17,7 @@ Public Class HoteleriaTests
         RutaMain.Length = 0 : RutaMain.Append(Carpeta)
         EmpFolder = "Sede1\"
         IO.Directory.CreateDirectory(Carpeta & EmpFolder & "Data")
+        RutaLocalAntes = RutaLocal.ToString
         RutaLocal.Length = 0 : RutaLocal.Append(Carpeta)
         soy_sucursal = False : WhereIam = False : WhitoutSafe = False
         OperadorDiariodeTurno = "CAJERO1" : EstacionDiarioTurno = "CAJA1"
@@ -36,7 +37,10 @@ Public Class HoteleriaTests
             IO.Directory.Delete(Carpeta.TrimEnd("\"c), True)
         Catch ex As Exception
         End Try
+        RutaLocal.Length = 0 : RutaLocal.Append(RutaLocalAntes)
     End Sub
+
+    Private ReadOnly RutaLocalAntes As String
 
     Private ReadOnly Property Ventanas As Hotel.My.MyProject.MyForms
         Get
