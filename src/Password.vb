@@ -53,11 +53,14 @@ Public Class Password
         Dim describe As String = CStr(lblpasw.Tag)
         If quien <> "" Then
             Dim usuario As String = cmbusuario.Text
-            Me.Close()
-            Me.Dispose()
+            Me.Hide()
             Quien_es = quien
             UsuarioEnMemoriaTemporal = usuario
+            ' Disposed only after Seguridad: a window that Seguridad opens while this prompt's modal
+            ' loop still runs takes the prompt as the owner of its drop-downs under Mono.
             Seguridad(codigo, describe)
+            Me.Close()
+            Me.Dispose()
         Else
             Fallas += 1
             txtclave.Text = ""
