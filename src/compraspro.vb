@@ -360,7 +360,18 @@ Public Class compraspro
                 fallos += 1
             End If
         Next
-        EjecutaParam("UPDATE lista_compras SET Buy_conforma=1 WHERE buy_codigo=@c", "@c", nro)
+        ' The purchases book reads the exempt amount, the taxed base and the tax of the lines.
+        Dim exento As Double = 0, base As Double = 0, iva As Double = 0
+        For Each l As String() In lineas
+            If NumeroDe(l(10)) = 0 Then
+                exento += NumeroDe(l(6))
+            Else
+                base += NumeroDe(l(6))
+                iva += NumeroDe(l(10))
+            End If
+        Next
+        EjecutaParam("UPDATE lista_compras SET Buy_conforma=1, buy_exento=@e, buy_base=@b, buy_iva=@i WHERE buy_codigo=@c",
+                     "@e", exento, "@b", base, "@i", iva, "@c", nro)
         Dim define As Integer = CInt(Val(c("buy_define").ToString))
         If define > 0 Then
             Inst_CrearEditarDeudaSupplierxDocs(0, CByte(define), CInt(Val(c("buy_idprov").ToString)), nro, CByte(Val(c("buy_doc").ToString)), numero,
