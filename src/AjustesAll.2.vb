@@ -120,7 +120,7 @@ Partial Class AjustesAll
     ''' Load order matters: the grid columns must exist before a previous adjustment is loaded into
     ''' them.
     ''' </summary>
-    Private Sub AjustesAll_Load(sender As System.Object, e As System.EventArgs)
+    Private Sub AjustesAll_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Label8.BackColor = MyColorDordaBex
         Label8.Text = "Preparación de Ajustes de Egresos e Ingresos"
         LockPanelA(True)
