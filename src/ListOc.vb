@@ -44,7 +44,9 @@ Public Class ListOc
     End Sub
 
     Private Sub dbhistoric_DoubleClick(sender As Object, e As EventArgs) Handles dbhistoric.DoubleClick
-        hacer()
+        ' Run once the double click has finished: Mono's grid still reads itself after its
+        ' DoubleClick handlers return, and hacer closes and disposes the list.
+        BeginInvoke(New MethodInvoker(AddressOf hacer))
     End Sub
 
     Private Sub dbhistoric_KeyPress(sender As Object, e As KeyPressEventArgs) Handles dbhistoric.KeyPress
@@ -147,15 +149,14 @@ Public Class ListOc
 
                     ' Values are placed by position, not by header. Column 1 must stay the order
                     ' number, because hacer reads it from there.
-                    dbhistoric.Rows.Add(FechaFormatedCustomFromYMD(MyData.Rows(i).Item("odate").ToString), MyData.Rows(i).Item("oidlist").ToString.ToUpper, MyData.Rows(i).Item("onombreprov").ToString.ToUpper, Replace(MyData.Rows(i).Item("orifprov").ToString, "-", ""), MyData.Rows(i).Item("oidprov").ToString, MyData.Rows(i).Item("omoneda").ToString, ns, MyData.Rows(i).Item("oidea").ToString)
+                    dbhistoric.Rows.Add(FechaFormatedCustomFromYMD(MyData.Rows(i).Item("odate").ToString), MyData.Rows(i).Item("oidlist").ToString.ToUpper, MyData.Rows(i).Item("onombreprov").ToString.ToUpper, Replace(MyData.Rows(i).Item("orifprov").ToString, "-", ""), MyData.Rows(i).Item("oidprov").ToString, ns, MyData.Rows(i).Item("omoneda").ToString, MyData.Rows(i).Item("oidea").ToString)
 
                     If ns = 2 Then
-                        ' Rows.Count is read right after the add, so it is the new row's one-based
-                        ' position. For example, the third row added gives 3.
-                        ColorearUnaLinea(dbhistoric, dbhistoric.Rows.Count, Color.LightGreen)
+                        ' Rows.Count - 1 is the row just added.
+                        ColorearUnaLinea(dbhistoric, dbhistoric.Rows.Count - 1, Color.LightGreen)
                     ElseIf ns = 3 Then
 
-                        ColorearUnaLinea(dbhistoric, dbhistoric.Rows.Count, Color.LightYellow)
+                        ColorearUnaLinea(dbhistoric, dbhistoric.Rows.Count - 1, Color.LightYellow)
                     End If
                 Next
                 esta = True
