@@ -2218,7 +2218,7 @@ Public Class Stock
         Dim insertcontrolcreated As String = "UPDATE productos SET pcosto=" & PrepararMontosDBLparaDB(ts_costofull) & _
             ",pcostoreal=" & PrepararMontosDBLparaDB(ts_costoFCT) & _
             ",pgastos=" & PrepararMontosDBLparaDB(ts_costodirecto) & _
-            ",pdesc1=" & PrepararMontosDBLparaDB(ts_costodirecto) & _
+            ",pdesc1=" & PrepararMontosDBLparaDB(ts_costoIndirecto) & _
             ",pventa1=" & PrepararMontosDBLparaDB(ts_pv1) & _
             ",pporc1=" & PrepararMontosDBLparaDB(ts_pr1) & _
             ",pventa2=" & PrepararMontosDBLparaDB(ts_pv2) & _
