@@ -25,6 +25,7 @@ Partial Class ContarInventManual
         Me.LblTotales = New System.Windows.Forms.Label()
         Me.BtnImprimir = New System.Windows.Forms.Button()
         Me.BtnExportar = New System.Windows.Forms.Button()
+        Me.BtnGuardar = New System.Windows.Forms.Button()
         Me.BtnCerrar = New System.Windows.Forms.Button()
         CType(Me.DbConteo, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
@@ -108,12 +109,21 @@ Partial Class ContarInventManual
         Me.BtnExportar.Text = "&Exportar"
         Me.BtnExportar.Anchor = CType(System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left, System.Windows.Forms.AnchorStyles)
         '
+        'BtnGuardar
+        '
+        Me.BtnGuardar.Location = New System.Drawing.Point(190, 482)
+        Me.BtnGuardar.Name = "BtnGuardar"
+        Me.BtnGuardar.Size = New System.Drawing.Size(85, 28)
+        Me.BtnGuardar.TabIndex = 6
+        Me.BtnGuardar.Text = "&Guardar"
+        Me.BtnGuardar.Anchor = CType(System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left, System.Windows.Forms.AnchorStyles)
+        '
         'BtnCerrar
         '
-        Me.BtnCerrar.Location = New System.Drawing.Point(190, 482)
+        Me.BtnCerrar.Location = New System.Drawing.Point(279, 482)
         Me.BtnCerrar.Name = "BtnCerrar"
         Me.BtnCerrar.Size = New System.Drawing.Size(85, 28)
-        Me.BtnCerrar.TabIndex = 6
+        Me.BtnCerrar.TabIndex = 7
         Me.BtnCerrar.Text = "&Cerrar"
         Me.BtnCerrar.Anchor = CType(System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left, System.Windows.Forms.AnchorStyles)
         '
@@ -131,6 +141,7 @@ Partial Class ContarInventManual
         Me.Controls.Add(Me.LblTotales)
         Me.Controls.Add(Me.BtnImprimir)
         Me.Controls.Add(Me.BtnExportar)
+        Me.Controls.Add(Me.BtnGuardar)
         Me.Controls.Add(Me.BtnCerrar)
         Me.Name = "ContarInventManual"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
@@ -149,5 +160,6 @@ Partial Class ContarInventManual
     Friend WithEvents LblTotales As System.Windows.Forms.Label
     Friend WithEvents BtnImprimir As System.Windows.Forms.Button
     Friend WithEvents BtnExportar As System.Windows.Forms.Button
+    Friend WithEvents BtnGuardar As System.Windows.Forms.Button
     Friend WithEvents BtnCerrar As System.Windows.Forms.Button
 End Class

@@ -1,8 +1,9 @@
 ''' <summary>
 ''' Manual count of stock: lists the products that left the inventory by sales in the period
 ''' (the day's movements, Moveproducts), each with what was sold and its stock, for the count
-''' taken by hand to be typed beside it and compared; printed or exported. The menu prepares it
-''' with SetDatosIniciales.
+''' taken by hand to be typed beside it and compared with what was sold; printed, exported, or
+''' saved in conteomanual for the day's report of manual counts. The menu prepares it with
+''' SetDatosIniciales.
 ''' </summary>
 Public Class ContarInventManual
     ''' <summary>
@@ -47,7 +48,7 @@ Public Class ContarInventManual
         For i As Integer = 0 To DbConteo.Rows.Count - 1
             If CStr(If(DbConteo.Item(5, i).Value, "")) = "" Then Continue For
             contados += 1
-            Dim dif As Double = NumeroDe(DbConteo.Item(5, i).Value) - NumeroDe(DbConteo.Item(4, i).Value)
+            Dim dif As Double = NumeroDe(DbConteo.Item(5, i).Value) - NumeroDe(DbConteo.Item(3, i).Value)
             DbConteo.Item(6, i).Value = dif
             If dif <> 0 Then diferentes += 1 : ColorearUnaLinea(DbConteo, i, Color.LightSalmon) Else ColorearUnaLinea(DbConteo, i, Color.LightGreen)
         Next
@@ -74,6 +75,29 @@ Public Class ContarInventManual
     Private Sub BtnExportar_Click(sender As Object, e As EventArgs) Handles BtnExportar.Click
         DbConteo.EndEdit()
         ExportarListado(DbConteo, Titulo)
+    End Sub
+
+    ''' <summary>
+    ''' Keeps the counted products of the last day of the period in conteomanual, replacing that
+    ''' day's earlier count of the same product.
+    ''' </summary>
+    Private Sub BtnGuardar_Click(sender As Object, e As EventArgs) Handles BtnGuardar.Click
+        DbConteo.EndEdit()
+        Dim guardados As Integer = 0
+        Dim fecha As String = FechaFormatedYMD(DtHasta.Value)
+        For i As Integer = 0 To DbConteo.Rows.Count - 1
+            If CStr(If(DbConteo.Item(5, i).Value, "")) = "" Then Continue For
+            Dim codigo As String = CStr(DbConteo.Item(0, i).Value)
+            EjecutaParam("DELETE FROM conteomanual WHERE cm_fecha=@f AND cm_code=@c", "@f", fecha, "@c", codigo)
+            If EjecutaParam("INSERT INTO conteomanual(cm_fecha,cm_code,cm_describe,cm_vendido,cm_contado,cm_usuario,cm_equipo) VALUES(@f,@c,@d,@v,@n,@u,@e)",
+                            "@f", fecha, "@c", codigo, "@d", CStr(DbConteo.Item(1, i).Value), "@v", NumeroDe(DbConteo.Item(3, i).Value),
+                            "@n", NumeroDe(DbConteo.Item(5, i).Value), "@u", UsuarioEnMemoriaTemporal, "@e", YoSoy) Then guardados += 1
+        Next
+        If guardados = 0 Then
+            MsgBox("¡No hay productos contados para guardar!", MsgBoxStyle.Exclamation, Text)
+        Else
+            MsgBox("¡Conteo de " & guardados & " productos guardado!", MsgBoxStyle.Information, Text)
+        End If
     End Sub
 
     Private Sub BtnCerrar_Click(sender As Object, e As EventArgs) Handles BtnCerrar.Click
