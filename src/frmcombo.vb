@@ -136,7 +136,7 @@ Public Class frmcombo
         Next
         Dim costo As Double = CostoTotal()
         Return EjecutaParam("UPDATE productos SET pcostoreal=@k, pcosto=@full WHERE pcode=@c", "@k", costo,
-                            "@full", My_Formati(costo * (1 + (Porcentaje1 + Porcentaje2) / 100), decTot, 0), "@c", Codigo)
+                            "@full", CDbl(My_Formati(costo * (1 + (Porcentaje1 + Porcentaje2) / 100), decTot, 0)), "@c", Codigo)
     End Function
 
     Private Sub TxtCodigo_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtCodigo.KeyPress
