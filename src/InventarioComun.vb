@@ -243,7 +243,9 @@ Partial Module ModMain
                 Next
                 sb.AppendLine("{" & String.Join(vbTab, celdas))
             Next
-            My.Computer.FileSystem.WriteAllText(archivo, sb.ToString, False)
+            ' Without a byte order mark: RecepcInven reads the header line back with LineInput,
+            ' which would take the mark as the line's first character.
+            My.Computer.FileSystem.WriteAllText(archivo, sb.ToString, False, New System.Text.UTF8Encoding(False))
             Return True
         Catch ex As Exception
             MsgBox("¡No se pudo guardar el documento " & nro & "!" & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, "Guardar documento")

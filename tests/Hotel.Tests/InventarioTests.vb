@@ -833,6 +833,9 @@ Public Class InventarioTests
         Assert.Equal(1.0, Existe("RA-1"))
         Assert.Equal(2.0, CDbl(bd.Valor("select ostatus from ordencyr where otipo=1 and oidlist=" & recepcion)))
         Assert.Contains(d.Mensajes, Function(m) m.Contains("Terminada (" & LoStatusOrdenCompraSTR(2) & ")"))
+        ' The finished reception is shown again as it was stored.
+        Assert.Equal("PROVEEDOR J-410", rc.txtprov.Text)
+        Assert.Equal(LoStatusOrdenCompraSTR(2), rc.lblstatusret.Text)
         Assert.Contains(d.Mensajes, Function(m) m.Contains("encontrado en el Inventario mas no en la Orden de compra"))
     End Sub
 End Class
