@@ -8,7 +8,9 @@ Imports System.Reflection
 ''' </summary>
 <Collection("BaseDeDatos")>
 Public Class InventarioTests
+    Implements IDisposable
     Private ReadOnly bd As BaseDePruebas
+    Private Mostrada As Boolean = False
     Private ReadOnly Carpeta As String = IO.Path.Combine(IO.Path.GetTempPath(), "hotelinv" & Guid.NewGuid.ToString("N")) & "\"
 
     Public Sub New(ByVal bd As BaseDePruebas)
@@ -21,10 +23,16 @@ Public Class InventarioTests
         soy_sucursal = False : WhereIam = False : WhitoutSafe = False
         bd.Valor("INSERT INTO usuarios(`user`,logsg,permisos,lclave) SELECT 'PRUEBAINV','25','',SHA2('x',256) FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM usuarios WHERE `user`='PRUEBAINV')")
         CargarSetupValues()
-        ' Shown, as the program shows it, so the boxes that work while focused get the typing.
-        If Not Ventanas.Main.Visible Then Ventanas.Main.Show()
+        ' Shown, as the program shows it, so the windows the jobs open inside it load and their
+        ' boxes take the focus; hidden again when the test ends.
+        If Not Ventanas.Main.Visible Then Ventanas.Main.Show() : Mostrada = True
         Ventanas.Main.lblfecaja.Text = Today.ToString("dd/MM/yyyy")
         CerrarVentanas()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        CerrarVentanas()
+        If Mostrada Then Ventanas.Main.Hide()
     End Sub
 
     Private ReadOnly Property Ventanas As Hotel.My.MyProject.MyForms
@@ -694,15 +702,18 @@ Public Class InventarioTests
     End Sub
 
     ''' <summary>
-    ''' Adds a row to a master window's grid as a person does (Nuevo, or the grid's new row where
-    ''' the window has no Nuevo) and types the given column, value pairs into it.
+    ''' Adds a row to a master window's grid with its Nuevo (where the window has none, the same
+    ''' empty row added to the grid's table) and types the given column, value pairs into it.
     ''' </summary>
     Private Sub FilaNueva(ByVal f As Form, ByVal grid As DataGridView, ByVal ParamArray valores() As String)
         Dim nuevo As PropertyInfo = f.GetType().GetProperty("tlnuevo", BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance)
         If nuevo IsNot Nothing Then
             CType(nuevo.GetValue(f), ToolStripItem).PerformClick()
         Else
-            grid.CurrentCell = grid.Rows(grid.NewRowIndex).Cells(valores(0))
+            Dim datos As DataTable = CType(grid.DataSource, DataTable)
+            Dim r As DataRow = datos.NewRow()
+            datos.Rows.Add(r)
+            grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow)().First(Function(x) TypeOf x.DataBoundItem Is DataRowView AndAlso CType(x.DataBoundItem, DataRowView).Row Is r).Cells(valores(0))
         End If
         Dim fila As DataGridViewRow = grid.CurrentRow
         For i As Integer = 0 To valores.Length - 1 Step 2
