@@ -240,9 +240,9 @@ Partial Public Class Main
     End Sub
 
     Private Sub mnusavedcopy_Click(sender As System.Object, e As System.EventArgs) Handles mnusavedcopy.Click
-        ' The backup needs mysqldump.exe directly inside RutaMysqlS, so that path must end with a
-        ' backslash.
-        If My.Computer.FileSystem.FileExists(RutaMysqlS.ToString & "mysqldump.exe") = False Then
+        ' The backup needs mysqldump.exe (mysqldump where the system names it so) directly inside
+        ' RutaMysqlS, so that path must end with a backslash.
+        If My.Computer.FileSystem.FileExists(RutaMysqlS.ToString & "mysqldump.exe") = False And My.Computer.FileSystem.FileExists(RutaMysqlS.ToString & "mysqldump") = False Then
             MsgBox("¡No existe Acceso a la Carpeta de MySQL Server para realizar copias de seguridad!", vbCritical, "Verifique la ruta de MySQL Server en este equipo")
             MsgBox("¡Ingrese a: Datos del servidor y asegurese de que la ruta de MySQL Server esté Correcta!", vbCritical, "Problemas con la Ruta INEXISTENTE del Servidor")
         Else

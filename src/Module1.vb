@@ -111,8 +111,11 @@ Module Module1
             p.UseShellExecute = False
             p.CreateNoWindow = True
             p.EnvironmentVariables("MYSQL_PWD") = PassDordaBexRoot
+            p.RedirectStandardError = True
             Using proc As Process = Process.Start(p)
+                Dim errores As String = proc.StandardError.ReadToEnd()
                 proc.WaitForExit()
+                If proc.ExitCode <> 0 Then MsgBox("¡No se pudo realizar la copia de seguridad!" & vbCrLf & errores, MsgBoxStyle.Exclamation, "Copia de seguridad")
             End Using
         Catch ex As Exception
             MsgBox("¡No se pudo realizar la copia de seguridad!" & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, "Copia de seguridad")
