@@ -38,6 +38,8 @@ Public Class MoneyAllsType
         dbmonedas.EndEdit()
         If Modo = 1 And Not GuardarNombres() Then Exit Sub
         If DefinirTasaCambioAllMonedas(Valor(0, 3), Valor(0, 4), Valor(1, 3), Valor(1, 4), Valor(2, 3), Valor(2, 4), Valor(3, 3), Valor(3, 4), Valor(4, 3), Valor(4, 4), If(chkproductos.Checked, 1, 0)) Then
+            ' The main window shows the first currency's rate.
+            Main.UpdateHeres()
             MsgBox("¡Tasas de cambio guardadas Satisfactoriamente!", MsgBoxStyle.Information, Me.Text)
             Me.Close()
         Else
