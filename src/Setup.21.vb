@@ -28,7 +28,7 @@ Partial Public Class Setup
     Private Sub tlsave_Click(sender As Object, e As EventArgs) Handles tlsave.Click
         Dim resp As Short = MsgBox("¿Desea guardar los cambios de la configuración?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Guardar configuración")
         If resp = vbNo Then Exit Sub
-        If Not GuardarFijosSetup() Then
+        If Not GuardarFijosSetup() OrElse Not GuardarOpcionesFijosSetup() Then
             MsgBox("¡No se pudo guardar la configuración en la Base de Datos!", MsgBoxStyle.Exclamation, "Guardar configuración")
             Exit Sub
         End If
@@ -227,6 +227,44 @@ Partial Public Class Setup
                             "@iva1", NumeroDe(txtiva1.Text), "@iva2", NumeroDe(txtiva2.Text), "@iva3", NumeroDe(txtiva3.Text), "@ut", NumeroDe(TxtUnidadTributaria.Text),
                             "@mone", cmbmoneda.Text, "@max1", NumeroDe(txtmax1.Text), "@max2", NumeroDe(txtmax2.Text),
                             "@dect", CInt(Nutotales.Value), "@moneb", CInt(chkmonedab.CheckState))
+    End Function
+    ''' <summary>
+    ''' Stores the other options of the fijos row this screen shows (Mi_carga): country, taxpayer
+    ''' withholding, prices, inventory, sales, hotel, branch and module options, colours and the
+    ''' reports sent by mail, with the date and the user of the change.
+    ''' </summary>
+    Private Function GuardarOpcionesFijosSetup() As Boolean
+        ' The mail reports are digits in the order LLenarMailOPTSend reads them; the rest are kept.
+        Dim envios As New System.Text.StringBuilder(Strings.Left(lbldatosenviasend.Text & "0000000000", 10))
+        Dim marcas() As CheckBox = {chksend1, chksend2, chksend3, chksend4, chksend7, chksend6, chksend5}
+        For i As Integer = 0 To marcas.Length - 1
+            envios(i) = If(marcas(i).Checked, "1"c, "0"c)
+        Next
+        Return EjecutaParam("UPDATE fijos SET hback1=@b1, hback2=@pais, hback3=@b3, hback4=@b4, hcountry=@clave, hndecr=@tienda, hivareten=@reten, hmonsim=@envios," &
+                            " hinv1=@i1, hinv2=@i2, hinv3=@i3, hinv6=@i6, hinv7=@i7, hinv8=@i8, hinv9=@i9, hinv10=@i10, hinv11=@i11, hinv14=@i14, hinv15=@i15," &
+                            " hinv16=@i16, hinv20=@i20, hinv21=@i21, hinv23=@i23, hinv24=@i24, hinv25=@i25, hinv26=@i26, hinv27=@i27, hinv28=@i28, hinv30=@i30," &
+                            " hinv31=@i31, hinv32=@i32, hinv33=@i33, hinv34=@i34, hinv35=@i35, hisdone=@hecho, hinter=@n1, hinter2=@n2, hinter3=@n3," &
+                            " hse1=@s1, hse2=@s2, hse4=@s4, hse5=@s5, chinec=@inec, chinel=@inel, chinem=@inem, choutel=@outel," &
+                            " hcolormain=IF(@cm='',hcolormain,@cm), hcolorspace=IF(@cs='',hcolorspace,@cs), hinv29=IF(@cf='',hinv29,@cf), hmodifica=@hoy, husuer=@quien" &
+                            " WHERE hdecov=10",
+                            "@b1", CInt(chkCambioVuelto.CheckState), "@pais", CInt(Val(lblidcountry.Text)), "@b3", CInt(chkDoNotLookHabToreserv.CheckState),
+                            "@b4", CInt(ChkFctToInn.CheckState), "@clave", TxtApKey.Text, "@tienda", CInt(chktiendavirtual.CheckState),
+                            "@reten", NumeroDe(txtmireten.Text), "@envios", envios.ToString,
+                            "@i1", CInt(chkpreciossiniva.CheckState), "@i2", CInt(chkAbonoToIn.CheckState), "@i3", CInt(chklicores.CheckState),
+                            "@i6", CInt(chkservicios.CheckState), "@i7", CInt(nsobregiro1.Value), "@i8", Math.Max(CmbCreditLimit.FindStringExact(CmbCreditLimit.Text), 0),
+                            "@i9", CInt(chkmenos.CheckState), "@i10", CInt(chkpvp2.CheckState), "@i11", CInt(chkprecierre.CheckState),
+                            "@i14", DevAfiliatedySucursalesINT(CmbSucursales.Text), "@i15", CInt(chkenddays.CheckState), "@i16", CInt(chkcupones.CheckState),
+                            "@i20", CInt(chkkeyfctcredit.CheckState), "@i21", CInt(chkagrup.CheckState), "@i23", CInt(chkaplicarbloqueocompras.CheckState),
+                            "@i24", CInt(chkclavecompras.CheckState), "@i25", CInt(chktasacambioprod.CheckState), "@i26", CInt(chkfijarprecioporcaja.CheckState),
+                            "@i27", CInt(chkpediracc.CheckState), "@i28", CInt(ChkCaptahuellamesoneros.CheckState), "@i30", CInt(ChKCuentasenDivisas.CheckState),
+                            "@i31", CInt(ChKFactOtraMOneda.CheckState), "@i32", CInt(chkimpuesto.CheckState), "@i33", CInt(nuQuickSales.Value),
+                            "@i34", DevAfiliatedySucursalesINT(cmbfiliales.Text), "@i35", CInt(ChkCaptahuella.CheckState), "@hecho", CInt(chkExigeRefPaysAll.CheckState),
+                            "@n1", CInt(chkenviar.CheckState), "@n2", CInt(chkenviainicio.CheckState), "@n3", CInt(chkenviafinal.CheckState),
+                            "@s1", Math.Max(cmbcontrasenaitems.FindStringExact(cmbcontrasenaitems.Text), 0), "@s2", CInt(chkdescuentos.CheckState),
+                            "@s4", CInt(chkexigemoverpto.CheckState), "@s5", CInt(chkvpos.CheckState),
+                            "@inec", CInt(numec.Value), "@inel", txtelcin.Text, "@inem", CInt(numem.Value), "@outel", txtelcout.Text,
+                            "@cm", lblcolorbanners.Text, "@cs", lblcolorall.Text, "@cf", LblcolorfuenteButton.Text,
+                            "@hoy", Format(Today, "dd/MM/yyyy"), "@quien", UsuarioEnMemoriaTemporal)
     End Function
 
 End Class
