@@ -9,7 +9,7 @@ Partial Class BalStreCon
         If Db1.Rows.Count > 1 Then GuardarPlantilla(Val(LblProfile.Tag))
     End Sub
 
-    Private Sub BalStreCon_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BalStreCon_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         LblProfile.BackColor = MyColorDordaBex
         LblProfile.Text = "Perfil 1"
         ' The profile must be set before RecargarAll, because every load reads

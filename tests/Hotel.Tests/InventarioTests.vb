@@ -849,4 +849,33 @@ Public Class InventarioTests
         Assert.Equal(LoStatusOrdenCompraSTR(2), rc.lblstatusret.Text)
         Assert.Contains(d.Mensajes, Function(m) m.Contains("encontrado en el Inventario mas no en la Orden de compra"))
     End Sub
+    <Fact>
+    Public Sub EnviarProductosALasBalanzasAbreSuListaConLosModelosQueAtiende()
+        Dim antes As Boolean = hCodiBool
+        Try
+            hCodiBool = True
+            Quien_es = "25"
+            Dim modelos As New List(Of String)
+            Dim aviso As String = ""
+            Dim d As New Dialogos With {.OtraVentana = Function(f)
+                                                            Dim b As BalStreCon = TryCast(f, BalStreCon)
+                                                            If b Is Nothing Then Return False
+                                                            modelos.AddRange(b.cmbbalanzanumber.Items.Cast(Of Object)().Select(Function(x) CStr(x)))
+                                                            b.cmbbalanzanumber.Text = "Etiquetadora por Archivo"
+                                                            aviso = b.lblinforme.Text
+                                                            b.Close()
+                                                            Return True
+                                                        End Function}
+            d.Ejecutar(Sub() Ventanas.Main.mnuenviarabalanzas.PerformClick())
+            Assert.Equal({"Ninguna", "Etiquetadora en Red", "Etiquetadora por Archivo"}, modelos)
+            Assert.Contains("archivo", aviso)
+            ' Without a scale set up the job is refused.
+            hCodiBool = False
+            Dim d2 As New Dialogos
+            d2.Ejecutar(Sub() Ventanas.Main.mnuenviarabalanzas.PerformClick())
+            Assert.Contains("Balanza, No esta establecida", d2.Mensajes.Single())
+        Finally
+            hCodiBool = antes
+        End Try
+    End Sub
 End Class
