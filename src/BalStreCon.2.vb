@@ -2,7 +2,7 @@ Partial Class BalStreCon
     Inherits System.Windows.Forms.Form
 
 
-    Private Sub BalStreCon_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub BalStreCon_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Saves only when the list has more than one row, so after "Nuevo Listado" empties Db1,
         ' closing the screen saves nothing. The list is saved under the profile number held in
         ' LblProfile.Tag.

@@ -6,7 +6,7 @@ Partial Public Class CheckInOutDone
         Me.Close()
     End Sub
 
-    Private Sub CheckInOutDone_FormClosing(sender As Object, e As FormClosingEventArgs)
+    Private Sub CheckInOutDone_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Me.Dispose()
     End Sub
     ''' <summary>

@@ -290,7 +290,7 @@ Public Class Htabla
         lblfind.Text = ""
     End Sub
 
-    Private Sub txtcant_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtcant_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtcant.KeyPress
         If ventas.txtsearch.Text = "" Then
             lblerror.Text = "No Ha Seleccionado Ningun Producto o No existe"
             Exit Sub

@@ -589,7 +589,7 @@ Partial Public Class ventas
         'es la que va con la letra "C"
     End Sub
 
-    Private Sub TlPriori_Click(sender As Object, e As EventArgs)
+    Private Sub TlPriori_Click(sender As Object, e As EventArgs) Handles TlPriori.Click
         ' establecer la prioridad de impresión  según la fila actual
         ' seleccionada, el boton se puede activar o desactivar segun la configuración que se haga en cada uno de los puestos
 
