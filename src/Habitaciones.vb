@@ -3,8 +3,8 @@
 ''' default price plan, occupancy and cleaning state, and the room's picture in Places\.
 ''' From the main menu and the lobby it is the rooms master: rooms are created (one by one, or in
 ''' a batch through HabLote after a model room), edited and deleted. Opened with lblllamada set
-''' to "adminpr", "checkinNew" or "changehab" it is a room picker: it lists the free rooms the
-''' calling window can take and hands the chosen one to it.
+''' to "adminpr", "checkinNew", "changehab" or "reserva" (Reservaciones) it is a room picker: it
+''' lists the free rooms the calling window can take and hands the chosen one to it.
 ''' </summary>
 Public Class Habitaciones
     Dim slrow As Integer
@@ -45,7 +45,7 @@ Public Class Habitaciones
     End Sub
 
     Private Function EsSelector() As Boolean
-        Return lblllamada.Text = "adminpr" Or lblllamada.Text = "checkinNew" Or lblllamada.Text = "changehab"
+        Return lblllamada.Text = "adminpr" Or lblllamada.Text = "checkinNew" Or lblllamada.Text = "changehab" Or lblllamada.Text = "reserva"
     End Function
 
     Private Sub Habitaciones_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
@@ -133,6 +133,9 @@ Public Class Habitaciones
                 ntipo = TiposHabitacionesINT(CheckInOutDone.lblTipoHabitacion.Text)
                 ncat = CategoriasHabitacionesINT(CheckInOutDone.lblNrocamas.Text)
                 ncuenta = CInt(Val(CheckInOutDone.lblNroCuenta.Text))
+            Case "reserva"
+                ntipo = TiposHabitacionesINT(Reservaciones.cmbtipo.Text)
+                ncat = CategoriasHabitacionesINT(Reservaciones.cmbnrocamas.Text)
         End Select
         If EsSelector() Then
             If ncuenta > 0 Then
@@ -324,6 +327,15 @@ Public Class Habitaciones
                 EditChangeHabit.lblnrohab.Text = code
                 EditChangeHabit.lblhabdescribe.Text = db1.Item(1, slrow).Value.ToString
                 EditChangeHabit.lblubica.Text = db1.Item(2, slrow).Value.ToString
+                Me.Close()
+            Case "reserva"
+                ' The reservation takes the room and its default price plan.
+                Dim t As DataTable = ConsultaParam("SELECT hdes,hubica,hidplan FROM habitas WHERE hcode=@c", "@c", code)
+                If t.Rows.Count = 0 Then Exit Sub
+                Reservaciones.lblnrohab.Text = code
+                Reservaciones.lblhabdescribe.Text = t.Rows(0)("hdes").ToString.ToUpper
+                Reservaciones.lblubica.Text = UbicaHabSTR(CInt(Val(t.Rows(0)("hubica").ToString)))
+                If Val(t.Rows(0)("hidplan").ToString) > 0 Then Reservaciones.DefinirPlanenBase(CInt(Val(t.Rows(0)("hidplan").ToString)))
                 Me.Close()
             Case Else
                 FindHabita(code)

@@ -3,8 +3,8 @@
 ''' (paplica), currency (pmoneydif), tax (piva) and its prices: pt1 the night, pt2 the second
 ''' price (B), pt3 the short stay and pt4 the medium stay. From the main menu it is the plans
 ''' master (saving asks for permission 66, deleting for 123). Opened with lblllamada set to
-''' "adminpr", "checknew" or "ReservacionesNew" and the room category in cmbaplicplan.Tag, it
-''' lists that category's plans and hands the chosen one to the caller's DefinirPlanenBase.
+''' "adminpr", "checknew", "ReservacionesNew" or "reserva" (Reservaciones) and the room category in
+''' cmbaplicplan.Tag, it lists that category's plans and hands the chosen one to the caller's DefinirPlanenBase.
 ''' </summary>
 Public Class Planes
     Public Sub New()
@@ -18,7 +18,7 @@ Public Class Planes
     End Sub
 
     Private Function EsSelector() As Boolean
-        Return lblllamada.Text = "adminpr" Or lblllamada.Text = "checknew" Or lblllamada.Text = "ReservacionesNew"
+        Return lblllamada.Text = "adminpr" Or lblllamada.Text = "checknew" Or lblllamada.Text = "ReservacionesNew" Or lblllamada.Text = "reserva"
     End Function
 
     Private Sub Planes_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
@@ -145,6 +145,8 @@ Public Class Planes
                 CheckInOutDone.DefinirPlanenBase(idplan, CheckInOutDone.cmbestadia.Text)
             Case "ReservacionesNew"
                 ReservasNew.DefinirPlanenBase(idplan, ReservasNew.cmbestadia.Text)
+            Case "reserva"
+                Reservaciones.DefinirPlanenBase(idplan)
         End Select
         Me.Close()
     End Sub

@@ -60,11 +60,13 @@ Partial Public Class Reservaciones
     End Sub
 
     ''' <summary>
-    ''' Opens a new reservation for editing on its first step, as tlcancel undoes it.
+    ''' Opens a new reservation for editing on its first step, as tlcancel undoes it; a
+    ''' reservation is a night stay, so it starts with the hotel's check-in and check-out hours.
     ''' </summary>
     Private Sub NuevaReservacion()
         Toacc = 0
         Mi_carga(False)
+        TimeProcess(Amor.EstadiasSTR(1))
         LlenarReservasHabit(0)
         LlenarServicios(0)
         LocalHabitaclear()
@@ -129,6 +131,30 @@ Partial Public Class Reservaciones
         Planes.ShowDialog()
         CalcPlanxprecio()
     End Sub
+
+    ''' <summary>
+    ''' Takes the price plan bfind for the room to include (from the room pickers): description,
+    ''' currency, tax and night price. False when there is no such plan; its fields are cleared.
+    ''' </summary>
+    Friend Function DefinirPlanenBase(ByVal bfind As Integer) As Boolean
+        Dim t As DataTable = ConsultaParam("select pidplan,pdes,pmoneydif,piva,paplica,pt1 from planes where pidplan=@p", "@p", bfind)
+        If t.Rows.Count = 0 Then
+            lblidplan.Text = 0
+            lblplanf.Text = ""
+            lblmoneoriginal1.Text = Mone.ToString
+            lbliva.Text = 0
+            lblotrplan.Text = ""
+            txtELreserva.Text = 0
+            Return False
+        End If
+        lblidplan.Text = Val(t.Rows(0)("pidplan").ToString)
+        lblplanf.Text = t.Rows(0)("pdes").ToString
+        lblmoneoriginal1.Text = DevMonedaSTR(Val(t.Rows(0)("pmoneydif").ToString))
+        lbliva.Text = Val(t.Rows(0)("piva").ToString)
+        lblotrplan.Text = CategoriasHabitacionesSTR(Val(t.Rows(0)("paplica").ToString))
+        txtELreserva.Text = My_Formati(Reemplazardecimales(t.Rows(0)("pt1").ToString), decTot, 1)
+        Return True
+    End Function
 #End Region
 
 #Region "Consulta de disponibilidad"
