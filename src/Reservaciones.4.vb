@@ -37,8 +37,11 @@ Partial Public Class Reservaciones
                 lblabonado.Text = My_Formati(PriceInDifMoneyUPS(Reemplazardecimales(MyData.Rows(0).Item("prabono").ToString), DevMonedaValorcambioInternaDBL(LblmonedaProceso.Text)), decTot, 1)
                 Iscambiado = True
             End If
-            txthoraingreso.Text = MyData.Rows(0).Item("prhin").ToString
-            txthorasalida.Text = MyData.Rows(0).Item("prhout").ToString
+            ' The hours are stored as HHmmss, so "130000" shows as "13:00:00".
+            Dim bus As String = MyData.Rows(0).Item("prhin").ToString
+            txthoraingreso.Text = If(bus = "", "", Strings.Left(bus, 2) & ":" & Mid(bus, 3, 2) & ":" & Mid(bus, 5, 2))
+            bus = MyData.Rows(0).Item("prhout").ToString
+            txthorasalida.Text = If(bus = "", "", Strings.Left(bus, 2) & ":" & Mid(bus, 3, 2) & ":" & Mid(bus, 5, 2))
             cmbambitofly.Text = AmbitoFlySTR(Val(MyData.Rows(0).Item("prambitofly").ToString))
             txtprocedencia.Text = MyData.Rows(0).Item("prlprocedencia").ToString
             txtaerolinea.Text = MyData.Rows(0).Item("praerolinea").ToString
