@@ -355,13 +355,26 @@ Partial Module ModMain
         Return Kresultado
     End Function
     ''' <summary>
-    ''' The lock with its check-in and check-out times: each date takes the time of day given
-    ''' beside it.
+    ''' The version that AdminProceso and Reservaciones call: the lock of a room of their
+    ''' reservation, each date with the time of day given beside it, in the table habitalock that
+    ''' they delete with the reservation's room list.
     ''' </summary>
     Friend Function AddReservHabLocki(ByVal Nidreserva As Integer, ByVal NroHab As String, ByVal NdateIngreso As String, ByVal NdateEgreso As String, ByVal NhoraIngreso As String, ByVal NhoraEgreso As String, ByVal NtiresroCuta As Short) As Boolean
-        Return AddReservHabLocki(Nidreserva, NroHab, CalcularFechayHoraMas(NdateIngreso, NhoraIngreso, 0).ToString("yyyy-MM-dd HH:mm:ss"), CalcularFechayHoraMas(NdateEgreso, NhoraEgreso, 0).ToString("yyyy-MM-dd HH:mm:ss"), NtiresroCuta)
+        Return EjecutaParam("insert into habitalock(hidreserva,hnrohab,hfechain,hfechaout,hstatcta) values(@r,@h,@i,@o,@s)", "@r", Nidreserva, "@h", NroHab,
+                            "@i", CalcularFechayHoraMas(NdateIngreso, NhoraIngreso, 0), "@o", CalcularFechayHoraMas(NdateEgreso, NhoraEgreso, 0), "@s", NtiresroCuta)
     End Function
-    Friend Function AddHabitacInReservai(ByVal Nidreserva As Integer, ByVal NroHab As String, ByVal NfechaReserva As String, ByVal NdateIngreso As String, ByVal NdateEgreso As String, ByVal NtipoHab As Integer, ByVal NcategoriaHab As Integer, ByVal Nplan As Integer, ByVal Nprice1 As Double, ByVal Nmoneda As String, ByVal Ntax As Integer, ByVal Nnoches As Integer, ByVal Nidhuesped As Integer, ByVal NidCliente As Integer, ByVal Npfact As Integer, ByVal Pnfood As Integer, ByVal PtotalFood As Double, ByVal PTaxOris As Double, Optional ByVal pitemcode As String = "") As Boolean
+    ''' <summary>
+    ''' The version that AdminProceso and Reservaciones call (no item code): a room of their
+    ''' reservation's list, in the table reservlst that they read back, count and delete.
+    ''' </summary>
+    Friend Function AddHabitacInReservai(ByVal Nidreserva As Integer, ByVal NroHab As String, ByVal NfechaReserva As String, ByVal NdateIngreso As String, ByVal NdateEgreso As String, ByVal NtipoHab As Integer, ByVal NcategoriaHab As Integer, ByVal Nplan As Integer, ByVal Nprice1 As Double, ByVal Nmoneda As String, ByVal Ntax As Integer, ByVal Nnoches As Integer, ByVal Nidhuesped As Integer, ByVal NidCliente As Integer, ByVal Npfact As Integer, ByVal Pnfood As Integer, ByVal PtotalFood As Double, ByVal PTaxOris As Double) As Boolean
+        Return EjecutaParam("insert into reservlst(pidpresereva,pdatereserva,pdatestart,pdatefinish,ptipo,pcate,pplan,pprice,pmoneydif,ptax,pnoche,phuespedes,pidcliente,pusuario,pfct,pinter,pifood,ptfood,ptaxtoris,ptnrohab,ptlock) " &
+                            "values(@r,@fr,@fi,@fe,@t,@c,@p,@pr,@m,@tx,@n,@h,@cl,@u,@f,0,@nf,@tf,@to,@hab,0)",
+                            "@r", Nidreserva, "@fr", FechaFormatedYMD(NfechaReserva), "@fi", FechaFormatedYMD(NdateIngreso), "@fe", FechaFormatedYMD(NdateEgreso),
+                            "@t", NtipoHab, "@c", NcategoriaHab, "@p", Nplan, "@pr", Nprice1, "@m", DevMonedaID(Nmoneda), "@tx", Ntax, "@n", Nnoches,
+                            "@h", Nidhuesped, "@cl", NidCliente, "@u", UsuarioEnMemoriaTemporal, "@f", Npfact, "@nf", Pnfood, "@tf", PtotalFood, "@to", PTaxOris, "@hab", NroHab)
+    End Function
+    Friend Function AddHabitacInReservai(ByVal Nidreserva As Integer, ByVal NroHab As String, ByVal NfechaReserva As String, ByVal NdateIngreso As String, ByVal NdateEgreso As String, ByVal NtipoHab As Integer, ByVal NcategoriaHab As Integer, ByVal Nplan As Integer, ByVal Nprice1 As Double, ByVal Nmoneda As String, ByVal Ntax As Integer, ByVal Nnoches As Integer, ByVal Nidhuesped As Integer, ByVal NidCliente As Integer, ByVal Npfact As Integer, ByVal Pnfood As Integer, ByVal PtotalFood As Double, ByVal PTaxOris As Double, ByVal pitemcode As String) As Boolean
         Dim Kresultado As Boolean = False
 
         ' These dates keep only the day, unlike the lock rows, which keep the time. pinter and
