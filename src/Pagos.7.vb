@@ -65,9 +65,11 @@ Partial Public Class Pagos
     End Sub
 
     ''' <summary>
-    ''' Changing between one exact payment and several payments starts the payments again.
+    ''' Changing between one exact payment and several payments starts the payments again, once
+    ''' the window is on screen (its designer code checks one of them before any amount is set).
     ''' </summary>
     Private Sub ReiniciarPagos()
+        If Not Visible Then Exit Sub
         ClearPagos()
         ClearParametros()
         CheckIGTF()
