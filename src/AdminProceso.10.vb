@@ -58,7 +58,7 @@ Partial Class AdminProceso
         If Val(lblidcliente.Text) > 0 And lblnombreCliente.Text <> "" Then
             ' Quotes in the ID and name become "´", while in address, phone and email they are
             ' dropped. Everything is then escaped before being joined into the SQL.
-            If CrearVarios("Update prereserv Set prcampo=" & Val(lblaquienfactura.Text) & ",prcicliente='" & MySqlHelper.EscapeString(Replace(lblci.Text.ToUpper, "'", "´")) & "',pridcliente=" & Val(lblidcliente.Text) & ",prname='" & MySqlHelper.EscapeString(Replace(lblnombreCliente.Text, "'", "´")) & "',pridencliente=" & Esther.DevIdentificaINT(lblidentifica.Text) & ",prdir='" & MySqlHelper.EscapeString(Replace(lbldircliente.Text, "'", "")) & "',prtelecliente='" & MySqlHelper.EscapeString(Replace(lbltelcliente.Text, "'", "")) & "',premailcliente='" & MySqlHelper.EscapeString(Replace(lblemailcliente.Text, "'", "")) & "' where prid=" & Val(lblidcta.Text) & ";", 0) Then
+            If CrearVarios("Update prereserv Set prcampo=" & Val(lblaquienfactura.Text) & ",prcicliente='" & MySqlHelper.EscapeString("" & Replace(lblci.Text.ToUpper, "'", "´")) & "',pridcliente=" & Val(lblidcliente.Text) & ",prname='" & MySqlHelper.EscapeString("" & Replace(lblnombreCliente.Text, "'", "´")) & "',pridencliente=" & Esther.DevIdentificaINT(lblidentifica.Text) & ",prdir='" & MySqlHelper.EscapeString("" & Replace(lbldircliente.Text, "'", "")) & "',prtelecliente='" & MySqlHelper.EscapeString("" & Replace(lbltelcliente.Text, "'", "")) & "',premailcliente='" & MySqlHelper.EscapeString("" & Replace(lblemailcliente.Text, "'", "")) & "' where prid=" & Val(lblidcta.Text) & ";", 0) Then
                 FindCuentaLocal(Val(lblidcta.Text))
             End If
         End If
