@@ -1,0 +1,247 @@
+Imports System.Reflection
+
+''' <summary>
+''' The windows no menu opens, shown as their callers set them up: Reservaciones (its
+''' availability query, the reservation and its room with its plan), AdminProceso taking a
+''' reservation from Reservaciones, and Pagos paying and issuing a sale handed by ventas.
+''' </summary>
+<Collection("BaseDeDatos")>
+Public Class VentanasSinMenuTests
+    Implements IDisposable
+    Private ReadOnly bd As BaseDePruebas
+    Private ReadOnly Carpeta As String = IO.Path.Combine(IO.Path.GetTempPath(), "sinmenu" & Guid.NewGuid.ToString("N")) & "\"
+
+    Public Sub New(ByVal bd As BaseDePruebas)
+        Me.bd = bd
+        Assert.True(CargarSetupValues())
+        RutaMain.Length = 0 : RutaMain.Append(Carpeta)
+        IO.Directory.CreateDirectory(Carpeta & EmpFolder & "Data")
+        bd.Valor("UPDATE dailydat SET destadodia=0, dfecha1=CURDATE() WHERE ddecovi=10")
+        OperadorDiariodeTurno = "CAJERO1" : EstacionDiarioTurno = "CAJA1"
+        bd.Valor("INSERT INTO usuarios(`user`,logsg,permisos,lclave) SELECT 'VS-SUPERVISOR','25','',SHA2('x',256) FROM dual WHERE NOT EXISTS(SELECT 1 FROM usuarios WHERE `user`='VS-SUPERVISOR')")
+        With Hotel.My.MyProject.Forms
+            If Not .Main.Visible Then
+                Dim d As New Dialogos
+                d.Ejecutar(Sub() .Main.Show())
+            End If
+            .Main.UpdateHeres()
+            .Main.lblfecaja.Text = Today.ToString("dd/MM/yyyy")
+        End With
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If f IsNot Hotel.My.MyProject.Forms.Main Then f.Close() : f.Dispose()
+        Next
+        With Hotel.My.MyProject.Forms
+            .Habitaciones = Nothing : .Planes = Nothing : .Reservaciones = Nothing : .AdminProceso = Nothing
+            .fmanual = Nothing : .Pagos = Nothing : .ventas = Nothing : .Restaurantset = Nothing : .Password = Nothing
+        End With
+        IO.Directory.Delete(Carpeta, True)
+    End Sub
+
+    ''' <summary>
+    ''' Answers the windows a job opens with the step given for their type, once each time one is
+    ''' shown; the step runs from a timer of its own, so the windows it opens are answered too.
+    ''' </summary>
+    Private Shared Function Pasos(ByVal porVentana As Dictionary(Of String, Action(Of Form))) As Func(Of Form, Boolean)
+        Dim enCurso As New HashSet(Of Form)
+        Return Function(f As Form)
+                   enCurso.RemoveWhere(Function(x) x.IsDisposed OrElse Not x.Visible)
+                   If enCurso.Contains(f) Then Return True
+                   Dim paso As Action(Of Form) = Nothing
+                   If Not porVentana.TryGetValue(f.GetType.Name, paso) Then Return False
+                   enCurso.Add(f)
+                   Dim reloj As New Timer With {.Interval = 20}
+                   AddHandler reloj.Tick, Sub()
+                                              reloj.Stop()
+                                              paso(f)
+                                          End Sub
+                   reloj.Start()
+                   Return True
+               End Function
+    End Function
+
+    ''' <summary>A character typed on a control, as its KeyPress event sees it (and leaves it).</summary>
+    Private Shared Function Tecla(ByVal c As Control, ByVal k As Char) As KeyPressEventArgs
+        Dim e As New KeyPressEventArgs(k)
+        GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {e})
+        Return e
+    End Function
+
+    ''' <summary>Focus coming into a control (a tab page), as its Enter event sees it.</summary>
+    Private Shared Sub Entrar(ByVal c As Control)
+        GetType(Control).GetMethod("OnEnter", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>Makes the grid row whose given column holds valor the current one.</summary>
+    Private Shared Sub Fila(ByVal g As DataGridView, ByVal columna As Object, ByVal valor As String)
+        Dim r As DataGridViewRow = g.Rows.Cast(Of DataGridViewRow)().First(Function(x) CStr(x.Cells(columna).Value) = valor)
+        g.CurrentCell = r.Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub ReservacionesConsultaReservaEIncluyeLaHabitacionConSuPlan()
+        bd.Valor("INSERT INTO planes(paplica,pdes,pt1,pt2,piva,pmoneydif) VALUES(12,'PLAN VS',100,90,0,0)")
+        Dim plan As String = CStr(bd.Valor("select max(pidplan) from planes"))
+        bd.Valor("INSERT INTO habitas(hcode,htipo,hcat,hdes,hidplan,hstatusbusy,hclean,hreserva) VALUES('VS-101',5,12,'SALA VS'," & plan & ",0,0,0)")
+        Dim r As Reservaciones = Hotel.My.MyProject.Forms.Reservaciones
+        Dim d As New Dialogos
+        d.OtraVentana = Pasos(New Dictionary(Of String, Action(Of Form)) From {
+            {"Habitaciones", Sub(f)
+                                 Dim h As Habitaciones = CType(f, Habitaciones)
+                                 Fila(h.db1, 0, "VS-101")
+                                 h.tlseleccionar.PerformClick()
+                             End Sub},
+            {"Planes", Sub(f)
+                           Dim p As Planes = CType(f, Planes)
+                           Fila(p.dbtabla, "pidplan", plan)
+                           p.tlseleccionar.PerformClick()
+                       End Sub}})
+        Dim libres As New List(Of String)
+        Dim enPaso1 As Integer = -1
+        d.Ejecutar(Sub()
+                       r.Show()
+                       ' The query: two nights for two adults; Enter walks its fields.
+                       r.tlnuevaconsulta.PerformClick()
+                       r.date2cn.Value = r.date1cn.Value.AddDays(2)
+                       r.nhuespedadulto.Value = 2
+                       Tecla(r.nhabitacn, Chr(13))
+                       Assert.Same(r.nhuespedadulto, r.ActiveControl)
+                       r.tlcheck.PerformClick()
+                       libres.AddRange(r.dbx.Rows.Cast(Of DataGridViewRow).Select(Function(x) CStr(x.Cells(0).Value)))
+                       r.tloksi.PerformClick()
+                       r.txtnombre.Text = "CLIENTE VS"
+                       r.txtnhuesped.Text = "HUESPED VS"
+                       ' Step 2 needs step 1 saved first.
+                       Entrar(r.TabReserva2)
+                       enPaso1 = r.tab2.SelectedIndex
+                       r.tlsave.PerformClick()
+                       r.cmbtipo.Text = TiposHabitacionesSTR(5)
+                       r.cmbnrocamas.Text = CategoriasHabitacionesSTR(12)
+                       r.Verificardisponibilidad()
+                       r.btnhabita.PerformClick()
+                       r.btnplan.PerformClick()
+                       r.tlincluir.PerformClick()
+                   End Sub)
+
+        Assert.Contains(libres, Function(x) x.EndsWith(" " & TiposHabitacionesSTR(5) & " " & CategoriasHabitacionesSTR(12) & " Disponibles"))
+        Assert.Contains("Antes de ir a los siguientes pasos de la Reserva es necesario Guardar en el Paso 1", d.Mensajes)
+        Assert.Equal(0, enPaso1)
+        Dim id As String = r.lblidreserva.Text
+        Assert.Equal("CLIENTE VS|HUESPED VS|2|2|" & Today.AddDays(2).ToString("yyyy-MM-dd"),
+                     CStr(bd.Valor("select concat_ws('|',prname,prnamehuesped,pradultos,prnoches,date(prchout)) from prereserv where prid=" & id)))
+        ' The room taken with its plan's night price, locked for the stay; the reservation complete.
+        Assert.Equal("VS-101|" & plan & "|100|2", CStr(bd.Valor("select concat_ws('|',ptnrohab,pplan,pprice,pnoche) from reservlst where pidpresereva=" & id)))
+        Assert.Equal(1L, CLng(bd.Valor("select count(*) from habitalock where hnrohab='VS-101' and hidreserva=" & id)))
+        Assert.Equal("2|200", CStr(bd.Valor("select concat_ws('|',prstatus,prtotal) from prereserv where prid=" & id)))
+        Assert.Equal(1, r.dbreser.RowCount)
+        Assert.Equal("100", r.lblporcent.Text)
+    End Sub
+    ''' <summary>A click on a control that has no button of its own (a grid).</summary>
+    Private Shared Sub Clic(ByVal c As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    <Fact>
+    Public Sub AdminProcesoTomaLaReservaDesdeReservacionesYGuardaLaCuenta()
+        Dim hoy As String = Today.ToString("yyyy-MM-dd"), manana As String = Today.AddDays(1).ToString("yyyy-MM-dd")
+        bd.Valor("INSERT INTO prereserv(prdatersv,prchin,prchout,prhin,prhout,prnoches,prnrohabita,pradultos,prname,prnamehuesped,prstatus,prcheck) VALUES('" & hoy & "','" & hoy & "','" & manana & "','130000','110000',1,1,2,'TITULAR AP','HUESPED AP',2,0)")
+        Dim id As String = CStr(bd.Valor("select max(prid) from prereserv"))
+        bd.Valor("INSERT INTO reservlst(pidpresereva,pdatereserva,pdatestart,pdatefinish,ptipo,pcate,pprice,pnoche,ptnrohab) VALUES(" & id & ",'" & hoy & "','" & hoy & "','" & manana & "',1,1,50,1,'AP-201')")
+        Dim a As AdminProceso = Hotel.My.MyProject.Forms.AdminProceso
+        a.lblllamada.Text = "0"
+        Dim d As New Dialogos
+        d.OtraVentana = Pasos(New Dictionary(Of String, Action(Of Form)) From {
+            {"Reservaciones", Sub(f)
+                                  Dim r As Reservaciones = CType(f, Reservaciones)
+                                  Fila(r.db1, 1, id)
+                                  Clic(r.db1)
+                                  Tecla(r.db1, Chr(13))
+                              End Sub}})
+        Dim enPaso1 As Integer = -1
+        d.Ejecutar(Sub()
+                       a.Show()
+                       a.cmbestadia.Text = EstadiasSTR(1)
+                       a.btnreserva.PerformClick()
+                       Entrar(a.tcliente)
+                       enPaso1 = a.tab2.SelectedIndex
+                       a.tlsave.PerformClick()
+                       Entrar(a.tcheckout)
+                   End Sub)
+        Assert.Equal(id, a.lblidreserva.Text)
+        Assert.Equal(0, enPaso1)
+        Assert.Contains("Antes de ir a los siguientes pasos de la Reserva es necesario Guardar en el Paso 1", d.Mensajes)
+        Assert.Contains("¡Cuenta Modificada Satisfactoriamente!", d.Mensajes)
+        ' The reservation became the account (checked, from itself), its guest and room kept.
+        Assert.Equal("1|" & id & "|HUESPED AP", CStr(bd.Valor("select concat_ws('|',prcheck,pridreservaantes,prnamehuesped) from prereserv where prid=" & id)))
+        Assert.Equal("AP-201", CStr(bd.Valor("select group_concat(ptnrohab) from reservlst where pidpresereva=" & id)))
+        Assert.Equal("AP-201|1", CStr(bd.Valor("select group_concat(concat_ws('|',hnrohab,hstatcta)) from habitalock where hidreserva=" & id)))
+    End Sub
+    <Fact>
+    Public Sub PagosCobraLaVentaQueLeDaVentasYLaEmiteFacturadaAMano()
+        bd.Valor("INSERT INTO productos(pcode,pdescribe,pventa1,piva,pexiste,pcosto,pmedida,pdepartamento) VALUES('VS-PLATO','PLATO VS',115,1,10,40,'UND','COMIDAS')")
+        ' This station may invoice (by hand, no printer needed).
+        Dim v(99) As String
+        For i As Integer = 0 To 99 : v(i) = "Ü" : Next
+        v(1) = "Ü1"
+        IO.File.WriteAllLines(Carpeta & EmpFolder & "Data\" & YoSoy & "_con.ini", v)
+        CONF_LOCAL_open()
+        Pfiscal = False
+        Dim efectivo As String = "", telefono As Char = "x"c, enContado As Boolean = False
+        Dim d As New Dialogos
+        d.OtraVentana = Pasos(New Dictionary(Of String, Action(Of Form)) From {
+            {"Password", Sub(f)
+                             Dim c As Password = CType(f, Password)
+                             c.cmbusuario.Text = "VS-SUPERVISOR" : c.txtclave.Text = "x"
+                             c.BtnYes.PerformClick()
+                         End Sub},
+            {"ventas", Sub(f)
+                           Dim vt As ventas = CType(f, ventas)
+                           If Not vt.EscogerCantidadToolStripMenuItem.Checked Then vt.EscogerCantidadToolStripMenuItem.PerformClick()
+                           vt.txtsearch.Text = "VS-PLATO"
+                           vt.EjecutarTxtSearckProcess()
+                           vt.txtcant.Text = "2"
+                           Tecla(vt.txtcant, Chr(13))
+                           ' The sale goes to the payment screen as ventas hands it to PagoNew.
+                           Dim pg As Pagos = Hotel.My.MyProject.Forms.Pagos
+                           pg.Tag = ""
+                           pg.lblllamada.Text = 0
+                           pg.ShowDialog()
+                           If vt.Visible Then vt.Close()
+                       End Sub},
+            {"Pagos", Sub(f)
+                          Dim pg As Pagos = CType(f, Pagos)
+                          pg.btncash.PerformClick()
+                          efectivo = pg.lblcash.Text
+                          telefono = Tecla(pg.txttelcaja, "x"c).KeyChar
+                          ' No customer, no credit: the sale stays a cash one.
+                          Entrar(pg.TabPage4)
+                          enContado = pg.tabformasp.SelectedTab Is pg.TabPage3
+                          pg.FacturadoManualmenteToolStripMenuItem.PerformClick()
+                      End Sub},
+            {"fmanual", Sub(f)
+                            Dim m As fmanual = CType(f, fmanual)
+                            m.TxtNumero.Text = "VS-7001"
+                            m.BtnAceptar.PerformClick()
+                        End Sub}})
+        Dim rest As Restaurantset = Hotel.My.MyProject.Forms.Restaurantset
+        Try
+            d.Ejecutar(Sub()
+                           Hotel.My.MyProject.Forms.Main.RestaurantToolStripMenuItem.PerformClick()
+                           rest.Panel2.Controls.OfType(Of Button)().First(Function(b) b.Text = "11").PerformClick()
+                       End Sub)
+        Finally
+            rest.Close()
+        End Try
+        Assert.Equal(230.0, NumeroDe(efectivo))
+        Assert.Equal(Chr(0), telefono)
+        Assert.True(enContado)
+        Assert.Contains("¡Debe existir un cliente con un limite de credito asignado!", d.Mensajes)
+        ' 2 x 115 with its tax inside, paid in cash and stored with the number written by hand.
+        Dim pedido As String = CStr(bd.Valor("select fpedid from ventas where fmensaje='Mesa 11' order by id desc limit 1"))
+        Assert.Equal("VS-7001|230|CONTADO", CStr(bd.Valor("select concat_ws('|',fnumero,ftotal,fcondicion) from ventas where fpedid=" & pedido)))
+        Assert.Equal(230.0, CDbl(bd.Valor("select sum(smontob) from ispagos where sidped=" & pedido)))
+        Assert.Equal(8.0, CDbl(bd.Valor("select pexiste from productos where pcode='VS-PLATO'")))
+    End Sub
+End Class
