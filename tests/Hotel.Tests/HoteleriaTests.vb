@@ -1,4 +1,3 @@
-Imports System.Reflection
 
 ''' <summary>
 ''' The hotel: the lobby and its reservation (rooms, plan, holder), check-in, the account's bill and
@@ -64,47 +63,11 @@ Public Class HoteleriaTests
         Return True
     End Function
 
-    ''' <summary>
-    ''' Answers the windows a job opens with the step given for their type (the permission prompt
-    ''' always), once each time one is shown; the step runs from a timer of its own, so the windows
-    ''' it opens are answered too. Windows with no step are closed.
-    ''' </summary>
+    ''' <summary>The windows a job opens answered with their steps, and the permission prompt always.</summary>
     Private Shared Function Pasos(ByVal porVentana As Dictionary(Of String, Action(Of Form))) As Func(Of Form, Boolean)
-        Dim enCurso As New HashSet(Of Form)
-        Return Function(f As Form)
-                   If Clave(f) Then Return True
-                   enCurso.RemoveWhere(Function(x) x.IsDisposed OrElse Not x.Visible)
-                   If enCurso.Contains(f) Then Return True
-                   Dim paso As Action(Of Form) = Nothing
-                   If Not porVentana.TryGetValue(f.GetType.Name, paso) Then Return False
-                   enCurso.Add(f)
-                   Dim reloj As New Timer With {.Interval = 20}
-                   AddHandler reloj.Tick, Sub()
-                                              reloj.Stop()
-                                              paso(f)
-                                          End Sub
-                   reloj.Start()
-                   Return True
-               End Function
+        Dim resto As Func(Of Form, Boolean) = Gestos.Pasos(porVentana)
+        Return Function(f As Form) Clave(f) OrElse resto(f)
     End Function
-
-    ''' <summary>A key pressed on a control, as its KeyDown and KeyPress events see it.</summary>
-    Private Shared Sub Tecla(ByVal c As Control, ByVal k As Keys)
-        Dim t As Type = GetType(Control)
-        t.GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)})
-        If k = Keys.Enter Then t.GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyPressEventArgs(Chr(13))})
-    End Sub
-
-    ''' <summary>A click on a control, as its Click event sees it.</summary>
-    Private Shared Sub Clic(ByVal c As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
-    End Sub
-
-    ''' <summary>Makes the grid row whose given column holds valor the current one.</summary>
-    Private Shared Sub Fila(ByVal g As DataGridView, ByVal columna As Integer, ByVal valor As String)
-        Dim r As DataGridViewRow = g.Rows.Cast(Of DataGridViewRow)().First(Function(x) CStr(x.Cells(columna).Value) = valor)
-        g.CurrentCell = r.Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
-    End Sub
 
     Private Shared Function Sql(ByVal d As Date) As String
         Return d.ToString("yyyy-MM-dd HH:mm:ss")

@@ -72,13 +72,6 @@ Public Class InventarioTests
         Return Ventanas.Main.MdiChildren.OfType(Of T)().Single()
     End Function
 
-    ''' <summary>
-    ''' Presses a key in a control, as the windows that act on Enter expect it.
-    ''' </summary>
-    Private Sub Tecla(ByVal caja As Control, ByVal c As Char)
-        GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(caja, {New KeyPressEventArgs(c)})
-    End Sub
-
     Private Sub Escribir(ByVal caja As TextBox, ByVal texto As String)
         caja.Text = texto
         Tecla(caja, ChrW(13))
@@ -141,7 +134,7 @@ Public Class InventarioTests
                    Dim codigo As String = cola.Dequeue()
                    Escribir(b.TextBox1, codigo)
                    b.db1.CurrentCell = b.db1.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = codigo).Cells(0)
-                   GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(b.db1, {EventArgs.Empty})
+                   Clic(b.db1)
                    b.Tladd.PerformClick()
                End Sub
     End Function
@@ -262,7 +255,7 @@ Public Class InventarioTests
     Private Sub ElegirEnLista(ByVal lista As ListOc, ByVal nro As Integer)
         Dim fila As DataGridViewRow = lista.dbhistoric.Rows.Cast(Of DataGridViewRow)().First(Function(r) Val(CStr(r.Cells(1).Value)) = nro)
         lista.dbhistoric.CurrentCell = fila.Cells(1)
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(lista.dbhistoric, {EventArgs.Empty})
+        Clic(lista.dbhistoric)
         GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(lista.dbhistoric, {EventArgs.Empty})
         If Not lista.Modal Then Application.DoEvents()
     End Sub

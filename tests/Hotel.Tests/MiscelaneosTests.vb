@@ -92,13 +92,6 @@ Public Class MiscelaneosTests
     End Sub
 
     ''' <summary>
-    ''' Presses a key in a text box, as the windows that act on Enter expect it.
-    ''' </summary>
-    Private Sub Tecla(ByVal caja As TextBox, ByVal c As Char)
-        GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(caja, {New KeyPressEventArgs(c)})
-    End Sub
-
-    ''' <summary>
     ''' The rows of the listing that the print preview of ImprimirListado shows.
     ''' </summary>
     Private Function ListadoMostrado(ByVal titulo As String) As DataTable

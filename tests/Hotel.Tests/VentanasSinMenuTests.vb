@@ -1,4 +1,3 @@
-Imports System.Reflection
 
 ''' <summary>
 ''' The windows no menu opens, shown as their callers set them up: Reservaciones (its
@@ -38,46 +37,6 @@ Public Class VentanasSinMenuTests
             .fmanual = Nothing : .Pagos = Nothing : .ventas = Nothing : .Restaurantset = Nothing : .Password = Nothing
         End With
         IO.Directory.Delete(Carpeta, True)
-    End Sub
-
-    ''' <summary>
-    ''' Answers the windows a job opens with the step given for their type, once each time one is
-    ''' shown; the step runs from a timer of its own, so the windows it opens are answered too.
-    ''' </summary>
-    Private Shared Function Pasos(ByVal porVentana As Dictionary(Of String, Action(Of Form))) As Func(Of Form, Boolean)
-        Dim enCurso As New HashSet(Of Form)
-        Return Function(f As Form)
-                   enCurso.RemoveWhere(Function(x) x.IsDisposed OrElse Not x.Visible)
-                   If enCurso.Contains(f) Then Return True
-                   Dim paso As Action(Of Form) = Nothing
-                   If Not porVentana.TryGetValue(f.GetType.Name, paso) Then Return False
-                   enCurso.Add(f)
-                   Dim reloj As New Timer With {.Interval = 20}
-                   AddHandler reloj.Tick, Sub()
-                                              reloj.Stop()
-                                              paso(f)
-                                          End Sub
-                   reloj.Start()
-                   Return True
-               End Function
-    End Function
-
-    ''' <summary>A character typed on a control, as its KeyPress event sees it (and leaves it).</summary>
-    Private Shared Function Tecla(ByVal c As Control, ByVal k As Char) As KeyPressEventArgs
-        Dim e As New KeyPressEventArgs(k)
-        GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {e})
-        Return e
-    End Function
-
-    ''' <summary>Focus coming into a control (a tab page), as its Enter event sees it.</summary>
-    Private Shared Sub Entrar(ByVal c As Control)
-        GetType(Control).GetMethod("OnEnter", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
-    End Sub
-
-    ''' <summary>Makes the grid row whose given column holds valor the current one.</summary>
-    Private Shared Sub Fila(ByVal g As DataGridView, ByVal columna As Object, ByVal valor As String)
-        Dim r As DataGridViewRow = g.Rows.Cast(Of DataGridViewRow)().First(Function(x) CStr(x.Cells(columna).Value) = valor)
-        g.CurrentCell = r.Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
     End Sub
 
     <Fact>
@@ -138,11 +97,6 @@ Public Class VentanasSinMenuTests
         Assert.Equal(1, r.dbreser.RowCount)
         Assert.Equal("100", r.lblporcent.Text)
     End Sub
-    ''' <summary>A click on a control that has no button of its own (a grid).</summary>
-    Private Shared Sub Clic(ByVal c As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
-    End Sub
-
     <Fact>
     Public Sub AdminProcesoTomaLaReservaDesdeReservacionesYGuardaLaCuenta()
         Dim hoy As String = Today.ToString("yyyy-MM-dd"), manana As String = Today.AddDays(1).ToString("yyyy-MM-dd")
