@@ -5,14 +5,15 @@ Partial Module ModMain
 
 #Region "Configuración local del equipo"
     ''' <summary>
-    ''' Loads this workstation's settings from Data\{YoSoy}_con.ini of the company folder, the file
+    ''' The values of this workstation's file, Data\{YoSoy}_con.ini of the company folder, which
     ''' Setup writes one value a line, each after a one-character prefix, in a fixed order (see
-    ''' Conf_Local_Close in Setup.4.vb). A missing file keeps every setting as it is; lines that
-    ''' only keep their place (written as "", "0") are skipped.
+    ''' Conf_Local_Close in Setup.4.vb): the lines without their prefix, at least 100 of them, as a
+    ''' file written by an older version is shorter and its missing lines read as "". Nothing when
+    ''' the file is missing or cannot be read (the error is logged).
     ''' </summary>
-    Friend Sub CONF_LOCAL_open()
+    Friend Function LeerConfLocal() As List(Of String)
         Dim archivo As String = RutaMain.ToString & EmpFolder & "Data\" & YoSoy & "_con.ini"
-        If Not My.Computer.FileSystem.FileExists(archivo) Then Exit Sub
+        If Not My.Computer.FileSystem.FileExists(archivo) Then Return Nothing
         Dim v As New List(Of String)
         Dim canal As Integer = FreeFile()
         Try
@@ -24,12 +25,21 @@ Partial Module ModMain
         Catch ex As Exception
             FileClose(canal)
             Errores_locales(Err.Number, ex.Message, "Abriendo configuración de valores locales")
-            Exit Sub
+            Return Nothing
         End Try
-        ' A file written by an older version is shorter; the missing lines read as "".
         Do While v.Count < 100
             v.Add("")
         Loop
+        Return v
+    End Function
+
+    ''' <summary>
+    ''' Loads this workstation's settings from its file (LeerConfLocal). A missing file keeps every
+    ''' setting as it is; lines that only keep their place (written as "", "0") are skipped.
+    ''' </summary>
+    Friend Sub CONF_LOCAL_open()
+        Dim v As List(Of String) = LeerConfLocal()
+        If v Is Nothing Then Exit Sub
 
         claveBeginDay = Val(v(0)) = 1
         prohibirfact = Val(v(1)) = 1

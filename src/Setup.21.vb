@@ -56,29 +56,12 @@ Partial Public Class Setup
     End Sub
 
     ''' <summary>
-    ''' Reads this workstation's file back into the screen, line by line in the order
+    ''' Reads this workstation's file (LeerConfLocal) back into the screen, line by line in the order
     ''' Conf_Local_Close writes it. A missing file leaves the screen as CargarSetup filled it.
     ''' </summary>
     Private Sub Conf_Local_Open()
-        Dim MyPatch As String = RutaMain.ToString & EmpFolder & "Data\" & YoSoy & "_con.ini"
-        If Not My.Computer.FileSystem.FileExists(MyPatch) Then Exit Sub
-        Dim v As New List(Of String)
-        Dim canal As Integer = FreeFile()
-        Try
-            FileOpen(canal, MyPatch, OpenMode.Input)
-            Do While Not EOF(canal)
-                v.Add(Mid(LineInput(canal), 2))
-            Loop
-            FileClose(canal)
-        Catch ex As Exception
-            FileClose(canal)
-            Errores_locales(Err.Number, ex.Message, "Abriendo configuración de valores locales")
-            Exit Sub
-        End Try
-        ' A file written by an older version is shorter; the missing lines read as "".
-        Do While v.Count < 100
-            v.Add("")
-        Loop
+        Dim v As List(Of String) = LeerConfLocal()
+        If v Is Nothing Then Exit Sub
         PonerMarca(chkstartday, v(0))
         PonerMarca(chkfacturaraqui, v(1))
         PonerMarca(chkyesf2, v(2))
