@@ -124,63 +124,27 @@ Partial Module ModMain
             ' with it.
             If detallepagoIF <> "" Then detallepagoIF = " " & detallepagoIF.Replace(Elquemonstris, "")
 
-            Dim antipTran As Boolean = True
             ' Negative amounts such as change rows are left out of every slot.
-            If ElMontoVal < 0 Then antipTran = False
-            If antipTran Then
-                ' Local-currency category 1 and unknown categories add to slot 0 with no detail
-                ' text; foreign currency in categories 1, 4, 9 and unknown goes to slot 4 or 10.
-                Select Case categoriamedio
-                    Case 1
-                        If monedCV = Mone.ToString Then
-                            ElValorMontosDBL(0) += ElMontoVal
-                        Else
-                            ElValorMontosDBL(4) += ElMontoVal
-                            ElValorPagoDetallesSTR(4) = Elquemonstris & " " & cuota_texto & detallepagoIF
-                        End If
-                    Case 2
-                        ElValorMontosDBL(1) += ElMontoVal
-                        ElValorPagoDetallesSTR(1) = Elquemonstris & " " & cuota_texto & detallepagoIF
-                    Case 3
-                        ElValorMontosDBL(2) += ElMontoVal
-                        ElValorPagoDetallesSTR(2) = Elquemonstris & " " & cuota_texto & detallepagoIF
-                    Case 4
-                        If monedCV = Mone.ToString Then
-                            ElValorMontosDBL(3) += ElMontoVal
-                            ElValorPagoDetallesSTR(3) = Elquemonstris & " " & cuota_texto & detallepagoIF
-                        Else ' monedad extranjera
-                            ElValorMontosDBL(10) += ElMontoVal
-                            ElValorPagoDetallesSTR(10) = Elquemonstris & " " & cuota_texto & detallepagoIF
-                        End If
-                    Case 5
-                        ElValorMontosDBL(6) += ElMontoVal
-                        ElValorPagoDetallesSTR(6) = Elquemonstris & " " & cuota_texto & detallepagoIF
-                    Case 6
-                        ElValorMontosDBL(11) += ElMontoVal
-                        ElValorPagoDetallesSTR(11) = Elquemonstris & " " & cuota_texto & detallepagoIF
-                    Case 7
-                        ElValorMontosDBL(7) += ElMontoVal
-                        ElValorPagoDetallesSTR(7) = Elquemonstris & " " & cuota_texto & detallepagoIF
-                    Case 8
-                        ElValorMontosDBL(9) += ElMontoVal
-                        ElValorPagoDetallesSTR(9) = Elquemonstris & " " & cuota_texto & detallepagoIF
-                    Case 9
-                        If monedCV = Mone.ToString Then
-                            ElValorMontosDBL(5) += ElMontoVal
-                            ElValorPagoDetallesSTR(5) = Elquemonstris & " " & cuota_texto & detallepagoIF
-                        Else ' monedad extranjera
-                            ElValorMontosDBL(10) += ElMontoVal
-                            ElValorPagoDetallesSTR(10) = Elquemonstris & " " & cuota_texto & detallepagoIF
-                        End If
-                    Case Else
-                        If monedCV = Mone.ToString Then
-                            ElValorMontosDBL(0) += ElMontoVal
-                        Else
-                            ElValorMontosDBL(4) += ElMontoVal
-                            ElValorPagoDetallesSTR(4) = Elquemonstris & " " & cuota_texto & detallepagoIF
-                        End If
-                End Select
-            End If
+            If ElMontoVal < 0 Then Continue For
+            ' The slot of the payment's category; categories 1, 4, 9 and unknown ones go to
+            ' another slot (4 or 10) in a foreign currency.
+            Dim enMoneda As Boolean = monedCV = Mone.ToString
+            Dim slot As Integer
+            Select Case categoriamedio
+                Case 2 : slot = 1
+                Case 3 : slot = 2
+                Case 4 : slot = If(enMoneda, 3, 10)
+                Case 5 : slot = 6
+                Case 6 : slot = 11
+                Case 7 : slot = 7
+                Case 8 : slot = 9
+                Case 9 : slot = If(enMoneda, 5, 10)
+                Case Else : slot = If(enMoneda, 0, 4)
+            End Select
+            ' Amounts add up; the detail keeps the last row of the slot. Slot 0, local cash, has
+            ' no detail text.
+            ElValorMontosDBL(slot) += ElMontoVal
+            If slot <> 0 Then ElValorPagoDetallesSTR(slot) = Elquemonstris & " " & cuota_texto & detallepagoIF
         Next
     End Sub
 #End Region
