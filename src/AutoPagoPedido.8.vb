@@ -167,28 +167,9 @@ Partial Public Class AutoPagoPedido
     ''' </summary>
     Private Sub SumaPagos()
         Dim total As Double = NumeroDe(lblTotalVenta.Text)
-        Dim pagado As Double = 0
-        For j As Integer = 0 To DbPagos.RowCount - 1
-            pagado += NumeroDe(DbPagos.Item(4, j).Value)
-        Next
-        If DbPagos.RowCount > 1 Then
-            lblpgo.Text = Esther.DevCategoriaMedioPagoSTR(11)
-        ElseIf DbPagos.RowCount = 1 Then
-            lblpgo.Text = CStr(DbPagos.Item(9, 0).Value)
-        Else
-            lblpgo.Text = ""
-        End If
+        Dim pagado As Double = SumarGridPagos(DbPagos, lblpgo)
         LblPagadoDev.Text = My_Formati(pagado, decTot, 1)
-        If pagado > total Then
-            LblFalta.Text = My_Formati(pagado - total, decTot, 1)
-            Label9.Text = "Vuelto o Cambio" : Label9.ForeColor = Color.Blue
-        ElseIf pagado < total Then
-            LblFalta.Text = My_Formati(total - pagado, decTot, 1)
-            Label9.Text = "Falta" : Label9.ForeColor = Color.Maroon
-        Else
-            LblFalta.Text = My_Formati(0, decTot, 1)
-            Label9.Text = "Pago Exacto" : Label9.ForeColor = Color.Black
-        End If
+        MostrarFaltaOVuelto(total, pagado, LblFalta, Label9)
         LblPagadoE.Text = Mone.ToString & " " & LblPagadoDev.Text
         LblFaltaE.Text = Mone.ToString & " " & LblFalta.Text
         LblPagadoEDIV.Text = ""

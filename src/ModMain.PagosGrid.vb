@@ -34,4 +34,40 @@ Partial Module ModMain
         Next
     End Sub
 
+    ''' <summary>
+    ''' What the rows of a payments grid pay (column 4, in Mone, change given back signed "-"); pago
+    ''' shows how: the method of the only row, the several-methods category for more rows, "" for none.
+    ''' </summary>
+    Friend Function SumarGridPagos(ByVal grid As DataGridView, ByVal pago As Label) As Double
+        Dim pagado As Double = 0
+        For j As Integer = 0 To grid.RowCount - 1
+            pagado += NumeroDe(grid.Item(4, j).Value)
+        Next
+        If grid.RowCount > 1 Then
+            pago.Text = DevCategoriaMedioPagoSTR(11)
+        ElseIf grid.RowCount = 1 Then
+            pago.Text = CStr(grid.Item(9, 0).Value)
+        Else
+            pago.Text = ""
+        End If
+        Return pagado
+    End Function
+
+    ''' <summary>
+    ''' What is missing of the total, or the change owed when more was paid, into falta; titulo says
+    ''' which of the two it is (or an exact payment) in its colour.
+    ''' </summary>
+    Friend Sub MostrarFaltaOVuelto(ByVal total As Double, ByVal pagado As Double, ByVal falta As Label, ByVal titulo As Label)
+        If pagado > total Then
+            falta.Text = My_Formati(pagado - total, decTot, 1)
+            titulo.Text = "Vuelto o Cambio" : titulo.ForeColor = Color.Blue
+        ElseIf pagado < total Then
+            falta.Text = My_Formati(total - pagado, decTot, 1)
+            titulo.Text = "Falta" : titulo.ForeColor = Color.Maroon
+        Else
+            falta.Text = My_Formati(0, decTot, 1)
+            titulo.Text = "Pago Exacto" : titulo.ForeColor = Color.Black
+        End If
+    End Sub
+
 End Module

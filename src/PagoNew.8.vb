@@ -12,34 +12,14 @@ Partial Public Class PagoNew
         deContadoOaCRedito = (lbltipodevenTa.Text = "CREDITO")
         CheckIGTFNew()
         Dim total As Double = NumeroDe(LblFinal.Text)
-        Dim pagado As Double = 0
-        For j As Integer = 0 To DbPagos.RowCount - 1
-            pagado += NumeroDe(DbPagos.Item(4, j).Value)
-        Next
-        If DbPagos.RowCount > 1 Then
-            lblpgo.Text = Esther.DevCategoriaMedioPagoSTR(11)
-        ElseIf DbPagos.RowCount = 1 Then
-            lblpgo.Text = CStr(DbPagos.Item(9, 0).Value)
-        Else
-            lblpgo.Text = ""
-        End If
+        Dim pagado As Double = SumarGridPagos(DbPagos, lblpgo)
         If deContadoOaCRedito Then
             pagado = total
             lblpgo.Text = DevMedioPagoSTR(0)
         End If
         LblPagado.Text = My_Formati(pagado, decTot, 1)
-        BtnVuelto.Enabled = False
-        If pagado > total Then
-            LblFalta.Text = My_Formati(pagado - total, decTot, 1)
-            Label4.Text = "Vuelto o Cambio" : Label4.ForeColor = Color.Blue
-            BtnVuelto.Enabled = Not deContadoOaCRedito
-        ElseIf pagado < total Then
-            LblFalta.Text = My_Formati(total - pagado, decTot, 1)
-            Label4.Text = "Falta" : Label4.ForeColor = Color.Maroon
-        Else
-            LblFalta.Text = My_Formati(0, decTot, 1)
-            Label4.Text = "Pago Exacto" : Label4.ForeColor = Color.Black
-        End If
+        MostrarFaltaOVuelto(total, pagado, LblFalta, Label4)
+        BtnVuelto.Enabled = pagado > total And Not deContadoOaCRedito
         LblFaltaE.ForeColor = Label4.ForeColor
         LblFaltaEDIV.ForeColor = Label4.ForeColor
         LblfinalE.Text = Mone.ToString & " " & My_Formati(total, decTot, 1)
