@@ -19,4 +19,17 @@ Partial Module ModMain
         Return porc
     End Function
 
+    ''' <summary>
+    ''' Asks the discount percentage of a payment window, up to Max_des; where the profile asks so
+    ''' (MdescU) a supervisor allows it first, for motivo. Returns -1 when refused or not given.
+    ''' </summary>
+    Friend Function PedirDescuento(ByVal titulo As String, ByVal actual As Double, ByVal motivo As String) As Double
+        If MdescU Then
+            HRespA = False
+            Seguro(41, motivo)
+            If Not HRespA Then Return -1
+        End If
+        Return PedirPorcentaje(titulo, actual, Max_des)
+    End Function
+
 End Module

@@ -27,20 +27,13 @@ Partial Public Class PagoNew
 
     Private Sub BtnDescuento_Click(sender As Object, e As EventArgs) Handles BtnDescuento.Click
         If Not SinPagosRegistrados() Then Exit Sub
-        If MdescU Then
-            HRespA = False
-            Seguro(41, "Descuento " & LblPedidoE.Text)
-            If Not HRespA Then Exit Sub
-        End If
-        Dim porc As Double = PedirPorcentaje(BtnDescuento.Text, NumeroDe(lblprd.Text), Max_des)
+        Dim porc As Double = PedirDescuento(BtnDescuento.Text, NumeroDe(lblprd.Text), "Descuento " & LblPedidoE.Text)
         If porc < 0 Then Exit Sub
         If Val(lblllamada.Text) = 1 Then
             Facturador.lblprd.Text = porc
             Facturador.AutoSumaFac()
         Else
-            ventas.lblmidesc.Text = porc
-            ventas.AutoSumaFac()
-            ventas.GuardarServicioYDescuento()
+            ventas.PonerPorcentaje(ventas.lblmidesc, porc)
         End If
         RecalcularDesdeOrigen()
     End Sub
@@ -54,9 +47,7 @@ Partial Public Class PagoNew
         If Not SinPagosRegistrados() Then Exit Sub
         Dim porc As Double = PedirPorcentaje(Button3.Text, NumeroDe(ventas.lblmiserv.Text), 0)
         If porc < 0 Then Exit Sub
-        ventas.lblmiserv.Text = porc
-        ventas.AutoSumaFac()
-        ventas.GuardarServicioYDescuento()
+        ventas.PonerPorcentaje(ventas.lblmiserv, porc)
         RecalcularDesdeOrigen()
     End Sub
 

@@ -163,20 +163,13 @@ Partial Public Class Pagos
 
     Private Sub btndescuento_Click(sender As Object, e As EventArgs) Handles btndescuento.Click
         If Not SinPagosHechos() Then Exit Sub
-        If MdescU Then
-            HRespA = False
-            Seguro(41, "Descuento en pago " & lbltotalreal.Text)
-            If Not HRespA Then Exit Sub
-        End If
-        Dim porc As Double = PedirPorcentaje(btndescuento.Text, NumeroDe(lblprd.Text), Max_des)
+        Dim porc As Double = PedirDescuento(btndescuento.Text, NumeroDe(lblprd.Text), "Descuento en pago " & lbltotalreal.Text)
         If porc < 0 Then Exit Sub
         If Val(lblllamada.Text) = 1 Then
             AdminProceso.lblprd.Text = porc
             AdminProceso.SumarCuentas()
         Else
-            ventas.lblmidesc.Text = porc
-            ventas.AutosumaFac()
-            ventas.GuardarServicioYDescuento()
+            ventas.PonerPorcentaje(ventas.lblmidesc, porc)
         End If
         TotalesDesdeOrigen()
     End Sub
@@ -189,9 +182,7 @@ Partial Public Class Pagos
         If Not SinPagosHechos() Then Exit Sub
         Dim porc As Double = PedirPorcentaje(btnservicio.Text, NumeroDe(ventas.lblmiserv.Text), 0)
         If porc < 0 Then Exit Sub
-        ventas.lblmiserv.Text = porc
-        ventas.AutosumaFac()
-        ventas.GuardarServicioYDescuento()
+        ventas.PonerPorcentaje(ventas.lblmiserv, porc)
         TotalesDesdeOrigen()
     End Sub
 

@@ -126,6 +126,16 @@ Partial Public Class ventas
                      "@t", DevTiposPuestosINT(lblTipoPlace.Text), "@c", DevNumeroCuentaAjustadoInt(CInt(Val(lblcuenta.Text))))
     End Sub
 
+    ''' <summary>
+    ''' A discount or service percentage (into lblmidesc or lblmiserv) given on a payment window: the
+    ''' sale is summed again and the percentages are stored with its items.
+    ''' </summary>
+    Friend Sub PonerPorcentaje(ByVal etiqueta As Label, ByVal porc As Double)
+        etiqueta.Text = porc
+        AutoSumaFac()
+        GuardarServicioYDescuento()
+    End Sub
+
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
         ' While an item is located and waits for its quantity, its description blinks.
         If LblCode.Text = "" Then
