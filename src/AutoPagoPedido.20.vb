@@ -44,7 +44,7 @@ Partial Public Class AutoPagoPedido
         TabMain.SelectTab(1)
     End Sub
 
-    Private Sub lblCountIn_Click(sender As Object, e As EventArgs) Handles lblCountIn.Click
+    Private Sub lblCountIn_Click(sender As Object, e As EventArgs) Handles lblCountIn.Click, btnBack.Click, btnBanc2.Click
         TabMain.SelectTab(0)
     End Sub
 
@@ -54,14 +54,6 @@ Partial Public Class AutoPagoPedido
 
     Private Sub lblPagar_Click(sender As Object, e As EventArgs) Handles lblPagar.Click
         TabMain.SelectTab(3)
-    End Sub
-
-    Private Sub btnBack_Click(sender As Object, e As EventArgs) Handles btnBack.Click
-        TabMain.SelectTab(0)
-    End Sub
-
-    Private Sub btnBanc2_Click(sender As Object, e As EventArgs) Handles btnBanc2.Click
-        TabMain.SelectTab(0)
     End Sub
 
     ''' <summary>
