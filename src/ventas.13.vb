@@ -759,9 +759,11 @@ Partial Public Class ventas
 #Region "Lugar, mesonero y reservas"
 
     ''' <summary>
-    ''' Asks the number of another place of the same kind; 0 when cancelled or out of range.
+    ''' Asks the number of another place of the same kind, once this place may be moved
+    ''' (PuedeMoverPuesto); 0 when it may not, or when cancelled or out of range.
     ''' </summary>
     Private Function PedirPuestoDestino(titulo As String) As Integer
+        If Not PuedeMoverPuesto(titulo) Then Return 0
         Dim resp As String = InputBox("Número de " & lblTipoPlace.Text & " destino", titulo)
         Dim destino As Integer = CInt(Val(resp))
         If destino <= 0 Or destino = Val(lblNroPlace.Text) Then Return 0
@@ -774,6 +776,7 @@ Partial Public Class ventas
     End Function
 
     Private Function PuedeMoverPuesto(titulo As String) As Boolean
+        If inEdit Or Isdelivery Then Return False
         Dim tipo As Integer = DevTiposPuestosINT(lblTipoPlace.Text)
         If tipo <> 0 And tipo <> 1 And tipo <> 2 Then
             MsgBox("¡Solo se pueden mover Mesas, Barras o Rápidas!", MsgBoxStyle.Information, titulo)
@@ -799,8 +802,6 @@ Partial Public Class ventas
     ''' Moves the whole place, with all its accounts, to a free place of the same kind.
     ''' </summary>
     Private Sub CambiarLugarToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CambiarLugarToolStripMenuItem.Click
-        If inEdit Or Isdelivery Then Exit Sub
-        If Not PuedeMoverPuesto("Cambiar Lugar") Then Exit Sub
         Dim destino As Integer = PedirPuestoDestino("Cambiar Lugar")
         If destino = 0 Then Exit Sub
         Dim tipo As Integer = DevTiposPuestosINT(lblTipoPlace.Text)
@@ -828,8 +829,6 @@ Partial Public Class ventas
     ''' kind; this place is left free.
     ''' </summary>
     Private Sub UnirOFusionarAOtraMesaBarraToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles UnirOFusionarAOtraMesaBarraToolStripMenuItem.Click
-        If inEdit Or Isdelivery Then Exit Sub
-        If Not PuedeMoverPuesto("Unir o Fusionar") Then Exit Sub
         Dim destino As Integer = PedirPuestoDestino("Unir o Fusionar")
         If destino = 0 Then Exit Sub
         Dim tipo As Integer = DevTiposPuestosINT(lblTipoPlace.Text)
