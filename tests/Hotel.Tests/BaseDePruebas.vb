@@ -38,6 +38,19 @@ Public Class BaseDePruebas
         End Using
     End Function
 
+    ''' <summary>
+    ''' A user of the tests, with the role every permission accepts (25) and the password x,
+    ''' unless it is there already.
+    ''' </summary>
+    Public Sub Usuario(ByVal usuario As String)
+        Using cn As New MySqlConnection(CadenaConexion(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, Nombre))
+            cn.Open()
+            Dim c As New MySqlCommand("INSERT INTO usuarios(`user`,logsg,permisos,lclave) SELECT @u,'25','',SHA2('x',256) FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM usuarios WHERE `user`=@u)", cn)
+            c.Parameters.AddWithValue("@u", usuario)
+            c.ExecuteNonQuery()
+        End Using
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         Using cn As New MySqlConnection(CadenaConexion(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, ""))
             cn.Open()

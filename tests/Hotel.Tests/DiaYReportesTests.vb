@@ -27,13 +27,11 @@ Public Class DiaYReportesTests
         soy_sucursal = False : WhereIam = False : WhitoutSafe = False
         ' No scheduled backup from the main window's clock, except where a test asks for it.
         NBackYesHere1 = False
-        bd.Valor("INSERT INTO usuarios(`user`,logsg,permisos,lclave) SELECT 'PRUEBADIA','25','',SHA2('x',256) FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM usuarios WHERE `user`='PRUEBADIA')")
+        bd.Usuario("PRUEBADIA")
+        ' The day jobs refuse to run with other windows open, as the user closes them first.
         CerrarVentanas()
         ' The program runs with its main window shown; the jobs' windows open inside it.
-        If Not Ventanas.Main.Visible Then
-            Dim d As New Dialogos
-            d.Ejecutar(Sub() Ventanas.Main.Show())
-        End If
+        MostrarMain()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -42,35 +40,10 @@ Public Class DiaYReportesTests
         IO.Directory.Delete(Carpeta.TrimEnd("\"c), True)
     End Sub
 
-    ''' <summary>
-    ''' The program's own instances of its windows, the ones its code reaches as Main, RventasNew...
-    ''' </summary>
-    Private ReadOnly Property Ventanas As Hotel.My.MyProject.MyForms
-        Get
-            Return Hotel.My.MyProject.Forms
-        End Get
-    End Property
-
-    ''' <summary>
-    ''' Answers the permission prompt with the test's administrator.
-    ''' </summary>
+    ''' <summary>Answers the permission prompt with the test's administrator.</summary>
     Private Function Clave(ByVal f As Form) As Boolean
-        Dim p As Password = TryCast(f, Password)
-        If p Is Nothing Then Return False
-        p.cmbusuario.Text = "PRUEBADIA"
-        p.txtclave.Text = "x"
-        p.BtnYes.PerformClick()
-        Return True
+        Return Gestos.Clave(f, "PRUEBADIA")
     End Function
-
-    ''' <summary>
-    ''' The day jobs refuse to run with other windows open, as the user closes them first.
-    ''' </summary>
-    Private Sub CerrarVentanas()
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If f IsNot Ventanas.Main Then f.Close() : f.Dispose()
-        Next
-    End Sub
 
     Private Function EnSql(ByVal d As Date) As String
         Return d.ToString("yyyy-MM-dd")

@@ -98,4 +98,105 @@ Public Module Gestos
         Dim r As DataGridViewRow = g.Rows.Cast(Of DataGridViewRow)().First(Function(x) CStr(x.Cells(columna).Value) = valor)
         g.CurrentCell = r.Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
     End Sub
+
+    ''' <summary>
+    ''' Types a value into a cell of the grid's current row as a person does: edit, type, leave.
+    ''' </summary>
+    Public Sub Escribir(ByVal grid As DataGridView, ByVal columna As String, ByVal valor As String)
+        grid.CurrentCell = grid.CurrentRow.Cells(columna)
+        grid.BeginEdit(True)
+        grid.EditingControl.Text = valor
+        grid.EndEdit()
+    End Sub
+
+    ''' <summary>The permission prompt answered with the user and the password given.</summary>
+    Public Sub Identificarse(ByVal p As Password, ByVal usuario As String, Optional ByVal contrasena As String = "x")
+        p.cmbusuario.Text = usuario
+        p.txtclave.Text = contrasena
+        p.BtnYes.PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' Answers the window when it is the permission prompt, with the test's user given (its
+    ''' password x); False for any other window.
+    ''' </summary>
+    Public Function Clave(ByVal f As Form, ByVal usuario As String) As Boolean
+        Dim p As Password = TryCast(f, Password)
+        If p Is Nothing Then Return False
+        Identificarse(p, usuario)
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Answers the program's text prompt (InputBox) with texto and its accept button.
+    ''' </summary>
+    Public Function Responder(ByVal texto As String) As Func(Of Form, Boolean)
+        Return Function(f As Form)
+                   If f.AcceptButton Is Nothing Then Return False
+                   Dim caja As TextBox = Controles(f).OfType(Of TextBox)().FirstOrDefault()
+                   If caja Is Nothing Then Return False
+                   caja.Text = texto
+                   f.AcceptButton.PerformClick()
+                   Return True
+               End Function
+    End Function
+
+    ''' <summary>The controls inside c, at every depth.</summary>
+    Public Function Controles(ByVal c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control)().SelectMany(Function(h) {h}.Concat(Controles(h)))
+    End Function
+
+    ''' <summary>
+    ''' The rows of the listing that the print preview of ImprimirListado shows.
+    ''' </summary>
+    Public Function ListadoMostrado(ByVal titulo As String) As DataTable
+        Dim vista As PrintPreviewDialog = Application.OpenForms.OfType(Of PrintPreviewDialog)().First(Function(f) f.Text = titulo)
+        Dim evento As FieldInfo = GetType(Drawing.Printing.PrintDocument).GetFields(BindingFlags.NonPublic Or BindingFlags.Instance).First(Function(c) GetType(Drawing.Printing.PrintPageEventHandler).IsAssignableFrom(c.FieldType))
+        Dim listado As Object = CType(evento.GetValue(vista.Document), [Delegate]).GetInvocationList().First().Target
+        Return CType(listado.GetType().GetField("tabla", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(listado), DataTable)
+    End Function
+End Module
+
+''' <summary>The program's windows, as the tests find them and leave them.</summary>
+Public Module VentanasDelPrograma
+    ''' <summary>
+    ''' The program's own instances of its windows, the ones its code reaches as Main, Bancos...
+    ''' </summary>
+    Friend ReadOnly Property Ventanas As Hotel.My.MyProject.MyForms
+        Get
+            Return Hotel.My.MyProject.Forms
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Shows the main window, as the program runs with it shown and the jobs' windows open inside
+    ''' it, with the message boxes its showing opens answered. True when it was hidden until now.
+    ''' </summary>
+    Public Function MostrarMain() As Boolean
+        If Ventanas.Main.Visible Then Return False
+        Call New Dialogos().Ejecutar(Sub() Ventanas.Main.Show())
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Closes and disposes every open window but the main one; with hijas also the windows kept
+    ''' inside the main one, and with instancias also the program's instances of its windows that
+    ''' were closed but stay until disposed.
+    ''' </summary>
+    Public Sub CerrarVentanas(Optional ByVal hijas As Boolean = False, Optional ByVal instancias As Boolean = False)
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If f IsNot Ventanas.Main Then f.Close() : f.Dispose()
+        Next
+        If hijas Then
+            For Each f As Form In Ventanas.Main.MdiChildren
+                f.Close() : f.Dispose()
+            Next
+        End If
+        If instancias Then
+            For Each campo As FieldInfo In GetType(Hotel.My.MyProject.MyForms).GetFields(BindingFlags.Instance Or BindingFlags.Public)
+                Dim f As Form = TryCast(campo.GetValue(Ventanas), Form)
+                If f IsNot Nothing AndAlso f IsNot Ventanas.Main AndAlso Not f.IsDisposed Then f.Dispose()
+            Next
+        End If
+    End Sub
 End Module

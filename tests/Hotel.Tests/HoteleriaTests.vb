@@ -20,12 +20,9 @@ Public Class HoteleriaTests
         RutaLocal.Length = 0 : RutaLocal.Append(Carpeta)
         soy_sucursal = False : WhereIam = False : WhitoutSafe = False
         OperadorDiariodeTurno = "CAJERO1" : EstacionDiarioTurno = "CAJA1"
-        bd.Valor("INSERT INTO usuarios(`user`,logsg,permisos,lclave) SELECT 'PRUEBAHOTEL','25','',SHA2('x',256) FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM usuarios WHERE `user`='PRUEBAHOTEL')")
+        bd.Usuario("PRUEBAHOTEL")
         CerrarVentanas()
-        If Not Ventanas.Main.Visible Then
-            Dim d As New Dialogos
-            d.Ejecutar(Sub() Ventanas.Main.Show())
-        End If
+        MostrarMain()
         Ventanas.Main.lblfecaja.Text = Today.ToString("dd/MM/yyyy")
         Ventanas.Main.lblestado.Text = "Iniciado"
     End Sub
@@ -41,26 +38,9 @@ Public Class HoteleriaTests
 
     Private ReadOnly RutaLocalAntes As String
 
-    Private ReadOnly Property Ventanas As Hotel.My.MyProject.MyForms
-        Get
-            Return Hotel.My.MyProject.Forms
-        End Get
-    End Property
-
-    Private Sub CerrarVentanas()
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If f IsNot Ventanas.Main Then f.Close() : f.Dispose()
-        Next
-    End Sub
-
     ''' <summary>Answers the permission prompt with the test's administrator.</summary>
     Private Shared Function Clave(ByVal f As Form) As Boolean
-        Dim p As Password = TryCast(f, Password)
-        If p Is Nothing Then Return False
-        p.cmbusuario.Text = "PRUEBAHOTEL"
-        p.txtclave.Text = "x"
-        p.BtnYes.PerformClick()
-        Return True
+        Return Gestos.Clave(f, "PRUEBAHOTEL")
     End Function
 
     ''' <summary>The windows a job opens answered with their steps, and the permission prompt always.</summary>

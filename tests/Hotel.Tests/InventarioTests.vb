@@ -21,46 +21,24 @@ Public Class InventarioTests
         RutaLocal.Length = 0 : RutaLocal.Append(Carpeta & "Local\")
         IO.Directory.CreateDirectory(Carpeta & "Local")
         soy_sucursal = False : WhereIam = False : WhitoutSafe = False
-        bd.Valor("INSERT INTO usuarios(`user`,logsg,permisos,lclave) SELECT 'PRUEBAINV','25','',SHA2('x',256) FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM usuarios WHERE `user`='PRUEBAINV')")
+        bd.Usuario("PRUEBAINV")
         CargarSetupValues()
         ' Shown, as the program shows it, so the windows the jobs open inside it load and their
         ' boxes take the focus; hidden again when the test ends.
-        If Not Ventanas.Main.Visible Then Ventanas.Main.Show() : Mostrada = True
+        Mostrada = MostrarMain()
         Ventanas.Main.lblfecaja.Text = Today.ToString("dd/MM/yyyy")
-        CerrarVentanas()
+        CerrarVentanas(hijas:=True)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        CerrarVentanas()
+        CerrarVentanas(hijas:=True)
         If Mostrada Then Ventanas.Main.Hide()
     End Sub
 
-    Private ReadOnly Property Ventanas As Hotel.My.MyProject.MyForms
-        Get
-            Return Hotel.My.MyProject.Forms
-        End Get
-    End Property
-
-    ''' <summary>
-    ''' Answers the permission prompt with the test's administrator.
-    ''' </summary>
+    ''' <summary>Answers the permission prompt with the test's administrator.</summary>
     Private Function Clave(ByVal f As Form) As Boolean
-        Dim p As Password = TryCast(f, Password)
-        If p Is Nothing Then Return False
-        p.cmbusuario.Text = "PRUEBAINV"
-        p.txtclave.Text = "x"
-        p.BtnYes.PerformClick()
-        Return True
+        Return Gestos.Clave(f, "PRUEBAINV")
     End Function
-
-    Private Sub CerrarVentanas()
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If f IsNot Ventanas.Main Then f.Close() : f.Dispose()
-        Next
-        For Each f As Form In Ventanas.Main.MdiChildren
-            f.Close() : f.Dispose()
-        Next
-    End Sub
 
     ''' <summary>
     ''' Clicks a menu item of the main window with the prompt answered and returns the window it
@@ -444,19 +422,8 @@ Public Class InventarioTests
     ''' Answers the program's text prompt (InputBox) with texto, and the permission prompt.
     ''' </summary>
     Private Function Responder(ByVal texto As String) As Func(Of Form, Boolean)
-        Return Function(f As Form)
-                   If Clave(f) Then Return True
-                   If f.AcceptButton Is Nothing Then Return False
-                   Dim caja As TextBox = Controles(f).OfType(Of TextBox)().FirstOrDefault()
-                   If caja Is Nothing Then Return False
-                   caja.Text = texto
-                   f.AcceptButton.PerformClick()
-                   Return True
-               End Function
-    End Function
-
-    Private Function Controles(ByVal c As Control) As IEnumerable(Of Control)
-        Return c.Controls.Cast(Of Control)().SelectMany(Function(h) {h}.Concat(Controles(h)))
+        Dim respuesta As Func(Of Form, Boolean) = Gestos.Responder(texto)
+        Return Function(f As Form) Clave(f) OrElse respuesta(f)
     End Function
 
     <Fact>
@@ -662,16 +629,6 @@ Public Class InventarioTests
             Ventanas.Main.lblfecaja.Text = antes
         End Try
     End Sub
-
-    ''' <summary>
-    ''' The rows of the listing that the print preview of ImprimirListado shows.
-    ''' </summary>
-    Private Function ListadoMostrado(ByVal titulo As String) As DataTable
-        Dim vista As PrintPreviewDialog = Application.OpenForms.OfType(Of PrintPreviewDialog)().First(Function(f) f.Text = titulo)
-        Dim evento As FieldInfo = GetType(Drawing.Printing.PrintDocument).GetFields(BindingFlags.NonPublic Or BindingFlags.Instance).First(Function(c) GetType(Drawing.Printing.PrintPageEventHandler).IsAssignableFrom(c.FieldType))
-        Dim listado As Object = CType(evento.GetValue(vista.Document), [Delegate]).GetInvocationList().First().Target
-        Return CType(listado.GetType().GetField("tabla", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(listado), DataTable)
-    End Function
 
     <Fact>
     Public Sub FormularioDeProveedorListaLoPedidoConCostoYExistencia()

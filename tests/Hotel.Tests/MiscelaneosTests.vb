@@ -27,16 +27,16 @@ Public Class MiscelaneosTests
         RutaLocal.Length = 0 : RutaLocal.Append(Carpeta & "Local\")
         IO.Directory.CreateDirectory(Carpeta & "Local\Update")
         soy_sucursal = False : WhereIam = False : WhitoutSafe = False
-        bd.Valor("INSERT INTO usuarios(`user`,logsg,permisos,lclave) SELECT 'PRUEBAMISC','25','',SHA2('x',256) FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM usuarios WHERE `user`='PRUEBAMISC')")
+        bd.Usuario("PRUEBAMISC")
         CargarSetupValues()
         Hotel.My.MyApplication.FechasDeDosDigitos()
         ' The windows the jobs open inside Main need it shown, as the program has it.
-        If Not Ventanas.Main.Visible Then Call New Dialogos().Ejecutar(Sub() Ventanas.Main.Show())
-        CerrarVentanas()
+        MostrarMain()
+        CerrarVentanas(hijas:=True, instancias:=True)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        CerrarVentanas()
+        CerrarVentanas(hijas:=True, instancias:=True)
         ' The message boxes and prompts left behind are finalized now, while nothing owns them;
         ' at the end of the run Mono finalizes everything in any order, and an owner whose font
         ' went first fails in the finalizer.
@@ -46,60 +46,9 @@ Public Class MiscelaneosTests
         RutaLocal.Length = 0 : RutaLocal.Append(RutaLocalAntes)
     End Sub
 
-    ''' <summary>
-    ''' The program's own instances of its windows, the ones its code reaches as Main, Bancos...
-    ''' </summary>
-    Private ReadOnly Property Ventanas As Hotel.My.MyProject.MyForms
-        Get
-            Return Hotel.My.MyProject.Forms
-        End Get
-    End Property
-
-    ''' <summary>
-    ''' Answers the permission prompt with the test's administrator.
-    ''' </summary>
+    ''' <summary>Answers the permission prompt with the test's administrator.</summary>
     Private Function Clave(ByVal f As Form) As Boolean
-        Dim p As Password = TryCast(f, Password)
-        If p Is Nothing Then Return False
-        p.cmbusuario.Text = "PRUEBAMISC"
-        p.txtclave.Text = "x"
-        p.BtnYes.PerformClick()
-        Return True
-    End Function
-
-    Private Sub CerrarVentanas()
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If f IsNot Ventanas.Main Then f.Close() : f.Dispose()
-        Next
-        For Each f As Form In Ventanas.Main.MdiChildren
-            f.Close() : f.Dispose()
-        Next
-        ' The dialogs that were closed stay as the program's instances until disposed.
-        For Each campo As FieldInfo In GetType(Hotel.My.MyProject.MyForms).GetFields(BindingFlags.Instance Or BindingFlags.Public)
-            Dim f As Form = TryCast(campo.GetValue(Ventanas), Form)
-            If f IsNot Nothing AndAlso f IsNot Ventanas.Main AndAlso Not f.IsDisposed Then f.Dispose()
-        Next
-    End Sub
-
-    ''' <summary>
-    ''' Types a value into a cell of the grid's current row as a person does: edit, type, leave.
-    ''' </summary>
-    Private Sub Escribir(ByVal grid As DataGridView, ByVal columna As String, ByVal valor As String)
-        grid.CurrentCell = grid.CurrentRow.Cells(columna)
-        grid.BeginEdit(True)
-        grid.EditingControl.Text = valor
-        grid.EndEdit()
-    End Sub
-
-    ''' <summary>
-    ''' The rows of the listing that the print preview of ImprimirListado shows.
-    ''' </summary>
-    Private Function ListadoMostrado(ByVal titulo As String) As DataTable
-        Dim vista As PrintPreviewDialog = Application.OpenForms.OfType(Of PrintPreviewDialog)().First(Function(f) f.Text = titulo)
-        Dim evento As FieldInfo = GetType(Drawing.Printing.PrintDocument).GetFields(BindingFlags.NonPublic Or BindingFlags.Instance).First(Function(c) GetType(Drawing.Printing.PrintPageEventHandler).IsAssignableFrom(c.FieldType))
-        Dim manejador As [Delegate] = CType(evento.GetValue(vista.Document), [Delegate])
-        Dim listado As Object = manejador.GetInvocationList().First().Target
-        Return CType(listado.GetType().GetField("tabla", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(listado), DataTable)
+        Return Gestos.Clave(f, "PRUEBAMISC")
     End Function
 
     <Fact>
@@ -406,24 +355,6 @@ Public Class MiscelaneosTests
         Assert.Equal({"Mensajes enviados: 0" & vbCrLf & "No enviados: 1"}, d.Mensajes)
         s.Close()
     End Sub
-
-    ''' <summary>
-    ''' Answers the program's text prompt (InputBox) with texto and its accept button.
-    ''' </summary>
-    Private Function Responder(ByVal texto As String) As Func(Of Form, Boolean)
-        Return Function(f As Form)
-                   If f.AcceptButton Is Nothing Then Return False
-                   Dim caja As TextBox = Controles(f).OfType(Of TextBox)().FirstOrDefault()
-                   If caja Is Nothing Then Return False
-                   caja.Text = texto
-                   f.AcceptButton.PerformClick()
-                   Return True
-               End Function
-    End Function
-
-    Private Function Controles(ByVal c As Control) As IEnumerable(Of Control)
-        Return c.Controls.Cast(Of Control)().SelectMany(Function(h) {h}.Concat(Controles(h)))
-    End Function
 
     <Fact>
     Public Sub RecordatorioCortoGuardaElMensajeSinComillasYHastaCincuentaLetras()
@@ -782,7 +713,7 @@ Public Class MiscelaneosTests
             Dim d As New Dialogos With {.OtraVentana = AddressOf Clave}
             d.Ejecutar(Sub() b.Key.PerformClick())
             Assert.Contains(Application.OpenForms.Cast(Of Form)().Concat(m.MdiChildren), Function(f) f.GetType() Is b.Value AndAlso f.Visible)
-            CerrarVentanas()
+            CerrarVentanas(hijas:=True, instancias:=True)
         Next
         ' The lobby asks for the shift first, as its menu does.
         Dim lobby As New Dialogos

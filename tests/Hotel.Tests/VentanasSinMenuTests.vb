@@ -17,21 +17,16 @@ Public Class VentanasSinMenuTests
         IO.Directory.CreateDirectory(Carpeta & EmpFolder & "Data")
         bd.Valor("UPDATE dailydat SET destadodia=0, dfecha1=CURDATE() WHERE ddecovi=10")
         OperadorDiariodeTurno = "CAJERO1" : EstacionDiarioTurno = "CAJA1"
-        bd.Valor("INSERT INTO usuarios(`user`,logsg,permisos,lclave) SELECT 'VS-SUPERVISOR','25','',SHA2('x',256) FROM dual WHERE NOT EXISTS(SELECT 1 FROM usuarios WHERE `user`='VS-SUPERVISOR')")
+        bd.Usuario("VS-SUPERVISOR")
+        MostrarMain()
         With Hotel.My.MyProject.Forms
-            If Not .Main.Visible Then
-                Dim d As New Dialogos
-                d.Ejecutar(Sub() .Main.Show())
-            End If
             .Main.UpdateHeres()
             .Main.lblfecaja.Text = Today.ToString("dd/MM/yyyy")
         End With
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If f IsNot Hotel.My.MyProject.Forms.Main Then f.Close() : f.Dispose()
-        Next
+        CerrarVentanas()
         With Hotel.My.MyProject.Forms
             .Habitaciones = Nothing : .Planes = Nothing : .Reservaciones = Nothing : .AdminProceso = Nothing
             .fmanual = Nothing : .Pagos = Nothing : .ventas = Nothing : .Restaurantset = Nothing : .Password = Nothing
@@ -145,11 +140,7 @@ Public Class VentanasSinMenuTests
         Dim efectivo As String = "", telefono As Char = "x"c, enContado As Boolean = False
         Dim d As New Dialogos
         d.OtraVentana = Pasos(New Dictionary(Of String, Action(Of Form)) From {
-            {"Password", Sub(f)
-                             Dim c As Password = CType(f, Password)
-                             c.cmbusuario.Text = "VS-SUPERVISOR" : c.txtclave.Text = "x"
-                             c.BtnYes.PerformClick()
-                         End Sub},
+            {"Password", Sub(f) Identificarse(CType(f, Password), "VS-SUPERVISOR")},
             {"ventas", Sub(f)
                            Dim vt As ventas = CType(f, ventas)
                            If Not vt.EscogerCantidadToolStripMenuItem.Checked Then vt.EscogerCantidadToolStripMenuItem.PerformClick()
