@@ -63,3 +63,20 @@ End Class
 Public Class ColeccionBaseDeDatos
     Implements ICollectionFixture(Of BaseDePruebas)
 End Class
+
+''' <summary>This workstation's settings, as the program keeps them in its company folder.</summary>
+Public Module Equipo
+    ''' <summary>
+    ''' The workstation settings as Setup writes them (one value a line after a one-character
+    ''' prefix): invoicing allowed here, on the printer given (none: by hand) with the invoice
+    ''' type given; then read as the program starts, and the fiscal printer taken when it is one.
+    ''' </summary>
+    Public Sub EquipoFacturaCon(ByVal impresora As String, Optional ByVal tipo As String = "")
+        Dim v(99) As String
+        For i As Integer = 0 To 99 : v(i) = "Ü" : Next
+        v(1) = "Ü1" : v(16) = "Ü" & impresora : v(17) = "Ü" & tipo
+        IO.File.WriteAllLines(RutaMain.ToString & EmpFolder & "Data\" & YoSoy & "_con.ini", v)
+        CONF_LOCAL_open()
+        Pfiscal = Strings.Left(ImpFact.ToString, 16) = "Impresora Fiscal"
+    End Sub
+End Module

@@ -155,6 +155,25 @@ Public Module Gestos
         Dim listado As Object = CType(evento.GetValue(vista.Document), [Delegate]).GetInvocationList().First().Target
         Return CType(listado.GetType().GetField("tabla", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(listado), DataTable)
     End Function
+
+    ''' <summary>
+    ''' Opens the restaurant from the main window's menu and takes the place whose button shows
+    ''' numero: the table, or with barra the bar's (the last button with that number), with d
+    ''' answering the windows it opens. The restaurant window is closed afterwards.
+    ''' </summary>
+    Public Sub AbrirMesa(ByVal d As Dialogos, ByVal numero As String, Optional ByVal barra As Boolean = False)
+        Dim rest As Restaurantset = Ventanas.Restaurantset
+        Try
+            d.Ejecutar(Sub()
+                           Ventanas.Main.RestaurantToolStripMenuItem.PerformClick()
+                           Dim botones As IEnumerable(Of Button) = rest.Panel2.Controls.OfType(Of Button)().Where(Function(b) b.Text = numero)
+                           Dim boton As Button = If(barra, botones.Last(), botones.First())
+                           boton.PerformClick()
+                       End Sub)
+        Finally
+            rest.Close()
+        End Try
+    End Sub
 End Module
 
 ''' <summary>The program's windows, as the tests find them and leave them.</summary>

@@ -204,12 +204,7 @@ Public Class HoteleriaTests
         ' The station invoices on a fiscal printer, whose stand-in keeps a journal.
         Dim diario As String = Carpeta & "fiscal-journal.txt"
         Environment.SetEnvironmentVariable("HOTEL_FISCAL_JOURNAL", diario)
-        Dim v(99) As String
-        For i As Integer = 0 To 99 : v(i) = "Ü" : Next
-        v(1) = "Ü1" : v(16) = "ÜImpresora Fiscal HKA 80" : v(17) = "ÜImpresora Fiscal HKA 80"
-        IO.File.WriteAllLines(Carpeta & EmpFolder & "Data\" & YoSoy & "_con.ini", v)
-        CONF_LOCAL_open()
-        Pfiscal = Strings.Left(ImpFact.ToString, 16) = "Impresora Fiscal"
+        EquipoFacturaCon("Impresora Fiscal HKA 80", "Impresora Fiscal HKA 80")
         Dim d As New Dialogos With {.OtraVentana = Pasos(New Dictionary(Of String, Action(Of Form)) From {
             {"Facturador", Sub(f)
                                CType(f, Facturador).TlPagaryFacturar.PerformClick()

@@ -131,12 +131,7 @@ Public Class VentanasSinMenuTests
     Public Sub PagosCobraLaVentaQueLeDaVentasYLaEmiteFacturadaAMano()
         bd.Valor("INSERT INTO productos(pcode,pdescribe,pventa1,piva,pexiste,pcosto,pmedida,pdepartamento) VALUES('VS-PLATO','PLATO VS',115,1,10,40,'UND','COMIDAS')")
         ' This station may invoice (by hand, no printer needed).
-        Dim v(99) As String
-        For i As Integer = 0 To 99 : v(i) = "Ü" : Next
-        v(1) = "Ü1"
-        IO.File.WriteAllLines(Carpeta & EmpFolder & "Data\" & YoSoy & "_con.ini", v)
-        CONF_LOCAL_open()
-        Pfiscal = False
+        EquipoFacturaCon("")
         Dim efectivo As String = "", telefono As Char = "x"c, enContado As Boolean = False
         Dim d As New Dialogos
         d.OtraVentana = Pasos(New Dictionary(Of String, Action(Of Form)) From {
@@ -170,15 +165,7 @@ Public Class VentanasSinMenuTests
                             m.TxtNumero.Text = "VS-7001"
                             m.BtnAceptar.PerformClick()
                         End Sub}})
-        Dim rest As Restaurantset = Hotel.My.MyProject.Forms.Restaurantset
-        Try
-            d.Ejecutar(Sub()
-                           Hotel.My.MyProject.Forms.Main.RestaurantToolStripMenuItem.PerformClick()
-                           rest.Panel2.Controls.OfType(Of Button)().First(Function(b) b.Text = "11").PerformClick()
-                       End Sub)
-        Finally
-            rest.Close()
-        End Try
+        AbrirMesa(d, "11")
         Assert.Equal(230.0, NumeroDe(efectivo))
         Assert.Equal(Chr(0), telefono)
         Assert.True(enContado)
