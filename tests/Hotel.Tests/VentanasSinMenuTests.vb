@@ -17,21 +17,16 @@ Public Class VentanasSinMenuTests
         IO.Directory.CreateDirectory(Carpeta & EmpFolder & "Data")
         bd.Valor("UPDATE dailydat SET destadodia=0, dfecha1=CURDATE() WHERE ddecovi=10")
         OperadorDiariodeTurno = "CAJERO1" : EstacionDiarioTurno = "CAJA1"
-        bd.Valor("INSERT INTO usuarios(`user`,logsg,permisos,lclave) SELECT 'VS-SUPERVISOR','25','',SHA2('x',256) FROM dual WHERE NOT EXISTS(SELECT 1 FROM usuarios WHERE `user`='VS-SUPERVISOR')")
+        bd.Usuario("VS-SUPERVISOR")
+        MostrarMain()
         With Hotel.My.MyProject.Forms
-            If Not .Main.Visible Then
-                Dim d As New Dialogos
-                d.Ejecutar(Sub() .Main.Show())
-            End If
             .Main.UpdateHeres()
             .Main.lblfecaja.Text = Today.ToString("dd/MM/yyyy")
         End With
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If f IsNot Hotel.My.MyProject.Forms.Main Then f.Close() : f.Dispose()
-        Next
+        CerrarVentanas()
         With Hotel.My.MyProject.Forms
             .Habitaciones = Nothing : .Planes = Nothing : .Reservaciones = Nothing : .AdminProceso = Nothing
             .fmanual = Nothing : .Pagos = Nothing : .ventas = Nothing : .Restaurantset = Nothing : .Password = Nothing
@@ -136,20 +131,11 @@ Public Class VentanasSinMenuTests
     Public Sub PagosCobraLaVentaQueLeDaVentasYLaEmiteFacturadaAMano()
         bd.Valor("INSERT INTO productos(pcode,pdescribe,pventa1,piva,pexiste,pcosto,pmedida,pdepartamento) VALUES('VS-PLATO','PLATO VS',115,1,10,40,'UND','COMIDAS')")
         ' This station may invoice (by hand, no printer needed).
-        Dim v(99) As String
-        For i As Integer = 0 To 99 : v(i) = "Ü" : Next
-        v(1) = "Ü1"
-        IO.File.WriteAllLines(Carpeta & EmpFolder & "Data\" & YoSoy & "_con.ini", v)
-        CONF_LOCAL_open()
-        Pfiscal = False
+        EquipoFacturaCon("")
         Dim efectivo As String = "", telefono As Char = "x"c, enContado As Boolean = False
         Dim d As New Dialogos
         d.OtraVentana = Pasos(New Dictionary(Of String, Action(Of Form)) From {
-            {"Password", Sub(f)
-                             Dim c As Password = CType(f, Password)
-                             c.cmbusuario.Text = "VS-SUPERVISOR" : c.txtclave.Text = "x"
-                             c.BtnYes.PerformClick()
-                         End Sub},
+            {"Password", Sub(f) Identificarse(CType(f, Password), "VS-SUPERVISOR")},
             {"ventas", Sub(f)
                            Dim vt As ventas = CType(f, ventas)
                            If Not vt.EscogerCantidadToolStripMenuItem.Checked Then vt.EscogerCantidadToolStripMenuItem.PerformClick()
@@ -179,15 +165,7 @@ Public Class VentanasSinMenuTests
                             m.TxtNumero.Text = "VS-7001"
                             m.BtnAceptar.PerformClick()
                         End Sub}})
-        Dim rest As Restaurantset = Hotel.My.MyProject.Forms.Restaurantset
-        Try
-            d.Ejecutar(Sub()
-                           Hotel.My.MyProject.Forms.Main.RestaurantToolStripMenuItem.PerformClick()
-                           rest.Panel2.Controls.OfType(Of Button)().First(Function(b) b.Text = "11").PerformClick()
-                       End Sub)
-        Finally
-            rest.Close()
-        End Try
+        AbrirMesa(d, "11")
         Assert.Equal(230.0, NumeroDe(efectivo))
         Assert.Equal(Chr(0), telefono)
         Assert.True(enContado)
