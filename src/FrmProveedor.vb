@@ -63,14 +63,7 @@ Public Class FrmProveedor
     Private Sub TxtRif_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtRif.KeyPress
         If e.KeyChar <> ChrW(Keys.Enter) Then Exit Sub
         e.Handled = True
-        Dim p As DataRow = ProveedorPorRif(TxtRif.Text)
-        If p Is Nothing Then
-            MsgBox("¡No existe el proveedor con el " & IDpais.ToString & " " & TxtRif.Text & "!", MsgBoxStyle.Exclamation, Text)
-            Exit Sub
-        End If
-        TxtRif.Text = p("srif").ToString
-        TxtProveedor.Text = p("snombre").ToString.ToUpper
-        TxtbuscarProducto.Focus()
+        If ProveedorMostrar(TxtRif, TxtProveedor, Nothing, Text) Then TxtbuscarProducto.Focus()
     End Sub
 
     Private Sub BtnQuitar_Click(sender As Object, e As EventArgs) Handles BtnQuitar.Click

@@ -58,6 +58,22 @@ Partial Module ModMain
         If t.Rows.Count = 0 Then Return Nothing
         Return t.Rows(0)
     End Function
+
+    ''' <summary>
+    ''' Shows the supplier of the tax id typed in rif: its tax id in rif, its name in nombre and,
+    ''' when id is given, its sproid in id. False, said in a message titled titulo, when there is none.
+    ''' </summary>
+    Friend Function ProveedorMostrar(ByVal rif As TextBox, ByVal nombre As TextBox, ByVal id As Label, ByVal titulo As String) As Boolean
+        Dim p As DataRow = ProveedorPorRif(rif.Text)
+        If p Is Nothing Then
+            MsgBox("¡No existe el proveedor con el " & IDpais.ToString & " " & rif.Text & "!", MsgBoxStyle.Exclamation, titulo)
+            Return False
+        End If
+        If id IsNot Nothing Then id.Text = p("sproid").ToString
+        rif.Text = p("srif").ToString
+        nombre.Text = p("snombre").ToString.ToUpper
+        Return True
+    End Function
 #End Region
 
 #Region "Ubicaciones"

@@ -101,15 +101,7 @@ Public Class OrdenC
     Private Sub TxtRif_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtRif.KeyPress
         If e.KeyChar <> ChrW(Keys.Enter) Or TxtRif.ReadOnly Then Exit Sub
         e.Handled = True
-        Dim p As DataRow = ProveedorPorRif(TxtRif.Text)
-        If p Is Nothing Then
-            MsgBox("¡No existe el proveedor con el " & IDpais.ToString & " " & TxtRif.Text & "!", MsgBoxStyle.Exclamation, Text)
-            Exit Sub
-        End If
-        LblIdProv.Text = p("sproid").ToString
-        TxtRif.Text = p("srif").ToString
-        TxtProveedor.Text = p("snombre").ToString.ToUpper
-        txtsearch.Focus()
+        If ProveedorMostrar(TxtRif, TxtProveedor, LblIdProv, Text) Then txtsearch.Focus()
     End Sub
 
     Private Sub BtnQuitar_Click(sender As Object, e As EventArgs) Handles BtnQuitar.Click

@@ -138,15 +138,7 @@ Public Class compraspro
     Private Sub TxtRif_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtRif.KeyPress
         If e.KeyChar <> ChrW(Keys.Enter) Or TxtRif.ReadOnly Then Exit Sub
         e.Handled = True
-        Dim p As DataRow = ProveedorPorRif(TxtRif.Text)
-        If p Is Nothing Then
-            MsgBox("¡No existe el proveedor con el " & IDpais.ToString & " " & TxtRif.Text & "!", MsgBoxStyle.Exclamation, Text)
-            Exit Sub
-        End If
-        LblIdProv.Text = p("sproid").ToString
-        TxtRif.Text = p("srif").ToString
-        TxtProveedor.Text = p("snombre").ToString.ToUpper
-        TxtNumero.Focus()
+        If ProveedorMostrar(TxtRif, TxtProveedor, LblIdProv, Text) Then TxtNumero.Focus()
     End Sub
 
 #Region "Ordenes y recepciones"
