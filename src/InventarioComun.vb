@@ -21,6 +21,20 @@ Partial Module ModMain
     End Function
 
     ''' <summary>
+    ''' The product of a code for a line of documento; Nothing, said in a message, when there is none or it is composite.
+    ''' </summary>
+    Friend Function ProductoParaDocCompra(ByVal codigo As String, ByVal documento As String, ByVal titulo As String) As DataRow
+        Dim r As DataRow = ProductoLeer(codigo)
+        If r Is Nothing Then
+            MsgBox("¡No existe el producto " & codigo & "!", MsgBoxStyle.Exclamation, titulo)
+        ElseIf Val(r("pden").ToString) = 1 Then
+            MsgBox("¡No puede incluir un producto Compuesto en " & documento & "!", MsgBoxStyle.Exclamation, titulo)
+            Return Nothing
+        End If
+        Return r
+    End Function
+
+    ''' <summary>
     ''' Total stock of a product row: local stock and the ten deposits.
     ''' </summary>
     Friend Function ExistenciaTotal(ByVal r As DataRow) As Double

@@ -51,15 +51,8 @@ Public Class OrdenC
     ''' </summary>
     Friend Function BuscarPorProductosOC(ByVal bfind As String) As Boolean
         If Status <> 0 Then Return False
-        Dim r As DataRow = ProductoLeer(bfind)
-        If r Is Nothing Then
-            MsgBox("¡No existe el producto " & bfind & "!", MsgBoxStyle.Exclamation, Text)
-            Return False
-        End If
-        If Val(r("pden").ToString) = 1 Then
-            MsgBox("¡No puede incluir un producto Compuesto en una Orden de Compra!", MsgBoxStyle.Exclamation, Text)
-            Return False
-        End If
+        Dim r As DataRow = ProductoParaDocCompra(bfind, "una Orden de Compra", Text)
+        If r Is Nothing Then Return False
         LblProducto.Text = r("pdescribe").ToString.ToUpper
         LblProducto.Tag = r("pcode").ToString
         txtcosto.Text = My_Formati(NumeroDe(r("pcostoreal")), decTot, 0)

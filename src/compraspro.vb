@@ -81,15 +81,8 @@ Public Class compraspro
     ''' </summary>
     Friend Function Buscar_producto_enCompras(ByVal bfind As String, ByVal modo As Integer) As Boolean
         If Aplicada Then Return False
-        Dim r As DataRow = ProductoLeer(bfind)
-        If r Is Nothing Then
-            MsgBox("¡No existe el producto " & bfind & "!", MsgBoxStyle.Exclamation, Text)
-            Return False
-        End If
-        If Val(r("pden").ToString) = 1 Then
-            MsgBox("¡No puede incluir un producto Compuesto en una Compra!", MsgBoxStyle.Exclamation, Text)
-            Return False
-        End If
+        Dim r As DataRow = ProductoParaDocCompra(bfind, "una Compra", Text)
+        If r Is Nothing Then Return False
         txtsearch.Text = r("pcode").ToString
         LblProducto.Text = r("pdescribe").ToString.ToUpper
         LblProducto.Tag = r("pcode").ToString
