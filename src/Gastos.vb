@@ -8,14 +8,7 @@ Public Class Gastos
     Private Lista As New DataTable
 
     Private Sub Gastos_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        CmbTipoDoc.Items.Clear()
-        For Each i As Integer In {0, 5, 2, 3}
-            CmbTipoDoc.Items.Add(TipoDocCompraGastosSTR(i))
-        Next
-        CmbDeuda.Items.Clear()
-        For i As Short = 0 To 2
-            CmbDeuda.Items.Add(DevolverDeudadefineSTR(i))
-        Next
+        TiposCompraGastosLlenar(CmbTipoDoc, CmbDeuda)
         Dev_Tax_ListAdd(CmbImpuesto)
         DbGastos.Columns.Clear()
         For Each t As String In {"Control", "Fecha", "Vence", "Número", "Proveedor", "Concepto", "Total " & Mone.ToString, "Deuda", "Pagado", "Tipo de deuda"}

@@ -173,6 +173,20 @@ Partial Module ModMain
     Friend Function SiguienteControlCompras() As Integer
         Return CInt(Math.Max(Val(VerificarEstabilidadCorre("compras")), Val(VerificarEstabilidadCorre("gastos")))) + 1
     End Function
+
+    ''' <summary>
+    ''' Fills the combos of a purchase or expense: the document types it can be and the debts it can generate.
+    ''' </summary>
+    Friend Sub TiposCompraGastosLlenar(ByVal tipos As ComboBox, ByVal deudas As ComboBox)
+        tipos.Items.Clear()
+        For Each i As Integer In {0, 5, 2, 3}
+            tipos.Items.Add(TipoDocCompraGastosSTR(i))
+        Next
+        deudas.Items.Clear()
+        For i As Short = 0 To 2
+            deudas.Items.Add(DevolverDeudadefineSTR(i))
+        Next
+    End Sub
 #End Region
 
 #Region "Documentos de compra: ordenes, recepciones y compras"

@@ -17,14 +17,7 @@ Public Class compraspro
     Private OrigenNro As Integer = 0
 
     Private Sub compraspro_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        CmbTipoDoc.Items.Clear()
-        For Each i As Integer In {0, 5, 2, 3}
-            CmbTipoDoc.Items.Add(TipoDocCompraGastosSTR(i))
-        Next
-        CmbDeuda.Items.Clear()
-        For i As Short = 0 To 2
-            CmbDeuda.Items.Add(DevolverDeudadefineSTR(i))
-        Next
+        TiposCompraGastosLlenar(CmbTipoDoc, CmbDeuda)
         UbicacionesLlenar(CmbUbica)
         ColumnasDocCompra(DbCompra, Mone.ToString)
         Nueva()
