@@ -8,14 +8,7 @@ Public Class Gastos
     Private Lista As New DataTable
 
     Private Sub Gastos_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        CmbTipoDoc.Items.Clear()
-        For Each i As Integer In {0, 5, 2, 3}
-            CmbTipoDoc.Items.Add(TipoDocCompraGastosSTR(i))
-        Next
-        CmbDeuda.Items.Clear()
-        For i As Short = 0 To 2
-            CmbDeuda.Items.Add(DevolverDeudadefineSTR(i))
-        Next
+        TiposCompraGastosLlenar(CmbTipoDoc, CmbDeuda)
         Dev_Tax_ListAdd(CmbImpuesto)
         DbGastos.Columns.Clear()
         For Each t As String In {"Control", "Fecha", "Vence", "Número", "Proveedor", "Concepto", "Total " & Mone.ToString, "Deuda", "Pagado", "Tipo de deuda"}
@@ -78,15 +71,7 @@ Public Class Gastos
     Private Sub TxtRif_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtRif.KeyPress
         If e.KeyChar <> ChrW(Keys.Enter) Then Exit Sub
         e.Handled = True
-        Dim p As DataRow = ProveedorPorRif(TxtRif.Text)
-        If p Is Nothing Then
-            MsgBox("¡No existe el proveedor con el " & IDpais.ToString & " " & TxtRif.Text & "!", MsgBoxStyle.Exclamation, Text)
-            Exit Sub
-        End If
-        LblIdProv.Text = p("sproid").ToString
-        TxtRif.Text = p("srif").ToString
-        TxtProveedor.Text = p("snombre").ToString.ToUpper
-        TxtNumero.Focus()
+        If ProveedorMostrar(TxtRif, TxtProveedor, LblIdProv, Text) Then TxtNumero.Focus()
     End Sub
 
     Private Sub BtnGuardar_Click(sender As Object, e As EventArgs) Handles BtnGuardar.Click

@@ -21,6 +21,20 @@ Partial Module ModMain
     End Function
 
     ''' <summary>
+    ''' The product of a code for a line of documento; Nothing, said in a message, when there is none or it is composite.
+    ''' </summary>
+    Friend Function ProductoParaDocCompra(ByVal codigo As String, ByVal documento As String, ByVal titulo As String) As DataRow
+        Dim r As DataRow = ProductoLeer(codigo)
+        If r Is Nothing Then
+            MsgBox("¡No existe el producto " & codigo & "!", MsgBoxStyle.Exclamation, titulo)
+        ElseIf Val(r("pden").ToString) = 1 Then
+            MsgBox("¡No puede incluir un producto Compuesto en " & documento & "!", MsgBoxStyle.Exclamation, titulo)
+            Return Nothing
+        End If
+        Return r
+    End Function
+
+    ''' <summary>
     ''' Total stock of a product row: local stock and the ten deposits.
     ''' </summary>
     Friend Function ExistenciaTotal(ByVal r As DataRow) As Double
@@ -57,6 +71,22 @@ Partial Module ModMain
         Dim t As DataTable = ConsultaParam("select sproid, snombre, srif from proveedores where replace(replace(srif,'-',''),'.','')=@r", "@r", limpio)
         If t.Rows.Count = 0 Then Return Nothing
         Return t.Rows(0)
+    End Function
+
+    ''' <summary>
+    ''' Shows the supplier of the tax id typed in rif: its tax id in rif, its name in nombre and,
+    ''' when id is given, its sproid in id. False, said in a message titled titulo, when there is none.
+    ''' </summary>
+    Friend Function ProveedorMostrar(ByVal rif As TextBox, ByVal nombre As TextBox, ByVal id As Label, ByVal titulo As String) As Boolean
+        Dim p As DataRow = ProveedorPorRif(rif.Text)
+        If p Is Nothing Then
+            MsgBox("¡No existe el proveedor con el " & IDpais.ToString & " " & rif.Text & "!", MsgBoxStyle.Exclamation, titulo)
+            Return False
+        End If
+        If id IsNot Nothing Then id.Text = p("sproid").ToString
+        rif.Text = p("srif").ToString
+        nombre.Text = p("snombre").ToString.ToUpper
+        Return True
     End Function
 #End Region
 
@@ -143,6 +173,20 @@ Partial Module ModMain
     Friend Function SiguienteControlCompras() As Integer
         Return CInt(Math.Max(Val(VerificarEstabilidadCorre("compras")), Val(VerificarEstabilidadCorre("gastos")))) + 1
     End Function
+
+    ''' <summary>
+    ''' Fills the combos of a purchase or expense: the document types it can be and the debts it can generate.
+    ''' </summary>
+    Friend Sub TiposCompraGastosLlenar(ByVal tipos As ComboBox, ByVal deudas As ComboBox)
+        tipos.Items.Clear()
+        For Each i As Integer In {0, 5, 2, 3}
+            tipos.Items.Add(TipoDocCompraGastosSTR(i))
+        Next
+        deudas.Items.Clear()
+        For i As Short = 0 To 2
+            deudas.Items.Add(DevolverDeudadefineSTR(i))
+        Next
+    End Sub
 #End Region
 
 #Region "Documentos de compra: ordenes, recepciones y compras"

@@ -51,15 +51,8 @@ Public Class OrdenC
     ''' </summary>
     Friend Function BuscarPorProductosOC(ByVal bfind As String) As Boolean
         If Status <> 0 Then Return False
-        Dim r As DataRow = ProductoLeer(bfind)
-        If r Is Nothing Then
-            MsgBox("¡No existe el producto " & bfind & "!", MsgBoxStyle.Exclamation, Text)
-            Return False
-        End If
-        If Val(r("pden").ToString) = 1 Then
-            MsgBox("¡No puede incluir un producto Compuesto en una Orden de Compra!", MsgBoxStyle.Exclamation, Text)
-            Return False
-        End If
+        Dim r As DataRow = ProductoParaDocCompra(bfind, "una Orden de Compra", Text)
+        If r Is Nothing Then Return False
         LblProducto.Text = r("pdescribe").ToString.ToUpper
         LblProducto.Tag = r("pcode").ToString
         txtcosto.Text = My_Formati(NumeroDe(r("pcostoreal")), decTot, 0)
@@ -101,15 +94,7 @@ Public Class OrdenC
     Private Sub TxtRif_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtRif.KeyPress
         If e.KeyChar <> ChrW(Keys.Enter) Or TxtRif.ReadOnly Then Exit Sub
         e.Handled = True
-        Dim p As DataRow = ProveedorPorRif(TxtRif.Text)
-        If p Is Nothing Then
-            MsgBox("¡No existe el proveedor con el " & IDpais.ToString & " " & TxtRif.Text & "!", MsgBoxStyle.Exclamation, Text)
-            Exit Sub
-        End If
-        LblIdProv.Text = p("sproid").ToString
-        TxtRif.Text = p("srif").ToString
-        TxtProveedor.Text = p("snombre").ToString.ToUpper
-        txtsearch.Focus()
+        If ProveedorMostrar(TxtRif, TxtProveedor, LblIdProv, Text) Then txtsearch.Focus()
     End Sub
 
     Private Sub BtnQuitar_Click(sender As Object, e As EventArgs) Handles BtnQuitar.Click

@@ -17,14 +17,7 @@ Public Class compraspro
     Private OrigenNro As Integer = 0
 
     Private Sub compraspro_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        CmbTipoDoc.Items.Clear()
-        For Each i As Integer In {0, 5, 2, 3}
-            CmbTipoDoc.Items.Add(TipoDocCompraGastosSTR(i))
-        Next
-        CmbDeuda.Items.Clear()
-        For i As Short = 0 To 2
-            CmbDeuda.Items.Add(DevolverDeudadefineSTR(i))
-        Next
+        TiposCompraGastosLlenar(CmbTipoDoc, CmbDeuda)
         UbicacionesLlenar(CmbUbica)
         ColumnasDocCompra(DbCompra, Mone.ToString)
         Nueva()
@@ -81,15 +74,8 @@ Public Class compraspro
     ''' </summary>
     Friend Function Buscar_producto_enCompras(ByVal bfind As String, ByVal modo As Integer) As Boolean
         If Aplicada Then Return False
-        Dim r As DataRow = ProductoLeer(bfind)
-        If r Is Nothing Then
-            MsgBox("¡No existe el producto " & bfind & "!", MsgBoxStyle.Exclamation, Text)
-            Return False
-        End If
-        If Val(r("pden").ToString) = 1 Then
-            MsgBox("¡No puede incluir un producto Compuesto en una Compra!", MsgBoxStyle.Exclamation, Text)
-            Return False
-        End If
+        Dim r As DataRow = ProductoParaDocCompra(bfind, "una Compra", Text)
+        If r Is Nothing Then Return False
         txtsearch.Text = r("pcode").ToString
         LblProducto.Text = r("pdescribe").ToString.ToUpper
         LblProducto.Tag = r("pcode").ToString
@@ -138,15 +124,7 @@ Public Class compraspro
     Private Sub TxtRif_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtRif.KeyPress
         If e.KeyChar <> ChrW(Keys.Enter) Or TxtRif.ReadOnly Then Exit Sub
         e.Handled = True
-        Dim p As DataRow = ProveedorPorRif(TxtRif.Text)
-        If p Is Nothing Then
-            MsgBox("¡No existe el proveedor con el " & IDpais.ToString & " " & TxtRif.Text & "!", MsgBoxStyle.Exclamation, Text)
-            Exit Sub
-        End If
-        LblIdProv.Text = p("sproid").ToString
-        TxtRif.Text = p("srif").ToString
-        TxtProveedor.Text = p("snombre").ToString.ToUpper
-        TxtNumero.Focus()
+        If ProveedorMostrar(TxtRif, TxtProveedor, LblIdProv, Text) Then TxtNumero.Focus()
     End Sub
 
 #Region "Ordenes y recepciones"
