@@ -1,4 +1,4 @@
--- Database of Sistemas DordaBex - Hotel (schema version 66, the version the program checks in
+-- Database of the hotel program (schema version 66, the version the program checks in
 -- fijos.hdbmysqlversion). Every table and column that the program's SQL and its column reads
 -- name, typed after those reads; dates are stored as 'yyyy-MM-dd' and 1999-01-01 is the
 -- program's "no date". Load it into an empty database:  mysql DORDABEX_HOTL1 < schema.sql
@@ -430,15 +430,7 @@ CREATE TABLE habitalock (
     PRIMARY KEY (id)
 );
 
-CREATE TABLE habitalockin (
-    hidreserva INT NOT NULL DEFAULT 0,
-    hnrohab VARCHAR(255) NOT NULL DEFAULT '',
-    hfechain DATETIME NOT NULL DEFAULT '1999-01-01 00:00:00',
-    hfechaout DATETIME NOT NULL DEFAULT '1999-01-01 00:00:00',
-    hstatcta DOUBLE NOT NULL DEFAULT 0,
-    id INT NOT NULL AUTO_INCREMENT,
-    PRIMARY KEY (id)
-);
+CREATE TABLE habitalockin LIKE habitalock;
 
 CREATE TABLE habitas (
     hcat DOUBLE NOT NULL DEFAULT 0,
@@ -1174,36 +1166,7 @@ CREATE TABLE reservlst (
     PRIMARY KEY (id)
 );
 
-CREATE TABLE reservlstin (
-    pidpresereva INT NOT NULL DEFAULT 0,
-    pdatereserva DATE NOT NULL DEFAULT '1999-01-01',
-    pdatestart DATETIME NOT NULL DEFAULT '1999-01-01 00:00:00',
-    pdatefinish DATETIME NOT NULL DEFAULT '1999-01-01 00:00:00',
-    ptipo INT NOT NULL DEFAULT 0,
-    pcate DOUBLE NOT NULL DEFAULT 0,
-    pplan INT NOT NULL DEFAULT 0,
-    pprice DOUBLE NOT NULL DEFAULT 0,
-    pmoneydif INT NOT NULL DEFAULT 0,
-    ptax DOUBLE NOT NULL DEFAULT 0,
-    pnoche INT NOT NULL DEFAULT 0,
-    phuespedes DOUBLE NOT NULL DEFAULT 0,
-    pidcliente INT NOT NULL DEFAULT 0,
-    pusuario VARCHAR(255) NOT NULL DEFAULT '',
-    pfct DOUBLE NOT NULL DEFAULT 0,
-    pinter DOUBLE NOT NULL DEFAULT 0,
-    pifood DOUBLE NOT NULL DEFAULT 0,
-    ptfood DOUBLE NOT NULL DEFAULT 0,
-    ptaxtoris DOUBLE NOT NULL DEFAULT 0,
-    ptnrohab VARCHAR(255) NOT NULL DEFAULT '',
-    ptlock DOUBLE NOT NULL DEFAULT 0,
-    pitemcode VARCHAR(255) NOT NULL DEFAULT '',
-    pidcuenta INT NOT NULL DEFAULT 0,
-    pestadia DOUBLE NOT NULL DEFAULT 0,
-    pstatus INT NOT NULL DEFAULT 0,
-    pfree DOUBLE NOT NULL DEFAULT 0,
-    id INT NOT NULL AUTO_INCREMENT,
-    PRIMARY KEY (id)
-);
+CREATE TABLE reservlstin LIKE reservlst;
 
 CREATE TABLE retmcpal (
     pename VARCHAR(255) NOT NULL DEFAULT '',
