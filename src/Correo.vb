@@ -12,7 +12,7 @@ Public Class Correo
 
     ' The cipher: AES-256 in CBC mode with a random IV for every value. The key is the SHA-256 of
     ' this text; a ciphered value is Base64 of a marker byte, the IV and the ciphered UTF-8 text.
-    Private Const FraseCifrado As String = "Sistemas DordaBex - Hotel|Center\eLoad.ini"
+    Private Const FraseCifrado As String = "Hotel|Center\eLoad.ini"
     Private Const MarcaCifrado As Byte = &HD5
 
     ' The mail settings of the company: one ciphered line in its Data folder.
