@@ -19,7 +19,7 @@ Public Class PagoCtrlNew
         DbPagos.Rows.Clear()
         CmbMedio.Items.Clear()
         For i As Byte = 1 To 12
-            If i <> 5 Then CmbMedio.Items.Add(DevCategoriaMedio(i))
+            If i <> 5 Then CmbMedio.Items.Add(DevCategoriaMedioPagoSTR(i))
         Next
         CmbMedio.SelectedIndex = 0
         CmbMoneda.Items.Clear()
@@ -36,11 +36,6 @@ Public Class PagoCtrlNew
         LblTotalPagado.Text = My_Formati(0, decTot, 1)
         If Val(LblEntraoSale.Text) = 1 Then BtnProcesar.Text = "&Pagar" Else BtnProcesar.Text = "&Procesar"
     End Sub
-
-    Private Function DevCategoriaMedio(ByVal n As Byte) As String
-        Dim lista As New Prod_listados
-        Return lista.DevCategoriaMedioPagoSTR(n)
-    End Function
 
     Private Function TasaDe(ByVal moneda As String) As Double
         If moneda = Mone.ToString Then Return 1
@@ -61,9 +56,8 @@ Public Class PagoCtrlNew
             MsgBox("¡La moneda " & CmbMoneda.Text & " no tiene tasa de cambio!", MsgBoxStyle.Exclamation, Text)
             Exit Sub
         End If
-        Dim prod As New Prod_listados
         DbPagos.Rows.Add(CmbMedio.Text, CmbMoneda.Text, My_Formati(monto, decTot, 1), My_Formati(tasa, decTot, 1),
-                         My_Formati(monto * tasa, decTot, 1), TxtRef.Text.Trim, prod.DevCategoriaMedioPagoBYTE(CmbMedio.Text), DevMonedaID(CmbMoneda.Text))
+                         My_Formati(monto * tasa, decTot, 1), TxtRef.Text.Trim, DevCategoriaMedioPagoBYTE(CmbMedio.Text), DevMonedaID(CmbMoneda.Text))
         SumarLineas()
         Dim falta As Double = NumeroDe(LblFinal.Text) - NumeroDe(LblTotalPagado.Text)
         TxtMonto.Text = If(falta > 0, My_Formati(falta, decTot, 0), "")
