@@ -8,7 +8,6 @@ Partial Module ModMain
     ''' </summary>
     Friend Sub CargarPagosEnGrid(ByVal grid As DataGridView, ByVal idpedido As Integer, ByVal stipoDocumento As Byte)
         Dim t As DataTable = ConsultaParam("select * from ispagos WHERE sidped=@p and stipodoc=@t and sstatuspayme=0", "@p", idpedido, "@t", stipoDocumento)
-        Dim listados As New Prod_listados
         grid.Rows.Clear()
         For Each r As DataRow In t.Rows
             Dim ideMonmeta As Byte = CByte(Val(r("sidvinccpay").ToString))
@@ -17,7 +16,7 @@ Partial Module ModMain
             grid.Rows.Add(New Object() {Nothing, r("sdeta").ToString, DevMonedaSTR(CInt(Val(r("smoneda").ToString))),
                                         signo & My_Formati(NumeroDe(r("smontob")), decTot, 1), signo & My_Formati(NumeroDe(r("smontoa")), decTot, 1),
                                         r("sref").ToString, ideMonmeta, CInt(Val(r("sidpayme").ToString)), CInt(Val(r("sidped").ToString)),
-                                        listados.DevCategoriaMedioPagoSTR(CByte(Val(r("stipopago").ToString))), My_Formati(NumeroDe(r("stcambio")), decTot, 1),
+                                        DevCategoriaMedioPagoSTR(CByte(Val(r("stipopago").ToString))), My_Formati(NumeroDe(r("stcambio")), decTot, 1),
                                         FechaFormatedCustomFromYMD(r("sdatepayme").ToString), FechaFormatedCustomFromYMD(r("stime_reg").ToString),
                                         CInt(Val(r("sidbank").ToString)), debe, CBool(r("sstatuspayme").ToString), CBool(r("sambito").ToString),
                                         FechaFormatedCustomFromYMD(r("sdatepay").ToString), CInt(Val(r("sidbankget").ToString)), r("sphone").ToString,
