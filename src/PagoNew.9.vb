@@ -21,7 +21,6 @@ Partial Public Class PagoNew
     ''' </summary>
     Private Sub RecalcularDesdeOrigen()
         IClonInf()
-        CheckIGTFNew()
         SumaPagos()
     End Sub
 
