@@ -41,9 +41,11 @@ Public Class Libros
         If Desde = Date.MinValue Then PreparoCriterio(nmoving)
         Dim verVentas As Boolean = (cmbmodo.Text <> "Compras")
         Dim verCompras As Boolean = (cmbmodo.Text <> "Ventas")
-        dbventas.DataSource = If(verVentas, LibroVentasTabla(Desde, Hasta, False), Nothing)
-        dbcompras.DataSource = If(verCompras, LibroComprasTabla(Desde, Hasta), Nothing)
-        dbresumen.DataSource = If(verVentas And verCompras, ResumenIvaTabla(Desde, Hasta), Nothing)
+        Dim ventas As DataTable = If(verVentas, LibroVentasTabla(Desde, Hasta, False), Nothing)
+        Dim compras As DataTable = If(verCompras, LibroComprasTabla(Desde, Hasta), Nothing)
+        dbventas.DataSource = ventas
+        dbcompras.DataSource = compras
+        dbresumen.DataSource = If(verVentas And verCompras, ResumenIvaTabla(ventas, compras, Desde, Hasta), Nothing)
         If Not verVentas Then tabs.SelectedTab = tpcompras
         If Not verCompras Then tabs.SelectedTab = tpventas
     End Sub

@@ -29,17 +29,19 @@ Partial Module ModMain
     End Function
 
     ''' <summary>
-    ''' VAT of the period: tax charged on sales (credit notes subtract), tax paid on purchases,
-    ''' VAT withheld by customers and by the company (pivva, not void), and the tax to pay.
+    ''' VAT of the period f1 to f2, from its sales book and purchases book as LibroVentasTabla
+    ''' (fiscal documents only) and LibroComprasTabla read them: tax charged on sales (credit
+    ''' notes subtract), tax paid on purchases, VAT withheld by customers and by the company
+    ''' (pivva, not void), and the tax to pay.
     ''' </summary>
-    Friend Function ResumenIvaTabla(ByVal f1 As Date, ByVal f2 As Date) As DataTable
+    Friend Function ResumenIvaTabla(ByVal libroVentas As DataTable, ByVal libroCompras As DataTable, ByVal f1 As Date, ByVal f2 As Date) As DataTable
         Dim debito, credito, bases, compras As Double
-        For Each r As DataRow In LibroVentasTabla(f1, f2, False).Rows
+        For Each r As DataRow In libroVentas.Rows
             Dim signo As Integer = IIf(r("Tipo").ToString = "NCD", -1, 1)
             debito += signo * (NumeroDe(r("Impuesto1")) + NumeroDe(r("Impuesto2")) + NumeroDe(r("Impuesto3")))
             bases += signo * (NumeroDe(r("Base1")) + NumeroDe(r("Base2")) + NumeroDe(r("Base3")))
         Next
-        For Each r As DataRow In LibroComprasTabla(f1, f2).Rows
+        For Each r As DataRow In libroCompras.Rows
             credito += NumeroDe(r("Impuesto"))
             compras += NumeroDe(r("Base"))
         Next
