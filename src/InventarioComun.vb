@@ -97,15 +97,10 @@ Partial Module ModMain
     Friend Sub UbicacionesLlenar(ByVal combo As ComboBox)
         combo.Items.Clear()
         For i As Integer = 0 To 10
-            combo.Items.Add(UbicacionTexto(i))
+            combo.Items.Add(DevGlobalUbicationSTR(i))
         Next
         combo.SelectedIndex = 0
     End Sub
-
-    Friend Function UbicacionTexto(ByVal indice As Integer) As String
-        If indice <= 0 Or indice > 10 Then Return "Existencia Local"
-        Return "Deposito " & indice
-    End Function
 
     ''' <summary>
     ''' Index of a location text: "Deposito 3" gives 3, local stock and any other text 0.

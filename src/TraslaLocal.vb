@@ -41,7 +41,7 @@ Public Class TraslaLocal
         Dim r As DataRow = ProductoLeer(Codigo)
         If r Is Nothing Then BtnTrasladar.Enabled = False : Exit Sub
         For i As Integer = 0 To 10
-            DbExistencias.Rows.Add(UbicacionTexto(i), My_Formati(NumeroDe(r(UbicacionCampo(i))), DevFormatoUnidadINT(Medida), 0))
+            DbExistencias.Rows.Add(DevGlobalUbicationSTR(i), My_Formati(NumeroDe(r(UbicacionCampo(i))), DevFormatoUnidadINT(Medida), 0))
         Next
     End Sub
 

@@ -189,7 +189,7 @@ Public Class compraspro
             Dim cantidad As Double = If(tipo = 1 AndAlso IsNumeric(l(14)), NumeroDe(l(14)), NumeroDe(l(0)))
             If cantidad <= 0 Then Continue For
             Dim ubica As String = If(l(15), "")
-            If ubica = "" Then ubica = UbicacionTexto(0)
+            If ubica = "" Then ubica = DevGlobalUbicationSTR(0)
             AgregarLineaDocCompra(DbCompra, r, cantidad, NumeroDe(l(5)), ubica)
         Next
         If faltan <> "" Then MsgBox("¡No existen en el inventario:" & faltan & "!", MsgBoxStyle.Exclamation, Text)
