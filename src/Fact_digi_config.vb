@@ -37,7 +37,7 @@ Public Class Fact_digi_config
             Case FctDigital.Proveedor.EmisionCo
                 Dim p As New FctDig_emisionCo : p.ListarConfOptions() : leido = p.OpenConfDfacture() : enlace = p.GetLinkDefault()
             Case Else
-                MsgBox("¡Proceso No Disponible para " & nimpresora & "!", MsgBoxStyle.Exclamation, "No Disponible")
+                FctDigital.NoDisponible(nimpresora)
         End Select
         Dim partes() As String = Split(leido, "||")
         ReDim Campos(19)

@@ -31,7 +31,7 @@ Public Class FctDigital
         Return Proveedor.Ninguno
     End Function
 
-    Private Sub NoDisponible(ByVal nimpresora As String)
+    Friend Shared Sub NoDisponible(ByVal nimpresora As String)
         MsgBox("¡Proceso No Disponible para " & nimpresora & "!", MsgBoxStyle.Exclamation, "No Disponible")
     End Sub
 
