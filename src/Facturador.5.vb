@@ -52,16 +52,16 @@ Partial Public Class Facturador
     End Sub
 
     ''' <summary>
+    ''' Set once the payment window has closed the bill (ListoHotelII).
+    ''' </summary>
+    Dim FacturaCerrada As Boolean = False
+
+    ''' <summary>
     ''' Closes the hotel bill once the payment window issued it: its items leave stock, the
     ''' document is recorded (header, lines, payments, customer debt, waiter commission), the
     ''' accounts record what was billed (the whole stay, or the advance) and the restaurant
     ''' consumption billed with them is cleared.
     ''' </summary>
-    ''' <summary>
-    ''' Set once the payment window has closed the bill (ListoHotelII).
-    ''' </summary>
-    Dim FacturaCerrada As Boolean = False
-
     Friend Sub ListoHotelII(ByVal TipoDoc As String, ByVal Condicion1 As String, ByVal TotalaCredito As Double, ByVal FVencimiento1 As String,
                             ByVal IDVendedor As Integer, ByVal NombreVendedor As String, ByVal NmontoIGTF As Double, ByVal MetValCredit As Boolean,
                             ByVal PropinBs As Double, ByVal PropinaUSD As Double)
