@@ -125,8 +125,7 @@ Partial Public Class AutoPagoPedido
     ''' </summary>
     Private Sub Des_ContorneaR(ByVal iditem As Object, ByVal fila As Integer, ByVal canti As Double)
         For col As Integer = 12 To 14
-            Dim codigo As String = Trim(Split(CStr(If(db1.Item(col, fila).Value, "")) & "|", "|")(0))
-            If codigo <> "" Then Pro.Des_ComprometeProducts(codigo, canti, 0)
+            devolvercont(CStr(If(db1.Item(col, fila).Value, "")), canti)
         Next
         If canti >= NumeroDe(db1.Item(0, fila).Value) Then
             IncluirContornoItem(CStr(iditem), "", "", "", CInt(Val(lblNroPlace.Text)), CByte(DevTiposPuestosINT(lblTipoPlace.Text)), DevNumeroCuentaAjustadoInt(CInt(Val(lblCuentaNumero.Text))))
