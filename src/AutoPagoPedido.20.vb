@@ -280,12 +280,6 @@ Partial Public Class AutoPagoPedido
     ''' text typed: code, description and price.
     ''' </summary>
     Private Sub ListarProductosBusqueda(ByVal texto As String)
-        If DbBuscar.ColumnCount < 3 Then
-            DbBuscar.Columns.Clear()
-            DbBuscar.Columns.Add("0", "Código")
-            DbBuscar.Columns.Add("1", "Descripción")
-            DbBuscar.Columns.Add("2", "Precio " & Mone.ToString)
-        End If
         DbBuscar.Rows.Clear()
         Dim t As DataTable
         If lbltipe1.Text = "Servicios" Then

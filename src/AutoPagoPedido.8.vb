@@ -27,18 +27,16 @@ Partial Public Class AutoPagoPedido
     End Sub
 
     ''' <summary>
-    ''' Columns of the product search grid: picture, code, description and price.
+    ''' Columns of the product search grid: code, description and price, as
+    ''' ListarProductosBusqueda fills them.
     ''' </summary>
     Sub IniciarGridBusqueda()
-        Dim colImagen As New DataGridViewImageColumn
-        colImagen.Name = "0" : colImagen.HeaderText = "" : colImagen.ImageLayout = DataGridViewImageCellLayout.Zoom
         DbBuscar.Columns.Clear()
-        DbBuscar.Columns.Add(colImagen)
-        DbBuscar.Columns.Add("1", "Código")
-        DbBuscar.Columns.Add("2", "Descripción")
-        DbBuscar.Columns.Add("3", "Precio " & Mone.ToString)
-        DbBuscar.Columns(2).Width = 300
-        DbBuscar.Columns(3).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        DbBuscar.Columns.Add("0", "Código")
+        DbBuscar.Columns.Add("1", "Descripción")
+        DbBuscar.Columns.Add("2", "Precio " & Mone.ToString)
+        DbBuscar.Columns(1).Width = 300
+        DbBuscar.Columns(2).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         DbBuscar.Rows.Clear()
     End Sub
 
