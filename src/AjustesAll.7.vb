@@ -7,10 +7,9 @@ Partial Public Class AjustesAll
     ''' </summary>
     Private Function RellenarDatosProducto(ByVal ncodigo As Object) As String
         Dim codigo As String = If(ncodigo Is Nothing OrElse IsDBNull(ncodigo), "", ncodigo.ToString.Trim)
-        If codigo = "" Then Return ""
-        Dim t As DataTable = ConsultaParam("select pdescribe from productos where pcode=@c;", "@c", codigo)
-        If t.Rows.Count = 0 Then Return ""
-        Dim descripcion As String = t.Rows(0)("pdescribe").ToString
+        Dim p As DataRow = ProductoLeer(codigo)
+        If p Is Nothing Then Return ""
+        Dim descripcion As String = p("pdescribe").ToString
         Return If(descripcion = "", codigo, descripcion)
     End Function
 
