@@ -28,6 +28,11 @@ Public Class Balanzas_all
     Private Const PuertoEtiquetadora As Integer = 5001
     Private Const EsperaMs As Integer = 3000
 
+    ''' <summary>
+    ''' First line of a PLU file, written or received.
+    ''' </summary>
+    Private Const CabeceraPlu As String = "PLU" & vbTab & "Codigo" & vbTab & "Descripcion" & vbTab & "Departamento" & vbTab & "Precio" & vbTab & "Unidad"
+
 #Region "Balanza de peso"
 
     ''' <summary>
@@ -255,7 +260,7 @@ Public Class Balanzas_all
 
     Private Function EscribirPlu(ByVal archivo As String, ByVal grilla As DataGridView, ByVal ndecimales As Integer) As Boolean
         Try
-            Dim lineas As New List(Of String) From {"PLU" & vbTab & "Codigo" & vbTab & "Descripcion" & vbTab & "Departamento" & vbTab & "Precio" & vbTab & "Unidad"}
+            Dim lineas As New List(Of String) From {CabeceraPlu}
             lineas.AddRange(RegistrosPlu(grilla, ndecimales, vbTab))
             IO.File.WriteAllLines(archivo, lineas, Encoding.UTF8)
             Return True
@@ -327,7 +332,7 @@ Public Class Balanzas_all
         If Not EnRed(nmodelo) Then Return False
         Dim lineas As List(Of String) = Pedir(CStr(nip), "LEERPLU")
         If lineas Is Nothing Then Return False
-        Dim registros As New List(Of String) From {"PLU" & vbTab & "Codigo" & vbTab & "Descripcion" & vbTab & "Departamento" & vbTab & "Precio" & vbTab & "Unidad"}
+        Dim registros As New List(Of String) From {CabeceraPlu}
         For Each l As String In lineas
             Dim campos() As String = Split(l, "|")
             If campos(0) = "PLU" AndAlso UBound(campos) >= 1 Then registros.Add(String.Join(vbTab, campos, 1, UBound(campos)))
