@@ -27,18 +27,16 @@ Partial Public Class AutoPagoPedido
     End Sub
 
     ''' <summary>
-    ''' Columns of the product search grid: picture, code, description and price.
+    ''' Columns of the product search grid: code, description and price, as
+    ''' ListarProductosBusqueda fills them.
     ''' </summary>
     Sub IniciarGridBusqueda()
-        Dim colImagen As New DataGridViewImageColumn
-        colImagen.Name = "0" : colImagen.HeaderText = "" : colImagen.ImageLayout = DataGridViewImageCellLayout.Zoom
         DbBuscar.Columns.Clear()
-        DbBuscar.Columns.Add(colImagen)
-        DbBuscar.Columns.Add("1", "Código")
-        DbBuscar.Columns.Add("2", "Descripción")
-        DbBuscar.Columns.Add("3", "Precio " & Mone.ToString)
-        DbBuscar.Columns(2).Width = 300
-        DbBuscar.Columns(3).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        DbBuscar.Columns.Add("0", "Código")
+        DbBuscar.Columns.Add("1", "Descripción")
+        DbBuscar.Columns.Add("2", "Precio " & Mone.ToString)
+        DbBuscar.Columns(1).Width = 300
+        DbBuscar.Columns(2).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         DbBuscar.Rows.Clear()
     End Sub
 
@@ -125,8 +123,7 @@ Partial Public Class AutoPagoPedido
     ''' </summary>
     Private Sub Des_ContorneaR(ByVal iditem As Object, ByVal fila As Integer, ByVal canti As Double)
         For col As Integer = 12 To 14
-            Dim codigo As String = Trim(Split(CStr(If(db1.Item(col, fila).Value, "")) & "|", "|")(0))
-            If codigo <> "" Then Pro.Des_ComprometeProducts(codigo, canti, 0)
+            devolvercont(CStr(If(db1.Item(col, fila).Value, "")), canti)
         Next
         If canti >= NumeroDe(db1.Item(0, fila).Value) Then
             IncluirContornoItem(CStr(iditem), "", "", "", CInt(Val(lblNroPlace.Text)), CByte(DevTiposPuestosINT(lblTipoPlace.Text)), DevNumeroCuentaAjustadoInt(CInt(Val(lblCuentaNumero.Text))))
