@@ -1,5 +1,3 @@
-Imports MySql.Data.MySqlClient
-
 ''' <summary>
 ''' Support actions of the setup window: reopen the day, roll the database version back so the
 ''' next start applies the upgrades again, empty the scales' ticket data and clear every user's
@@ -19,14 +17,14 @@ Public Class SoportePrivAction
     ''' the next start upgrades the database again from there.
     ''' </summary>
     Friend Function UpGradeDataBase(ByVal niveles As Integer) As Boolean
-        Return Ejecutar("update fijos set hdbmysqlversion=greatest(hdbmysqlversion-@niveles,1) where hdecov=10", "@niveles", niveles)
+        Return EjecutaParam("update fijos set hdbmysqlversion=greatest(hdbmysqlversion-@niveles,1) where hdecov=10", "@niveles", niveles)
     End Function
 
     ''' <summary>
     ''' Sets the database version in fijos back to the first one.
     ''' </summary>
     Friend Function UpGradeAllLevels() As Boolean
-        Return Ejecutar("update fijos set hdbmysqlversion=@version where hdecov=10", "@version", 1)
+        Return EjecutaParam("update fijos set hdbmysqlversion=@version where hdecov=10", "@version", 1)
     End Function
 
     ''' <summary>
@@ -42,21 +40,6 @@ Public Class SoportePrivAction
     ''' </summary>
     Friend Function YouClearPasword() As Boolean
         Dim hash As New Correo
-        Return Ejecutar("update usuarios set lclave=@clave", "@clave", hash.ObtenerHashSHA256(""))
-    End Function
-
-    Private Function Ejecutar(ByVal sql As String, ByVal nombre As String, ByVal valor As Object) As Boolean
-        Try
-            Using cn As New MySqlConnection(CadenaConexion(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal))
-                cn.Open()
-                Using cmd As New MySqlCommand(sql, cn)
-                    cmd.Parameters.AddWithValue(nombre, valor)
-                    cmd.ExecuteNonQuery()
-                End Using
-            End Using
-            Return True
-        Catch ex As Exception
-            Return False
-        End Try
+        Return EjecutaParam("update usuarios set lclave=@clave", "@clave", hash.ObtenerHashSHA256(""))
     End Function
 End Class
