@@ -29,7 +29,6 @@ Public Class Rfinanciero
         Dbcaja.Rows.Clear()
         DbTotalMedios.Rows.Clear()
         If t Is Nothing Then Exit Sub
-        Dim categorias As New Prod_listados
         ' Totals per method and currency: id, name, total in the method, total in Mone.
         Dim totales As New Dictionary(Of String, Object())
         Dim totalMone As Double = 0
@@ -42,7 +41,7 @@ Public Class Rfinanciero
             Dim medio As String = r("sdeta").ToString
             Dbcaja.Rows.Add(r("sidpayme").ToString, medio, moneda, My_Formati(montoMedio, decTot, 1), My_Formati(Val(r("stcambio").ToString), decTot, 1),
                             FechaFormatedCustomFromYMD(r("sdatepayme")), r("stime_reg").ToString, r("stipodoc").ToString, r("sidped").ToString, My_Formati(montoMone, decTot, 1),
-                            categorias.DevCategoriaMedioPagoSTR(Val(r("stipopago").ToString)), r("sidvinccpay").ToString, r("sidbank").ToString, r("sidbankget").ToString,
+                            DevCategoriaMedioPagoSTR(Val(r("stipopago").ToString)), r("sidvinccpay").ToString, r("sidbank").ToString, r("sidbankget").ToString,
                             r("sphone").ToString, r("scontar").ToString, r("suser").ToString, r("sidequipo").ToString, If(signo < 0, "Egreso", "Ingreso"), r("sdetb").ToString, r("sref").ToString)
             Dim clave As String = medio & "|" & moneda
             If Not totales.ContainsKey(clave) Then totales(clave) = New Object() {r("sidvinccpay").ToString, medio & " (" & moneda & ")", 0.0, 0.0}
