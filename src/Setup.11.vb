@@ -89,7 +89,7 @@ Partial Public Class Setup
         txthostpassword.Text = cf(4)
         txtrecip.Text = cf(5)
         If txtfrom.Text = "" Then txtfrom.Text = cf(0)
-        chkssl.CheckState = CType(CInt(Val(cf(6))), CheckState)
+        PonerMarca(chkssl, cf(6))
     End Sub
 
     ''' <summary>
