@@ -38,7 +38,7 @@ Partial Public Class Emisiones
         PrepararNumeroPedidoHere()
         Dim pedido As Integer = CInt(Val(LblPedidoE.Text))
         Dim credito As Boolean = UCase(lcondicion.Text) <> UCase("Contado")
-        EsquemadePagoFacturar()
+        EsquemadePagoDevolAnul()
         Dim bases() As Double = {NumeroDe(lbla1.Text), NumeroDe(lbla2.Text), NumeroDe(lbla3.Text), NumeroDe(lbla4.Text), NumeroDe(lblaex.Text)}
         Dim impuestos() As Double = {NumeroDe(lble1.Text), NumeroDe(lble2.Text), NumeroDe(lble3.Text)}
         Dim basesT() As Double = {NumeroDe(lbla1T.Text), NumeroDe(lbla2T.Text), NumeroDe(lbla3T.Text), NumeroDe(lbla4T.Text), NumeroDe(lblaexT.Text)}
