@@ -51,11 +51,7 @@ Public Class Presupuestos
 
     Private Sub AgregarLinea(ByVal codigo As String, ByVal describe As String, ByVal cant As Double, ByVal precio As Double, ByVal tax As Double)
         Db1.Rows.Add(codigo, describe, cant, My_Formati(precio, decTot, 1), tax, My_Formati(cant * precio * (1 + tax / 100), decTot, 1))
-        Dim total As Double = 0
-        For i As Integer = 0 To Db1.Rows.Count - 1
-            total += NumeroDe(Db1.Item(5, i).Value)
-        Next
-        LblTotal.Text = My_Formati(total, decTot, 1)
+        SumarTotal()
     End Sub
 
     Private Sub SumarTotal()
