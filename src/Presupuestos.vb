@@ -111,10 +111,6 @@ Public Class Presupuestos
         End Try
     End Sub
 
-    Private Shared Function Valor(ByVal s As String) As Double
-        Return Val(s)
-    End Function
-
     Private Sub AbrirToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AbrirToolStripMenuItem.Click
         Dim ofd As New OpenFileDialog
         ofd.InitialDirectory = Carpeta()
@@ -128,7 +124,7 @@ Public Class Presupuestos
             LblNumero.Text = Val(Mid(IO.Path.GetFileNameWithoutExtension(ofd.FileName), 2))
             For i As Integer = 1 To lineas.Length - 1
                 Dim d() As String = Split(lineas(i) & "||||", "|")
-                AgregarLinea(d(0), d(1), Valor(d(2)), Valor(d(3)), Valor(d(4)))
+                AgregarLinea(d(0), d(1), Val(d(2)), Val(d(3)), Val(d(4)))
             Next
         Catch ex As Exception
             MsgBox("¡No se pudo abrir el presupuesto!" & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, Text)
