@@ -115,8 +115,7 @@ Public Class Plantillado
             Case 13 : Return -1
             Case 14 To 20 : Return linea - 2
             Case 21 : Return 69
-            Case 22 To 61 : Return linea - 2
-            Case 62, 63 : Return linea - 2
+            Case 22 To 63 : Return linea - 2
             Case Else : Return linea + 6
         End Select
     End Function
