@@ -68,9 +68,7 @@ Partial Public Class RecepcInven
             Dim costo As Double = NumeroDe(db1.Item(5, i).Value) * recibido
             If LblMonedaOrden.Text <> Mone.ToString Then costo = PriceInDifMoneyUPS(costo, DevMonedaValorcambioInternaDBL(LblMonedaOrden.Text))
             ' "Existencia Local" is the store's own stock; "Deposito n" goes to deposit n.
-            Dim sitio As String = "EX"
-            Dim ubica As String = CStr(If(db1.Item(15, i).Value, ""))
-            If ubica <> "" And ubica <> "Existencia Local" Then sitio = Strings.Left(ubica, 1) & Val(Mid(ubica, 9))
+            Dim sitio As String = UbicacionSitio(DevGlobalUbicationINT(CStr(If(db1.Item(15, i).Value, ""))))
             If stockx.Set_IngresoExistenciasProducts(CStr(db1.Item(1, i).Value), recibido, costo, sitio, lblrecepnro.Text) <> 1 Then
                 fallas += 1
                 ColorearUnaLinea(db1, i, Color.LightSalmon)
