@@ -15,13 +15,12 @@ Partial Public Class RecepcInven
     ''' yet, to be checked one by one.
     ''' </summary>
     Friend Sub PrepararOrdenNro(ByVal nro As Integer)
-        Dim t As DataTable = ConsultaParam("select * from ordencyr where otipo=0 and oidlist=@n;", "@n", nro)
-        If t.Rows.Count = 0 Then
+        Dim r As DataRow = OrdenCompraLeer(0, nro)
+        If r Is Nothing Then
             MsgBox("¡No existe la Orden de Compra #" & nro & "!", MsgBoxStyle.Exclamation, "Orden de Compra")
             lblordencompra.Text = 0
             Exit Sub
         End If
-        Dim r As DataRow = t.Rows(0)
         lblordencompra.Text = nro
         lbltiporecep.Text = "Rcepeción con OC #"
         txtidprov.Text = Val(r("oidprov").ToString)
@@ -31,11 +30,10 @@ Partial Public Class RecepcInven
         LblMonedaOrden.Text = DevMonedaSTR(CInt(Val(r("omoneda").ToString)))
         txtobservadoc.Text = "Orden de Compra # " & nro
         PrepararColumnas()
-        Dim archivo As String = CarpetaDocCompra(0) & nro & ".Ddo"
-        If My.Computer.FileSystem.FileExists(archivo) Then
-            For Each linea As String In IO.File.ReadAllLines(archivo)
-                If Strings.Left(linea, 1) <> "{" Then Continue For
-                Dim v() As String = Split(Mid(linea & StrDup(16, vbTab), 2), vbTab)
+        Dim cabecera() As String = Nothing
+        Dim lineas As List(Of String()) = LeerDocCompra(0, nro, cabecera)
+        If lineas IsNot Nothing Then
+            For Each v As String() In lineas
                 db1.Rows.Add(My_Formati(NumeroDe(v(0)), DevFormatoUnidadINT(v(7)), 1), v(1), v(2), v(3), v(4), My_Formati(NumeroDe(v(5)), decTot, 1),
                              My_Formati(NumeroDe(v(6)), decTot, 1), v(7), v(8), NumeroDe(v(9)), NumeroDe(v(10)), v(11), 0, v(13), 0, Cmborigena.Text)
             Next
