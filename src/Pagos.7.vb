@@ -155,10 +155,7 @@ Partial Public Class Pagos
     ''' </summary>
     Private Sub TotalesDesdeOrigen()
         IClonInf()
-        ClearPagos()
-        ClearParametros()
-        CheckIGTF()
-        SumaPagos()
+        ReiniciarPagos()
     End Sub
 
     Private Sub btndescuento_Click(sender As Object, e As EventArgs) Handles btndescuento.Click
