@@ -51,11 +51,7 @@ Public Class Presupuestos
 
     Private Sub AgregarLinea(ByVal codigo As String, ByVal describe As String, ByVal cant As Double, ByVal precio As Double, ByVal tax As Double)
         Db1.Rows.Add(codigo, describe, cant, My_Formati(precio, decTot, 1), tax, My_Formati(cant * precio * (1 + tax / 100), decTot, 1))
-        Dim total As Double = 0
-        For i As Integer = 0 To Db1.Rows.Count - 1
-            total += NumeroDe(Db1.Item(5, i).Value)
-        Next
-        LblTotal.Text = My_Formati(total, decTot, 1)
+        SumarTotal()
     End Sub
 
     Private Sub SumarTotal()
@@ -115,10 +111,6 @@ Public Class Presupuestos
         End Try
     End Sub
 
-    Private Shared Function Valor(ByVal s As String) As Double
-        Return Val(s)
-    End Function
-
     Private Sub AbrirToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AbrirToolStripMenuItem.Click
         Dim ofd As New OpenFileDialog
         ofd.InitialDirectory = Carpeta()
@@ -132,7 +124,7 @@ Public Class Presupuestos
             LblNumero.Text = Val(Mid(IO.Path.GetFileNameWithoutExtension(ofd.FileName), 2))
             For i As Integer = 1 To lineas.Length - 1
                 Dim d() As String = Split(lineas(i) & "||||", "|")
-                AgregarLinea(d(0), d(1), Valor(d(2)), Valor(d(3)), Valor(d(4)))
+                AgregarLinea(d(0), d(1), Val(d(2)), Val(d(3)), Val(d(4)))
             Next
         Catch ex As Exception
             MsgBox("¡No se pudo abrir el presupuesto!" & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, Text)
