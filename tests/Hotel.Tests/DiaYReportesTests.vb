@@ -237,7 +237,7 @@ Public Class DiaYReportesTests
         Dim item As ListViewItem = ventana.LvReportes.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = texto)
         ventana.LvReportes.FocusedItem = item
         item.Selected = True
-        GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(ventana.LvReportes, New Object() {EventArgs.Empty})
+        Gestos.DobleClic(ventana.LvReportes)
     End Sub
 
     <Fact>

@@ -88,6 +88,11 @@ Public Module Gestos
         Evento(c, "OnClick", EventArgs.Empty)
     End Sub
 
+    ''' <summary>A double click on a control (a list, a grid), as its DoubleClick event sees it.</summary>
+    Public Sub DobleClic(ByVal c As Control)
+        Evento(c, "OnDoubleClick", EventArgs.Empty)
+    End Sub
+
     ''' <summary>Focus coming into a control (a tab page), as its Enter event sees it.</summary>
     Public Sub Entrar(ByVal c As Control)
         Evento(c, "OnEnter", EventArgs.Empty)

@@ -234,7 +234,7 @@ Public Class InventarioTests
         Dim fila As DataGridViewRow = lista.dbhistoric.Rows.Cast(Of DataGridViewRow)().First(Function(r) Val(CStr(r.Cells(1).Value)) = nro)
         lista.dbhistoric.CurrentCell = fila.Cells(1)
         Clic(lista.dbhistoric)
-        GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(lista.dbhistoric, {EventArgs.Empty})
+        DobleClic(lista.dbhistoric)
         If Not lista.Modal Then Application.DoEvents()
     End Sub
 
