@@ -161,6 +161,15 @@ Public Module Gestos
         Return CType(listado.GetType().GetField("tabla", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(listado), DataTable)
     End Function
 
+    ''' <summary>On a place's sale window, the product searched and its quantity entered.</summary>
+    Public Sub Pedir(ByVal v As ventas, ByVal codigo As String, ByVal cantidad As String)
+        If Not v.EscogerCantidadToolStripMenuItem.Checked Then v.EscogerCantidadToolStripMenuItem.PerformClick()
+        v.txtsearch.Text = codigo
+        v.EjecutarTxtSearckProcess()
+        v.txtcant.Text = cantidad
+        Tecla(v.txtcant, Keys.Enter)
+    End Sub
+
     ''' <summary>
     ''' Opens the restaurant from the main window's menu and takes the place whose button shows
     ''' numero: the table, or with barra the bar's (the last button with that number), with d

@@ -138,11 +138,7 @@ Public Class VentanasSinMenuTests
             {"Password", Sub(f) Identificarse(CType(f, Password), "VS-SUPERVISOR")},
             {"ventas", Sub(f)
                            Dim vt As ventas = CType(f, ventas)
-                           If Not vt.EscogerCantidadToolStripMenuItem.Checked Then vt.EscogerCantidadToolStripMenuItem.PerformClick()
-                           vt.txtsearch.Text = "VS-PLATO"
-                           vt.EjecutarTxtSearckProcess()
-                           vt.txtcant.Text = "2"
-                           Tecla(vt.txtcant, Chr(13))
+                           Pedir(vt, "VS-PLATO", "2")
                            ' The sale goes to the payment screen as ventas hands it to PagoNew.
                            Dim pg As Pagos = Hotel.My.MyProject.Forms.Pagos
                            pg.Tag = ""
