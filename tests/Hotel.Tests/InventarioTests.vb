@@ -652,31 +652,15 @@ Public Class InventarioTests
     End Sub
 
     ''' <summary>
-    ''' Adds a row to a master window's grid with its Nuevo (where the window has none, the same
-    ''' empty row added to the grid's table) and types the given column, value pairs into it.
+    ''' Adds a row to a master window's grid with its Nuevo and types the given column, value pairs
+    ''' into it.
     ''' </summary>
-    Private Sub FilaNueva(ByVal f As Form, ByVal grid As DataGridView, ByVal ParamArray valores() As String)
-        Dim nuevo As PropertyInfo = f.GetType().GetProperty("tlnuevo", BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance)
-        If nuevo IsNot Nothing Then
-            CType(nuevo.GetValue(f), ToolStripItem).PerformClick()
-        Else
-            Dim datos As DataTable = CType(grid.DataSource, DataTable)
-            Dim r As DataRow = datos.NewRow()
-            datos.Rows.Add(r)
-            grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow)().First(Function(x) TypeOf x.DataBoundItem Is DataRowView AndAlso CType(x.DataBoundItem, DataRowView).Row Is r).Cells(valores(0))
-        End If
-        Dim fila As DataGridViewRow = grid.CurrentRow
+    Private Sub FilaNueva(ByVal t As TablaMaestra, ByVal ParamArray valores() As String)
+        t.tlnuevo.PerformClick()
         For i As Integer = 0 To valores.Length - 1 Step 2
-            grid.CurrentCell = fila.Cells(valores(i))
-            grid.BeginEdit(True)
-            grid.EditingControl.Text = valores(i + 1)
-            grid.EndEdit()
+            Gestos.Escribir(t.dbtabla, valores(i), valores(i + 1))
         Next
     End Sub
-
-    Private Function Boton(ByVal f As Form, ByVal nombre As String) As ToolStripItem
-        Return CType(f.GetType().GetProperty(nombre, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(f), ToolStripItem)
-    End Function
 
     <Fact>
     Public Sub VentanasDeDatosMaestrosGuardanLoEscrito()
@@ -684,36 +668,36 @@ Public Class InventarioTests
         ' Proveedores.
         Dim p As proveedor = Abrir(Of proveedor)(Ventanas.Main.ProveedoresToolStripMenuItem)
         d.Ejecutar(Sub()
-                       FilaNueva(p, p.dbtabla, "srif", "J-900", "snombre", "PROVEEDOR MAESTRO")
-                       Boton(p, "tlguardar").PerformClick()
+                       FilaNueva(p, "srif", "J-900", "snombre", "PROVEEDOR MAESTRO")
+                       p.tlguardar.PerformClick()
                    End Sub)
         Assert.Equal("PROVEEDOR MAESTRO", CStr(bd.Valor("select snombre from proveedores where srif='J-900'")))
         ' Equipos y mobiliario: saving asks permission 89.
         Dim m As muebles = Abrir(Of muebles)(Ventanas.Main.InventarioDeEquiposYMobiliarioToolStripMenuItem)
         d.Ejecutar(Sub()
-                       FilaNueva(m, m.dbtabla, "mcode", "EQ-1", "mdescribe", "NEVERA", "mcantidad", "2")
-                       Boton(m, "tlguardar").PerformClick()
+                       FilaNueva(m, "mcode", "EQ-1", "mdescribe", "NEVERA", "mcantidad", "2")
+                       m.tlguardar.PerformClick()
                    End Sub)
         Assert.Equal(2.0, CDbl(bd.Valor("select mcantidad from muebles where mcode='EQ-1'")))
         ' Insumos.
         Dim i As InsumosInv = Abrir(Of InsumosInv)(Ventanas.Main.MnuInsumos)
         d.Ejecutar(Sub()
-                       FilaNueva(i, i.dbtabla, "icode", "IN-1", "idescribe", "SERVILLETAS", "iexiste", "40")
-                       Boton(i, "tlguardar").PerformClick()
+                       FilaNueva(i, "icode", "IN-1", "idescribe", "SERVILLETAS", "iexiste", "40")
+                       i.tlguardar.PerformClick()
                    End Sub)
         Assert.Equal(40.0, CDbl(bd.Valor("select iexiste from insumos where icode='IN-1'")))
         ' Costos fijos.
         Dim c As CostosFijos = Abrir(Of CostosFijos)(Ventanas.Main.mnuCososFijos)
         d.Ejecutar(Sub()
-                       FilaNueva(c, c.dbtabla, "cdescribe", "ALQUILER LOCAL", "cmonto", "500")
-                       Boton(c, "tlguardar").PerformClick()
+                       FilaNueva(c, "cdescribe", "ALQUILER LOCAL", "cmonto", "500")
+                       c.tlguardar.PerformClick()
                    End Sub)
         Assert.Equal(500.0, CDbl(bd.Valor("select cmonto from costosfijos where cdescribe='ALQUILER LOCAL'")))
         ' Ordenes de servicio: a new order starts pending on the working day.
         Dim o As OrderServices = Abrir(Of OrderServices)(Ventanas.Main.OrdenesDeServicioToolStripMenuItem)
         d.Ejecutar(Sub()
-                       FilaNueva(o, o.dbtabla, "oscliente", "CLIENTE ORDEN", "osdescribe", "REPARAR AIRE")
-                       Boton(o, "tlguardar").PerformClick()
+                       FilaNueva(o, "oscliente", "CLIENTE ORDEN", "osdescribe", "REPARAR AIRE")
+                       o.tlguardar.PerformClick()
                    End Sub)
         Assert.Equal(0.0, CDbl(bd.Valor("select osestado from ordenservicio where oscliente='CLIENTE ORDEN'")))
         Assert.Equal(Today, CDate(bd.Valor("select osfecha from ordenservicio where oscliente='CLIENTE ORDEN'")))
@@ -724,7 +708,7 @@ Public Class InventarioTests
         Producto("PQ-1", 5, 1)
         Dim d As New Dialogos With {.OtraVentana = Modal(Of PaqueteProd)(
             Sub(pq)
-                FilaNueva(pq, pq.dbtabla, "pqnombre", "COMBO PRUEBA", "pqcode", "PQ-1", "pqcant", "3")
+                FilaNueva(pq, "pqnombre", "COMBO PRUEBA", "pqcode", "PQ-1", "pqcant", "3")
                 pq.tlguardar.PerformClick()
                 pq.Close()
             End Sub)}
