@@ -201,6 +201,11 @@ Public Module VentanasDelPrograma
         End Get
     End Property
 
+    ''' <summary>The one window of type T open inside the main window.</summary>
+    Public Function Abierta(Of T As Form)() As T
+        Return Ventanas.Main.MdiChildren.OfType(Of T)().Single()
+    End Function
+
     ''' <summary>
     ''' Shows the main window, as the program runs with it shown and the jobs' windows open inside
     ''' it, with the message boxes its showing opens answered. True when it was hidden until now.

@@ -47,7 +47,7 @@ Public Class InventarioTests
     Private Function Abrir(Of T As Form)(ByVal item As ToolStripMenuItem) As T
         Dim d As New Dialogos With {.OtraVentana = AddressOf Clave}
         d.Ejecutar(Sub() item.PerformClick())
-        Return Ventanas.Main.MdiChildren.OfType(Of T)().Single()
+        Return Abierta(Of T)()
     End Function
 
     Private Sub Escribir(ByVal caja As TextBox, ByVal texto As String)
@@ -276,7 +276,7 @@ Public Class InventarioTests
         Dim c As compraspro = Abrir(Of compraspro)(Ventanas.Main.ComprasToolStripMenuItem)
         d.Ejecutar(Sub()
                        c.BtnRecepcion.PerformClick()
-                       ElegirEnLista(Ventanas.Main.MdiChildren.OfType(Of ListOc)().Single(), recepcion)
+                       ElegirEnLista(Abierta(Of ListOc)(), recepcion)
                    End Sub)
         Assert.Equal("RC-400", c.TxtNumero.Text)
         Assert.Equal(1, c.DbCompra.Rows.Count)

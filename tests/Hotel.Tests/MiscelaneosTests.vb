@@ -55,7 +55,7 @@ Public Class MiscelaneosTests
     Public Sub BancosGuardaLaCuentaYListaLosMovimientosDelMes()
         Dim d As New Dialogos With {.OtraVentana = AddressOf Clave}
         d.Ejecutar(Sub() Ventanas.Main.mnucheqdep.PerformClick())
-        Dim b As Bancos = Ventanas.Main.MdiChildren.OfType(Of Bancos)().Single()
+        Dim b As Bancos = Abierta(Of Bancos)()
         d.Ejecutar(Sub()
                        b.tlnuevo.PerformClick()
                        Escribir(b.dbtabla, "bnombre", "BANCO MISC")
@@ -298,7 +298,7 @@ Public Class MiscelaneosTests
         Dim d As New Dialogos With {.OtraVentana = AddressOf Clave}
         d.Ejecutar(Sub() Ventanas.Main.EnviarSMSMasivoToolStripMenuItem.PerformClick())
         Assert.Contains("¡El envío de mensajería masiva por SMS de forma inapropiada puede generar Sanciones Penales!", d.Mensajes)
-        Dim s As SmsProfile = Ventanas.Main.MdiChildren.OfType(Of SmsProfile)().Single()
+        Dim s As SmsProfile = Abierta(Of SmsProfile)()
         d.Ejecutar(Sub()
                        s.TabControl1.SelectedIndex = 1
                        s.txturl.Text = servidor.Direccion
@@ -310,7 +310,7 @@ Public Class MiscelaneosTests
         ' The profile is kept: a new window reads it back.
         s.Close()
         d.Ejecutar(Sub() Ventanas.Main.EnviarSMSMasivoToolStripMenuItem.PerformClick())
-        s = Ventanas.Main.MdiChildren.OfType(Of SmsProfile)().Single()
+        s = Abierta(Of SmsProfile)()
         Assert.Equal(servidor.Direccion, s.txturl.Text)
         Dim fila As DataGridViewRow = s.dbclientes.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(2).Value) = "CLIENTE SMS UNO")
         Assert.Contains(s.dbclientes.Rows.Cast(Of DataGridViewRow)(), Function(r) CStr(r.Cells(2).Value) = "CLIENTE SMS DOS")
@@ -376,7 +376,7 @@ Public Class MiscelaneosTests
         d.Ejecutar(Sub() Ventanas.Main.NotificacionesYAlertasToolStripMenuItem.PerformClick())
         Dim pagina As String = IO.Directory.GetFiles(Carpeta & "Local/Update", "tdnw*.htm").Single()
         Assert.Contains("Notificaciones y Alertas del día " & Ventanas.Main.lblfecaja.Text, IO.File.ReadAllText(pagina))
-        Dim w As web1 = Ventanas.Main.MdiChildren.OfType(Of web1)().Single()
+        Dim w As web1 = Abierta(Of web1)()
         Assert.Equal("Notificaciones y Alertas", w.Text)
         Assert.True(w.Visible)
     End Sub
@@ -408,7 +408,7 @@ Public Class MiscelaneosTests
     Public Sub CuponesDeDescuentoGuardaElCuponConSuVigencia()
         Dim d As New Dialogos With {.OtraVentana = AddressOf Clave}
         d.Ejecutar(Sub() Ventanas.Main.PromocionesYOfertasToolStripMenuItem.PerformClick())
-        Dim c As CuponOferta = Ventanas.Main.MdiChildren.OfType(Of CuponOferta)().Single()
+        Dim c As CuponOferta = Abierta(Of CuponOferta)()
         d.Ejecutar(Sub()
                        c.tlnuevo.PerformClick()
                        Escribir(c.dbtabla, "cucodigo", "VERANO10")
