@@ -79,4 +79,14 @@ Public Module Equipo
         CONF_LOCAL_open()
         Pfiscal = Strings.Left(ImpFact.ToString, 16) = "Impresora Fiscal"
     End Sub
+
+    ''' <summary>
+    ''' The journal the fiscal printer stand-ins write (HOTEL_FISCAL_JOURNAL), put in the folder
+    ''' given: its path, for the test to read what was printed.
+    ''' </summary>
+    Public Function DiarioFiscal(ByVal carpeta As String) As String
+        Dim archivo As String = carpeta & "fiscal-journal.txt"
+        Environment.SetEnvironmentVariable("HOTEL_FISCAL_JOURNAL", archivo)
+        Return archivo
+    End Function
 End Module

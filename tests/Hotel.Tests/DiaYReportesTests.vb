@@ -90,8 +90,7 @@ Public Class DiaYReportesTests
 
     <Fact>
     Public Sub FinalizarDiaImprimeElCierreZElReporteDelDiaYLoMarcaFinalizado()
-        Dim diario As String = IO.Path.Combine(Carpeta.TrimEnd("\"c), "diario-fiscal.txt")
-        Environment.SetEnvironmentVariable("HOTEL_FISCAL_JOURNAL", diario)
+        Dim diario As String = DiarioFiscal(Carpeta)
         Dim hoy As Date = Today.AddDays(-2)
         DiaDelPrograma(hoy)
         bd.Valor("INSERT INTO ventas(fpedid,fnumero,ftipo,fdate,fhora,fclienten,fcondicion,ftotal,fbase1,fiva1,fcostot) VALUES" &
@@ -158,8 +157,7 @@ Public Class DiaYReportesTests
 
     <Fact>
     Public Sub AbrirCajonDeDineroLoAbreConLaImpresoraFiscal()
-        Dim diario As String = IO.Path.Combine(Carpeta.TrimEnd("\"c), "diario-fiscal.txt")
-        Environment.SetEnvironmentVariable("HOTEL_FISCAL_JOURNAL", diario)
+        Dim diario As String = DiarioFiscal(Carpeta)
         Pfiscal = True : ImpFact.Length = 0 : ImpFact.Append("Impresora Fiscal HKA 80")
         GavTipo.Length = 0 : GavTipo.Append("Genérica") : GavPuerto.Length = 0 : GavPuerto.Append("USB")
         Try

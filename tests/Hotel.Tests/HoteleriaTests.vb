@@ -202,8 +202,7 @@ Public Class HoteleriaTests
         Hospedada(cta, "FA-1", idh)
         Dim idres As String = CStr(bd.Valor("select cidreserva from cuentavinc where cctaid=" & cta))
         ' The station invoices on a fiscal printer, whose stand-in keeps a journal.
-        Dim diario As String = Carpeta & "fiscal-journal.txt"
-        Environment.SetEnvironmentVariable("HOTEL_FISCAL_JOURNAL", diario)
+        Dim diario As String = DiarioFiscal(Carpeta)
         EquipoFacturaCon("Impresora Fiscal HKA 80", "Impresora Fiscal HKA 80")
         Dim d As New Dialogos With {.OtraVentana = Pasos(New Dictionary(Of String, Action(Of Form)) From {
             {"Facturador", Sub(f)
