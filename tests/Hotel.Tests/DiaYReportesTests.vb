@@ -25,7 +25,7 @@ Public Class DiaYReportesTests
         IO.Directory.CreateDirectory(Carpeta & "Center")
         RutaBackup.Length = 0 : RutaBackup.Append(Carpeta & EmpFolder & "Backup\")
         soy_sucursal = False : WhereIam = False : WhitoutSafe = False
-        ' No scheduled backup from the main window's clock, except where a test asks for it.
+        ' No scheduled backup from the main window's clock.
         NBackYesHere1 = False
         bd.Usuario("PRUEBADIA")
         ' The day jobs refuse to run with other windows open, as the user closes them first.
@@ -442,28 +442,6 @@ Public Class DiaYReportesTests
         Assert.Contains("No puede cerrar", d.Mensajes(0))
         Assert.Contains("Desea Salir del Programa", d.Mensajes(1))
         Assert.Contains("Desea Salir del Programa", d.Mensajes(2))
-    End Sub
-
-    <Fact>
-    Public Sub ElRelojDeLaVentanaPrincipalRespaldaUnaVezALaHoraProgramada()
-        Dim m As Main = Ventanas.Main
-        Dim tic As Reflection.MethodInfo = GetType(Main).GetMethod("Tmrtime_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        Dim copias As Func(Of String()) = Function() IO.Directory.GetFiles(RutaBackup.ToString, "*Htl7.sql")
-        NBackYesHere1 = True
-        Try
-            NBackTimeComp = CByte((Now.Hour + 1) Mod 24)
-            tic.Invoke(m, New Object() {m.tmrtime, EventArgs.Empty})
-            Assert.Empty(copias())
-            NBackTimeComp = CByte(Now.Hour)
-            tic.Invoke(m, New Object() {m.tmrtime, EventArgs.Empty})
-            Assert.Single(copias())
-            Assert.Contains("dailydat", IO.File.ReadAllText(copias()(0)))
-            IO.File.Delete(copias()(0))
-            tic.Invoke(m, New Object() {m.tmrtime, EventArgs.Empty})
-            Assert.Empty(copias())
-        Finally
-            NBackYesHere1 = False
-        End Try
     End Sub
 
     <Fact>

@@ -667,14 +667,22 @@ Public Class MiscelaneosTests
         Dim antes() As Object = {NBackYesHere1, NBackTimeComp, RutaBackup.ToString}
         Try
             Dim copias As String = Carpeta & "Backup\"
+            IO.Directory.CreateDirectory(copias)
             RutaBackup.Length = 0 : RutaBackup.Append(copias)
-            NBackYesHere1 = True : NBackTimeComp = CByte(Now.Hour)
             GetType(Main).GetField("YahiceElBackUp", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(Ventanas.Main, False)
             Ventanas.Main.LblHora.Text = ""
+            ' No copy at another hour than the one set.
+            NBackYesHere1 = True : NBackTimeComp = CByte((Now.Hour + 1) Mod 24)
             Tic("Tmrtime_Tick", Ventanas.Main.tmrtime)
             Assert.Equal(Format(TimeOfDay, "hh:mm tt"), Ventanas.Main.LblHora.Text)
+            Assert.Empty(IO.Directory.GetFiles(Carpeta & "Backup"))
+            NBackTimeComp = CByte(Now.Hour)
+            Tic("Tmrtime_Tick", Ventanas.Main.tmrtime)
             Dim copia As String = IO.Directory.GetFiles(Carpeta & "Backup").Single()
-            Assert.Contains("CREATE TABLE `banco`", IO.File.ReadAllText(copia))
+            Assert.EndsWith("Htl7.sql", copia)
+            Dim texto As String = IO.File.ReadAllText(copia)
+            Assert.Contains("CREATE TABLE `banco`", texto)
+            Assert.Contains("dailydat", texto)
             IO.File.Delete(copia)
             Tic("Tmrtime_Tick", Ventanas.Main.tmrtime)
             Assert.Empty(IO.Directory.GetFiles(Carpeta & "Backup"))
