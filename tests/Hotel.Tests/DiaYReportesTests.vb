@@ -438,10 +438,7 @@ Public Class DiaYReportesTests
         d.Respuesta = DialogResult.None
         d.Ejecutar(Sub() m.mnusalir.PerformClick())
         Assert.False(m.Visible)
-        Assert.Equal(3, d.Mensajes.Count)
-        Assert.Contains("No puede cerrar", d.Mensajes(0))
-        Assert.Contains("Desea Salir del Programa", d.Mensajes(1))
-        Assert.Contains("Desea Salir del Programa", d.Mensajes(2))
+        Assert.Equal({"¡No puede cerrar, hasta finalizar la operación!", "¿Desea Salir del Programa?", "¿Desea Salir del Programa?"}, d.Mensajes)
     End Sub
 
     <Fact>

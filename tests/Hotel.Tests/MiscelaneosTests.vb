@@ -5,9 +5,8 @@ Imports System.Reflection
 ''' <summary>
 ''' The main window's menus Misceláneos (banks, price checker, mail, mass SMS, reminder, notices,
 ''' advertising, coupons, card gateway, document validator, direct delivery) and Ayuda (online
-''' help, help topics, what is new, activation and about), its toolbar, its closing and its
-''' timers, and the resources the windows read; driven from their menu items with the permission
-''' prompt answered.
+''' help, help topics, what is new, activation and about), its toolbar and its timers, and the
+''' resources the windows read; driven from their menu items with the permission prompt answered.
 ''' </summary>
 <Collection("BaseDeDatos")>
 Public Class MiscelaneosTests
@@ -636,30 +635,6 @@ Public Class MiscelaneosTests
     ''' </summary>
     Private Sub Tic(ByVal manejador As String, ByVal reloj As Timer)
         GetType(Main).GetMethod(manejador, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Ventanas.Main, {reloj, EventArgs.Empty})
-    End Sub
-
-    <Fact>
-    Public Sub CerrarElProgramaSePideConfirmarYNoSeHaceConUnaOperacionEnCurso()
-        Dim d As New Dialogos
-        Try
-            TipTon = True
-            d.Ejecutar(Sub() Ventanas.Main.mnusalir.PerformClick())
-            Assert.Equal({"¡No puede cerrar, hasta finalizar la operación!"}, d.Mensajes)
-            Assert.True(Ventanas.Main.Visible)
-            TipTon = False
-            d.Mensajes.Clear()
-            d.Respuesta = DialogResult.No
-            d.Ejecutar(Sub() Ventanas.Main.mnusalir.PerformClick())
-            Assert.Equal({"¿Desea Salir del Programa?"}, d.Mensajes)
-            Assert.True(Ventanas.Main.Visible)
-            ' Yes lets the window close (asked of the closing handler, so the tests keep Main).
-            d.Respuesta = DialogResult.Yes
-            Dim cierre As New FormClosingEventArgs(CloseReason.UserClosing, False)
-            d.Ejecutar(Sub() GetType(Main).GetMethod("Main_FormClosing", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Ventanas.Main, {Ventanas.Main, cierre}))
-            Assert.False(cierre.Cancel)
-        Finally
-            TipTon = False
-        End Try
     End Sub
 
     <Fact>
