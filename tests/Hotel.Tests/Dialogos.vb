@@ -152,6 +152,19 @@ Public Module Gestos
     End Function
 
     ''' <summary>
+    ''' Answers each open-file dialog with the next file of rutas, typed into its file name box.
+    ''' </summary>
+    Public Function ElegirArchivo(ByVal rutas As Queue(Of String)) As Func(Of Form, Boolean)
+        Return Function(f As Form)
+                   If Not f.GetType().FullName.StartsWith("System.Windows.Forms.CommonDialog") Then Return False
+                   Dim nombre As ComboBox = Controles(f).Where(Function(h) h.GetType() Is GetType(ComboBox) AndAlso h.Text = "").Cast(Of ComboBox)().First()
+                   nombre.Text = rutas.Dequeue()
+                   f.AcceptButton.PerformClick()
+                   Return True
+               End Function
+    End Function
+
+    ''' <summary>
     ''' The rows of the listing that the print preview of ImprimirListado shows.
     ''' </summary>
     Public Function ListadoMostrado(ByVal titulo As String) As DataTable

@@ -570,19 +570,6 @@ Public Class InventarioTests
     End Sub
 
 
-    ''' <summary>
-    ''' Answers the open-file dialog with a file, typed into its file name box.
-    ''' </summary>
-    Private Function ElegirArchivo(ByVal rutas As Queue(Of String)) As Func(Of Form, Boolean)
-        Return Function(f As Form)
-                   If Not f.GetType().FullName.StartsWith("System.Windows.Forms.CommonDialog") Then Return False
-                   Dim nombre As ComboBox = Controles(f).Where(Function(h) h.GetType() Is GetType(ComboBox) AndAlso h.Text = "").Cast(Of ComboBox)().First()
-                   nombre.Text = rutas.Dequeue()
-                   f.AcceptButton.PerformClick()
-                   Return True
-               End Function
-    End Function
-
     <Fact>
     Public Sub CompararListasDePreciosMarcaElMasBaratoDeCadaProducto()
         Producto("CP-1", 0, 10)
