@@ -169,9 +169,14 @@ Public Module Gestos
     ''' </summary>
     Public Function ListadoMostrado(ByVal titulo As String) As DataTable
         Dim vista As PrintPreviewDialog = Application.OpenForms.OfType(Of PrintPreviewDialog)().First(Function(f) f.Text = titulo)
-        Dim evento As FieldInfo = GetType(Drawing.Printing.PrintDocument).GetFields(BindingFlags.NonPublic Or BindingFlags.Instance).First(Function(c) GetType(Drawing.Printing.PrintPageEventHandler).IsAssignableFrom(c.FieldType))
-        Dim listado As Object = CType(evento.GetValue(vista.Document), [Delegate]).GetInvocationList().First().Target
+        Dim listado As Object = DibujoDePaginas(vista.Document).GetInvocationList().First().Target
         Return CType(listado.GetType().GetField("tabla", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(listado), DataTable)
+    End Function
+
+    ''' <summary>What draws the pages of a print document: the handlers of its PrintPage event.</summary>
+    Public Function DibujoDePaginas(ByVal doc As Drawing.Printing.PrintDocument) As [Delegate]
+        Dim evento As FieldInfo = GetType(Drawing.Printing.PrintDocument).GetFields(BindingFlags.NonPublic Or BindingFlags.Instance).First(Function(c) GetType(Drawing.Printing.PrintPageEventHandler).IsAssignableFrom(c.FieldType))
+        Return CType(evento.GetValue(doc), [Delegate])
     End Function
 
     ''' <summary>On a place's sale window, the product searched and its quantity entered.</summary>

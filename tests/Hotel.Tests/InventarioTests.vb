@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' Avanzados → Productos y Servicios (departments, products, purchases, orders and receptions,
 ''' adjustments, transfers, production, bundles, services, expenses, service orders), Costos,
@@ -532,8 +530,7 @@ Public Class InventarioTests
     ''' Draws the pages of a document on a bitmap, as the print preview does, and counts them.
     ''' </summary>
     Private Function PaginasDibujadas(ByVal doc As Drawing.Printing.PrintDocument) As Integer
-        Dim campo As FieldInfo = GetType(Drawing.Printing.PrintDocument).GetFields(BindingFlags.NonPublic Or BindingFlags.Instance).First(Function(c) GetType(Drawing.Printing.PrintPageEventHandler).IsAssignableFrom(c.FieldType))
-        Dim pagina As [Delegate] = CType(campo.GetValue(doc), [Delegate])
+        Dim pagina As [Delegate] = DibujoDePaginas(doc)
         Dim paginas As Integer = 0
         Using bmp As New Bitmap(850, 1100), g As Graphics = Graphics.FromImage(bmp)
             Dim e As Drawing.Printing.PrintPageEventArgs
