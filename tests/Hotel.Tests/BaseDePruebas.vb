@@ -64,7 +64,7 @@ Public Class ColeccionBaseDeDatos
     Implements ICollectionFixture(Of BaseDePruebas)
 End Class
 
-''' <summary>This workstation's settings, as the program keeps them in its company folder.</summary>
+''' <summary>This workstation as the tests set it up: its settings, its fiscal journal, a free port.</summary>
 Public Module Equipo
     ''' <summary>
     ''' The workstation settings as Setup writes them (one value a line after a one-character
@@ -88,5 +88,14 @@ Public Module Equipo
         Dim archivo As String = carpeta & "fiscal-journal.txt"
         Environment.SetEnvironmentVariable("HOTEL_FISCAL_JOURNAL", archivo)
         Return archivo
+    End Function
+
+    ''' <summary>A port of this machine's loopback that nothing listens on now.</summary>
+    Public Function PuertoLibre() As Integer
+        Dim libre As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        libre.Start()
+        Dim puerto As Integer = CType(libre.LocalEndpoint, Net.IPEndPoint).Port
+        libre.Stop()
+        Return puerto
     End Function
 End Module

@@ -241,11 +241,7 @@ Public Class MiscelaneosTests
         varios.Ejecutar(Sub() Ventanas.Main.mnusendcorreo.PerformClick())
         Assert.Equal({"uno@pruebas.test", "dos@pruebas.test"}, servidor.Destinos)
         ' A server that does not answer: the user is told and nothing is taken as sent.
-        Dim cerrado As New TcpListener(IPAddress.Loopback, 0)
-        cerrado.Start()
-        Dim puerto As Integer = CType(cerrado.LocalEndpoint, IPEndPoint).Port
-        cerrado.Stop()
-        ConfigurarCorreo(puerto)
+        ConfigurarCorreo(PuertoLibre())
         Dim sinServidor As New Dialogos With {.OtraVentana = Correo("cliente@pruebas.test", New List(Of Form))}
         sinServidor.Ejecutar(Sub() Ventanas.Main.mnusendcorreo.PerformClick())
         Assert.Equal({"¡No se puede enviar el correo!"}, sinServidor.Mensajes)
@@ -260,10 +256,7 @@ Public Class MiscelaneosTests
         Public ReadOnly Direccion As String
 
         Public Sub New()
-            Dim libre As New TcpListener(IPAddress.Loopback, 0)
-            libre.Start()
-            Direccion = "http://127.0.0.1:" & CType(libre.LocalEndpoint, IPEndPoint).Port & "/sms/"
-            libre.Stop()
+            Direccion = "http://127.0.0.1:" & PuertoLibre() & "/sms/"
             Escucha.Prefixes.Add(Direccion)
             Escucha.Start()
             Dim hilo As New Threading.Thread(AddressOf Atender) With {.IsBackground = True}
@@ -342,10 +335,7 @@ Public Class MiscelaneosTests
         Assert.Equal({"¡Indique la dirección del servicio de SMS en el perfil!"}, d.Mensajes)
         Assert.Equal(1, s.TabControl1.SelectedIndex)
         ' A gateway that does not answer.
-        Dim libre As New TcpListener(IPAddress.Loopback, 0)
-        libre.Start()
-        s.txturl.Text = "http://127.0.0.1:" & CType(libre.LocalEndpoint, IPEndPoint).Port & "/sms/"
-        libre.Stop()
+        s.txturl.Text = "http://127.0.0.1:" & PuertoLibre() & "/sms/"
         d.Mensajes.Clear()
         d.Ejecutar(Sub()
                        s.TabControl1.SelectedIndex = 0
