@@ -42,6 +42,8 @@ fi
 
 USUARIO=${HOTEL_DBUSER:-dordabex}
 CLAVE=${HOTEL_DBPASS:-}
+NOMBRE=${HOTEL_DBASE:-DORDABEX_HOTL}
+NUMERO=${HOTEL_DBNUM:-1}
 if [ -f "$DATOS" ]; then
     # Database of the company in use: the last block marked PREF=1, else the first block.
     BASE=$(awk -F= '
@@ -51,7 +53,7 @@ if [ -f "$DATOS" ]; then
         /^.PREF=/  { if ($2 + 0 == 1) e = n }
         END { if (!e) e = 1; print b[e] p[e] }' "$DATOS" | tr -d '\r')
 else
-    BASE="${HOTEL_DBASE:-DORDABEX_HOTL}${HOTEL_DBNUM:-1}"
+    BASE="$NOMBRE$NUMERO"
     [ -z "$CLAVE" ] && CLAVE=$(head -c 18 /dev/urandom | base64 | tr -dc 'A-Za-z0-9' | head -c 16)
 fi
 
@@ -82,12 +84,12 @@ fi
 
 if [ ! -f "$DATOS" ]; then
     if [ "$CONFRUT" = 1 ]; then
-        echo "Datos del Servidor: Servidor localhost, Base de datos ${HOTEL_DBASE:-DORDABEX_HOTL}," \
-             "Número ${HOTEL_DBNUM:-1}, Usuario $USUARIO, Contraseña $CLAVE"
+        echo "Datos del Servidor: Servidor localhost, Base de datos $NOMBRE," \
+             "Número $NUMERO, Usuario $USUARIO, Contraseña $CLAVE"
     else
         # The program's own writer (and its cipher) makes the file.
         MONO_IOMAP=all xvfb-run -a mono "$EXE" /eload SERVER=localhost \
-            "DBASE=${HOTEL_DBASE:-DORDABEX_HOTL}" "PATH4=${HOTEL_DBNUM:-1}" \
+            "DBASE=$NOMBRE" "PATH4=$NUMERO" \
             "UDBMN=$USUARIO" "PSDBM=$CLAVE" >/dev/null
         echo "Datos del servidor escritos en $DATOS (usuario $USUARIO, contraseña $CLAVE)."
     fi
