@@ -44,6 +44,8 @@ USUARIO=${HOTEL_DBUSER:-dordabex}
 CLAVE=${HOTEL_DBPASS:-}
 NOMBRE=${HOTEL_DBASE:-DORDABEX_HOTL}
 NUMERO=${HOTEL_DBNUM:-1}
+# A made-up password of the length given.
+inventada() { head -c 18 /dev/urandom | base64 | tr -dc 'A-Za-z0-9' | head -c "$1"; }
 if [ -f "$DATOS" ]; then
     # Database of the company in use: the last block marked PREF=1, else the first block.
     BASE=$(awk -F= '
@@ -54,7 +56,7 @@ if [ -f "$DATOS" ]; then
         END { if (!e) e = 1; print b[e] p[e] }' "$DATOS" | tr -d '\r')
 else
     BASE="$NOMBRE$NUMERO"
-    [ -z "$CLAVE" ] && CLAVE=$(head -c 18 /dev/urandom | base64 | tr -dc 'A-Za-z0-9' | head -c 16)
+    [ -z "$CLAVE" ] && CLAVE=$(inventada 16)
 fi
 
 mysql -e "CREATE DATABASE IF NOT EXISTS \`$BASE\`"
@@ -77,7 +79,7 @@ fi
 # The first user of the program (role 25, administrator), when there is none: the permission
 # prompt behind most menu jobs asks for a user and password of the usuarios table.
 if [ -z "$(mysql -N "$BASE" -e 'SELECT 1 FROM usuarios LIMIT 1')" ]; then
-    ADMINCLAVE=${HOTEL_ADMINPASS:-$(head -c 18 /dev/urandom | base64 | tr -dc 'A-Za-z0-9' | head -c 12)}
+    ADMINCLAVE=${HOTEL_ADMINPASS:-$(inventada 12)}
     mysql "$BASE" -e "INSERT INTO usuarios(\`user\`,logsg,permisos,lclave) VALUES('ADMIN','25','',SHA2('$ADMINCLAVE',256))"
     echo "Usuario del programa: ADMIN, clave $ADMINCLAVE."
 fi
