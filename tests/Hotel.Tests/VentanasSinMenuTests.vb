@@ -19,7 +19,7 @@ Public Class VentanasSinMenuTests
         OperadorDiariodeTurno = "CAJERO1" : EstacionDiarioTurno = "CAJA1"
         bd.Usuario("VS-SUPERVISOR")
         MostrarMain()
-        With Hotel.My.MyProject.Forms
+        With Ventanas
             .Main.UpdateHeres()
             .Main.lblfecaja.Text = Today.ToString("dd/MM/yyyy")
         End With
@@ -27,7 +27,7 @@ Public Class VentanasSinMenuTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         CerrarVentanas()
-        With Hotel.My.MyProject.Forms
+        With Ventanas
             .Habitaciones = Nothing : .Planes = Nothing : .Reservaciones = Nothing : .AdminProceso = Nothing
             .fmanual = Nothing : .Pagos = Nothing : .ventas = Nothing : .Restaurantset = Nothing : .Password = Nothing
         End With
@@ -39,7 +39,7 @@ Public Class VentanasSinMenuTests
         bd.Valor("INSERT INTO planes(paplica,pdes,pt1,pt2,piva,pmoneydif) VALUES(12,'PLAN VS',100,90,0,0)")
         Dim plan As String = CStr(bd.Valor("select max(pidplan) from planes"))
         bd.Valor("INSERT INTO habitas(hcode,htipo,hcat,hdes,hidplan,hstatusbusy,hclean,hreserva) VALUES('VS-101',5,12,'SALA VS'," & plan & ",0,0,0)")
-        Dim r As Reservaciones = Hotel.My.MyProject.Forms.Reservaciones
+        Dim r As Reservaciones = Ventanas.Reservaciones
         Dim d As New Dialogos
         d.OtraVentana = Pasos(New Dictionary(Of String, Action(Of Form)) From {
             {"Habitaciones", Sub(f)
@@ -98,7 +98,7 @@ Public Class VentanasSinMenuTests
         bd.Valor("INSERT INTO prereserv(prdatersv,prchin,prchout,prhin,prhout,prnoches,prnrohabita,pradultos,prname,prnamehuesped,prstatus,prcheck) VALUES('" & hoy & "','" & hoy & "','" & manana & "','130000','110000',1,1,2,'TITULAR AP','HUESPED AP',2,0)")
         Dim id As String = CStr(bd.Valor("select max(prid) from prereserv"))
         bd.Valor("INSERT INTO reservlst(pidpresereva,pdatereserva,pdatestart,pdatefinish,ptipo,pcate,pprice,pnoche,ptnrohab) VALUES(" & id & ",'" & hoy & "','" & hoy & "','" & manana & "',1,1,50,1,'AP-201')")
-        Dim a As AdminProceso = Hotel.My.MyProject.Forms.AdminProceso
+        Dim a As AdminProceso = Ventanas.AdminProceso
         a.lblllamada.Text = "0"
         Dim d As New Dialogos
         d.OtraVentana = Pasos(New Dictionary(Of String, Action(Of Form)) From {
@@ -140,7 +140,7 @@ Public Class VentanasSinMenuTests
                            Dim vt As ventas = CType(f, ventas)
                            Pedir(vt, "VS-PLATO", "2")
                            ' The sale goes to the payment screen as ventas hands it to PagoNew.
-                           Dim pg As Pagos = Hotel.My.MyProject.Forms.Pagos
+                           Dim pg As Pagos = Ventanas.Pagos
                            pg.Tag = ""
                            pg.lblllamada.Text = 0
                            pg.ShowDialog()
