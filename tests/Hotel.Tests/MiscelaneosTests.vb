@@ -192,7 +192,8 @@ Public Class MiscelaneosTests
     ''' <summary>
     ''' Fills the mail window as a person does and presses Enviar, once per window.
     ''' </summary>
-    Private Function Correo(ByVal para As String, ByVal atendidas As List(Of Form)) As Func(Of Form, Boolean)
+    Private Function Correo(ByVal para As String) As Func(Of Form, Boolean)
+        Dim atendidas As New List(Of Form)
         Return Function(f As Form)
                    Dim c As enviarcorreo = TryCast(f, enviarcorreo)
                    If c Is Nothing Then Return False
@@ -215,7 +216,7 @@ Public Class MiscelaneosTests
     Public Sub EnviarCorreoLoEntregaAlServidorDeLaConfiguracion()
         Dim servidor As New ServidorCorreo
         ConfigurarCorreo(servidor.Puerto)
-        Dim d As New Dialogos With {.OtraVentana = Correo("cliente@pruebas.test", New List(Of Form))}
+        Dim d As New Dialogos With {.OtraVentana = Correo("cliente@pruebas.test")}
         d.Ejecutar(Sub() Ventanas.Main.mnusendcorreo.PerformClick())
         Assert.Contains("¡Correo enviado Satisfactoriamente!", d.Mensajes)
         Assert.Equal({"cliente@pruebas.test"}, servidor.Destinos)
@@ -228,7 +229,7 @@ Public Class MiscelaneosTests
         ConfigurarCorreo(servidor.Puerto)
         Dim avisos As New List(Of String)
         For Each mala As String In {"a@b.c", "cliente.pruebas.test", "uno@pruebas.test,dos@pruebas.test"}
-            Dim d As New Dialogos With {.OtraVentana = Correo(mala, New List(Of Form))}
+            Dim d As New Dialogos With {.OtraVentana = Correo(mala)}
             d.Ejecutar(Sub() Ventanas.Main.mnusendcorreo.PerformClick())
             avisos.AddRange(d.Mensajes)
         Next
@@ -237,12 +238,12 @@ Public Class MiscelaneosTests
         Assert.Equal("¡El correo Electrónico escrito esta Incorrecto!", avisos(1))
         Assert.Contains("No esta permitido", avisos(2))
         ' Several recipients go separated by ";", as the check asks.
-        Dim varios As New Dialogos With {.OtraVentana = Correo("Uno@pruebas.test; dos@pruebas.test", New List(Of Form))}
+        Dim varios As New Dialogos With {.OtraVentana = Correo("Uno@pruebas.test; dos@pruebas.test")}
         varios.Ejecutar(Sub() Ventanas.Main.mnusendcorreo.PerformClick())
         Assert.Equal({"uno@pruebas.test", "dos@pruebas.test"}, servidor.Destinos)
         ' A server that does not answer: the user is told and nothing is taken as sent.
         ConfigurarCorreo(PuertoLibre())
-        Dim sinServidor As New Dialogos With {.OtraVentana = Correo("cliente@pruebas.test", New List(Of Form))}
+        Dim sinServidor As New Dialogos With {.OtraVentana = Correo("cliente@pruebas.test")}
         sinServidor.Ejecutar(Sub() Ventanas.Main.mnusendcorreo.PerformClick())
         Assert.Equal({"¡No se puede enviar el correo!"}, sinServidor.Mensajes)
     End Sub
