@@ -42,6 +42,10 @@ fi
 
 USUARIO=${HOTEL_DBUSER:-dordabex}
 CLAVE=${HOTEL_DBPASS:-}
+NOMBRE=${HOTEL_DBASE:-DORDABEX_HOTL}
+NUMERO=${HOTEL_DBNUM:-1}
+# A made-up password of the length given.
+inventada() { head -c 18 /dev/urandom | base64 | tr -dc 'A-Za-z0-9' | head -c "$1"; }
 if [ -f "$DATOS" ]; then
     # Database of the company in use: the last block marked PREF=1, else the first block.
     BASE=$(awk -F= '
@@ -51,8 +55,8 @@ if [ -f "$DATOS" ]; then
         /^.PREF=/  { if ($2 + 0 == 1) e = n }
         END { if (!e) e = 1; print b[e] p[e] }' "$DATOS" | tr -d '\r')
 else
-    BASE="${HOTEL_DBASE:-DORDABEX_HOTL}${HOTEL_DBNUM:-1}"
-    [ -z "$CLAVE" ] && CLAVE=$(head -c 18 /dev/urandom | base64 | tr -dc 'A-Za-z0-9' | head -c 16)
+    BASE="$NOMBRE$NUMERO"
+    [ -z "$CLAVE" ] && CLAVE=$(inventada 16)
 fi
 
 mysql -e "CREATE DATABASE IF NOT EXISTS \`$BASE\`"
@@ -75,19 +79,19 @@ fi
 # The first user of the program (role 25, administrator), when there is none: the permission
 # prompt behind most menu jobs asks for a user and password of the usuarios table.
 if [ -z "$(mysql -N "$BASE" -e 'SELECT 1 FROM usuarios LIMIT 1')" ]; then
-    ADMINCLAVE=${HOTEL_ADMINPASS:-$(head -c 18 /dev/urandom | base64 | tr -dc 'A-Za-z0-9' | head -c 12)}
+    ADMINCLAVE=${HOTEL_ADMINPASS:-$(inventada 12)}
     mysql "$BASE" -e "INSERT INTO usuarios(\`user\`,logsg,permisos,lclave) VALUES('ADMIN','25','',SHA2('$ADMINCLAVE',256))"
     echo "Usuario del programa: ADMIN, clave $ADMINCLAVE."
 fi
 
 if [ ! -f "$DATOS" ]; then
     if [ "$CONFRUT" = 1 ]; then
-        echo "Datos del Servidor: Servidor localhost, Base de datos ${HOTEL_DBASE:-DORDABEX_HOTL}," \
-             "Número ${HOTEL_DBNUM:-1}, Usuario $USUARIO, Contraseña $CLAVE"
+        echo "Datos del Servidor: Servidor localhost, Base de datos $NOMBRE," \
+             "Número $NUMERO, Usuario $USUARIO, Contraseña $CLAVE"
     else
         # The program's own writer (and its cipher) makes the file.
         MONO_IOMAP=all xvfb-run -a mono "$EXE" /eload SERVER=localhost \
-            "DBASE=${HOTEL_DBASE:-DORDABEX_HOTL}" "PATH4=${HOTEL_DBNUM:-1}" \
+            "DBASE=$NOMBRE" "PATH4=$NUMERO" \
             "UDBMN=$USUARIO" "PSDBM=$CLAVE" >/dev/null
         echo "Datos del servidor escritos en $DATOS (usuario $USUARIO, contraseña $CLAVE)."
     fi

@@ -25,7 +25,7 @@ Public Class DiaYReportesTests
         IO.Directory.CreateDirectory(Carpeta & "Center")
         RutaBackup.Length = 0 : RutaBackup.Append(Carpeta & EmpFolder & "Backup\")
         soy_sucursal = False : WhereIam = False : WhitoutSafe = False
-        ' No scheduled backup from the main window's clock, except where a test asks for it.
+        ' No scheduled backup from the main window's clock.
         NBackYesHere1 = False
         bd.Usuario("PRUEBADIA")
         ' The day jobs refuse to run with other windows open, as the user closes them first.
@@ -90,8 +90,7 @@ Public Class DiaYReportesTests
 
     <Fact>
     Public Sub FinalizarDiaImprimeElCierreZElReporteDelDiaYLoMarcaFinalizado()
-        Dim diario As String = IO.Path.Combine(Carpeta.TrimEnd("\"c), "diario-fiscal.txt")
-        Environment.SetEnvironmentVariable("HOTEL_FISCAL_JOURNAL", diario)
+        Dim diario As String = DiarioFiscal(Carpeta)
         Dim hoy As Date = Today.AddDays(-2)
         DiaDelPrograma(hoy)
         bd.Valor("INSERT INTO ventas(fpedid,fnumero,ftipo,fdate,fhora,fclienten,fcondicion,ftotal,fbase1,fiva1,fcostot) VALUES" &
@@ -158,8 +157,7 @@ Public Class DiaYReportesTests
 
     <Fact>
     Public Sub AbrirCajonDeDineroLoAbreConLaImpresoraFiscal()
-        Dim diario As String = IO.Path.Combine(Carpeta.TrimEnd("\"c), "diario-fiscal.txt")
-        Environment.SetEnvironmentVariable("HOTEL_FISCAL_JOURNAL", diario)
+        Dim diario As String = DiarioFiscal(Carpeta)
         Pfiscal = True : ImpFact.Length = 0 : ImpFact.Append("Impresora Fiscal HKA 80")
         GavTipo.Length = 0 : GavTipo.Append("Genérica") : GavPuerto.Length = 0 : GavPuerto.Append("USB")
         Try
@@ -237,7 +235,7 @@ Public Class DiaYReportesTests
         Dim item As ListViewItem = ventana.LvReportes.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = texto)
         ventana.LvReportes.FocusedItem = item
         item.Selected = True
-        GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(ventana.LvReportes, New Object() {EventArgs.Empty})
+        Gestos.DobleClic(ventana.LvReportes)
     End Sub
 
     <Fact>
@@ -440,32 +438,7 @@ Public Class DiaYReportesTests
         d.Respuesta = DialogResult.None
         d.Ejecutar(Sub() m.mnusalir.PerformClick())
         Assert.False(m.Visible)
-        Assert.Equal(3, d.Mensajes.Count)
-        Assert.Contains("No puede cerrar", d.Mensajes(0))
-        Assert.Contains("Desea Salir del Programa", d.Mensajes(1))
-        Assert.Contains("Desea Salir del Programa", d.Mensajes(2))
-    End Sub
-
-    <Fact>
-    Public Sub ElRelojDeLaVentanaPrincipalRespaldaUnaVezALaHoraProgramada()
-        Dim m As Main = Ventanas.Main
-        Dim tic As Reflection.MethodInfo = GetType(Main).GetMethod("Tmrtime_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        Dim copias As Func(Of String()) = Function() IO.Directory.GetFiles(RutaBackup.ToString, "*Htl7.sql")
-        NBackYesHere1 = True
-        Try
-            NBackTimeComp = CByte((Now.Hour + 1) Mod 24)
-            tic.Invoke(m, New Object() {m.tmrtime, EventArgs.Empty})
-            Assert.Empty(copias())
-            NBackTimeComp = CByte(Now.Hour)
-            tic.Invoke(m, New Object() {m.tmrtime, EventArgs.Empty})
-            Assert.Single(copias())
-            Assert.Contains("dailydat", IO.File.ReadAllText(copias()(0)))
-            IO.File.Delete(copias()(0))
-            tic.Invoke(m, New Object() {m.tmrtime, EventArgs.Empty})
-            Assert.Empty(copias())
-        Finally
-            NBackYesHere1 = False
-        End Try
+        Assert.Equal({"¡No puede cerrar, hasta finalizar la operación!", "¿Desea Salir del Programa?", "¿Desea Salir del Programa?"}, d.Mensajes)
     End Sub
 
     <Fact>

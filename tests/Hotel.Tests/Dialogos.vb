@@ -88,6 +88,11 @@ Public Module Gestos
         Evento(c, "OnClick", EventArgs.Empty)
     End Sub
 
+    ''' <summary>A double click on a control (a list, a grid), as its DoubleClick event sees it.</summary>
+    Public Sub DobleClic(ByVal c As Control)
+        Evento(c, "OnDoubleClick", EventArgs.Empty)
+    End Sub
+
     ''' <summary>Focus coming into a control (a tab page), as its Enter event sees it.</summary>
     Public Sub Entrar(ByVal c As Control)
         Evento(c, "OnEnter", EventArgs.Empty)
@@ -147,14 +152,41 @@ Public Module Gestos
     End Function
 
     ''' <summary>
+    ''' Answers each open-file dialog with the next file of rutas, typed into its file name box.
+    ''' </summary>
+    Public Function ElegirArchivo(ByVal rutas As Queue(Of String)) As Func(Of Form, Boolean)
+        Return Function(f As Form)
+                   If Not f.GetType().FullName.StartsWith("System.Windows.Forms.CommonDialog") Then Return False
+                   Dim nombre As ComboBox = Controles(f).Where(Function(h) h.GetType() Is GetType(ComboBox) AndAlso h.Text = "").Cast(Of ComboBox)().First()
+                   nombre.Text = rutas.Dequeue()
+                   f.AcceptButton.PerformClick()
+                   Return True
+               End Function
+    End Function
+
+    ''' <summary>
     ''' The rows of the listing that the print preview of ImprimirListado shows.
     ''' </summary>
     Public Function ListadoMostrado(ByVal titulo As String) As DataTable
         Dim vista As PrintPreviewDialog = Application.OpenForms.OfType(Of PrintPreviewDialog)().First(Function(f) f.Text = titulo)
-        Dim evento As FieldInfo = GetType(Drawing.Printing.PrintDocument).GetFields(BindingFlags.NonPublic Or BindingFlags.Instance).First(Function(c) GetType(Drawing.Printing.PrintPageEventHandler).IsAssignableFrom(c.FieldType))
-        Dim listado As Object = CType(evento.GetValue(vista.Document), [Delegate]).GetInvocationList().First().Target
+        Dim listado As Object = DibujoDePaginas(vista.Document).GetInvocationList().First().Target
         Return CType(listado.GetType().GetField("tabla", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(listado), DataTable)
     End Function
+
+    ''' <summary>What draws the pages of a print document: the handlers of its PrintPage event.</summary>
+    Public Function DibujoDePaginas(ByVal doc As Drawing.Printing.PrintDocument) As [Delegate]
+        Dim evento As FieldInfo = GetType(Drawing.Printing.PrintDocument).GetFields(BindingFlags.NonPublic Or BindingFlags.Instance).First(Function(c) GetType(Drawing.Printing.PrintPageEventHandler).IsAssignableFrom(c.FieldType))
+        Return CType(evento.GetValue(doc), [Delegate])
+    End Function
+
+    ''' <summary>On a place's sale window, the product searched and its quantity entered.</summary>
+    Public Sub Pedir(ByVal v As ventas, ByVal codigo As String, ByVal cantidad As String)
+        If Not v.EscogerCantidadToolStripMenuItem.Checked Then v.EscogerCantidadToolStripMenuItem.PerformClick()
+        v.txtsearch.Text = codigo
+        v.EjecutarTxtSearckProcess()
+        v.txtcant.Text = cantidad
+        Tecla(v.txtcant, Keys.Enter)
+    End Sub
 
     ''' <summary>
     ''' Opens the restaurant from the main window's menu and takes the place whose button shows
@@ -186,6 +218,11 @@ Public Module VentanasDelPrograma
             Return Hotel.My.MyProject.Forms
         End Get
     End Property
+
+    ''' <summary>The one window of type T open inside the main window.</summary>
+    Public Function Abierta(Of T As Form)() As T
+        Return Ventanas.Main.MdiChildren.OfType(Of T)().Single()
+    End Function
 
     ''' <summary>
     ''' Shows the main window, as the program runs with it shown and the jobs' windows open inside

@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' Avanzados → Productos y Servicios (departments, products, purchases, orders and receptions,
 ''' adjustments, transfers, production, bundles, services, expenses, service orders), Costos,
@@ -47,7 +45,7 @@ Public Class InventarioTests
     Private Function Abrir(Of T As Form)(ByVal item As ToolStripMenuItem) As T
         Dim d As New Dialogos With {.OtraVentana = AddressOf Clave}
         d.Ejecutar(Sub() item.PerformClick())
-        Return Ventanas.Main.MdiChildren.OfType(Of T)().Single()
+        Return Abierta(Of T)()
     End Function
 
     Private Sub Escribir(ByVal caja As TextBox, ByVal texto As String)
@@ -234,7 +232,7 @@ Public Class InventarioTests
         Dim fila As DataGridViewRow = lista.dbhistoric.Rows.Cast(Of DataGridViewRow)().First(Function(r) Val(CStr(r.Cells(1).Value)) = nro)
         lista.dbhistoric.CurrentCell = fila.Cells(1)
         Clic(lista.dbhistoric)
-        GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(lista.dbhistoric, {EventArgs.Empty})
+        DobleClic(lista.dbhistoric)
         If Not lista.Modal Then Application.DoEvents()
     End Sub
 
@@ -276,7 +274,7 @@ Public Class InventarioTests
         Dim c As compraspro = Abrir(Of compraspro)(Ventanas.Main.ComprasToolStripMenuItem)
         d.Ejecutar(Sub()
                        c.BtnRecepcion.PerformClick()
-                       ElegirEnLista(Ventanas.Main.MdiChildren.OfType(Of ListOc)().Single(), recepcion)
+                       ElegirEnLista(Abierta(Of ListOc)(), recepcion)
                    End Sub)
         Assert.Equal("RC-400", c.TxtNumero.Text)
         Assert.Equal(1, c.DbCompra.Rows.Count)
@@ -532,8 +530,7 @@ Public Class InventarioTests
     ''' Draws the pages of a document on a bitmap, as the print preview does, and counts them.
     ''' </summary>
     Private Function PaginasDibujadas(ByVal doc As Drawing.Printing.PrintDocument) As Integer
-        Dim campo As FieldInfo = GetType(Drawing.Printing.PrintDocument).GetFields(BindingFlags.NonPublic Or BindingFlags.Instance).First(Function(c) GetType(Drawing.Printing.PrintPageEventHandler).IsAssignableFrom(c.FieldType))
-        Dim pagina As [Delegate] = CType(campo.GetValue(doc), [Delegate])
+        Dim pagina As [Delegate] = DibujoDePaginas(doc)
         Dim paginas As Integer = 0
         Using bmp As New Bitmap(850, 1100), g As Graphics = Graphics.FromImage(bmp)
             Dim e As Drawing.Printing.PrintPageEventArgs
@@ -569,19 +566,6 @@ Public Class InventarioTests
         vista.Close()
     End Sub
 
-
-    ''' <summary>
-    ''' Answers the open-file dialog with a file, typed into its file name box.
-    ''' </summary>
-    Private Function ElegirArchivo(ByVal rutas As Queue(Of String)) As Func(Of Form, Boolean)
-        Return Function(f As Form)
-                   If Not f.GetType().FullName.StartsWith("System.Windows.Forms.CommonDialog") Then Return False
-                   Dim nombre As ComboBox = Controles(f).Where(Function(h) h.GetType() Is GetType(ComboBox) AndAlso h.Text = "").Cast(Of ComboBox)().First()
-                   nombre.Text = rutas.Dequeue()
-                   f.AcceptButton.PerformClick()
-                   Return True
-               End Function
-    End Function
 
     <Fact>
     Public Sub CompararListasDePreciosMarcaElMasBaratoDeCadaProducto()
@@ -652,31 +636,15 @@ Public Class InventarioTests
     End Sub
 
     ''' <summary>
-    ''' Adds a row to a master window's grid with its Nuevo (where the window has none, the same
-    ''' empty row added to the grid's table) and types the given column, value pairs into it.
+    ''' Adds a row to a master window's grid with its Nuevo and types the given column, value pairs
+    ''' into it.
     ''' </summary>
-    Private Sub FilaNueva(ByVal f As Form, ByVal grid As DataGridView, ByVal ParamArray valores() As String)
-        Dim nuevo As PropertyInfo = f.GetType().GetProperty("tlnuevo", BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance)
-        If nuevo IsNot Nothing Then
-            CType(nuevo.GetValue(f), ToolStripItem).PerformClick()
-        Else
-            Dim datos As DataTable = CType(grid.DataSource, DataTable)
-            Dim r As DataRow = datos.NewRow()
-            datos.Rows.Add(r)
-            grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow)().First(Function(x) TypeOf x.DataBoundItem Is DataRowView AndAlso CType(x.DataBoundItem, DataRowView).Row Is r).Cells(valores(0))
-        End If
-        Dim fila As DataGridViewRow = grid.CurrentRow
+    Private Sub FilaNueva(ByVal t As TablaMaestra, ByVal ParamArray valores() As String)
+        t.tlnuevo.PerformClick()
         For i As Integer = 0 To valores.Length - 1 Step 2
-            grid.CurrentCell = fila.Cells(valores(i))
-            grid.BeginEdit(True)
-            grid.EditingControl.Text = valores(i + 1)
-            grid.EndEdit()
+            Gestos.Escribir(t.dbtabla, valores(i), valores(i + 1))
         Next
     End Sub
-
-    Private Function Boton(ByVal f As Form, ByVal nombre As String) As ToolStripItem
-        Return CType(f.GetType().GetProperty(nombre, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(f), ToolStripItem)
-    End Function
 
     <Fact>
     Public Sub VentanasDeDatosMaestrosGuardanLoEscrito()
@@ -684,36 +652,36 @@ Public Class InventarioTests
         ' Proveedores.
         Dim p As proveedor = Abrir(Of proveedor)(Ventanas.Main.ProveedoresToolStripMenuItem)
         d.Ejecutar(Sub()
-                       FilaNueva(p, p.dbtabla, "srif", "J-900", "snombre", "PROVEEDOR MAESTRO")
-                       Boton(p, "tlguardar").PerformClick()
+                       FilaNueva(p, "srif", "J-900", "snombre", "PROVEEDOR MAESTRO")
+                       p.tlguardar.PerformClick()
                    End Sub)
         Assert.Equal("PROVEEDOR MAESTRO", CStr(bd.Valor("select snombre from proveedores where srif='J-900'")))
         ' Equipos y mobiliario: saving asks permission 89.
         Dim m As muebles = Abrir(Of muebles)(Ventanas.Main.InventarioDeEquiposYMobiliarioToolStripMenuItem)
         d.Ejecutar(Sub()
-                       FilaNueva(m, m.dbtabla, "mcode", "EQ-1", "mdescribe", "NEVERA", "mcantidad", "2")
-                       Boton(m, "tlguardar").PerformClick()
+                       FilaNueva(m, "mcode", "EQ-1", "mdescribe", "NEVERA", "mcantidad", "2")
+                       m.tlguardar.PerformClick()
                    End Sub)
         Assert.Equal(2.0, CDbl(bd.Valor("select mcantidad from muebles where mcode='EQ-1'")))
         ' Insumos.
         Dim i As InsumosInv = Abrir(Of InsumosInv)(Ventanas.Main.MnuInsumos)
         d.Ejecutar(Sub()
-                       FilaNueva(i, i.dbtabla, "icode", "IN-1", "idescribe", "SERVILLETAS", "iexiste", "40")
-                       Boton(i, "tlguardar").PerformClick()
+                       FilaNueva(i, "icode", "IN-1", "idescribe", "SERVILLETAS", "iexiste", "40")
+                       i.tlguardar.PerformClick()
                    End Sub)
         Assert.Equal(40.0, CDbl(bd.Valor("select iexiste from insumos where icode='IN-1'")))
         ' Costos fijos.
         Dim c As CostosFijos = Abrir(Of CostosFijos)(Ventanas.Main.mnuCososFijos)
         d.Ejecutar(Sub()
-                       FilaNueva(c, c.dbtabla, "cdescribe", "ALQUILER LOCAL", "cmonto", "500")
-                       Boton(c, "tlguardar").PerformClick()
+                       FilaNueva(c, "cdescribe", "ALQUILER LOCAL", "cmonto", "500")
+                       c.tlguardar.PerformClick()
                    End Sub)
         Assert.Equal(500.0, CDbl(bd.Valor("select cmonto from costosfijos where cdescribe='ALQUILER LOCAL'")))
         ' Ordenes de servicio: a new order starts pending on the working day.
         Dim o As OrderServices = Abrir(Of OrderServices)(Ventanas.Main.OrdenesDeServicioToolStripMenuItem)
         d.Ejecutar(Sub()
-                       FilaNueva(o, o.dbtabla, "oscliente", "CLIENTE ORDEN", "osdescribe", "REPARAR AIRE")
-                       Boton(o, "tlguardar").PerformClick()
+                       FilaNueva(o, "oscliente", "CLIENTE ORDEN", "osdescribe", "REPARAR AIRE")
+                       o.tlguardar.PerformClick()
                    End Sub)
         Assert.Equal(0.0, CDbl(bd.Valor("select osestado from ordenservicio where oscliente='CLIENTE ORDEN'")))
         Assert.Equal(Today, CDate(bd.Valor("select osfecha from ordenservicio where oscliente='CLIENTE ORDEN'")))
@@ -724,7 +692,7 @@ Public Class InventarioTests
         Producto("PQ-1", 5, 1)
         Dim d As New Dialogos With {.OtraVentana = Modal(Of PaqueteProd)(
             Sub(pq)
-                FilaNueva(pq, pq.dbtabla, "pqnombre", "COMBO PRUEBA", "pqcode", "PQ-1", "pqcant", "3")
+                FilaNueva(pq, "pqnombre", "COMBO PRUEBA", "pqcode", "PQ-1", "pqcant", "3")
                 pq.tlguardar.PerformClick()
                 pq.Close()
             End Sub)}

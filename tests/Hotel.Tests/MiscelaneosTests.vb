@@ -5,9 +5,8 @@ Imports System.Reflection
 ''' <summary>
 ''' The main window's menus Misceláneos (banks, price checker, mail, mass SMS, reminder, notices,
 ''' advertising, coupons, card gateway, document validator, direct delivery) and Ayuda (online
-''' help, help topics, what is new, activation and about), its toolbar, its closing and its
-''' timers, and the resources the windows read; driven from their menu items with the permission
-''' prompt answered.
+''' help, help topics, what is new, activation and about), its toolbar and its timers, and the
+''' resources the windows read; driven from their menu items with the permission prompt answered.
 ''' </summary>
 <Collection("BaseDeDatos")>
 Public Class MiscelaneosTests
@@ -55,7 +54,7 @@ Public Class MiscelaneosTests
     Public Sub BancosGuardaLaCuentaYListaLosMovimientosDelMes()
         Dim d As New Dialogos With {.OtraVentana = AddressOf Clave}
         d.Ejecutar(Sub() Ventanas.Main.mnucheqdep.PerformClick())
-        Dim b As Bancos = Ventanas.Main.MdiChildren.OfType(Of Bancos)().Single()
+        Dim b As Bancos = Abierta(Of Bancos)()
         d.Ejecutar(Sub()
                        b.tlnuevo.PerformClick()
                        Escribir(b.dbtabla, "bnombre", "BANCO MISC")
@@ -193,7 +192,8 @@ Public Class MiscelaneosTests
     ''' <summary>
     ''' Fills the mail window as a person does and presses Enviar, once per window.
     ''' </summary>
-    Private Function Correo(ByVal para As String, ByVal atendidas As List(Of Form)) As Func(Of Form, Boolean)
+    Private Function Correo(ByVal para As String) As Func(Of Form, Boolean)
+        Dim atendidas As New List(Of Form)
         Return Function(f As Form)
                    Dim c As enviarcorreo = TryCast(f, enviarcorreo)
                    If c Is Nothing Then Return False
@@ -216,7 +216,7 @@ Public Class MiscelaneosTests
     Public Sub EnviarCorreoLoEntregaAlServidorDeLaConfiguracion()
         Dim servidor As New ServidorCorreo
         ConfigurarCorreo(servidor.Puerto)
-        Dim d As New Dialogos With {.OtraVentana = Correo("cliente@pruebas.test", New List(Of Form))}
+        Dim d As New Dialogos With {.OtraVentana = Correo("cliente@pruebas.test")}
         d.Ejecutar(Sub() Ventanas.Main.mnusendcorreo.PerformClick())
         Assert.Contains("¡Correo enviado Satisfactoriamente!", d.Mensajes)
         Assert.Equal({"cliente@pruebas.test"}, servidor.Destinos)
@@ -229,7 +229,7 @@ Public Class MiscelaneosTests
         ConfigurarCorreo(servidor.Puerto)
         Dim avisos As New List(Of String)
         For Each mala As String In {"a@b.c", "cliente.pruebas.test", "uno@pruebas.test,dos@pruebas.test"}
-            Dim d As New Dialogos With {.OtraVentana = Correo(mala, New List(Of Form))}
+            Dim d As New Dialogos With {.OtraVentana = Correo(mala)}
             d.Ejecutar(Sub() Ventanas.Main.mnusendcorreo.PerformClick())
             avisos.AddRange(d.Mensajes)
         Next
@@ -238,16 +238,12 @@ Public Class MiscelaneosTests
         Assert.Equal("¡El correo Electrónico escrito esta Incorrecto!", avisos(1))
         Assert.Contains("No esta permitido", avisos(2))
         ' Several recipients go separated by ";", as the check asks.
-        Dim varios As New Dialogos With {.OtraVentana = Correo("Uno@pruebas.test; dos@pruebas.test", New List(Of Form))}
+        Dim varios As New Dialogos With {.OtraVentana = Correo("Uno@pruebas.test; dos@pruebas.test")}
         varios.Ejecutar(Sub() Ventanas.Main.mnusendcorreo.PerformClick())
         Assert.Equal({"uno@pruebas.test", "dos@pruebas.test"}, servidor.Destinos)
         ' A server that does not answer: the user is told and nothing is taken as sent.
-        Dim cerrado As New TcpListener(IPAddress.Loopback, 0)
-        cerrado.Start()
-        Dim puerto As Integer = CType(cerrado.LocalEndpoint, IPEndPoint).Port
-        cerrado.Stop()
-        ConfigurarCorreo(puerto)
-        Dim sinServidor As New Dialogos With {.OtraVentana = Correo("cliente@pruebas.test", New List(Of Form))}
+        ConfigurarCorreo(PuertoLibre())
+        Dim sinServidor As New Dialogos With {.OtraVentana = Correo("cliente@pruebas.test")}
         sinServidor.Ejecutar(Sub() Ventanas.Main.mnusendcorreo.PerformClick())
         Assert.Equal({"¡No se puede enviar el correo!"}, sinServidor.Mensajes)
     End Sub
@@ -261,10 +257,7 @@ Public Class MiscelaneosTests
         Public ReadOnly Direccion As String
 
         Public Sub New()
-            Dim libre As New TcpListener(IPAddress.Loopback, 0)
-            libre.Start()
-            Direccion = "http://127.0.0.1:" & CType(libre.LocalEndpoint, IPEndPoint).Port & "/sms/"
-            libre.Stop()
+            Direccion = "http://127.0.0.1:" & PuertoLibre() & "/sms/"
             Escucha.Prefixes.Add(Direccion)
             Escucha.Start()
             Dim hilo As New Threading.Thread(AddressOf Atender) With {.IsBackground = True}
@@ -298,7 +291,7 @@ Public Class MiscelaneosTests
         Dim d As New Dialogos With {.OtraVentana = AddressOf Clave}
         d.Ejecutar(Sub() Ventanas.Main.EnviarSMSMasivoToolStripMenuItem.PerformClick())
         Assert.Contains("¡El envío de mensajería masiva por SMS de forma inapropiada puede generar Sanciones Penales!", d.Mensajes)
-        Dim s As SmsProfile = Ventanas.Main.MdiChildren.OfType(Of SmsProfile)().Single()
+        Dim s As SmsProfile = Abierta(Of SmsProfile)()
         d.Ejecutar(Sub()
                        s.TabControl1.SelectedIndex = 1
                        s.txturl.Text = servidor.Direccion
@@ -310,7 +303,7 @@ Public Class MiscelaneosTests
         ' The profile is kept: a new window reads it back.
         s.Close()
         d.Ejecutar(Sub() Ventanas.Main.EnviarSMSMasivoToolStripMenuItem.PerformClick())
-        s = Ventanas.Main.MdiChildren.OfType(Of SmsProfile)().Single()
+        s = Abierta(Of SmsProfile)()
         Assert.Equal(servidor.Direccion, s.txturl.Text)
         Dim fila As DataGridViewRow = s.dbclientes.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(2).Value) = "CLIENTE SMS UNO")
         Assert.Contains(s.dbclientes.Rows.Cast(Of DataGridViewRow)(), Function(r) CStr(r.Cells(2).Value) = "CLIENTE SMS DOS")
@@ -343,10 +336,7 @@ Public Class MiscelaneosTests
         Assert.Equal({"¡Indique la dirección del servicio de SMS en el perfil!"}, d.Mensajes)
         Assert.Equal(1, s.TabControl1.SelectedIndex)
         ' A gateway that does not answer.
-        Dim libre As New TcpListener(IPAddress.Loopback, 0)
-        libre.Start()
-        s.txturl.Text = "http://127.0.0.1:" & CType(libre.LocalEndpoint, IPEndPoint).Port & "/sms/"
-        libre.Stop()
+        s.txturl.Text = "http://127.0.0.1:" & PuertoLibre() & "/sms/"
         d.Mensajes.Clear()
         d.Ejecutar(Sub()
                        s.TabControl1.SelectedIndex = 0
@@ -376,7 +366,7 @@ Public Class MiscelaneosTests
         d.Ejecutar(Sub() Ventanas.Main.NotificacionesYAlertasToolStripMenuItem.PerformClick())
         Dim pagina As String = IO.Directory.GetFiles(Carpeta & "Local/Update", "tdnw*.htm").Single()
         Assert.Contains("Notificaciones y Alertas del día " & Ventanas.Main.lblfecaja.Text, IO.File.ReadAllText(pagina))
-        Dim w As web1 = Ventanas.Main.MdiChildren.OfType(Of web1)().Single()
+        Dim w As web1 = Abierta(Of web1)()
         Assert.Equal("Notificaciones y Alertas", w.Text)
         Assert.True(w.Visible)
     End Sub
@@ -408,7 +398,7 @@ Public Class MiscelaneosTests
     Public Sub CuponesDeDescuentoGuardaElCuponConSuVigencia()
         Dim d As New Dialogos With {.OtraVentana = AddressOf Clave}
         d.Ejecutar(Sub() Ventanas.Main.PromocionesYOfertasToolStripMenuItem.PerformClick())
-        Dim c As CuponOferta = Ventanas.Main.MdiChildren.OfType(Of CuponOferta)().Single()
+        Dim c As CuponOferta = Abierta(Of CuponOferta)()
         d.Ejecutar(Sub()
                        c.tlnuevo.PerformClick()
                        Escribir(c.dbtabla, "cucodigo", "VERANO10")
@@ -639,42 +629,26 @@ Public Class MiscelaneosTests
     End Sub
 
     <Fact>
-    Public Sub CerrarElProgramaSePideConfirmarYNoSeHaceConUnaOperacionEnCurso()
-        Dim d As New Dialogos
-        Try
-            TipTon = True
-            d.Ejecutar(Sub() Ventanas.Main.mnusalir.PerformClick())
-            Assert.Equal({"¡No puede cerrar, hasta finalizar la operación!"}, d.Mensajes)
-            Assert.True(Ventanas.Main.Visible)
-            TipTon = False
-            d.Mensajes.Clear()
-            d.Respuesta = DialogResult.No
-            d.Ejecutar(Sub() Ventanas.Main.mnusalir.PerformClick())
-            Assert.Equal({"¿Desea Salir del Programa?"}, d.Mensajes)
-            Assert.True(Ventanas.Main.Visible)
-            ' Yes lets the window close (asked of the closing handler, so the tests keep Main).
-            d.Respuesta = DialogResult.Yes
-            Dim cierre As New FormClosingEventArgs(CloseReason.UserClosing, False)
-            d.Ejecutar(Sub() GetType(Main).GetMethod("Main_FormClosing", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Ventanas.Main, {Ventanas.Main, cierre}))
-            Assert.False(cierre.Cancel)
-        Finally
-            TipTon = False
-        End Try
-    End Sub
-
-    <Fact>
     Public Sub ElRelojDeMainHaceLaCopiaProgramadaUnaVezEnSuHora()
         Dim antes() As Object = {NBackYesHere1, NBackTimeComp, RutaBackup.ToString}
         Try
             Dim copias As String = Carpeta & "Backup\"
+            IO.Directory.CreateDirectory(copias)
             RutaBackup.Length = 0 : RutaBackup.Append(copias)
-            NBackYesHere1 = True : NBackTimeComp = CByte(Now.Hour)
             GetType(Main).GetField("YahiceElBackUp", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(Ventanas.Main, False)
             Ventanas.Main.LblHora.Text = ""
+            ' No copy at another hour than the one set.
+            NBackYesHere1 = True : NBackTimeComp = CByte((Now.Hour + 1) Mod 24)
             Tic("Tmrtime_Tick", Ventanas.Main.tmrtime)
             Assert.Equal(Format(TimeOfDay, "hh:mm tt"), Ventanas.Main.LblHora.Text)
+            Assert.Empty(IO.Directory.GetFiles(Carpeta & "Backup"))
+            NBackTimeComp = CByte(Now.Hour)
+            Tic("Tmrtime_Tick", Ventanas.Main.tmrtime)
             Dim copia As String = IO.Directory.GetFiles(Carpeta & "Backup").Single()
-            Assert.Contains("CREATE TABLE `banco`", IO.File.ReadAllText(copia))
+            Assert.EndsWith("Htl7.sql", copia)
+            Dim texto As String = IO.File.ReadAllText(copia)
+            Assert.Contains("CREATE TABLE `banco`", texto)
+            Assert.Contains("dailydat", texto)
             IO.File.Delete(copia)
             Tic("Tmrtime_Tick", Ventanas.Main.tmrtime)
             Assert.Empty(IO.Directory.GetFiles(Carpeta & "Backup"))
