@@ -329,10 +329,7 @@ Partial Public Class ventas
             Seguro(42, "Quitar Producto (" & cant & " x " & CStr(dbcuenta.Item(1, slrow).Value) & " - " & CStr(dbcuenta.Item(2, slrow).Value) & ")")
             If Not HRespA Then Exit Sub
         End If
-        If QuitarRenglon(slrow, cant) Then
-            RecargarPuestos()
-            ActualizarCuentasActivas()
-        End If
+        If QuitarRenglon(slrow, cant) Then RecargarPuestos()
         txtsearch.Focus()
     End Sub
 
@@ -355,7 +352,6 @@ Partial Public Class ventas
             QuitarRenglon(fila, NumeroDe(dbcuenta.Item(0, fila).Value), False)
         Next
         RecargarPuestos()
-        ActualizarCuentasActivas()
         txtsearch.Focus()
     End Sub
 
@@ -465,8 +461,7 @@ Partial Public Class ventas
         End If
         If n < 1 Or n > 10 Then n = 1
         lblcuenta.Text = n
-        AbrirCuentaPLace(False, DevTiposPuestosINT(lblTipoPlace.Text), CInt(Val(lblNroPlace.Text)), DevNumeroCuentaAjustadoInt(n))
-        ActualizarCuentasActivas()
+        RecargarPuestos()
         txtsearch.Focus()
     End Sub
 
