@@ -349,8 +349,7 @@ Partial Public Class ventas
         Dim tipoPuesto As Integer = DevTiposPuestosINT(lblTipoPlace.Text)
         Dim nroPuesto As Integer = CInt(Val(lblNroPlace.Text))
         BorrarTodosLosItems(nroPuesto, CByte(tipoPuesto), DevNumeroCuentaAjustadoInt(CInt(Val(lblcuenta.Text))))
-        Dim quedan As DataTable = ConsultaParam("select count(*) as n from npedido where lmesa=@m and ltipoi=@t", "@m", nroPuesto, "@t", tipoPuesto)
-        If quedan.Rows.Count = 0 OrElse NumeroDe(quedan.Rows(0)("n")) = 0 Then
+        If Not PuestoConItems(nroPuesto, tipoPuesto) Then
             EN_UsoAll(CChar(Strings.Left(lblTipoPlace.Text & "M", 1)), nroPuesto, 0, Main.lblfecaja.Text, Main.LblHora.Text, "", 0, "", "", "", "", 0, 0, 0, 0, "", 0, "")
         End If
         Local_Clears()

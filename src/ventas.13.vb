@@ -97,9 +97,8 @@ Partial Public Class ventas
     Friend Sub GuardarEstadoPuesto(Optional sigueAbierto As Boolean = True)
         If lblTipoPlace.Text = "" Or Val(lblNroPlace.Text) <= 0 Then Exit Sub
         Dim tipo As Integer = DevTiposPuestosINT(lblTipoPlace.Text)
-        Dim items As DataTable = ConsultaParam("select count(*) as n from npedido where lmesa=@n and ltipoi=@t;", "@n", CInt(Val(lblNroPlace.Text)), "@t", tipo)
         Dim estado As Short = 0
-        If items.Rows.Count > 0 AndAlso Val(items.Rows(0)("n").ToString) > 0 Then
+        If PuestoConItems(CInt(Val(lblNroPlace.Text)), tipo) Then
             estado = 1
             If PorIrme = 1 Then estado = 2
             If Isdelivery Then estado = 5
@@ -115,6 +114,14 @@ Partial Public Class ventas
                   NumeroDe(lblmiserv.Text), NumeroDe(lblserv1.Text), LblDespachador.Text, CInt(Val(LblPedido.Text)), LblEmailCL.Text)
         If sigueAbierto Then BloquearODesbloquearPuestos(tipo, CInt(Val(lblNroPlace.Text)), True)
     End Sub
+
+    ''' <summary>
+    ''' True when place nro of type tipo holds items in npedido, in any of its accounts.
+    ''' </summary>
+    Private Function PuestoConItems(ByVal nro As Integer, ByVal tipo As Integer) As Boolean
+        Dim items As DataTable = ConsultaParam("select count(*) as n from npedido where lmesa=@n and ltipoi=@t;", "@n", nro, "@t", tipo)
+        Return items.Rows.Count > 0 AndAlso Val(items.Rows(0)("n").ToString) > 0
+    End Function
 
     ''' <summary>
     ''' The service and discount percentages of the sale travel with its items (nserv1, ndesc1),
@@ -800,8 +807,7 @@ Partial Public Class ventas
         Dim destino As Integer = PedirPuestoDestino("Cambiar Lugar")
         If destino = 0 Then Exit Sub
         Dim tipo As Integer = DevTiposPuestosINT(lblTipoPlace.Text)
-        Dim ocupado As DataTable = ConsultaParam("select count(*) as n from npedido where lmesa=@d and ltipoi=@t;", "@d", destino, "@t", tipo)
-        If SiExiste(destino, tipo) OrElse (ocupado.Rows.Count > 0 AndAlso Val(ocupado.Rows(0)("n").ToString) > 0) Then
+        If SiExiste(destino, tipo) OrElse PuestoConItems(destino, tipo) Then
             MsgBox("¡El Puesto (" & lblTipoPlace.Text & " " & destino & ") esta ocupado!", MsgBoxStyle.Exclamation, "Cambiar Lugar")
             Exit Sub
         End If
