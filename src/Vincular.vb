@@ -18,9 +18,8 @@ Public Class Vincular
         Dim t As DataTable = ConsultaParam("SELECT c.cctaid,c.ctnrohab,c.cdatestart,c.cdatefinish,c.cmoneydif,h.hnombre FROM cuentavinc c" &
                                            " LEFT JOIN huespedes h ON h.hid=c.cidtitular WHERE c.cone=@st ORDER BY c.ctnrohab", "@st", 1)
         For Each r As DataRow In t.Rows
-            Dim entra As String = If(IsDate(r("cdatestart").ToString), CDate(r("cdatestart").ToString).ToString("dd/MM/yyyy"), "")
-            Dim sale As String = If(IsDate(r("cdatefinish").ToString), CDate(r("cdatefinish").ToString).ToString("dd/MM/yyyy"), "")
-            db1.Rows.Add(r("cctaid").ToString, r("ctnrohab").ToString, r("hnombre").ToString, entra, sale, DevMonedaSTR(CInt(Val(r("cmoneydif").ToString))))
+            db1.Rows.Add(r("cctaid").ToString, r("ctnrohab").ToString, r("hnombre").ToString, FechaFormatedCustomFromYMD(r("cdatestart")),
+                         FechaFormatedCustomFromYMD(r("cdatefinish")), DevMonedaSTR(CInt(Val(r("cmoneydif").ToString))))
         Next
         lblcuentas.Text = db1.RowCount & " habitaciones ocupadas"
     End Sub
