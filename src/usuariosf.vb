@@ -1,5 +1,3 @@
-Imports MySql.Data.MySqlClient
-
 ''' <summary>
 ''' Users of the program (table usuarios): name, role code (logsg: 25 administrator, 24 limited,
 ''' 23 auditor) and privilege digits (permisos), which Seguro and ValidarPrivilegios read through
@@ -25,19 +23,11 @@ Public Class usuariosf
         End If
         If tlnuevaclave.Text = "" Then tlnuevaclave.Focus() : Exit Sub
         Dim hash As New Correo
-        Try
-            Using cn As New MySqlConnection(CadenaConexion(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal))
-                cn.Open()
-                Using cmd As New MySqlCommand("update usuarios set lclave=@c where lid=@id", cn)
-                    cmd.Parameters.AddWithValue("@c", hash.ObtenerHashSHA256(tlnuevaclave.Text))
-                    cmd.Parameters.AddWithValue("@id", id)
-                    cmd.ExecuteNonQuery()
-                End Using
-            End Using
+        If EjecutaParam("update usuarios set lclave=@c where lid=@id", "@c", hash.ObtenerHashSHA256(tlnuevaclave.Text), "@id", id) Then
             tlnuevaclave.Text = ""
             MsgBox("¡Clave asignada a " & usuario & "!", MsgBoxStyle.Information, Me.Text)
-        Catch ex As Exception
-            MsgBox("¡No se pudo asignar la clave!" & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, Me.Text)
-        End Try
+        Else
+            MsgBox("¡No se pudo asignar la clave!", MsgBoxStyle.Exclamation, Me.Text)
+        End If
     End Sub
 End Class
