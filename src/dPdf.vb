@@ -40,6 +40,19 @@ Public Class dPdf
     End Function
 
     ''' <summary>
+    ''' Adds the base and the tax of each of the three tax rates (Iva1, Iva2, Iva3), their labels
+    ''' after prefijo.
+    ''' </summary>
+    Private Sub LineasPorTasa(ByVal tabla As PdfPTable, ByVal prefijo As String, ByVal bases() As Double, ByVal impuestos() As Double,
+                              ByVal cambio As Func(Of Double, Double))
+        Dim tasas() As Double = {Iva1, Iva2, Iva3}
+        For i As Integer = 0 To 2
+            LineaTotal(tabla, prefijo & "Base Imponible al " & tasas(i) & " %", cambio(Monto(bases, i)))
+            LineaTotal(tabla, prefijo & IVApais.ToString & " " & tasas(i) & " %", cambio(Monto(impuestos, i)))
+        Next
+    End Sub
+
+    ''' <summary>
     ''' Writes the document to narchivo. ntipo is 0 invoice, 1 credit note, 2 debit note, 3 delivery
     ''' note; Obji is the grid of its lines (0 quantity, 1 code, 2 description, 3 unit price, 4 line
     ''' total, 5 tax). Amounts are shown in nmoneda at rate ntasa, as the printed documents do.
@@ -54,7 +67,7 @@ Public Class dPdf
                                  ByVal PedNum As Integer, ByVal BasesImpo() As Double, ByVal TaxAmount() As Double, ByVal BasesImpoThrids() As Double,
                                  ByVal TaxAmountThirds() As Double, ByVal nmoneda As String, ByVal ntasa As Double, ByVal RetenIva As Double,
                                  ByVal RetenIslr As Double, ByVal NdocAfectado As String, ByVal FechaAfectado As String, ByVal NmontoIGTF As Double) As Boolean
-        Dim cambio = Function(v As Double) LTmonedaCH(ntasa, v, nmoneda)
+        Dim cambio As Func(Of Double, Double) = Function(v) LTmonedaCH(ntasa, v, nmoneda)
         Dim titulo As String
         Select Case ntipo
             Case 1 : titulo = "NOTA DE CRÉDITO"
@@ -140,21 +153,11 @@ Public Class dPdf
                 LineaTotal(totales, "Sub Total " & nmoneda, cambio(SubTotal))
                 LineaTotal(totales, "Descuento " & prdes & " %", cambio(Tot_Desc))
                 LineaTotal(totales, "Recargo " & prRec & " %", cambio(Tot_Recargo))
-                LineaTotal(totales, "Base Imponible al " & Iva1 & " %", cambio(Monto(BasesImpo, 0)))
-                LineaTotal(totales, IVApais.ToString & " " & Iva1 & " %", cambio(Monto(TaxAmount, 0)))
-                LineaTotal(totales, "Base Imponible al " & Iva2 & " %", cambio(Monto(BasesImpo, 1)))
-                LineaTotal(totales, IVApais.ToString & " " & Iva2 & " %", cambio(Monto(TaxAmount, 1)))
-                LineaTotal(totales, "Base Imponible al " & Iva3 & " %", cambio(Monto(BasesImpo, 2)))
-                LineaTotal(totales, IVApais.ToString & " " & Iva3 & " %", cambio(Monto(TaxAmount, 2)))
+                LineasPorTasa(totales, "", BasesImpo, TaxAmount, cambio)
                 LineaTotal(totales, DevTaxNameSTR(4), cambio(Monto(BasesImpo, 3)))
                 LineaTotal(totales, "Exento", cambio(Monto(BasesImpo, 4)))
                 If MontoTotalThirds <> 0 Then
-                    LineaTotal(totales, "Por cuenta de terceros: Base Imponible al " & Iva1 & " %", cambio(Monto(BasesImpoThrids, 0)))
-                    LineaTotal(totales, "Por cuenta de terceros: " & IVApais.ToString & " " & Iva1 & " %", cambio(Monto(TaxAmountThirds, 0)))
-                    LineaTotal(totales, "Por cuenta de terceros: Base Imponible al " & Iva2 & " %", cambio(Monto(BasesImpoThrids, 1)))
-                    LineaTotal(totales, "Por cuenta de terceros: " & IVApais.ToString & " " & Iva2 & " %", cambio(Monto(TaxAmountThirds, 1)))
-                    LineaTotal(totales, "Por cuenta de terceros: Base Imponible al " & Iva3 & " %", cambio(Monto(BasesImpoThrids, 2)))
-                    LineaTotal(totales, "Por cuenta de terceros: " & IVApais.ToString & " " & Iva3 & " %", cambio(Monto(TaxAmountThirds, 2)))
+                    LineasPorTasa(totales, "Por cuenta de terceros: ", BasesImpoThrids, TaxAmountThirds, cambio)
                     LineaTotal(totales, "Por cuenta de terceros: Exento", cambio(Monto(BasesImpoThrids, 4)))
                     LineaTotal(totales, "Total por cuenta de terceros " & nmoneda, cambio(MontoTotalThirds), True)
                 End If
