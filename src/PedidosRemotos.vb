@@ -36,10 +36,6 @@ Public Class PedidosRemotos
         Actualizar()
     End Sub
 
-    Private Shared Function Js(ByVal s As String) As String
-        Return Chr(34) & s.Replace("\", "\\").Replace(Chr(34), "\" & Chr(34)) & Chr(34)
-    End Function
-
     Private Shared Function Campo(ByVal d As Dictionary(Of String, Object), ByVal nombre As String) As String
         If d Is Nothing OrElse Not d.ContainsKey(nombre) OrElse d(nombre) Is Nothing Then Return ""
         Return Convert.ToString(d(nombre), Globalization.CultureInfo.InvariantCulture)
@@ -60,7 +56,7 @@ Public Class PedidosRemotos
         dbitems.Rows.Clear()
         Items.Clear()
         Dim url As String = Split(ServicioUrlLeer("tiendavirtual") & " ", " ")(0).Trim
-        Dim cuerpo As String = "{" & Js("clave") & ":" & Js(ServicioUrlLeer("tiendavirtualclave")) & "," & Js("accion") & ":" & Js("pedidos") & "}"
+        Dim cuerpo As String = "{" & TiendaVirtualForm.Js("clave") & ":" & TiendaVirtualForm.Js(ServicioUrlLeer("tiendavirtualclave")) & "," & TiendaVirtualForm.Js("accion") & ":" & TiendaVirtualForm.Js("pedidos") & "}"
         Dim detalle As String = ""
         Dim respuesta As String = ServicioEnviar(url, cuerpo, "application/json", detalle)
         If respuesta Is Nothing Then

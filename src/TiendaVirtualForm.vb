@@ -18,7 +18,8 @@ Public Class TiendaVirtualForm
         End If
     End Sub
 
-    Private Shared Function Js(ByVal s As String) As String
+    ''' <summary>A text as a JSON string, for the store's requests (also those of PedidosRemotos).</summary>
+    Friend Shared Function Js(ByVal s As String) As String
         Return Chr(34) & s.Replace("\", "\\").Replace(Chr(34), "\" & Chr(34)) & Chr(34)
     End Function
 
