@@ -6,7 +6,6 @@ Public Class HabLote
             MsgBox("¡No puede cerrar, hasta finalizar la operación!", MsgBoxStyle.Exclamation, "Salir del Programa")
             e.Cancel = True
         Else
-            e.Cancel = True
             Me.Dispose()
         End If
     End Sub

@@ -361,6 +361,26 @@ Public Class HoteleriaTests
         Assert.Contains(Ventanas.Habitaciones.db1.Rows.Cast(Of DataGridViewRow)(), Function(r) CStr(r.Cells(0).Value) = "HB-9")
     End Sub
 
+    ''' <summary>Habitaciones → Crear lote on a new model room, the batch window answered by paso.</summary>
+    Private Function Lote(ByVal modelo As String, ByVal paso As Action(Of HabLote)) As Dialogos
+        HabitacionConPlan(modelo, 1, 13, 10)
+        Dim d As New Dialogos With {.OtraVentana = Pasos(New Dictionary(Of String, Action(Of Form)) From {{"HabLote", Sub(f) paso(CType(f, HabLote))}})}
+        d.Ejecutar(Sub()
+                       Ventanas.Main.mncolor.PerformClick()
+                       Ventanas.Habitaciones.txtcode.Text = modelo
+                       Tecla(Ventanas.Habitaciones.txtcode, Keys.Enter)
+                       Ventanas.Habitaciones.tllote.PerformClick()
+                   End Sub)
+        Return d
+    End Function
+
+    <Fact>
+    Public Sub TrasCrearLoteHabitacionesYElMenuSiguenActivos()
+        Lote("LS-201", Sub(l) l.cmdexit.PerformClick())
+        Assert.True(Ventanas.Habitaciones.Enabled)
+        Assert.True(Ventanas.Main.MainMenu1.Enabled)
+    End Sub
+
     <Fact>
     Public Sub PlanesGuardaElPlanEscritoEnLaFilaEnBlanco()
         Dim antes As Long = CLng(bd.Valor("select count(*) from planes"))
