@@ -52,7 +52,7 @@ Public Class HabLote
             esvalido += 10
         End If
         lblinicia.Text = txtprefijo.Text & txtref.Text
-        lbltermina.Text = txtprefijo.Text & Format(Val(txtref.Text) + Val(nhabitaciones.Value), StrDup(clasformat, "0"))
+        lbltermina.Text = txtprefijo.Text & Format(Val(txtref.Text) + Val(nhabitaciones.Value) - 1, StrDup(clasformat, "0"))
         ' Enabled only when more than one room is requested and txtref is a positive number.
         If esvalido = 30 Then
             tlpalicar.Enabled = True

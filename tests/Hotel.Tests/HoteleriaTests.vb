@@ -382,6 +382,19 @@ Public Class HoteleriaTests
     End Sub
 
     <Fact>
+    Public Sub CrearLoteAnunciaComoFinLaUltimaHabitacionCreada()
+        Dim termina As String = Nothing
+        Dim d As Dialogos = Lote("LT-101", Sub(l)
+                                               l.nhabitaciones.Focus()
+                                               l.nhabitaciones.Value = 3
+                                               termina = l.lbltermina.Text
+                                               l.tlpalicar.PerformClick()
+                                           End Sub)
+        Assert.Contains("¡Creadas 3 Habitaciones!", d.Mensajes)
+        Assert.Equal(CStr(bd.Valor("select max(hcode) from habitas where hcode like 'LT-%'")), termina)
+    End Sub
+
+    <Fact>
     Public Sub PlanesGuardaElPlanEscritoEnLaFilaEnBlanco()
         Dim antes As Long = CLng(bd.Valor("select count(*) from planes"))
         Dim d As New Dialogos With {.OtraVentana = AddressOf Clave}
