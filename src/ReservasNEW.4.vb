@@ -471,9 +471,9 @@ Partial Public Class ReservasNew
 
 
     ''' <summary>
-    ''' Dots and dashes are stripped before lookup. The record is read as
-    ''' id|name|rif|address|phone|email|block flag|reason. A shorter record throws and clears the
-    ''' holder fields.
+    ''' Dots and dashes are stripped before lookup. The record is read as 0 id, 1 name, 2 rif,
+    ''' 4 phone, 5 email, 6 block flag, 7 reason and 16 address. A shorter record throws and clears
+    ''' the holder fields.
     ''' </summary>
     Friend Sub DatosHuespedesAqui(bfind As String, op As Integer)
         If bfind = "" Then Exit Sub
@@ -490,7 +490,7 @@ Partial Public Class ReservasNew
                 txtRifTitular.Text = MyDATAoo(2)
                 lbltelV.Text = MyDATAoo(4)  'telefono celular
                 LblEmail.Text = MyDATAoo(5)
-                lblDirv.Text = MyDATAoo(3)
+                lblDirv.Text = MyDATAoo(16)
                 ' A positive block flag shows the reason from field 7 as a warning.
                 If Val(MyDATAoo(6)) > 0 Then
                     lblalerta.Text = "Huesped Bloqueado por " & MyDATAoo(7)

@@ -395,6 +395,22 @@ Public Class HoteleriaTests
     End Sub
 
     <Fact>
+    Public Sub LaReservaAbiertaDesdeElLobbyMuestraLaDireccionDelHuesped()
+        Dim plan As Integer = HabitacionConPlan("DI-1", 1, 14, 10)
+        Dim idh As Integer = Huesped("HUESPED DIRECCION", "DI800")
+        bd.Valor("UPDATE huespedes SET haddressprocede='Av 5 de Julio' WHERE hid=" & idh)
+        Dim idres As String = CStr(bd.Valor("select cidreserva from cuentavinc where cctaid=" & Reserva(1, 14, plan, idh, 1, 10)))
+        Dim d As New Dialogos
+        d.Ejecutar(Sub()
+                       Ventanas.Main.btninicia.PerformClick()
+                       Fila(Ventanas.Lobby.db1, 2, idres)
+                       Clic(Ventanas.Lobby.db1)
+                       DobleClic(Ventanas.Lobby.db1)
+                   End Sub)
+        Assert.Equal("Av 5 de Julio", Ventanas.ReservasNew.lblDirv.Text)
+    End Sub
+
+    <Fact>
     Public Sub PlanesGuardaElPlanEscritoEnLaFilaEnBlanco()
         Dim antes As Long = CLng(bd.Valor("select count(*) from planes"))
         Dim d As New Dialogos With {.OtraVentana = AddressOf Clave}
