@@ -361,6 +361,55 @@ Public Class HoteleriaTests
         Assert.Contains(Ventanas.Habitaciones.db1.Rows.Cast(Of DataGridViewRow)(), Function(r) CStr(r.Cells(0).Value) = "HB-9")
     End Sub
 
+    ''' <summary>Habitaciones → Crear lote on a new model room, the batch window answered by paso.</summary>
+    Private Function Lote(ByVal modelo As String, ByVal paso As Action(Of HabLote)) As Dialogos
+        HabitacionConPlan(modelo, 1, 13, 10)
+        Dim d As New Dialogos With {.OtraVentana = Pasos(New Dictionary(Of String, Action(Of Form)) From {{"HabLote", Sub(f) paso(CType(f, HabLote))}})}
+        d.Ejecutar(Sub()
+                       Ventanas.Main.mncolor.PerformClick()
+                       Ventanas.Habitaciones.txtcode.Text = modelo
+                       Tecla(Ventanas.Habitaciones.txtcode, Keys.Enter)
+                       Ventanas.Habitaciones.tllote.PerformClick()
+                   End Sub)
+        Return d
+    End Function
+
+    <Fact>
+    Public Sub TrasCrearLoteHabitacionesYElMenuSiguenActivos()
+        Lote("LS-201", Sub(l) l.cmdexit.PerformClick())
+        Assert.True(Ventanas.Habitaciones.Enabled)
+        Assert.True(Ventanas.Main.MainMenu1.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub CrearLoteAnunciaComoFinLaUltimaHabitacionCreada()
+        Dim termina As String = Nothing
+        Dim d As Dialogos = Lote("LT-101", Sub(l)
+                                               l.nhabitaciones.Focus()
+                                               l.nhabitaciones.Value = 3
+                                               termina = l.lbltermina.Text
+                                               l.tlpalicar.PerformClick()
+                                           End Sub)
+        Assert.Contains("¡Creadas 3 Habitaciones!", d.Mensajes)
+        Assert.Equal(CStr(bd.Valor("select max(hcode) from habitas where hcode like 'LT-%'")), termina)
+    End Sub
+
+    <Fact>
+    Public Sub LaReservaAbiertaDesdeElLobbyMuestraLaDireccionDelHuesped()
+        Dim plan As Integer = HabitacionConPlan("DI-1", 1, 14, 10)
+        Dim idh As Integer = Huesped("HUESPED DIRECCION", "DI800")
+        bd.Valor("UPDATE huespedes SET haddressprocede='Av 5 de Julio' WHERE hid=" & idh)
+        Dim idres As String = CStr(bd.Valor("select cidreserva from cuentavinc where cctaid=" & Reserva(1, 14, plan, idh, 1, 10)))
+        Dim d As New Dialogos
+        d.Ejecutar(Sub()
+                       Ventanas.Main.btninicia.PerformClick()
+                       Fila(Ventanas.Lobby.db1, 2, idres)
+                       Clic(Ventanas.Lobby.db1)
+                       DobleClic(Ventanas.Lobby.db1)
+                   End Sub)
+        Assert.Equal("Av 5 de Julio", Ventanas.ReservasNew.lblDirv.Text)
+    End Sub
+
     <Fact>
     Public Sub PlanesGuardaElPlanEscritoEnLaFilaEnBlanco()
         Dim antes As Long = CLng(bd.Valor("select count(*) from planes"))
