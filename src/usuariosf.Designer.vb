@@ -11,6 +11,7 @@ Partial Class usuariosf
         'tlnuevaclave
         '
         Me.tlnuevaclave.Name = "tlnuevaclave"
+        Me.tlnuevaclave.TextBox.MinimumSize = New System.Drawing.Size(120, 0)
         Me.tlnuevaclave.TextBox.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
         Me.tlnuevaclave.ToolTipText = "Nueva clave del usuario seleccionado"
         '
