@@ -262,7 +262,7 @@ Public Class Balanzas_all
         Try
             Dim lineas As New List(Of String) From {CabeceraPlu}
             lineas.AddRange(RegistrosPlu(grilla, ndecimales, vbTab))
-            IO.File.WriteAllLines(archivo, lineas, Encoding.UTF8)
+            IO.File.WriteAllLines(archivo, lineas, New UTF8Encoding(False))
             Return True
         Catch ex As Exception
             Return False

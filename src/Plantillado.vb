@@ -128,7 +128,7 @@ Public Class Plantillado
         Dim archivo As String = RutaMain.ToString & EmpFolder & "Servicios\" & Clave.ToUpper & ".dll"
         Try
             IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(archivo))
-            Using w As New IO.StreamWriter(archivo, False, System.Text.Encoding.Default)
+            Using w As New IO.StreamWriter(archivo, False, New System.Text.UTF8Encoding(False))
                 For linea As Integer = 0 To 82
                     Dim slot As Integer = SlotDeLinea(linea)
                     ' Each line starts with one character that CargarConfDoc drops.

@@ -12,7 +12,7 @@ Public Class ccobro
         Try
             Dim cifra As New Correo
             IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(archivo))
-            IO.File.AppendAllText(archivo, cifra.EncriptarCadena(date1.Value.ToShortDateString & vbTab & txtclave.Text & vbTab & txtcontacto.Text) & vbCrLf, System.Text.Encoding.Default)
+            IO.File.AppendAllText(archivo, cifra.EncriptarCadena(date1.Value.ToShortDateString & vbTab & txtclave.Text & vbTab & txtcontacto.Text) & vbCrLf, New System.Text.UTF8Encoding(False))
             MsgBox("¡Control de cobro creado con vencimiento " & date1.Value.ToShortDateString & "!", MsgBoxStyle.Information, Me.Text)
             Me.Close()
         Catch ex As Exception
