@@ -58,6 +58,7 @@ Partial Module ModMain
         Poner(BalPuerto, v(14))
         SerieNroUniqueA = v(15)
         Poner(ImpFact, v(16))
+        Pfiscal = Left(ImpFact.ToString, 16) = "Impresora Fiscal"
         Poner(tipoFact, v(17))
         Poner(tipoPres, v(18))
         Poner(Limpreremota, v(19))

@@ -35,7 +35,7 @@ Partial Public Class Setup
         Conf_Local_Close()
         Conf_Opt_local_Save()
         CargarSetupValues()
-        CONF_LOCAL_open()
+        ModMain.CONF_LOCAL_open()
         AuditoriadeCambiosMakes("Configuración|Guardado|Valores del sistema modificados")
         tlsave.Enabled = False
         MsgBox("¡Configuración almacenada Satisfactoriamente!", MsgBoxStyle.Information, "Guardar configuración")

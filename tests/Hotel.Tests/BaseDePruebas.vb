@@ -77,7 +77,6 @@ Public Module Equipo
         v(1) = "Ü1" : v(16) = "Ü" & impresora : v(17) = "Ü" & tipo
         IO.File.WriteAllLines(RutaMain.ToString & EmpFolder & "Data\" & YoSoy & "_con.ini", v)
         CONF_LOCAL_open()
-        Pfiscal = Strings.Left(ImpFact.ToString, 16) = "Impresora Fiscal"
     End Sub
 
     ''' <summary>
