@@ -80,6 +80,10 @@ Partial Public Class Main
         Clientes.Show()
     End Sub
 
+    Private Sub ClientesPorGruposToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ClientesPorGruposToolStripMenuItem.Click
+        Seguro(40, "Grupo de clientes")
+    End Sub
+
     Private Sub VehiculosToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles VehiculosToolStripMenuItem1.Click
         Seguro(113, "Ingresar en VEHICULOS")
         If HRespA = False Then
