@@ -194,7 +194,7 @@ Partial Module ModMain
         Inst_Marcar_PagosPorPedidos(pedido, fecha, True, DevTipoDocumentoSoloPagosByte(tipoDoc))
         If idCliente > 0 Then
             If totalCredito > 0 Then
-                Inst_CrearEditarDeudaClientexDocs(0, 1, idCliente, pedido, DevTipoDocumentoSoloPagosByte(tipoDoc), NFacturaGeneral, fecha, vence, 0, totalCredito, 0, tasa, 0,
+                Inst_CrearEditarDeudaClientexDocs(0, 0, idCliente, pedido, DevTipoDocumentoSoloPagosByte(tipoDoc), NFacturaGeneral, fecha, vence, 0, totalCredito, 0, tasa, 0,
                                                   idVende, "", GetIdNombreCaja(EstacionDiarioTurno), OperadorDiariodeTurno, 0, "Venta a crédito " & tipoDoc)
             End If
             EjecutaParam("UPDATE clientes SET ccompras=ccompras+@t, cfechaulcompra=@f WHERE cid=@id", "@t", total, "@f", FechaFormatedYMD(fecha), "@id", idCliente)
