@@ -35,11 +35,11 @@ Public Class Rfinanciero
         For Each r As DataRow In t.Rows
             ' A debe/haber flag marks money going out, shown with a minus as the payment screens do.
             Dim signo As Double = If(CBool(Val(r("sdebehaber").ToString)), -1, 1)
-            Dim montoMedio As Double = signo * Val(r("smontob").ToString)
-            Dim montoMone As Double = signo * Val(r("smontoa").ToString)
+            Dim montoMedio As Double = signo * NumeroDe(r("smontob"))
+            Dim montoMone As Double = signo * NumeroDe(r("smontoa"))
             Dim moneda As String = DevMonedaSTR(Val(r("smoneda").ToString))
             Dim medio As String = r("sdeta").ToString
-            Dbcaja.Rows.Add(r("sidpayme").ToString, medio, moneda, My_Formati(montoMedio, decTot, 1), My_Formati(Val(r("stcambio").ToString), decTot, 1),
+            Dbcaja.Rows.Add(r("sidpayme").ToString, medio, moneda, My_Formati(montoMedio, decTot, 1), My_Formati(NumeroDe(r("stcambio")), decTot, 1),
                             FechaFormatedCustomFromYMD(r("sdatepayme")), r("stime_reg").ToString, r("stipodoc").ToString, r("sidped").ToString, My_Formati(montoMone, decTot, 1),
                             DevCategoriaMedioPagoSTR(Val(r("stipopago").ToString)), r("sidvinccpay").ToString, r("sidbank").ToString, r("sidbankget").ToString,
                             r("sphone").ToString, r("scontar").ToString, r("suser").ToString, r("sidequipo").ToString, If(signo < 0, "Egreso", "Ingreso"), r("sdetb").ToString, r("sref").ToString)

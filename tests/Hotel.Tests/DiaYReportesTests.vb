@@ -198,17 +198,19 @@ Public Class DiaYReportesTests
         Dim dia As Date = Today.AddDays(-6)
         DiaDelPrograma(dia)
         bd.Valor("INSERT INTO ispagos(sidped,sidvinccpay,stipopago,smontoa,smontob,stcambio,sdatepayme,sdebehaber,stime_reg,sdeta,sref) VALUES" &
-                 "(601,1,1,100,100,1,'" & EnSql(dia) & "',0,'10:00','EFECTIVO FIN','F1'),(602,1,1,50,50,1,'" & EnSql(dia) & "',0,'11:00','EFECTIVO FIN','F2')," &
+                 "(601,1,1,100.01,100.01,1.25,'" & EnSql(dia) & "',0,'10:00','EFECTIVO FIN','F1'),(602,1,1,50,50,1,'" & EnSql(dia) & "',0,'11:00','EFECTIVO FIN','F2')," &
                  "(603,2,2,80,80,1,'" & EnSql(dia) & "',0,'11:30','DEBITO FIN','F3'),(604,1,1,30,30,1,'" & EnSql(dia) & "',1,'12:00','EFECTIVO FIN','F4')," &
                  "(0,1,1,999,999,1,'" & EnSql(dia) & "',0,'12:00','EFECTIVO FIN','SIN PEDIDO')")
         Dim d As New Dialogos With {.OtraVentana = AddressOf Clave}
         d.Ejecutar(Sub() Ventanas.Main.ReporteFinancieroToolStripMenuItem.PerformClick())
         Dim r As Rfinanciero = Ventanas.Rfinanciero
         Assert.Equal(4, r.Dbcaja.Rows.Count)
+        ' Amounts and rate as stored, their cents kept.
+        Assert.Equal(My_Formati(1.25, decTot, 1), CStr(r.Dbcaja.Item(4, 0).Value))
         Dim totales As Dictionary(Of String, String) = r.DbTotalMedios.Rows.Cast(Of DataGridViewRow)().ToDictionary(Function(f) CStr(f.Cells(1).Value), Function(f) CStr(f.Cells(3).Value))
-        Assert.Equal(My_Formati(120, decTot, 1), totales("EFECTIVO FIN (" & Mone.ToString & ")"))
+        Assert.Equal(My_Formati(120.01, decTot, 1), totales("EFECTIVO FIN (" & Mone.ToString & ")"))
         Assert.Equal(My_Formati(80, decTot, 1), totales("DEBITO FIN (" & Mone.ToString & ")"))
-        Assert.Contains(My_Formati(200, decTot, 1), r.lbltotal.Text)
+        Assert.Contains(My_Formati(200.01, decTot, 1), r.lbltotal.Text)
     End Sub
 
     <Fact>
