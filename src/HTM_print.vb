@@ -14,6 +14,7 @@ Public Class HTM_print
     ''' </summary>
     Friend Function StarHTM(ByVal narchivo As String) As Boolean
         Try
+            IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(narchivo))
             IO.File.WriteAllText(narchivo, "", Encoding.UTF8)
         Catch ex As Exception
             Return False

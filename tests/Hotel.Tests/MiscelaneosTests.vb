@@ -362,6 +362,8 @@ Public Class MiscelaneosTests
 
     <Fact>
     Public Sub NotificacionesYAlertasEscribeLaPaginaDelDiaYLaMuestra()
+        ' A fresh install, with no Update folder yet.
+        IO.Directory.Delete(Carpeta & "Local\Update")
         Dim d As New Dialogos
         d.Ejecutar(Sub() Ventanas.Main.NotificacionesYAlertasToolStripMenuItem.PerformClick())
         Dim pagina As String = IO.Directory.GetFiles(Carpeta & "Local/Update", "tdnw*.htm").Single()
