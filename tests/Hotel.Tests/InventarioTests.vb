@@ -326,6 +326,9 @@ Public Class InventarioTests
         Dim nro As String = CStr(bd.Valor("select mdoc from moveproducts where mcode='AJ-1' and mlink=1"))
         Assert.Equal(nro, CStr(bd.Valor("select mdoc from moveproducts where mcode='AJ-1' and mlink=0")))
         Assert.Equal(1L, CLng(bd.Valor("select count(*) from trajustes where trasref=" & nro)))
+        ' The list of adjustments shows its entries and its exits.
+        Dim fila As DataGridViewRow = a.db1.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(1).Value) = nro)
+        Assert.Equal({My_Formati(5, decTot, 1), My_Formati(4, decTot, 1)}, {CStr(fila.Cells(4).Value), CStr(fila.Cells(5).Value)})
     End Sub
 
     <Fact>
