@@ -518,6 +518,7 @@ Public Class InventarioTests
         Assert.Equal("LAVANDERIA", CStr(bd.Valor("select sdescribe from servicios where scode='SRV-T1'")))
         Assert.Equal(15.0, CDbl(bd.Valor("select sventa1 from servicios where scode='SRV-T1'")))
         Assert.Equal(5.0, CDbl(bd.Valor("select scostoreal from servicios where scode='SRV-T1'")))
+        Assert.Equal("UNI", CStr(bd.Valor("select smedida from servicios where scode='SRV-T1'")))
         d.Ejecutar(Sub()
                        s.ModificarYAgregarToolStripMenuItem.PerformClick()
                        s.TabControl1.SelectTab(0)
