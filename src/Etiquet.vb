@@ -39,6 +39,7 @@ Public Class Etiquet
 
     Private Shared Function PrecioConImpuesto(ByVal p As DataRow) As Double
         Dim precio As Double = ValorEnMonedaPrincipal(p, "pventa1")
+        If YesIva Then Return precio
         Return precio * (1 + DevTaxNowValorDbl(DevTaxNameSTR(CInt(Val(p("piva").ToString)))) / 100)
     End Function
 

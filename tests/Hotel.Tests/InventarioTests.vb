@@ -559,8 +559,9 @@ Public Class InventarioTests
                    End Sub)
         Assert.Equal({"¡No existe el producto NO-EXISTE!"}, d.Mensajes)
         Assert.Equal(1, et.DbEtiquetas.Rows.Count)
-        ' Price 1 with its tax, in the main currency.
-        Assert.Equal(My_Formati(4 * (1 + Iva1 / 100), decTot, 1), CStr(et.DbEtiquetas.Item(2, 0).Value))
+        ' Price 1 with its tax, in the main currency: as it is where sale prices hold the tax
+        ' (hinv1, on in the shipped settings).
+        Assert.Equal(My_Formati(If(YesIva, 4, 4 * (1 + Iva1 / 100)), decTot, 1), CStr(et.DbEtiquetas.Item(2, 0).Value))
         et.ChkPrecio.Checked = True
         et.BtnImprimir.PerformClick()
         Dim vista As PrintPreviewDialog = Application.OpenForms.OfType(Of PrintPreviewDialog)().First(Function(f) f.Text = et.Text)
