@@ -326,6 +326,9 @@ Public Class InventarioTests
         Dim nro As String = CStr(bd.Valor("select mdoc from moveproducts where mcode='AJ-1' and mlink=1"))
         Assert.Equal(nro, CStr(bd.Valor("select mdoc from moveproducts where mcode='AJ-1' and mlink=0")))
         Assert.Equal(1L, CLng(bd.Valor("select count(*) from trajustes where trasref=" & nro)))
+        ' The list of adjustments shows its entries and its exits.
+        Dim fila As DataGridViewRow = a.db1.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(1).Value) = nro)
+        Assert.Equal({My_Formati(5, decTot, 1), My_Formati(4, decTot, 1)}, {CStr(fila.Cells(4).Value), CStr(fila.Cells(5).Value)})
     End Sub
 
     <Fact>
@@ -515,6 +518,7 @@ Public Class InventarioTests
         Assert.Equal("LAVANDERIA", CStr(bd.Valor("select sdescribe from servicios where scode='SRV-T1'")))
         Assert.Equal(15.0, CDbl(bd.Valor("select sventa1 from servicios where scode='SRV-T1'")))
         Assert.Equal(5.0, CDbl(bd.Valor("select scostoreal from servicios where scode='SRV-T1'")))
+        Assert.Equal("UNI", CStr(bd.Valor("select smedida from servicios where scode='SRV-T1'")))
         d.Ejecutar(Sub()
                        s.ModificarYAgregarToolStripMenuItem.PerformClick()
                        s.TabControl1.SelectTab(0)
@@ -555,8 +559,9 @@ Public Class InventarioTests
                    End Sub)
         Assert.Equal({"¡No existe el producto NO-EXISTE!"}, d.Mensajes)
         Assert.Equal(1, et.DbEtiquetas.Rows.Count)
-        ' Price 1 with its tax, in the main currency.
-        Assert.Equal(My_Formati(4 * (1 + Iva1 / 100), decTot, 1), CStr(et.DbEtiquetas.Item(2, 0).Value))
+        ' Price 1 with its tax, in the main currency: as it is where sale prices hold the tax
+        ' (hinv1, on in the shipped settings).
+        Assert.Equal(My_Formati(If(YesIva, 4, 4 * (1 + Iva1 / 100)), decTot, 1), CStr(et.DbEtiquetas.Item(2, 0).Value))
         et.ChkPrecio.Checked = True
         et.BtnImprimir.PerformClick()
         Dim vista As PrintPreviewDialog = Application.OpenForms.OfType(Of PrintPreviewDialog)().First(Function(f) f.Text = et.Text)
