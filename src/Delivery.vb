@@ -57,12 +57,12 @@ Public Class Delivery
             If telefonin <> ventas.LblTelCL.Text Then ventas.LblTelCL.Text = telefonin
             If direcctu <> ventas.LblDirCL.Text Then ventas.LblDirCL.Text = direcctu
             ventas.LblDespachador.Text = Me.txtdespachador.Text
-            ' The status is read before Close and Dispose. Only a new delivery then opens ventas,
-            ' and only if it is not already open.
+            ' Only a new delivery, and only while ventas is not open yet, closes with OK: its
+            ' caller then opens ventas for it.
             If Me.lblestatus.Text = "Nuevo" Then esnew = 1
+            If esnew = 1 Then If Not FormIsOpenYet("ventas") Then Me.DialogResult = DialogResult.OK : Exit Sub
             Me.Close()
             Me.Dispose()
-            If esnew = 1 Then If Not FormIsOpenYet("ventas") Then ventas.ShowDialog()
             Exit Sub
         End If
         If Me.btnOk.Text = "Definir" Then

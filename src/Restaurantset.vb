@@ -509,11 +509,11 @@ Public Class Restaurantset
             ventas.lblmiserv.Text = d10
         End If
 
-        ' If the account does not open, the Delivery form opens in "Nuevo" state instead of
-        ' ventas.
+        ' If the account does not open, the Delivery form opens in "Nuevo" state first, and
+        ' ventas once it is accepted.
         If AbrirCuentaPLace(True, DevTiposPuestosINT(itipopf), mesa1, DevNumeroCuentaAjustadoInt(1)) = False Then
             Delivery.lblestatus.Text = "Nuevo"
-            Delivery.ShowDialog()
+            If Delivery.ShowDialog() = DialogResult.OK Then Delivery.Dispose() : ventas.ShowDialog()
         Else
             ventas.ShowDialog()
         End If
