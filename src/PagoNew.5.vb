@@ -376,6 +376,8 @@ Partial Public Class PagoNew
                 If Val(lblllamada.Text) = 1 Then
                     Facturador.ListoHotelII(Tcod, lbltipodevenTa.Text.ToUpper, ImporteVen, lblfechavence.Text, ima, imu, lblcaligtf.Text, MetValCredit, LblPropinaA.Text, LblPropinaB.Text)
                 Else
+                    ' The sale is stored with the customer the invoice was printed for.
+                    ClonarCliente()
                     ventas.ListoII(Tcod, lbltipodevenTa.Text.ToUpper, ImporteVen, lblfechavence.Text, ima, imu, lblcaligtf.Text, MetValCredit, LblPropinaA.Text, LblPropinaB.Text)
                 End If
                 PlugDoneExit = True
