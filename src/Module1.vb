@@ -8,7 +8,7 @@ Imports MySql.Data.MySqlClient
 Module Module1
     Friend CoN As New MySqlConnection
     Friend MyCommand As New MySqlCommand
-    Friend MyAdapter As New MySqlDataAdapter
+    Friend MyAdapter As New MySqlDataAdapter(MyCommand)
     Friend MyData As New DataTable
     Friend CoNsus As New MySqlConnection
     Friend MyCommandsUS As New MySqlCommand
