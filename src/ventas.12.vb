@@ -320,7 +320,7 @@ Partial Public Class ventas
             {"fiva1", NumeroDe(lbli1.Text)}, {"fiva2", NumeroDe(lbli2.Text)}, {"fiva3", NumeroDe(lbli3.Text)}, {"fmoneda", lblmoneda.Text},
             {"fameri", tasa}, {"fcondicion", Condicion1}, {"fvende", NombreVendedor}, {"fidvende", CStr(IDVendedor)}, {"fespec", NumeroDe(lbligtf.Text)},
             {"facumul", PropinBs + PriceInDifMoneyUPS(PropinaUSD, DevMonedaValorcambioDeCobroDBL(Monex1.ToString))},
-            {"fmensaje", lblTipoPlace.Text & " " & nroPuesto}}
+            {"fmensaje", lblTipoPlace.Text & " " & nroPuesto}, {"ftransporte", lblTipoPlace.Text}}
         RegistrarVentaCerrada(dbcuenta, pedido, TipoDoc, cabecera, TotalaCredito, FVencimiento1, IDVendedor, NumeroDe(lblserv1.Text))
         If lblTipoPlace.Text = "Delivery" Then
             ' Billed and waiting for its dispatch: the place keeps the order, locked.
