@@ -71,6 +71,7 @@ Partial Public Class ventas
         GuardarEstadoPuesto(False)
         LocalSaveConf()
         ' The window is shown again for the next place, so what belongs to this one is reset.
+        LblMesname.Text = ""
         PorIrme = 0
         Areservar = 0
         Isdelivery = False
