@@ -97,8 +97,9 @@ if [ ! -f "$DATOS" ]; then
     fi
 fi
 
-# Print previews need a printer: a PDF printer, made the default when it is missing.
+# Print previews need a printer: a PDF printer (made when it is missing) as the default.
 service cups start >/dev/null
-lpstat -p PDF >/dev/null 2>&1 || { lpadmin -p PDF -v cups-pdf:/ -m lsb/usr/cups-pdf/CUPS-PDF_opt.ppd -E && lpadmin -d PDF; }
+lpstat -p PDF >/dev/null 2>&1 || lpadmin -p PDF -v cups-pdf:/ -m lsb/usr/cups-pdf/CUPS-PDF_opt.ppd -E
+lpadmin -d PDF
 
 MONO_IOMAP=all exec xvfb-run -a mono "$EXE"
