@@ -195,7 +195,11 @@ Partial Public Class PagoNew
 
 
         SellToCredit.Nu1.Value = Val(LblDaysCredit.Text)
-        SellToCredit.ShowDialog()
+        ' Accepted, the credit line is in the order's payments: the grid and totals show it.
+        If SellToCredit.ShowDialog() = DialogResult.OK Then
+            CargarPagosMaked(Val(LblPedidoE.Tag), 0)
+            SumaPagos()
+        End If
     End Sub
 
     Private Sub Button7_Click(sender As Object, e As EventArgs) Handles Button7.Click
