@@ -391,12 +391,12 @@ Partial Public Class CheckInOutDone
         Dim scon As String = ObtenerDatosHuespeden1Linea(bfind, op)
         Try
             If scon <> "" Then
-                ' The record is pipe-separated and fields 1, 3, 4 and 5 are used. Fewer than six
-                ' fields throws, and the titular labels are cleared. Unlike DatosTitular, an empty
-                ' result here keeps the previous values.
+                ' The record is pipe-separated and fields 1, 4, 5 and 16 are used. Fewer than
+                ' seventeen fields throws, and the titular labels are cleared. Unlike DatosTitular,
+                ' an empty result here keeps the previous values.
                 Dim sc() As String = Split(scon, "|")
                 lbltitularReserva.Text = sc(1)
-                lbldirecc.Text = sc(3)
+                lbldirecc.Text = sc(16)
                 lbltelef.Text = sc(4)
                 lblemail.Text = sc(5)
             End If
