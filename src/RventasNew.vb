@@ -285,7 +285,7 @@ Public Class RventasNew
         Dim sv, sc As Double
         For i As Integer = 0 To Db1.Rows.Count - 1
             Dim tipo As String = Db1.Item(1, i).Value
-            If tipo = "COB" Or Db1.Item(5, i).Value.ToString.ToUpper = "ANULADO" Then Continue For
+            If tipo = "COB" Or tipo = "ADM" Or Db1.Item(5, i).Value.ToString.ToUpper = "ANULADO" Then Continue For
             Dim signo As Double = If(tipo = "NCD", -1, 1)
             Dim venta As Double = (NumeroDe(Db1.Item(8, i).Value) - NumeroDe(Db1.Item(10, i).Value)) * signo
             Dim costo As Double = NumeroDe(Db1.Item(13, i).Value) * signo

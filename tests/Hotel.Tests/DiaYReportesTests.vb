@@ -258,6 +258,23 @@ Public Class DiaYReportesTests
     End Sub
 
     <Fact>
+    Public Sub GananciasPorVentasDejaFueraLosRecibosDeCajaChica()
+        DiaDelPrograma(Today)
+        bd.Valor("INSERT INTO ventas(fpedid,fnumero,ftipo,fdate,fhora,fclienten,ftotal,fbase1,fiva1,fcostot) VALUES" &
+                 "('301','GAN-1','FCT',CURDATE(),'10:00','CLIENTE GAN',116,100,16,40),('302','GAN-2','ADM',CURDATE(),'11:00','CAJA CHICA',50,0,0,0)")
+        Dim d As New Dialogos With {.OtraVentana = AddressOf Clave}
+        d.Ejecutar(Sub()
+                       Ventanas.Main.mnudetalles.PerformClick()
+                       DobleClic(Ventanas.Reportes, "Gerencial")
+                       DobleClic(Ventanas.Reportes, "Reporte de Ganancias por Ventas")
+                   End Sub)
+        Dim t As DataTable = ListadoMostrado("Reporte de Documentos De POR RANGO (" & Today.ToString("dd-MM-yyyy") & ") - Utilidad o Ganancia")
+        Dim docs As List(Of String) = t.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(1))).ToList()
+        Assert.Contains("GAN-1", docs)
+        Assert.DoesNotContain("GAN-2", docs)
+    End Sub
+
+    <Fact>
     Public Sub LasTrazasDeLasOperacionesLleganASusReportes()
         Dim dia As Date = Today.AddMonths(-3)
         DiaDelPrograma(dia)
