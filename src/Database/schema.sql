@@ -52,7 +52,7 @@ CREATE TABLE clientes (
     ctelefono VARCHAR(255) NOT NULL DEFAULT '',
     ccorreo VARCHAR(255) NOT NULL DEFAULT '',
     cobservaciones TEXT NOT NULL DEFAULT '',
-    cestado INT NOT NULL DEFAULT 0,
+    cestado INT NOT NULL DEFAULT 1,
     caplicaiva DOUBLE NOT NULL DEFAULT 0,
     cdeuda DOUBLE NOT NULL DEFAULT 0,
     cpagado DOUBLE NOT NULL DEFAULT 0,
