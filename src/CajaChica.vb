@@ -20,7 +20,7 @@ Public Class CajaChica
         MyBase.Cargar()
         Dim saldo As Double = 0
         For i As Integer = 0 To dbtabla.Rows.Count - 1
-            Dim m As Double = NumeroDe(dbtabla.Item("smontob", i).Value)
+            Dim m As Double = NumeroDe(dbtabla.Item("smontoa", i).Value)
             If CBool(dbtabla.Item("sdebehaber", i).Value) Then saldo -= m Else saldo += m
         Next
         LblSaldo.Text = "Saldo: " & My_Formati(saldo, decTot, 1) & " " & Mone.ToString

@@ -69,8 +69,8 @@ Partial Public Class Emisiones
         For Each r As DataRow In t.Rows
             Dim moneda As String = DevMonedaSTR(CInt(Val(r("smoneda").ToString)))
             Dim signo As String = If(CBool(r("sdebehaber").ToString), "-", "")
-            detalle.Append(r("sdeta").ToString & ": " & moneda & " " & signo & My_Formati(NumeroDe(r("smontoa")), decTot, 1))
-            If moneda <> Mone.ToString Then detalle.Append(" (" & Mone.ToString & " " & signo & My_Formati(NumeroDe(r("smontob")), decTot, 1) & ")")
+            detalle.Append(r("sdeta").ToString & ": " & moneda & " " & signo & My_Formati(NumeroDe(r("smontob")), decTot, 1))
+            If moneda <> Mone.ToString Then detalle.Append(" (" & Mone.ToString & " " & signo & My_Formati(NumeroDe(r("smontoa")), decTot, 1) & ")")
             If r("sref").ToString <> "" Then detalle.Append(" Ref. " & r("sref").ToString)
             detalle.Append(vbCrLf)
         Next

@@ -15,8 +15,8 @@ Public Class EmiteRecibos
         Dim datos As DataTable = ConsultaParam("select sdeta,sdetb,smontoa,smontob,sref,sdatepayme from ispagos where sidped=@p and stipodoc=@t and sstatuspayme=0",
                                                "@p", Val(lblPedidoInterno.Text), "@t", DevTipoDocumentoSoloPagosByte(Lbltiporecibo.Text))
         For Each r As DataRow In datos.Rows
-            DbPagos.Rows.Add(r("sdeta").ToString, r("sdetb").ToString, My_Formati(NumeroDe(r("smontoa")), decTot, 1),
-                             My_Formati(NumeroDe(r("smontob")), decTot, 1), r("sref").ToString, FechaFormatedCustomFromYMD(r("sdatepayme").ToString))
+            DbPagos.Rows.Add(r("sdeta").ToString, r("sdetb").ToString, My_Formati(NumeroDe(r("smontob")), decTot, 1),
+                             My_Formati(NumeroDe(r("smontoa")), decTot, 1), r("sref").ToString, FechaFormatedCustomFromYMD(r("sdatepayme").ToString))
         Next
     End Sub
 

@@ -72,7 +72,7 @@ Public Class MediosPagosAdd
         Dim categoria As Byte = prod.DevCategoriaMedioPagoBYTE(CmbMedio.Text)
         Dim fecha As String = Main.lblfecaja.Text
         Dim ok As Boolean = Inst_AddEdit_PagosNew(False, 0, Pedido, DevTipoDocumentoSoloPagosByte(TipoDoc), categoria, categoria,
-                                                  DevMonedaID(CmbMoneda.Text), monto, local, t, False, fecha, fecha, False, Modo = 2, 0,
+                                                  DevMonedaID(CmbMoneda.Text), local, monto, t, False, fecha, fecha, False, Modo = 2, 0,
                                                   TxtRef.Text.Trim, Format(Now, "HH:mm:ss"), 0, 0, CmbMedio.Text, CmbMoneda.Text, "", 1, False, 0, 0, Operador, Val(Estacion))
         If Not ok Then
             MsgBox("¡No se pudo registrar el pago!", MsgBoxStyle.Exclamation, Text)

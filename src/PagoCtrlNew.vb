@@ -117,7 +117,7 @@ Public Class PagoCtrlNew
         Dim tipoPago As Byte = DevTipoDocumentoSoloPagosByte(tipoDoc)
         For i As Integer = 0 To DbPagos.Rows.Count - 1
             Inst_AddEdit_PagosNew(False, 0, pedido, tipoPago, CByte(DbPagos.Item(6, i).Value), CByte(DbPagos.Item(6, i).Value), CByte(DbPagos.Item(7, i).Value),
-                                  NumeroDe(DbPagos.Item(2, i).Value), NumeroDe(DbPagos.Item(4, i).Value), NumeroDe(DbPagos.Item(3, i).Value), False,
+                                  NumeroDe(DbPagos.Item(4, i).Value), NumeroDe(DbPagos.Item(2, i).Value), NumeroDe(DbPagos.Item(3, i).Value), False,
                                   fecha, fecha, False, sale, 0, DbPagos.Item(5, i).Value, hora, 0, 0, DbPagos.Item(0, i).Value, DbPagos.Item(1, i).Value, "",
                                   1, False, Val(lbllocalid.Text), Val(LblTipo.Tag), LblOperador.Text, Val(LblEstation.Text))
         Next

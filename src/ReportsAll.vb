@@ -1531,7 +1531,7 @@ Public Class ReportsAll
         Dim banco As String = ""
         If Val(Txt(r("sidbank"))) > 0 Then banco = New Prod_listados().DevOperadorBanciorSTR(CInt(Val(Txt(r("sidbank")))))
         Return New Object() {VerDia(r("sdatepayme")), Txt(r("stime_reg")), DocPago(CInt(Val(Txt(r("stipodoc"))))), VerDia(r("sdatepay")), Txt(r("sdeta")), banco, Txt(r("sref")),
-                             DevMonedaSTR(Val(Txt(r("smoneda")))), s * NumDB(r("smontoa")), NumDB(r("stcambio")), s * NumDB(r("smontob")), Txt(r("sidped")), Txt(r("sdetb"))}
+                             DevMonedaSTR(Val(Txt(r("smoneda")))), s * NumDB(r("smontob")), NumDB(r("stcambio")), s * NumDB(r("smontoa")), Txt(r("sidped")), Txt(r("sdetb"))}
     End Function
 
     ''' <summary>
@@ -1579,8 +1579,8 @@ Public Class ReportsAll
             Dim cat As Integer = CInt(Val(Txt(r("stipopago"))))
             Dim mon As Integer = CInt(Val(Txt(r("smoneda"))))
             Fila(VerDia(r("sdatepayme")), Txt(r("stime_reg")), DocPago(CInt(Val(Txt(r("stipodoc"))))), Txt(r("sidped")), Txt(r("sdeta")), lst.DevCategoriaMedioPagoSTR(CByte(Math.Min(Math.Max(cat, 0), 255))),
-                 DevMonedaSTR(mon), Mnt(s * NumDB(r("smontoa"))), Mnt(NumDB(r("stcambio"))), Mnt(s * NumDB(r("smontob"))), Txt(r("sref")), Txt(r("suser")))
-            If cat >= 0 AndAlso cat <= 12 AndAlso mon >= 0 AndAlso mon <= 2 Then sumas(cat, mon) += s * NumDB(r("smontoa"))
+                 DevMonedaSTR(mon), Mnt(s * NumDB(r("smontob"))), Mnt(NumDB(r("stcambio"))), Mnt(s * NumDB(r("smontoa"))), Txt(r("sref")), Txt(r("suser")))
+            If cat >= 0 AndAlso cat <= 12 AndAlso mon >= 0 AndAlso mon <= 2 Then sumas(cat, mon) += s * NumDB(r("smontob"))
         Next
         Return sumas
     End Function
@@ -1611,7 +1611,7 @@ Public Class ReportsAll
         For Each r As DataRow In tb.Rows
             Dim mon As Integer = CInt(Val(Txt(r("smoneda"))))
             If mon < 0 OrElse mon > 2 Then Continue For
-            Dim monto As Double = SignoPago(r) * NumDB(r("smontoa"))
+            Dim monto As Double = SignoPago(r) * NumDB(r("smontob"))
             If Val(Txt(r("stipodoc"))) = 4 AndAlso Val(Txt(r("stipopago"))) = 1 Then fondos(mon) += monto
             If Val(Txt(r("stipopago"))) = 4 AndAlso Txt(r("sphone")) <> "" Then
                 movil(mon) += monto
@@ -1671,7 +1671,7 @@ Public Class ReportsAll
                 grupos(clave) = New Double(1) {}
                 orden.Add(clave)
             End If
-            If SignoPago(r) < 0 Then grupos(clave)(1) += NumDB(r("smontoa")) Else grupos(clave)(0) += NumDB(r("smontoa"))
+            If SignoPago(r) < 0 Then grupos(clave)(1) += NumDB(r("smontob")) Else grupos(clave)(0) += NumDB(r("smontob"))
         Next
         Dim sb As New System.Text.StringBuilder
         For Each clave As String In orden
@@ -1697,8 +1697,8 @@ Public Class ReportsAll
             Dim cat As Integer = CInt(Val(Txt(r("stipopago"))))
             Dim mon As Integer = CInt(Val(Txt(r("smoneda"))))
             If cat < 0 OrElse cat > 12 Then Continue For
-            If mon >= 0 AndAlso mon <= 2 Then s(cat, mon) += SignoPago(r) * NumDB(r("smontoa"))
-            base(cat) += SignoPago(r) * NumDB(r("smontob"))
+            If mon >= 0 AndAlso mon <= 2 Then s(cat, mon) += SignoPago(r) * NumDB(r("smontob"))
+            base(cat) += SignoPago(r) * NumDB(r("smontoa"))
         Next
         Dim campos As New List(Of String) From {"x21"}
         For cat As Integer = 1 To 4
@@ -1784,7 +1784,7 @@ Public Class ReportsAll
                     Dim suma As Double = 0, hay As Boolean = False
                     For Each r As DataRow In pg.Rows
                         If Val(Txt(r("stipopago"))) <> cat OrElse Val(Txt(r("smoneda"))) <> mon Then Continue For
-                        suma += SignoPago(r) * NumDB(r("smontoa"))
+                        suma += SignoPago(r) * NumDB(r("smontob"))
                         hay = True
                     Next
                     If hay Then Fila(lst.DevCategoriaMedioPagoSTR(CByte(cat)) & " " & DevMonedaSTR(mon), Mnt(suma))
@@ -1926,7 +1926,7 @@ Public Class ReportsAll
                 For cat As Integer = 0 To 12
                     Dim filas = pg.Rows.Cast(Of DataRow).Where(Function(r) Val(Txt(r("stipopago"))) = cat).ToList
                     If filas.Count = 0 Then Continue For
-                    Fila(lst.DevCategoriaMedioPagoSTR(CByte(cat)), CStr(filas.Count), Mnt(filas.Sum(Function(r) SignoPago(r) * NumDB(r("smontob")))))
+                    Fila(lst.DevCategoriaMedioPagoSTR(CByte(cat)), CStr(filas.Count), Mnt(filas.Sum(Function(r) SignoPago(r) * NumDB(r("smontoa")))))
                     hay = True
                 Next
             End If

@@ -151,7 +151,7 @@ Public Class DiaYReportesTests
                             Return True
                         End Function
         d.Ejecutar(Sub() caja.ToolStrip1.Items.Cast(Of ToolStripItem)().First(Function(i) i.Text = "Aumentar fondo").PerformClick())
-        Assert.Equal(50.0, CDbl(bd.Valor("select smontob from ispagos where stipodoc=4 and sidrelation=5 and sdebehaber=0 and sidped not in (801)")))
+        Assert.Equal(50.0, CDbl(bd.Valor("select smontoa from ispagos where stipodoc=4 and sidrelation=5 and sdebehaber=0 and sidped not in (801)")))
         Assert.Contains(My_Formati(120, decTot, 1), saldo.Text)
     End Sub
 

@@ -233,7 +233,7 @@ Public Class HoteleriaTests
         Dim pedido As String = CStr(bd.Valor("select cpedidopago from cuentavinc where cctaid=" & cta))
         Assert.Equal(100.0, CDbl(bd.Valor("select ftotal from ventas where fpedid=" & pedido)))
         Assert.Contains("HABIT. NRO FA-1", CStr(bd.Valor("select dv_details from docventas where dv_idpedido=" & pedido)))
-        Assert.Equal(100.0, CDbl(bd.Valor("select sum(smontob) from ispagos where sidped=" & pedido)))
+        Assert.Equal(100.0, CDbl(bd.Valor("select sum(smontoa) from ispagos where sidped=" & pedido)))
         Assert.Contains("FA-1", IO.File.ReadAllText(diario))
         Assert.False(Ventanas.Facturador.Visible)
     End Sub

@@ -169,7 +169,7 @@ Public Class VentanasSinMenuTests
         ' 2 x 115 with its tax inside, paid in cash and stored with the number written by hand.
         Dim pedido As String = CStr(bd.Valor("select fpedid from ventas where fmensaje='Mesa 11' order by id desc limit 1"))
         Assert.Equal("VS-7001|230|CONTADO", CStr(bd.Valor("select concat_ws('|',fnumero,ftotal,fcondicion) from ventas where fpedid=" & pedido)))
-        Assert.Equal(230.0, CDbl(bd.Valor("select sum(smontob) from ispagos where sidped=" & pedido)))
+        Assert.Equal(230.0, CDbl(bd.Valor("select sum(smontoa) from ispagos where sidped=" & pedido)))
         Assert.Equal(8.0, CDbl(bd.Valor("select pexiste from productos where pcode='VS-PLATO'")))
     End Sub
 End Class
