@@ -306,7 +306,7 @@ Public Class RventasNew
         Dim cuenta As New Dictionary(Of String, Integer)
         For i As Integer = 0 To Db1.Rows.Count - 1
             Dim tipo As String = Db1.Item(1, i).Value
-            If tipo = "COB" Or Db1.Item(5, i).Value.ToString.ToUpper = "ANULADO" Then Continue For
+            If tipo = "COB" Or tipo = "ADM" Or Db1.Item(5, i).Value.ToString.ToUpper = "ANULADO" Then Continue For
             Dim v As String = If(Db1.Item(17, i).Value, "").ToString
             If v = "" Then v = "(Sin vendedor)"
             If Not suma.ContainsKey(v) Then suma(v) = 0 : cuenta(v) = 0
