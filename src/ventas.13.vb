@@ -72,6 +72,8 @@ Partial Public Class ventas
         LocalSaveConf()
         ' The window is shown again for the next place, so what belongs to this one is reset.
         LblMesname.Text = ""
+        LimpiarClientes()
+        LblDespachador.Text = ""
         PorIrme = 0
         Areservar = 0
         Isdelivery = False
