@@ -37,7 +37,8 @@ Partial Public Class ventas
         tldelivery.Enabled = (DevTiposPuestosINT(lblTipoPlace.Text) = 3)
         Areservar = 0
         Dim cab As DataTable = ConsultaParam("select ncuenta from npide where nmesa=@n and ntipoi=@t;", "@n", CInt(Val(lblNroPlace.Text)), "@t", DevTiposPuestosINT(lblTipoPlace.Text))
-        If cab.Rows.Count > 0 AndAlso Val(cab.Rows(0)("ncuenta").ToString) = 3 Then Areservar = 1
+        ' A reserved place has no order to reload its name from, so it is read from its own row.
+        If cab.Rows.Count > 0 AndAlso Val(cab.Rows(0)("ncuenta").ToString) = 3 Then Areservar = 1 : GetDataNPlaces(DevTiposPuestosINT(lblTipoPlace.Text), CInt(Val(lblNroPlace.Text)))
         ' While this station has the place open, other stations find it locked (CheckTableOn).
         BloquearODesbloquearPuestos(DevTiposPuestosINT(lblTipoPlace.Text), CInt(Val(lblNroPlace.Text)), True)
 
