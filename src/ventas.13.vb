@@ -78,6 +78,7 @@ Partial Public Class ventas
         PorIrme = 0
         Areservar = 0
         Isdelivery = False
+        lblncliente.Tag = ""
         EditandoPrecioN = False
         PedidoGuardado = False
         lblcuenta.Text = 1
