@@ -231,6 +231,18 @@ Public Class DiaYReportesTests
     End Sub
 
     ''' <summary>
+    ''' Opens a report of a group of the historic reports window from the main window's menu, as the
+    ''' user does, the permission prompt answered.
+    ''' </summary>
+    Private Sub AbrirReporte(ByVal grupo As String, ByVal reporte As String)
+        Call New Dialogos With {.OtraVentana = AddressOf Clave}.Ejecutar(Sub()
+                                                                          Ventanas.Main.mnudetalles.PerformClick()
+                                                                          DobleClic(Ventanas.Reportes, grupo)
+                                                                          DobleClic(Ventanas.Reportes, reporte)
+                                                                      End Sub)
+    End Sub
+
+    ''' <summary>
     ''' Opens an entry of the historic reports window as the user does, by a double click.
     ''' </summary>
     Private Sub DobleClic(ByVal ventana As Reportes, ByVal texto As String)
@@ -244,12 +256,7 @@ Public Class DiaYReportesTests
     Public Sub ReportesHistoricosMuestraLosProductosVendidosHoyEnLreports()
         DiaDelPrograma(Today)
         bd.Valor("INSERT INTO productos(pcode,pdescribe,pcosto,phoy,ptotalhoy) VALUES('HIS-1','PRODUCTO HISTORICO',2,4,40)")
-        Dim d As New Dialogos With {.OtraVentana = AddressOf Clave}
-        d.Ejecutar(Sub()
-                       Ventanas.Main.mnudetalles.PerformClick()
-                       DobleClic(Ventanas.Reportes, "Productos")
-                       DobleClic(Ventanas.Reportes, "Productos Vendidos (Todos)")
-                   End Sub)
+        AbrirReporte("Productos", "Productos Vendidos (Todos)")
         Dim l As Lreports = Ventanas.Lreports
         Assert.True(l.Visible)
         Dim fila As DataGridViewRow = l.Dbh.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells(0).Value) = "HIS-1")
@@ -262,12 +269,7 @@ Public Class DiaYReportesTests
         DiaDelPrograma(Today)
         bd.Valor("INSERT INTO ventas(fpedid,fnumero,ftipo,fdate,fhora,fclienten,ftotal,fbase1,fiva1,fcostot) VALUES" &
                  "('301','GAN-1','FCT',CURDATE(),'10:00','CLIENTE GAN',116,100,16,40),('302','GAN-2','ADM',CURDATE(),'11:00','CAJA CHICA',50,0,0,0)")
-        Dim d As New Dialogos With {.OtraVentana = AddressOf Clave}
-        d.Ejecutar(Sub()
-                       Ventanas.Main.mnudetalles.PerformClick()
-                       DobleClic(Ventanas.Reportes, "Gerencial")
-                       DobleClic(Ventanas.Reportes, "Reporte de Ganancias por Ventas")
-                   End Sub)
+        AbrirReporte("Gerencial", "Reporte de Ganancias por Ventas")
         Dim t As DataTable = ListadoMostrado("Reporte de Documentos De POR RANGO (" & Today.ToString("dd-MM-yyyy") & ") - Utilidad o Ganancia")
         Dim docs As List(Of String) = t.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(1))).ToList()
         Assert.Contains("GAN-1", docs)
@@ -464,12 +466,7 @@ Public Class DiaYReportesTests
     Public Sub ElInformeGerencialDeHoySeEscribeYSeAbreEnWeb1()
         DiaDelPrograma(Today)
         bd.Valor("INSERT INTO productos(pcode,pdescribe,pcosto,pexiste) VALUES('GER-1','PRODUCTO GERENCIAL',3,5)")
-        Dim d As New Dialogos With {.OtraVentana = AddressOf Clave}
-        d.Ejecutar(Sub()
-                       Ventanas.Main.mnudetalles.PerformClick()
-                       DobleClic(Ventanas.Reportes, "Gerencial")
-                       DobleClic(Ventanas.Reportes, "Informe Gerencial de costo de Inventario")
-                   End Sub)
+        AbrirReporte("Gerencial", "Informe Gerencial de costo de Inventario")
         Dim w As web1 = Ventanas.web1
         Assert.True(w.Visible)
         Dim pagina As String = Net.WebUtility.HtmlDecode(IO.File.ReadAllText(w.wbro1.Direccion.Replace("\"c, IO.Path.DirectorySeparatorChar)))
