@@ -30,6 +30,10 @@ Partial Public Class PagoNew
             End If
             PlugDoneExit = True
             e.Cancel = False
+            ' The credit is kept only by this window, so its Crédito line goes as Eliminar Pago deletes it.
+            For Each fila As DataGridViewRow In DbPagos.Rows
+                If DevCategoriaMedioPagoBYTE(fila.Cells(9).Value) = 0 Then Inst_Borrar_Pago(Val(fila.Cells(7).Value), Val(fila.Cells(24).Value))
+            Next
         End If
         TxtSearch.Text = "" : LblNcliente.Text = "" : TxtRif.Text = ""
         LocalConfSave()

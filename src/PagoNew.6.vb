@@ -267,8 +267,8 @@ Partial Public Class PagoNew
             If DbPagos(14, slrow).Value Then deltemp = False 'eliminmos CHEQUE TEMPORALMENTE
             Set_Bancos_FeedLine(Val(DbPagos(13, slrow).Value), deltemp, DbPagos(3, slrow).Value, DbPagos(17, slrow).Value, DbPagos(5, slrow).Value, "Anulación " & DbPagos(20, slrow).Value, True, Val(DbPagos(7, slrow).Value), "")
         End If
-        ' The credit line deleted, the sale is on cash again.
-        If catmpag = 0 Then lbltipodevenTa.Text = "CONTADO"
+        ' The credit line deleted, the sale is on cash again, due the day it is made as when the window opens.
+        If catmpag = 0 Then lbltipodevenTa.Text = "CONTADO" : lblfechavence.Text = Main.lblfecaja.Text : LblDaysCredit.Text = "0"
         ' The grid is reloaded even when the delete failed, so it shows the stored payments.
         CargarPagosMaked(Val(LblPedidoE.Tag), 0)
         SumaPagos()
