@@ -4,7 +4,8 @@
 ''' (deudacustomerlist, lidtipodeuda 1), 2 what is owed to suppliers (deudasupplierlist). Each
 ''' document is listed with its total, paid amount and balance; Abonar / Pagar records a payment
 ''' on the selected one (Inst_AbonarDevolverDeuda...) and, with a bank chosen, the deposit or
-''' withdrawal in that bank (Guardar_Bancos_Moving, in local currency).
+''' withdrawal in that bank (Guardar_Bancos_Moving, in local currency); a customer's payment in mode 0
+''' also comes off what the customer owes (clientes.cdeuda).
 ''' </summary>
 Public Class Cuenta
 
@@ -128,9 +129,11 @@ Public Class Cuenta
             MsgBox("¡No se pudo registrar el abono!", MsgBoxStyle.Exclamation, Me.Text)
             Exit Sub
         End If
+        Dim tasa As Double = NumeroDe(r("ltasacambio"))
+        Dim local As Double = IIf(Val(r("lmonedeuda").ToString) > 0 And tasa > 0, monto * tasa, monto)
+        ' What a customer pays on its debt comes off what it owes (cdeuda, in the main currency).
+        If Modo = 0 Then EjecutaParam("UPDATE clientes SET cdeuda=cdeuda-@m WHERE cid=(SELECT lidcliente FROM deudacustomerlist WHERE lyo=@lyo)", "@m", local, "@lyo", lyo)
         If cmbbanco.Text <> "" Then
-            Dim tasa As Double = NumeroDe(r("ltasacambio"))
-            Dim local As Double = IIf(Val(r("lmonedeuda").ToString) > 0 And tasa > 0, monto * tasa, monto)
             Dim nbid As Integer = Val(Split(cmbbanco.Text, " - ")(0))
             Guardar_Bancos_Moving(nbid, IIf(Modo = 0, "+", "-"), local, fecha, r("Documento").ToString,
                                   IIf(Modo = 0, "Cobro a ", "Pago a ") & r("nombre").ToString, False, Me.Text)

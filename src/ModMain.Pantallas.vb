@@ -197,7 +197,8 @@ Partial Module ModMain
                 Inst_CrearEditarDeudaClientexDocs(0, 0, idCliente, pedido, DevTipoDocumentoSoloPagosByte(tipoDoc), NFacturaGeneral, fecha, vence, 0, totalCredito, 0, tasa, 0,
                                                   idVende, "", GetIdNombreCaja(EstacionDiarioTurno), OperadorDiariodeTurno, 0, "Venta a crédito " & tipoDoc)
             End If
-            EjecutaParam("UPDATE clientes SET ccompras=ccompras+@t, cfechaulcompra=@f WHERE cid=@id", "@t", total, "@f", FechaFormatedYMD(fecha), "@id", idCliente)
+            ' What is on credit (in the main currency, as the receivable) adds to what the customer owes.
+            EjecutaParam("UPDATE clientes SET ccompras=ccompras+@t, cdeuda=cdeuda+@c, cfechaulcompra=@f WHERE cid=@id", "@t", total, "@c", totalCredito, "@f", FechaFormatedYMD(fecha), "@id", idCliente)
         End If
         If idVende > 0 Then ComisionMesoneros(idVende, comisionServicio, total)
         Return True
