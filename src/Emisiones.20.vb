@@ -59,7 +59,7 @@ Partial Public Class Emisiones
     ''' "Detalles del Pago": the payments the document was paid with.
     ''' </summary>
     Private Sub TlSeePayWay_Click(sender As Object, e As EventArgs) Handles TlSeePayWay.Click
-        Dim t As DataTable = ConsultaParam("select sdeta, smoneda, smontoa, smontob, sref, sdebehaber from ispagos where sidped=@p and stipodoc=@t and sstatuspayme=0",
+        Dim t As DataTable = ConsultaParam("select sdeta, smoneda, smontoa, smontob, sref, sdebehaber from ispagos where sidped=@p and stipodoc=@t",
                                            "@p", CInt(Val(lblpedido.Text)), "@t", DevTipoDocumentoSoloPagosByte(ltipo.Text))
         If t.Rows.Count = 0 Then
             MsgBox("¡No hay pagos registrados para este documento!", MsgBoxStyle.Information, "Detalles del Pago")
