@@ -339,7 +339,7 @@ regresa:
             End If
 
             '##################   RECARGO FINAL  #############
-            If prRec > 0 Then
+            If prRec > 0 And Tot_Recargo <= 0 Then
                 Dim prRecStr As String
                 prRecStr = Format(CDbl(prRec), "0.00")
                 rpttrans = SendCmdToLast("GP+*" & prRecStr, 50)
