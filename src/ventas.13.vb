@@ -115,7 +115,7 @@ Partial Public Class ventas
         Dim hora As String = LblHoraInicia.Text
         If hora = "" Then hora = Main.LblHora.Text
         EN_UsoAll(CChar(Strings.Left(lblTipoPlace.Text, 1)), CInt(Val(lblNroPlace.Text)), estado, fecha, hora, LblMesname.Text, CInt(Val(LblIdCl.Text)),
-                  LblRifCL.Text, LblNombreCL.Text, LblDirCL.Text, LblTelCL.Text, NumeroDe(lblmidesc.Text), NumeroDe(LblDesc1.Text),
+                  LblRifCL.Text, lblncliente.Text, LblDirCL.Text, LblTelCL.Text, NumeroDe(lblmidesc.Text), NumeroDe(LblDesc1.Text),
                   NumeroDe(lblmiserv.Text), NumeroDe(lblserv1.Text), LblDespachador.Text, CInt(Val(LblPedido.Text)), LblEmailCL.Text)
         If sigueAbierto Then BloquearODesbloquearPuestos(tipo, CInt(Val(lblNroPlace.Text)), True)
     End Sub
