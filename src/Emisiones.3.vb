@@ -48,8 +48,8 @@ Partial Public Class Emisiones
                     ' What comes off this document's open balance comes off what the customer owes
                     ' (cdeuda, in the main currency as a payment in Cuentas por cobrar converts it):
                     ' the open balance goes off here, and what the adjusted row still leaves goes back.
-                    Dim SaldoEnPrincipal As String = "(SELECT (ltotaldeuda-ltotalpagado)*IF(lmonedeuda>0 AND ltasacambio>0,ltasacambio,1) FROM deudacustomerlist WHERE lyo=@lyo) WHERE cid=@id"
-                    EjecutaParam("UPDATE clientes SET cdeuda=cdeuda-" & SaldoEnPrincipal, "@lyo", lyoDoc, "@id", CInt(Val(lblidcliente.Text)))
+                    Dim SaldoEnPrincipal As String = "(SELECT (ltotaldeuda-ltotalpagado)*IF(lmonedeuda>0 AND ltasacambio>0,ltasacambio,1) FROM deudacustomerlist WHERE lyo=@lyo)"
+                    EjecutaParam("UPDATE clientes SET cdeuda=cdeuda-" & SaldoEnPrincipal & " WHERE cid=@id", "@lyo", lyoDoc, "@id", CInt(Val(lblidcliente.Text)))
                     If MontodeudaAjustar_PrecalculO = 0 Then
 
                         ' A settled debt has its debt row removed, and everything the customer had
@@ -85,7 +85,7 @@ Partial Public Class Emisiones
                         If Not (NetReals + MontodeudaAjustarternative = totalDeudaCliente) Then
                             Inst_AjustarSaldoDeudaClientexDocs(lyoDoc, MontodeudaAjustar_PrecalculO, SenderCash, MonedaValor, CByte(CuentasEnDivisasShort))
                         End If
-                        EjecutaParam("UPDATE clientes SET cdeuda=cdeuda+" & SaldoEnPrincipal, "@lyo", lyoDoc, "@id", CInt(Val(lblidcliente.Text)))
+                        EjecutaParam("UPDATE clientes SET cdeuda=cdeuda+" & SaldoEnPrincipal & " WHERE cid=@id", "@lyo", lyoDoc, "@id", CInt(Val(lblidcliente.Text)))
                     End If
                 End If
             End If
