@@ -61,8 +61,8 @@ Partial Public Class AdminProceso
                     nsalio += 1
                 End If
             End If
-            ' nsalio counts failures over all rows so far, not only the current one.
-            If nsalio > 0 Then
+            ' nsalio counts failures over all rows so far; the log line uses only the current row's result.
+            If Botonpresionado <> 1 Then
                 Errores_locales(0, "No se proceso la salida de inventario", "En " & dbservicios.Item(1, j).Value & "-" & dbservicios.Item(0, j).Value & "-" & My_Formati(suprice, decTot, 0) & "-" & PcostoP)
             End If
         Next
@@ -359,9 +359,9 @@ Partial Public Class AdminProceso
                 Dim uskyprice As Double = 0
                 Dim suprice As Double = My_Formati(Preciomatriz, decTot, 0)
                 If YesIva Then
-                    ' Strips tax from a tax-inclusive price: ivalocal 16 formats as "16.00" or
-                    ' "16,00", Val reads 1.16, and 116 / 1.16 = 100.
-                    suprice = My_Formati(suprice / Val("1." & Replace(Format(ivalocal, "00.00"), ",", "")), decTot, 0)
+                    ' Strips tax from a tax-inclusive price: ivalocal 16 gives a divisor of
+                    ' 1.16, and 116 / 1.16 = 100.
+                    suprice = My_Formati(suprice / (1 + ivalocal / 100), decTot, 0)
                 End If
                 ' uIva stays 1, so uskyprice always equals suprice.
                 Dim uIva As Double = 1

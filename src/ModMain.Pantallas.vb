@@ -284,7 +284,7 @@ Partial Module ModMain
 
 
 
-            If intI > 0 Then
+            If IntSet <> 1 Then
                 Errores_locales(0, "No se proceso la salida de inventario", "En " & dbItems.Item(1, intNU).Value & "-" & dbItems.Item(0, intNU).Value & "-" & My_Formati(dbTotalServicios, decTot) & "-" & intCant)
             End If
         Next
