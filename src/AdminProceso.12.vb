@@ -54,7 +54,7 @@ Partial Public Class AdminProceso
         Dim Ly As Integer
         ' Every service line of this account (ltipoi 4, lcuenta 1) is deleted and then re-inserted
         ' from the grid. An empty grid leaves the account with no services. The result is False
-        ' only when this delete fails.
+        ' when this delete or any of the inserts fails.
         If CrearVarios("delete from npedido where lmesa=" & Val(Me.lblidcta.Text) & " and ltipoi =4 and lcuenta=1;", 0) = False Then
             Return False
         End If
@@ -66,13 +66,13 @@ Partial Public Class AdminProceso
             Dim Precio As Double = Me.dbservicios.Item(4, P).Value
             Dim Total As Double = Me.dbservicios.Item(9, P).Value
             ' The 4 and 1 passed here match the delete filter above, so saving again replaces the
-            ' lines instead of adding duplicates. A failed insert only leaves Ly uncounted.
+            ' lines instead of adding duplicates. A failed insert leaves Ly uncounted.
             If AddProductenPlaces(Val(Me.lblidcta.Text), 4, 1, Me.dbservicios.Item(0, P).Value, Me.dbservicios.Item(1, P).Value, Me.dbservicios.Item(2, P).Value, Cant, Precio, DevTaxNameINT(Me.dbservicios.Item(5, P).Value), Me.dbservicios.Item(6, P).Value, Me.dbservicios.Item(7, P).Value, Val(Me.dbservicios.Item(8, P).Value), Total, Val(Me.dbservicios.Item(10, P).Value), Me.dbservicios.Item(11, P).Value, Me.dbservicios.Item(12, P).Value, Me.dbservicios.Item(13, P).Value, Me.dbservicios.Item(14, P).Value, YoSoy, Me.dbservicios.Item(15, P).Value, 0, 0, Me.dbservicios.Item(19, P).Value, Val(Me.dbservicios.Item(20, P).Value), Me.dbservicios.Item(21, P).Value, 0, 0) = True Then
                 Ly += 1
             End If
         Next
 
-        Return True
+        Return Ly = Me.dbservicios.Rows.Count
     End Function
 
     Private Sub thabitacion_Enter(sender As Object, e As EventArgs) Handles thabitacion.Enter
@@ -187,13 +187,15 @@ Partial Public Class AdminProceso
     End Sub
 
     Private Sub ImprimirOrdenes(ByVal Una As Short, ByVal Inorma As Boolean)
-        Dim Dc As Printing.PrintDocument
+        Dim Dc As Printing.PrintDocument = Nothing
+        Dim PrView As PrintPreviewDialog = Nothing
+        Dim PrDiag As PrintDialog = Nothing
         Dim resp As DialogResult
         Try
             Dc = New Printing.PrintDocument()
             Dim Pg = New Printing.PageSettings()
-            Dim PrView = New PrintPreviewDialog()
-            Dim PrDiag = New PrintDialog()
+            PrView = New PrintPreviewDialog()
+            PrDiag = New PrintDialog()
             PrDiag.UseEXDialog = True
 
             Dc.DefaultPageSettings = Pg
@@ -224,6 +226,10 @@ Partial Public Class AdminProceso
             ' Any failure, preview included, shows the same message and the exception details are
             ' dropped.
             MsgBox("Ha ocurrido un error al imprimir", MsgBoxStyle.Critical, "Error de impresora")
+        Finally
+            If PrView IsNot Nothing Then PrView.Dispose()
+            If PrDiag IsNot Nothing Then PrDiag.Dispose()
+            If Dc IsNot Nothing Then Dc.Dispose()
         End Try
     End Sub
 
