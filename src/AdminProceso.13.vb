@@ -154,6 +154,7 @@ Partial Public Class AdminProceso
         ev.Graphics.DrawString("01x", prfontb, Brushes.Blue, r, formatCentrado)
         ev.Graphics.DrawRectangle(Pens.Gray, xx2 - 2, yy5, widthcolumn, 12)
         ' Labels on the ID row use 5-point type; 6 points is restored after that row.
+        prfont5.Dispose()
         prfont5 = New Font("Arial", 5, FontStyle.Regular)
 
 
@@ -250,12 +251,14 @@ Partial Public Class AdminProceso
         ev.Graphics.DrawString(lbltelhuesp.Text, prfont7, Brushes.Black, r, formatCentrado)
         ev.Graphics.DrawRectangle(Pens.Gray, xx - 2, yy2, widthcolumn, 15)
 
+        prfont5.Dispose()
         prfont5 = New Font("Arial", 6, FontStyle.Regular)
 
         yy += 25
         widthcolumn = 400
 
         ' Address-row values are drawn at 6 points instead of 7.
+        prfont7.Dispose()
         prfont7 = New Font("Arial", 6, FontStyle.Regular)
         xx = ev.MarginBounds.Left - 70
         ev.Graphics.DrawString("Dirección/Address", prfont5, Brushes.DarkGray, xx, yy)
@@ -280,6 +283,7 @@ Partial Public Class AdminProceso
         ev.Graphics.DrawString(vSeccion2 & " - " & vSeccion, prfont7, Brushes.Black, r, formatCentrado)
         ev.Graphics.DrawRectangle(Pens.Gray, xx - 2, yy2, widthcolumn, 15)
 
+        prfont5.Dispose()
         prfont5 = New Font("Arial", 8, FontStyle.Bold)
         yy += 30
         widthcolumn = 400
@@ -292,6 +296,7 @@ Partial Public Class AdminProceso
         ' Steps past the heading by the 8-point bold height, which matches the heading font just
         ' used.
         yy += prfontb.GetHeight(ev.Graphics)
+        prfont5.Dispose()
         prfont5 = New Font("Arial", 6, FontStyle.Bold)
         xx = ev.MarginBounds.Left - 70
         ev.Graphics.DrawString(dbhuespedes.Columns(1).HeaderText, prfont5, Brushes.Black, xx, yy)
@@ -302,6 +307,7 @@ Partial Public Class AdminProceso
         xx += 50
         ev.Graphics.DrawString(Microsoft.VisualBasic.Left(dbhuespedes.Columns(3).HeaderText, 20), prfont5, Brushes.Black, xx, yy)
         yy += prfont5.GetHeight(ev.Graphics)
+        prfont7.Dispose()
         prfont7 = New Font("Arial", 6, FontStyle.Regular)
 
         For x As Integer = 0 To dbhuespedes.RowCount - 1
@@ -309,7 +315,7 @@ Partial Public Class AdminProceso
 
             ' Each companion row gets its own gray border across the full list width.
             ev.Graphics.DrawRectangle(Pens.Gray, xx - 2, yy - 1, widthcolumn + 1, prfont5.GetHeight(ev.Graphics))
-            r = New Rectangle(xx, yy, xx + 230, prfont5.GetHeight(ev.Graphics) + 1)
+            r = New Rectangle(xx, yy, 230, prfont5.GetHeight(ev.Graphics) + 1)
             ev.Graphics.DrawString(dbhuespedes.Item(1, x).Value, prfont7, Brushes.Black, r, formatDerecho)
 
             xx += 240
@@ -352,6 +358,7 @@ Partial Public Class AdminProceso
         ev.Graphics.DrawString("REGLAMENTO PARA EL USO DE LAS INSTALACIONES DEL HOTEL / REGULATION OF USE THE FACILITIES AT HOTEL", prfont5, Brushes.DarkGray, xx, yy)
         yy += prfont5.GetHeight(ev.Graphics) + 3
 
+        prfont7.Dispose()
         prfont7 = New Font("Arial", 5, FontStyle.Regular)
         Dim TextoR As String = LeerContrato("Reglamento.txt")
         ' Notice printed in the regulations box when the file is missing, empty or unreadable.
@@ -367,6 +374,7 @@ Partial Public Class AdminProceso
         ' 500 for the regulations box plus a 25-unit gap before the signature line.
         yy += 525
 
+        prfontb.Dispose()
         prfontb = New Font("Arial", 8, FontStyle.Regular)
         r = New Rectangle(xx, yy, xw, prfontb.GetHeight(ev.Graphics) + 3)
         ' Far alignment puts the text at the right edge of the box; the trailing spaces pull it in
@@ -380,7 +388,16 @@ Partial Public Class AdminProceso
         yy += prfontb.GetHeight(ev.Graphics) + 10
 
 
-        ev.Graphics.DrawString("Sistemas DordaBex - Hotel  Versión 1.0.28 Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.dordabex.com", New Font("Arial", 6, FontStyle.Regular), Brushes.Black, xx, ev.MarginBounds.Bottom + 20)
+        Dim prfontPie As New Font("Arial", 6, FontStyle.Regular)
+        ev.Graphics.DrawString("Sistemas DordaBex - Hotel  Versión 1.0.28 Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.dordabex.com", prfontPie, Brushes.Black, xx, ev.MarginBounds.Bottom + 20)
+        prfontPie.Dispose()
+        prfont.Dispose()
+        prfontb.Dispose()
+        prfont5.Dispose()
+        prfont7.Dispose()
+        format.Dispose()
+        formatCentrado.Dispose()
+        formatDerecho.Dispose()
         ' Always a single page; everything above must fit on it.
         ev.HasMorePages = False
     End Sub
