@@ -445,7 +445,7 @@ Partial Public Class AdminProceso
                     If hnowsal >= hredesal Then
                         xr = xr + 10
                         If hnowsal = hredesal Then
-                            calculo = 1
+                            If calculo <> 2 Then calculo = 1
                             If calculo = 2 Then
                                 calculo = 2
                                 MesR = MesR & CalcularRetrasoDate(hnowsal, hredesal, True)
