@@ -411,7 +411,6 @@ Partial Public Class AdminProceso
                     dbrestaurante.Rows.Add({xcant, MyData.Rows(xfil).Item("lcode").ToString, MyData.Rows(xfil).Item("ldescribe").ToString, Format(pu, "0.00"), Format(tot, "0.00"), xtax, MyData.Rows(xfil).Item("lmedida").ToString, MyData.Rows(xfil).Item("ldeparta").ToString, MyData.Rows(xfil).Item("lden").ToString, cost, MyData.Rows(xfil).Item("lcmd").ToString, MyData.Rows(xfil).Item("lcmdr").ToString, MyData.Rows(xfil).Item("lcont1").ToString, MyData.Rows(xfil).Item("lcont2").ToString, MyData.Rows(xfil).Item("lcont3").ToString, MyData.Rows(xfil).Item("lmsg").ToString, "", "", "", 0, 0, "", My_Formati(puX, decTot, 1), My_Formati(TotX, decTot, 1)})
 
                 Next
-                CN_Close(CoN)
                 ' Rows for the same product are regrouped only when grouping is enabled, after
                 ' every row has been added.
                 If SiGroupMathProdutcs Then
@@ -419,6 +418,7 @@ Partial Public Class AdminProceso
                 End If
                 LlenarRestaurante = True
             End If
+            CN_Close(CoN)
             ' Totals are recalculated even when no order was found, so they return to zero after
             ' the grid has been cleared.
             SumarRestaurant()
