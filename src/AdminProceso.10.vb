@@ -312,10 +312,10 @@ Partial Class AdminProceso
             If lblmonedaProceso.Text = Mone.ToString Then
                 PvpTM = PriceInDifMoneyDownS(PvpTM, DevMonedaValorcambioDeCobroDBL(Monex1.ToString))
                 ' The tax multiplier is built as text. With a rate of 16, Format gives "16.00" or
-                ' "16,00" depending on culture. Removing the comma gives "1.16.00" or "1.1600",
-                ' and Val reads either as 1.16. A rate of 8 gives "1.0800", which is 1.08. The
+                ' "16,00" depending on culture. Removing the comma and the dot gives "1.1600",
+                ' which Val reads as 1.16. A rate of 8 gives "1.0800", which is 1.08. The
                 ' two-digit format holds only for rates below 100.
-                If YesIva Then PvpTM = My_Formati(PvpTM * Val("1." & Replace(Format(DevTaxNowValorDbl(TBR), "00.00"), ",", "")), decTot, 0)
+                If YesIva Then PvpTM = My_Formati(PvpTM * Val("1." & Replace(Replace(Format(DevTaxNowValorDbl(TBR), "00.00"), ",", ""), ".", "")), decTot, 0)
                 CovInUSDprice = My_Formati(PvpTM * cantNoch, decTot, 0)
             End If
         End If

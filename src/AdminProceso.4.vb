@@ -397,7 +397,7 @@ Partial Public Class AdminProceso
                                 ' The tax percentage is turned into a multiplier by formatting it
                                 ' as "00.00" and prefixing "1.". For example, a 16% tax gives 1.16
                                 ' and an 8% tax gives 1.08.
-                                puX = My_Formati(puX * Val("1." & Replace(Format(DevTaxNowValorDbl(xtax), "00.00"), ",", "")), decTot, 0)
+                                puX = My_Formati(puX * Val("1." & Replace(Replace(Format(DevTaxNowValorDbl(xtax), "00.00"), ",", ""), ".", "")), decTot, 0)
                             End If
                             ' The total is rebuilt from the converted unit price, so 3 units at
                             ' 11.60 give 34.80 after rounding to decTot decimals.

@@ -21,6 +21,7 @@ Partial Public Class AdminProceso
         Dim osub, subtsi, subtal1, subtal2, subtal3, subtal4, subtal5, sumtot, umimp As Double, pretot As New Double
         Dim pretotb1, impb1, impb2, impb3, impb4, TotimpSolos, SinImpu As Double
         For i = 0 To dbrestaurante.Rows.Count - 1
+            pretot = 0
             If IsNumeric(dbrestaurante.Item(4, i).Value) Then
                 pretot = dbrestaurante.Item(4, i).Value
             End If
@@ -56,11 +57,11 @@ Partial Public Class AdminProceso
         Next
         'asignamos los totales 
         pretotb1 = My_Formati(subtal1 + subtal2 + subtal3 + subtal4 + subtal5 + subtsi, decTot)
-        ' Val stops at a second dot, so a rate of 16 gives "16.00" or "16,00", then "0.16.00" or
-        ' "0.1600", and both read as 0.16. A rate of 7 gives 0.07.
-        impb1 = My_Formati(subtal1 * Val("0." & Replace(Format(Iva1, "00.00"), ",", "")), decTot)
-        impb2 = My_Formati(subtal2 * Val("0." & Replace(Format(Iva2, "00.00"), ",", "")), decTot)
-        impb3 = My_Formati(subtal3 * Val("0." & Replace(Format(Iva3, "00.00"), ",", "")), decTot)
+        ' Both separators are removed, so a rate of 16 gives "16.00" or "16,00", then "0.1600",
+        ' which reads as 0.16. A rate of 7 gives 0.07.
+        impb1 = My_Formati(subtal1 * Val("0." & Replace(Replace(Format(Iva1, "00.00"), ",", ""), ".", "")), decTot)
+        impb2 = My_Formati(subtal2 * Val("0." & Replace(Replace(Format(Iva2, "00.00"), ",", ""), ".", "")), decTot)
+        impb3 = My_Formati(subtal3 * Val("0." & Replace(Replace(Format(Iva3, "00.00"), ",", ""), ".", "")), decTot)
         impb4 = My_Formati(subtal4 * Val("0." & Replace(Format(0, "00.00"), ",", "")), decTot)
 
 
@@ -127,7 +128,7 @@ Partial Public Class AdminProceso
                                 PvpOtro = PriceInDifMoneyDownS(PvpOtro, DevMonedaValorcambioDeCobroDBL(Monex1.ToString))
                                 ' The same trick with "1." adds tax to the unit price, so a rate
                                 ' of 16 multiplies by 1.16.
-                                If YesIva Then PvpOtro = My_Formati(PvpOtro * Val("1." & Replace(Format(DevTaxNowValorDbl(Taxname), "00.00"), ",", "")), decTot)
+                                If YesIva Then PvpOtro = My_Formati(PvpOtro * Val("1." & Replace(Replace(Format(DevTaxNowValorDbl(Taxname), "00.00"), ",", ""), ".", "")), decTot)
                                 MountOtro = My_Formati(PvpOtro * cant, decTot)
                             End If
                         End If
@@ -139,6 +140,8 @@ Partial Public Class AdminProceso
                     ' row positions.
                     If SiGroupMathProdutcs Then ReordenarRowsVentas(dbservicios)
                     band = True
+                Else
+                    CN_Close(CoN)
                 End If
                 ' Totals read column 4 as the amount, column 5 as the tax name and columns 12 to
                 ' 14 (lcont1 to lcont3) as billing marks. Changing the field order in Rows.Add
@@ -165,6 +168,7 @@ Partial Public Class AdminProceso
         Dim pretotb1, impb1, impb2, impb3, impb4, TotimpSolos, SinImpu As Double
 
         For i = 0 To dbservicios.Rows.Count - 1
+            pretot = 0
             If IsNumeric(dbservicios.Item(4, i).Value) Then
                 pretot = dbservicios.Item(4, i).Value
             End If
@@ -198,9 +202,9 @@ Partial Public Class AdminProceso
         Next
         'asignamos los totales 
         pretotb1 = My_Formati(subtal1 + subtal2 + subtal3 + subtsi, decTot)
-        impb1 = My_Formati(subtal1 * Val("0." & Replace(Format(Iva1, "00.00"), ",", "")), decTot)
-        impb2 = My_Formati(subtal2 * Val("0." & Replace(Format(Iva2, "00.00"), ",", "")), decTot)
-        impb3 = My_Formati(subtal3 * Val("0." & Replace(Format(Iva3, "00.00"), ",", "")), decTot)
+        impb1 = My_Formati(subtal1 * Val("0." & Replace(Replace(Format(Iva1, "00.00"), ",", ""), ".", "")), decTot)
+        impb2 = My_Formati(subtal2 * Val("0." & Replace(Replace(Format(Iva2, "00.00"), ",", ""), ".", "")), decTot)
+        impb3 = My_Formati(subtal3 * Val("0." & Replace(Replace(Format(Iva3, "00.00"), ",", ""), ".", "")), decTot)
         impb4 = My_Formati(subtal4 * Val("0." & Replace(Format(0, "00.00"), ",", "")), decTot)
 
 

@@ -54,10 +54,10 @@ Partial Public Class AdminProceso
         ' The rate label becomes a fraction. A rate of 16 formats as "16.00", or "16,00" where the
         ' decimal mark is a comma, and both read back as 0.16. A rate of 8 gives "08.00", which
         ' reads as 0.08.
-        lbleiva1.Text = My_Formati(CDbl(lbltbb1.Text) * Val("0." & Replace(Format(CDbl(Label50.Text), "00.00"), ",", "")), decTot, 1)
-        lbleiva2.Text = My_Formati(CDbl(lbltbb2.Text) * Val("0." & Replace(Format(CDbl(Label45.Text), "00.00"), ",", "")), decTot, 1)
-        lbleiva3.Text = My_Formati(CDbl(lbltbb3.Text) * Val("0." & Replace(Format(CDbl(Label28.Text), "00.00"), ",", "")), decTot, 1)
-        lbleiva4.Text = My_Formati(CDbl(lbltbb4.Text) * Val("0." & Replace(Format(CDbl(Label5.Text), "00.00"), ",", "")), decTot, 1)
+        lbleiva1.Text = My_Formati(CDbl(lbltbb1.Text) * Val("0." & Replace(Replace(Format(CDbl(Label50.Text), "00.00"), ",", ""), ".", "")), decTot, 1)
+        lbleiva2.Text = My_Formati(CDbl(lbltbb2.Text) * Val("0." & Replace(Replace(Format(CDbl(Label45.Text), "00.00"), ",", ""), ".", "")), decTot, 1)
+        lbleiva3.Text = My_Formati(CDbl(lbltbb3.Text) * Val("0." & Replace(Replace(Format(CDbl(Label28.Text), "00.00"), ",", ""), ".", "")), decTot, 1)
+        lbleiva4.Text = My_Formati(CDbl(lbltbb4.Text) * Val("0." & Replace(Replace(Format(CDbl(Label5.Text), "00.00"), ",", ""), ".", "")), decTot, 1)
         lbltivaall.Text = My_Formati(CDbl(lbleiva1.Text) + CDbl(lbleiva2.Text) + CDbl(lbleiva3.Text) + CDbl(lbleiva4.Text), decTot, 1)
         If IsContribuyente Then
             ' The tag records the rate that applies when exactly one band carries tax. Only band 4

@@ -561,7 +561,7 @@ Partial Public Class AdminProceso
             ' When YesIva is set, the tax is taken out of the rate by dividing by "1." plus the
             ' two-digit rate. For example, 16 builds 1.16, so 116 becomes 100, and 5 builds
             ' "05.00", which gives 1.05.
-            telreser = My_Formati(telreser / Val("1." & Replace(Format(matax, "00.00"), ",", "")), decTot, 0)
+            telreser = My_Formati(telreser / Val("1." & Replace(Replace(Format(matax, "00.00"), ",", ""), ".", "")), decTot, 0)
         End If
 
         ' Column order matters: 1 is type, 2 is category, 12 is check-in and 13 is check-out, and

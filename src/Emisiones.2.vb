@@ -199,15 +199,15 @@ Partial Public Class Emisiones
         Dim DescTotalS As Double = Desc1S + Desc2S + Desc3S + Desc4S + Desc5S
 
         ' This turns a percentage into a fraction. With 16, Format gives "16.00" or "16,00".
-        ' Removing the comma and prefixing "0." yields 0.16 either way, because Val stops at a
-        ' second dot. Example: 90.00 × 0.16 = 14.40. The two-digit format holds only for rates
+        ' Removing the comma and the dot and prefixing "0." yields 0.16 either way, and 7.5
+        ' yields 0.075. Example: 90.00 × 0.16 = 14.40. The two-digit format holds only for rates
         ' below 100.
-        iv11 = My_Formati(Totaliva * Val("0." & Replace(Format(Iva1, "00.00"), ",", "")), decTot)
-        iv12 = My_Formati(totaliva2 * Val("0." & Replace(Format(Iva2, "00.00"), ",", "")), decTot)
-        iv13 = My_Formati(totaliva3 * Val("0." & Replace(Format(Iva3, "00.00"), ",", "")), decTot)
-        iv11S = My_Formati(Totaliva1S * Val("0." & Replace(Format(Iva1, "00.00"), ",", "")), decTot)
-        iv12S = My_Formati(Totaliva2S * Val("0." & Replace(Format(Iva2, "00.00"), ",", "")), decTot)
-        iv13S = My_Formati(Totaliva3S * Val("0." & Replace(Format(Iva3, "00.00"), ",", "")), decTot)
+        iv11 = My_Formati(Totaliva * Val("0." & Replace(Replace(Format(Iva1, "00.00"), ",", ""), ".", "")), decTot)
+        iv12 = My_Formati(totaliva2 * Val("0." & Replace(Replace(Format(Iva2, "00.00"), ",", ""), ".", "")), decTot)
+        iv13 = My_Formati(totaliva3 * Val("0." & Replace(Replace(Format(Iva3, "00.00"), ",", ""), ".", "")), decTot)
+        iv11S = My_Formati(Totaliva1S * Val("0." & Replace(Replace(Format(Iva1, "00.00"), ",", ""), ".", "")), decTot)
+        iv12S = My_Formati(Totaliva2S * Val("0." & Replace(Replace(Format(Iva2, "00.00"), ",", ""), ".", "")), decTot)
+        iv13S = My_Formati(Totaliva3S * Val("0." & Replace(Replace(Format(Iva3, "00.00"), ",", ""), ".", "")), decTot)
 
         '--------------------Base Imponible-----------
         Dim BaseTotal As Double = Totaliva + totaliva2 + totaliva3 + totaliva4 + totaliva5

@@ -183,23 +183,23 @@ Partial Public Class Emisiones
         Dim ValDESt As Double = Ei1T + Ei2T + Ei3T + Ei4T + Ei5T
 
         ' Turns a percentage rate into a fraction by text. Iva1 = 16 formats as "16.00" (or
-        ' "16,00" with a comma separator), giving "0.16.00" or "0.1600", and Val reads 0.16 either
-        ' way. Rate 8 becomes "08.00" and 0.08. This holds only for rates below 100, since "00.00"
+        ' "16,00" with a comma separator), giving "0.1600" once both separators are removed, and
+        ' Val reads 0.16. Rate 8 becomes "08.00" and 0.08. This holds only for rates below 100, since "00.00"
         ' widens to three integer digits at 100.
-        Aiva1 = My_Formati(Ta1 * Val("0." & Replace(Format(Iva1, "00.00"), ",", "")), decTot, 0)
+        Aiva1 = My_Formati(Ta1 * Val("0." & Replace(Replace(Format(Iva1, "00.00"), ",", ""), ".", "")), decTot, 0)
 
-        Aiva2 = My_Formati(Ta2 * Val("0." & Replace(Format(Iva2, "00.00"), ",", "")), decTot, 0)
+        Aiva2 = My_Formati(Ta2 * Val("0." & Replace(Replace(Format(Iva2, "00.00"), ",", ""), ".", "")), decTot, 0)
 
-        Aiva3 = My_Formati(Ta3 * Val("0." & Replace(Format(Iva3, "00.00"), ",", "")), decTot, 0)
+        Aiva3 = My_Formati(Ta3 * Val("0." & Replace(Replace(Format(Iva3, "00.00"), ",", ""), ".", "")), decTot, 0)
 
 
         ' The same rate-to-fraction conversion, applied to the T buckets so their tax is kept in
         ' separate totals.
-        Dim Eiva1 As Double = My_Formati(Ta1T * Val("0." & Replace(Format(Iva1, "00.00"), ",", "")), decTot, 0)
+        Dim Eiva1 As Double = My_Formati(Ta1T * Val("0." & Replace(Replace(Format(Iva1, "00.00"), ",", ""), ".", "")), decTot, 0)
 
-        Dim Eiva2 As Double = My_Formati(Ta2T * Val("0." & Replace(Format(Iva2, "00.00"), ",", "")), decTot, 0)
+        Dim Eiva2 As Double = My_Formati(Ta2T * Val("0." & Replace(Replace(Format(Iva2, "00.00"), ",", ""), ".", "")), decTot, 0)
 
-        Dim Eiva3 As Double = My_Formati(Ta3T * Val("0." & Replace(Format(Iva3, "00.00"), ",", "")), decTot, 0)
+        Dim Eiva3 As Double = My_Formati(Ta3T * Val("0." & Replace(Replace(Format(Iva3, "00.00"), ",", ""), ".", "")), decTot, 0)
 
         Dim TotalVenta As Double = Ta1 + Ta2 + Ta3 + Ta4 + Ta5
         Dim TotalVentasinIva As Double = Ta1T + Ta2T + Ta3T + Ta4T + Ta5T

@@ -233,13 +233,12 @@ Partial Public Class Facturador
             sumab3 = CDbl(My_Formati(sumab3 - montosdesc(2), decTot, 0))
             sumab4 = CDbl(My_Formati(sumab4 - montosdesc(3), decTot, 0))
             sumaw = CDbl(My_Formati(sumaw - montosdesc(4), decTot, 0))
-            ' Val always reads a period as the decimal point and stops at the first character it
-            ' cannot use. A rate of 16 becomes "16.00", or "1600" where the comma is the
-            ' separator, so either way the result is 0.16. The two-digit format only holds for
+            ' Val always reads a period as the decimal point. A rate of 16 becomes "16.00" or
+            ' "16,00", and "1600" once the separator is removed, so either way the result is 0.16. The two-digit format only holds for
             ' rates from 0 to 99.99.
-            IVAb1 = CDbl(My_Formati(sumab1 * Val("0." & Replace(Format(Iva1, "00.00"), ",", "")), decTot, 0))
-            IVAb2 = CDbl(My_Formati(sumab2 * Val("0." & Replace(Format(Iva2, "00.00"), ",", "")), decTot, 0))
-            IVAb3 = CDbl(My_Formati(sumab3 * Val("0." & Replace(Format(Iva3, "00.00"), ",", "")), decTot, 0))
+            IVAb1 = CDbl(My_Formati(sumab1 * Val("0." & Replace(Replace(Format(Iva1, "00.00"), ",", ""), ".", "")), decTot, 0))
+            IVAb2 = CDbl(My_Formati(sumab2 * Val("0." & Replace(Replace(Format(Iva2, "00.00"), ",", ""), ".", "")), decTot, 0))
+            IVAb3 = CDbl(My_Formati(sumab3 * Val("0." & Replace(Replace(Format(Iva3, "00.00"), ",", ""), ".", "")), decTot, 0))
 
             SumaIVA = CDbl(My_Formati(IVAb1 + IVAb2 + IVAb3, decTot, 0))
 
@@ -363,7 +362,7 @@ Partial Public Class Facturador
                 If YesIva = True Then
                     ' Removes the tax from a price that includes it, using the same text trick: a
                     ' rate of 16 gives 1.16, so 116 / 1.16 = 100.
-                    PreCio = CDbl(My_Formati(PreCio / Val("1." & Replace(Format(DevTaxNowValorDbl(Mivas), "00.00"), ",", "")), decTot, 0))
+                    PreCio = CDbl(My_Formati(PreCio / Val("1." & Replace(Replace(Format(DevTaxNowValorDbl(Mivas), "00.00"), ",", ""), ".", "")), decTot, 0))
                 End If
 
                 ' Base and subtotal are equal because the quantity is fixed at 1.
@@ -380,7 +379,7 @@ Partial Public Class Facturador
                         If YesIva = True Then
                             ' Puts the tax back on the printed price (100 * 1.16 = 116), so the
                             ' printed figure includes tax while the stored base does not.
-                            mbaseimpPrint = CDbl(My_Formati(mbaseimpPrint * Val("1." & Replace(Format(DevTaxNowValorDbl(Mivas), "00.00"), ",", "")), decTot, 0))
+                            mbaseimpPrint = CDbl(My_Formati(mbaseimpPrint * Val("1." & Replace(Replace(Format(DevTaxNowValorDbl(Mivas), "00.00"), ",", ""), ".", "")), decTot, 0))
                         End If
                         mSubTotalPrint = CDbl(My_Formati(mbaseimpPrint * Mcant, decTot, 0))
                     End If

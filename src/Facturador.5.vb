@@ -11,12 +11,12 @@ Partial Public Class Facturador
         If dbCuentas.RowCount > 0 Then Mivas = DevTaxNameSTR(CInt(Val(dbCuentas(11, 0).Value)))
         Dim PreCio As Double = NmontoAdelanto
         If YesIva = True Then
-            PreCio = CDbl(My_Formati(PreCio / Val("1." & Replace(Format(DevTaxNowValorDbl(Mivas), "00.00"), ",", "")), decTot, 0))
+            PreCio = CDbl(My_Formati(PreCio / Val("1." & Replace(Replace(Format(DevTaxNowValorDbl(Mivas), "00.00"), ",", ""), ".", "")), decTot, 0))
         End If
         Dim PrecioPrint As Double = PreCio
         If PvpEnOtraMOneda = True And lblMonedaFact.Text <> Mone.ToString Then
             PrecioPrint = PriceInDifMoneyDownS(PrecioPrint, DevMonedaValorcambioDeCobroDBL(Monex1.ToString))
-            If YesIva = True Then PrecioPrint = CDbl(My_Formati(PrecioPrint * Val("1." & Replace(Format(DevTaxNowValorDbl(Mivas), "00.00"), ",", "")), decTot, 0))
+            If YesIva = True Then PrecioPrint = CDbl(My_Formati(PrecioPrint * Val("1." & Replace(Replace(Format(DevTaxNowValorDbl(Mivas), "00.00"), ",", ""), ".", "")), decTot, 0))
         End If
         Dim detalle As String = "ADELANTO A CUENTA - RESERVA NRO " & lblIdReserva.Text
         dbItems.Rows.Add(1, "HOTEL", detalle, CDbl(My_Formati(PreCio, decTot, 0)), CDbl(My_Formati(PreCio, decTot, 0)), Mivas, DevUniMedidaStr(0), "HOTEL", "4", 0, 0, "", "", "", "", "", "", "", "", 0, 0, "",
@@ -42,7 +42,7 @@ Partial Public Class Facturador
             Dim precioPrint As Double = precio
             If PvpEnOtraMOneda = True Then
                 precioPrint = PriceInDifMoneyDownS(precioPrint, DevMonedaValorcambioDeCobroDBL(Monex1.ToString))
-                If YesIva = True Then precioPrint = CDbl(My_Formati(precioPrint * Val("1." & Replace(Format(DevTaxNowValorDbl(Mivas), "00.00"), ",", "")), decTot, 0))
+                If YesIva = True Then precioPrint = CDbl(My_Formati(precioPrint * Val("1." & Replace(Replace(Format(DevTaxNowValorDbl(Mivas), "00.00"), ",", ""), ".", "")), decTot, 0))
             End If
             dbItems.Rows.Add(cant, r("lcode").ToString, r("ldescribe").ToString, precio, importe, Mivas, r("lmedida").ToString, r("ldeparta").ToString,
                              r("lden").ToString, costo, r("lcmd").ToString, r("lcmdr").ToString, r("lcont1").ToString, r("lcont2").ToString, r("lcont3").ToString,

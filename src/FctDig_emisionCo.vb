@@ -912,19 +912,19 @@ Public Class FctDig_emisionCo
                 JStringDetails.Append("""tax_totals"": [{")
                 Dim valorSinDR = NuevoPrecio * ProductoCantidad
                 ' The line's tax name must equal one of the three DevTaxNameSTR names. The rate is
-                ' Format(Iva, "00.00") with commas removed and "0." in front, read by Val, so 19
+                ' Format(Iva, "00.00") with commas and dots removed and "0." in front, read by Val, so 19
                 ' gives 0.19 and 5 gives 0.05; rates must be under 100. Here the base is the line
                 ' net total, so 247000 at 19% gives 46930.
                 If valorTableGrdM.Item(5, i).Value = DevTaxNameSTR(1) Then
-                    Dim valorItemImpuesto As Double = My_Formati(valorSinDR * Val("0." & Replace(Format(Iva1, "00.00"), ",", "")), decTot, 0)
+                    Dim valorItemImpuesto As Double = My_Formati(valorSinDR * Val("0." & Replace(Replace(Format(Iva1, "00.00"), ",", ""), ".", "")), decTot, 0)
                     JStringDetails.Append("""tax_code"":""01"",""percent"":""" & PrepararMontosDBLparaDB(Iva1) & """,""tax_amount"":""" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, valorItemImpuesto, monedaherr), decTot, 0)).Replace(",", ".") & """,""taxable_amount"":""" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, valorSinDR, monedaherr), decTot, 0)).Replace(",", ".") & """")
 
                 ElseIf valorTableGrdM.Item(5, i).Value = DevTaxNameSTR(2) Then
-                    Dim valorItemImpuesto As Double = My_Formati(valorSinDR * Val("0." & Replace(Format(Iva2, "00.00"), ",", "")), decTot, 0)
+                    Dim valorItemImpuesto As Double = My_Formati(valorSinDR * Val("0." & Replace(Replace(Format(Iva2, "00.00"), ",", ""), ".", "")), decTot, 0)
                     JStringDetails.Append("""tax_code"":""01"",""percent"":""" & PrepararMontosDBLparaDB(Iva2) & """,""tax_amount"":""" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, valorItemImpuesto, monedaherr), decTot, 0)).Replace(",", ".") & """,""taxable_amount"":""" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, valorSinDR, monedaherr), decTot, 0)).Replace(",", ".") & """")
 
                 ElseIf valorTableGrdM.Item(5, i).Value = DevTaxNameSTR(3) Then
-                    Dim valorItemImpuesto As Double = My_Formati(valorSinDR * Val("0." & Replace(Format(Iva3, "00.00"), ",", "")), decTot, 0)
+                    Dim valorItemImpuesto As Double = My_Formati(valorSinDR * Val("0." & Replace(Replace(Format(Iva3, "00.00"), ",", ""), ".", "")), decTot, 0)
                     JStringDetails.Append("""tax_code"":""04"",""percent"":""" & PrepararMontosDBLparaDB(Iva3) & """,""tax_amount"":""" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, valorItemImpuesto, monedaherr), decTot, 0)).Replace(",", ".") & """,""taxable_amount"":""" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, valorSinDR, monedaherr), decTot, 0)).Replace(",", ".") & """")
 
                 End If
@@ -1289,15 +1289,15 @@ Public Class FctDig_emisionCo
                 If valorTableGrdM.Item(5, i).Value = DevTaxNameSTR(1) Then
                     ' In this builder the taxable amount and the tax are based on the unit price
                     ' NuevoPrecio. 61750 at 19% gives 11732.5 before rounding.
-                    Dim valorItemImpuesto As Double = My_Formati(NuevoPrecio * Val("0." & Replace(Format(Iva1, "00.00"), ",", "")), decTot, 0)
+                    Dim valorItemImpuesto As Double = My_Formati(NuevoPrecio * Val("0." & Replace(Replace(Format(Iva1, "00.00"), ",", ""), ".", "")), decTot, 0)
                     JStringDetails.Append("""tax_code"":""01"",""percent"":""" & PrepararMontosDBLparaDB(Iva1) & """,""tax_amount"":""" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, valorItemImpuesto, monedaherr), decTot, 0)).Replace(",", ".") & """,""taxable_amount"":""" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, NuevoPrecio, monedaherr), decTot, 0)).Replace(",", ".") & """")
 
                 ElseIf valorTableGrdM.Item(5, i).Value = DevTaxNameSTR(2) Then
-                    Dim valorItemImpuesto As Double = My_Formati(NuevoPrecio * Val("0." & Replace(Format(Iva2, "00.00"), ",", "")), decTot, 0)
+                    Dim valorItemImpuesto As Double = My_Formati(NuevoPrecio * Val("0." & Replace(Replace(Format(Iva2, "00.00"), ",", ""), ".", "")), decTot, 0)
                     JStringDetails.Append("""tax_code"":""01"",""percent"":""" & PrepararMontosDBLparaDB(Iva2) & """,""tax_amount"":""" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, valorItemImpuesto, monedaherr), decTot, 0)).Replace(",", ".") & """,""taxable_amount"":""" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, NuevoPrecio, monedaherr), decTot, 0)).Replace(",", ".") & """")
 
                 ElseIf valorTableGrdM.Item(5, i).Value = DevTaxNameSTR(3) Then
-                    Dim valorItemImpuesto As Double = My_Formati(NuevoPrecio * Val("0." & Replace(Format(Iva3, "00.00"), ",", "")), decTot, 0)
+                    Dim valorItemImpuesto As Double = My_Formati(NuevoPrecio * Val("0." & Replace(Replace(Format(Iva3, "00.00"), ",", ""), ".", "")), decTot, 0)
                     JStringDetails.Append("""tax_code"":""04"",""percent"":""" & PrepararMontosDBLparaDB(Iva3) & """,""tax_amount"":""" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, valorItemImpuesto, monedaherr), decTot, 0)).Replace(",", ".") & """,""taxable_amount"":""" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, NuevoPrecio, monedaherr), decTot, 0)).Replace(",", ".") & """")
 
                 End If

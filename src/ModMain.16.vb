@@ -107,12 +107,12 @@ Partial Module ModMain
                     ' shows them without tax. The cost is not changed.
                     If YesIva Then
                         ' The divisor is built as text. A rate of 16 formats as "16.00", or
-                        ' "16,00" where comma is the decimal separator, and becomes "1.16.00" or
-                        ' "1.1600". Val reads either one as 1.16, so a price of 116 becomes 100.
+                        ' "16,00" where comma is the decimal separator, and becomes "1.1600" with
+                        ' the separator removed. Val reads it as 1.16, so a price of 116 becomes 100.
                         ' The "00" padding makes a rate of 5 give "1.05" rather than "1.5". The
                         ' text form only works for rates below 100.
-                        PV1U = My_Formati(PV1U / Val("1." & Replace(Format(taxnow, "00.00"), ",", "")), decTot)
-                        PV2U = My_Formati(PV2U / Val("1." & Replace(Format(taxnow, "00.00"), ",", "")), decTot)
+                        PV1U = My_Formati(PV1U / Val("1." & Replace(Replace(Format(taxnow, "00.00"), ",", ""), ".", "")), decTot)
+                        PV2U = My_Formati(PV2U / Val("1." & Replace(Replace(Format(taxnow, "00.00"), ",", ""), ".", "")), decTot)
                     End If
 
                     EXLOCUN = MyData.Rows(ix)("pmedida").ToString

@@ -84,10 +84,10 @@ Partial Module ModMain
                             precio = PriceInDifMoneyDownS(precio, DevMonedaValorcambioDeCobroDBL(Monex1.ToString))
                             If YesIva Then
                                 ' Builds the tax multiplier from the rate's digits. 16 formats as
-                                ' "16.00" or "16,00", and Val reads "1.16.00" or "1.1600" as 1.16
-                                ' either way; 5.5 gives "05.50" and so 1.055. This holds only for
+                                ' "16.00" or "16,00", and Val reads "1.1600" as 1.16 either way,
+                                ' the separator removed; 5.5 gives "05.50" and so 1.055. This holds only for
                                 ' rates below 100.
-                                precio = My_Formati(precio * Val("1." & Replace(Format(DevTaxNowValorDbl(iva0), "00.00"), ",", "")), decTot, 0)
+                                precio = My_Formati(precio * Val("1." & Replace(Replace(Format(DevTaxNowValorDbl(iva0), "00.00"), ",", ""), ".", "")), decTot, 0)
                             End If
                             importe = precio * cant0
                         End If

@@ -83,7 +83,7 @@ Partial Module ModMain
                     If isalidaxsiniva > 0 Then
                         If YesIva = True Then
                             'Returneando el valor sin iva
-                            isalidaxsiniva = My_Formati(isalidaxsiniva / Val("1." & Replace(Format(itiva, "00.00"), ",", "")), decTot, 0) : End If
+                            isalidaxsiniva = My_Formati(isalidaxsiniva / Val("1." & Replace(Replace(Format(itiva, "00.00"), ",", ""), ".", "")), decTot, 0) : End If
                         ' The tax is always worked out on the net amount. Example: 100 * 16 / 100
                         ' = 16. Without YesIva, ptotalsalidas is taken as already net.
                         iivavalor = My_Formati(isalidaxsiniva * Format(itiva, "00.00") / 100, decTot, 0)

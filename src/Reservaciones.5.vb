@@ -161,10 +161,10 @@ Partial Public Class Reservaciones
         Dim tasaiva As Double = DevTaxNowValorDbl(DevTaxNameSTR(Val(lbliva.Text)))
         If YesIva = True Then
             ' When prices include tax, the tax is stripped before storing. The rate is formatted
-            ' "00.00", any decimal comma is removed and "1." is prefixed. Val stops at a second
-            ' dot, so a rate of 16 gives 1.16 whether the culture uses a comma or a dot. For
+            ' "00.00", any decimal comma or dot is removed and "1." is prefixed, so a rate of 16
+            ' gives 1.16 whether the culture uses a comma or a dot. For
             ' example, 116 / 1.16 = 100.
-            precion = My_Formati(precion / Val("1." & Replace(Format(tasaiva, "00.00"), ",", "")), decTot, 0)
+            precion = My_Formati(precion / Val("1." & Replace(Replace(Format(tasaiva, "00.00"), ",", ""), ".", "")), decTot, 0)
         End If
         ' Grid column layout: 0 room, 1 type, 2 category, 3 plan id, 4 net price, 5 currency, 6
         ' tax id, 7 nights, 8 to 11 zero, 12 check-in, 13 check-out. SumarHabitaciones and
@@ -214,7 +214,7 @@ Partial Public Class Reservaciones
                 ' The tax factor is built the same way as when adding a room, but with "0." in
                 ' front, so a rate of 16 gives 0.16. For example, a line of 100 adds 16 of tax,
                 ' making 116.
-                Dim totiva As Double = My_Formati(lprecio * Val("0." & Replace(Format(tasa, "00.00"), ",", "")), decTot, 0)
+                Dim totiva As Double = My_Formati(lprecio * Val("0." & Replace(Replace(Format(tasa, "00.00"), ",", ""), ".", "")), decTot, 0)
                 Dim lsubtota As Double = My_Formati(totiva + lprecio, decTot, 0)
                 totaltem = totaltem + lsubtota
             Next

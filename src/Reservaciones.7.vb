@@ -138,10 +138,10 @@ Partial Public Class Reservaciones
                 Dim porc_ext As Double = DevTaxNowValorDbl(vSstxs(3))
                 Dim precio_x As Double = My_Formati(NNprecio1, decTot, 0)
                 ' With YesIva the price already includes tax, so it is divided back out. The
-                ' Replace drops a comma decimal separator ("16,00" becomes "1.1600"), and with a
-                ' dot Val stops at the second period ("1.16.00" reads as 1.16). Either way 116 at
+                ' Replace drops the decimal separator, comma or dot ("16,00" or "16.00" becomes
+                ' "1.1600", read as 1.16). Either way 116 at
                 ' 16% gives 100. This only holds for rates below 100.
-                If YesIva Then precio_x = My_Formati(precio_x / Val("1." & Replace(Format(porc_ext, "00.00"), ",", "")), decTot, 0)
+                If YesIva Then precio_x = My_Formati(precio_x / Val("1." & Replace(Replace(Format(porc_ext, "00.00"), ",", ""), ".", "")), decTot, 0)
                 Dim cant As Double = 1
                 Dim Total_prec As Double = My_Formati(precio_x * cant, decTot, 0)
                 Dim pcosto As Double = My_Formati(costseted, decTot, 0)
@@ -301,7 +301,7 @@ Partial Public Class Reservaciones
             ' Same text trick as the tax removal, but with "0." as the prefix. At 16% the
             ' multiplier is 0.16, so a price of 100 with quantity 2 gives a subtotal of 200, tax
             ' of 32 and 232 added to the total.
-            Dim ImporIVA As Double = My_Formati(subtot * Val("0." & Replace(Format(por, "00.00"), ",", "")), decTot, 0)
+            Dim ImporIVA As Double = My_Formati(subtot * Val("0." & Replace(Replace(Format(por, "00.00"), ",", ""), ".", "")), decTot, 0)
             Dim MontoTot As Double = My_Formati(ImporIVA + subtot, decTot, 0)
             tots += MontoTot
             If IsNumeric(dbservicios.Item(0, Fila).Value) Then numev += CDbl(dbservicios.Item(0, Fila).Value)

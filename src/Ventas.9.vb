@@ -167,10 +167,10 @@ Partial Public Class ventas
                 End If
                 Dim ratep As Double = DevTaxNowValorDbl(dbcuenta.Item(5, p).Value)
                 ' This strips tax from a tax-inclusive price. The rate is formatted as "00.00",
-                ' any comma is removed, and the result is read after "1.". For example, 16 gives a
+                ' any comma or dot is removed, and the result is read after "1.". For example, 16 gives a
                 ' divisor of 1.16, so 116.00 becomes 100.00, and 5 gives "05.00" and a divisor of
                 ' 1.05.
-                If YesIva Then newpv = CDbl(My_Formati(CDbl(newpv) / Val("1." & Replace(Format(ratep, "00.00"), ",", "")), decTot, 0))
+                If YesIva Then newpv = CDbl(My_Formati(CDbl(newpv) / Val("1." & Replace(Replace(Format(ratep, "00.00"), ",", ""), ".", "")), decTot, 0))
                 Dim qtyN As Double = CDbl(dbcuenta.Item(0, p).Value)
                 ' Column 26 identifies the order row being updated.
                 ModificarExisteItemUpDown(dbcuenta.Item(26, p).Value, qtyN, newpv, Val(lblNroPlace.Text), DevTiposPuestosINT(lblTipoPlace.Text), DevNumeroCuentaAjustadoInt(Val(lblcuenta.Text)))

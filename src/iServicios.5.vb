@@ -29,9 +29,9 @@ Partial Public Class iServicios
             End If
             If CDbl(txtpr1.Text) > 0 Then
                 ' The tax factor is 1 + rate/100 for rates from 0 to 99.99. For example, 16 gives
-                ' "16.00" or "16,00", Val reads "1.16.00" or "1.1600", and both give 1.16. Val
+                ' "16.00" or "16,00", Val reads "1.1600" with the separator removed, 1.16. Val
                 ' always takes "." as the decimal point, whatever the locale.
-                txtprecio1.Text = My_Formati(DevPrecioVal(CDbl(lblCostoOtrMoney.Text), CDbl(txtpr1.Text), "+"c) * Val("1." & Replace(Format(imporiva, "00.00"), ",", "")), decTot, 0)
+                txtprecio1.Text = My_Formati(DevPrecioVal(CDbl(lblCostoOtrMoney.Text), CDbl(txtpr1.Text), "+"c) * Val("1." & Replace(Replace(Format(imporiva, "00.00"), ",", ""), ".", "")), decTot, 0)
                 lblpreciop1.Text = My_Formati(PriceInDifMoneyUPS(CDbl(txtprecio1.Text), DevMonedaValorcambioInternaDBL(cmbmonedappal.Text)), decTot, 0)
             Else
                 txtprecio1.Text = 0
@@ -43,7 +43,7 @@ Partial Public Class iServicios
                 lblpreciop2.Text = 0
             End If
             If CDbl(txtpr2.Text) > 0 Then
-                txtprecio2.Text = My_Formati(DevPrecioVal(CDbl(lblCostoOtrMoney.Text), CDbl(txtpr2.Text), "+"c) * Val("1." & Replace(Format(imporiva, "00.00"), ",", "")), decTot, 0)
+                txtprecio2.Text = My_Formati(DevPrecioVal(CDbl(lblCostoOtrMoney.Text), CDbl(txtpr2.Text), "+"c) * Val("1." & Replace(Replace(Format(imporiva, "00.00"), ",", ""), ".", "")), decTot, 0)
                 lblpreciop2.Text = My_Formati(PriceInDifMoneyUPS(CDbl(txtprecio2.Text), DevMonedaValorcambioInternaDBL(cmbmonedappal.Text)), decTot, 0)
             Else
                 txtprecio2.Text = 0
@@ -60,7 +60,7 @@ Partial Public Class iServicios
             If CDbl(txtprecio1.Text) > 0 Then
                 ' The tax is divided out before the percentage is derived, so the percentage
                 ' applies to the net price. For example, 116 at 16% gives 100.
-                Dim nprice As Double = CDbl(txtprecio1.Text) / Val("1." & Replace(Format(imporiva, "00.00"), ",", ""))
+                Dim nprice As Double = CDbl(txtprecio1.Text) / Val("1." & Replace(Replace(Format(imporiva, "00.00"), ",", ""), ".", ""))
                 txtpr1.Text = DevPorcent(CDbl(lblCostoOtrMoney.Text), nprice)
             Else
                 txtpr1.Text = 0
@@ -73,7 +73,7 @@ Partial Public Class iServicios
             End If
             lblpreciop2.Text = My_Formati(PriceInDifMoneyUPS(CDbl(txtprecio2.Text), DevMonedaValorcambioInternaDBL(cmbmonedappal.Text)), decTot, 1)
             If CDbl(txtprecio2.Text) > 0 Then
-                Dim nprice2 As Double = CDbl(txtprecio2.Text) / Val("1." & Replace(Format(imporiva, "00.00"), ",", ""))
+                Dim nprice2 As Double = CDbl(txtprecio2.Text) / Val("1." & Replace(Replace(Format(imporiva, "00.00"), ",", ""), ".", ""))
                 txtpr2.Text = DevPorcent(CDbl(lblCostoOtrMoney.Text), nprice2)
             Else
                 txtpr2.Text = 0
@@ -267,11 +267,11 @@ Partial Public Class iServicios
         If YesIva = True Then
             tex = " Precio de Venta sin " & IVApais.ToString
             ' For example, 116 at 16% shows 100 without tax, and 100 at 16% shows 116 with tax.
-            ii = CDbl(My_Formati(pp / Val("1." & Replace(Format(CDbl(txteiva1.Text), "00.00"), ",", "")), decTot, 0))
+            ii = CDbl(My_Formati(pp / Val("1." & Replace(Replace(Format(CDbl(txteiva1.Text), "00.00"), ",", ""), ".", "")), decTot, 0))
             s = Mone.ToString & " " & ii
         Else
             tex = " Precio de Venta con " & IVApais.ToString
-            ii = CDbl(My_Formati(pp * Val("1." & Replace(Format(CDbl(txteiva1.Text), "00.00"), ",", "")), decTot, 0))
+            ii = CDbl(My_Formati(pp * Val("1." & Replace(Replace(Format(CDbl(txteiva1.Text), "00.00"), ",", ""), ".", "")), decTot, 0))
             s = Mone.ToString & " " & ii
 
         End If

@@ -117,10 +117,10 @@ Partial Public Class invent
             If CDbl(Me.txtpr1.Text) > 0 Then
                 ' Markup mode: cost plus markup gives the pre-tax price, which is then multiplied
                 ' by a factor built from the tax rate. The factor is "1." followed by the rate
-                ' formatted as "00.00", with any comma removed. Val stops reading at a second dot,
+                ' formatted as "00.00", with any comma or dot removed,
                 ' so 16 becomes 1.16 and 7.5 becomes "07.50", or 1.075, under either decimal
                 ' separator. This holds only for rates from 0 to 99.99.
-                Me.txtprecio1.Text = My_Formati(DevPrecioVal(cst, CDbl(Me.txtpr1.Text), "+") * Val("1." & Replace(Format(iva_vt, "00.00"), ",", "")), decTot, 0)
+                Me.txtprecio1.Text = My_Formati(DevPrecioVal(cst, CDbl(Me.txtpr1.Text), "+") * Val("1." & Replace(Replace(Format(iva_vt, "00.00"), ",", ""), ".", "")), decTot, 0)
                 ' The converted price uses the catalogue rate of the selected currency. The
                 ' per-product rate from lblvtasalocal is only applied in CalcularVmonedas.
                 Me.lblpreciop1.Text = My_Formati(PriceInDifMoneyUPS(CDbl(Me.txtprecio1.Text), DevMonedaValorcambioInternaDBL(DevMonedaSTR(DevMonedaID(Me.cmbmonedappal.Text)))), decTot, 1)
@@ -135,7 +135,7 @@ Partial Public Class invent
                 Me.lblpreciop2.Text = 0
             End If
             If CDbl(Me.txtpr2.Text) > 0 Then
-                Me.txtprecio2.Text = My_Formati(DevPrecioVal(cst, CDbl(Me.txtpr2.Text), "+") * Val("1." & Replace(Format(iva_vt, "00.00"), ",", "")), decTot, 0)
+                Me.txtprecio2.Text = My_Formati(DevPrecioVal(cst, CDbl(Me.txtpr2.Text), "+") * Val("1." & Replace(Replace(Format(iva_vt, "00.00"), ",", ""), ".", "")), decTot, 0)
                 Me.lblpreciop2.Text = My_Formati(PriceInDifMoneyUPS(CDbl(Me.txtprecio2.Text), DevMonedaValorcambioInternaDBL(DevMonedaSTR(DevMonedaID(Me.cmbmonedappal.Text)))), decTot, 1)
             Else
                 Me.txtprecio2.Text = 0
@@ -148,7 +148,7 @@ Partial Public Class invent
                 Me.lblpreciop3.Text = 0
             End If
             If CDbl(Me.txtpr3.Text) > 0 Then
-                Me.txtprecio3.Text = My_Formati(DevPrecioVal(cst, CDbl(Me.txtpr3.Text), "+") * Val("1." & Replace(Format(iva_vt, "00.00"), ",", "")), decTot, 0)
+                Me.txtprecio3.Text = My_Formati(DevPrecioVal(cst, CDbl(Me.txtpr3.Text), "+") * Val("1." & Replace(Replace(Format(iva_vt, "00.00"), ",", ""), ".", "")), decTot, 0)
                 Me.lblpreciop3.Text = My_Formati(PriceInDifMoneyUPS(CDbl(Me.txtprecio3.Text), DevMonedaValorcambioInternaDBL(DevMonedaSTR(DevMonedaID(Me.cmbmonedappal.Text)))), decTot, 1)
             Else
                 Me.txtprecio3.Text = 0
@@ -161,7 +161,7 @@ Partial Public Class invent
                 Me.lblpreciop4.Text = 0
             End If
             If CDbl(Me.txtpr4.Text) > 0 Then
-                Me.txtprecio4.Text = My_Formati(DevPrecioVal(cst, CDbl(Me.txtpr4.Text), "+") * Val("1." & Replace(Format(iva_vt, "00.00"), ",", "")), decTot, 0)
+                Me.txtprecio4.Text = My_Formati(DevPrecioVal(cst, CDbl(Me.txtpr4.Text), "+") * Val("1." & Replace(Replace(Format(iva_vt, "00.00"), ",", ""), ".", "")), decTot, 0)
                 Me.lblpreciop4.Text = My_Formati(PriceInDifMoneyUPS(CDbl(Me.txtprecio4.Text), DevMonedaValorcambioInternaDBL(DevMonedaSTR(DevMonedaID(Me.cmbmonedappal.Text)))), decTot, 1)
             Else
                 Me.txtprecio4.Text = 0
@@ -175,7 +175,7 @@ Partial Public Class invent
             End If
             If CDbl(Me.txtpr5.Text) > 0 Then
                 ' alt_u is always 1 in this method, so tier 5 uses the same cost as tiers 1 to 4.
-                Me.txtprecio5.Text = My_Formati(DevPrecioVal(cst * alt_u, CDbl(Me.txtpr5.Text), "+") * Val("1." & Replace(Format(iva_vt, "00.00"), ",", "")), decTot, 0)
+                Me.txtprecio5.Text = My_Formati(DevPrecioVal(cst * alt_u, CDbl(Me.txtpr5.Text), "+") * Val("1." & Replace(Replace(Format(iva_vt, "00.00"), ",", ""), ".", "")), decTot, 0)
                 Me.lblpreciop5.Text = My_Formati(PriceInDifMoneyUPS(CDbl(Me.txtprecio5.Text), DevMonedaValorcambioInternaDBL(DevMonedaSTR(DevMonedaID(Me.cmbmonedappal.Text)))), decTot, 1)
             Else
                 Me.txtprecio5.Text = 0
@@ -197,7 +197,7 @@ Partial Public Class invent
             If CDbl(Me.txtprecio1.Text) > 0 Then
                 ' Reverse of the markup branch: the tax factor is divided out before the markup is
                 ' derived. Example: a price of 116 at 16% gives a base of 100.
-                Dim difprec1 As Double = CDbl(Me.txtprecio1.Text) / Val("1." & Replace(Format(iva_vt, "00.00"), ",", ""))
+                Dim difprec1 As Double = CDbl(Me.txtprecio1.Text) / Val("1." & Replace(Replace(Format(iva_vt, "00.00"), ",", ""), ".", ""))
                 Me.txtpr1.Text = DevPorcent(cst, difprec1)
             Else
                 Me.txtpr1.Text = 0
@@ -211,7 +211,7 @@ Partial Public Class invent
             End If
             Me.lblpreciop2.Text = My_Formati(PriceInDifMoneyUPS(CDbl(Me.txtprecio2.Text), DevMonedaValorcambioInternaDBL(DevMonedaSTR(DevMonedaID(Me.cmbmonedappal.Text)))), decTot, 1)
             If CDbl(Me.txtprecio2.Text) > 0 Then
-                Dim difprec2 As Double = CDbl(Me.txtprecio2.Text) / Val("1." & Replace(Format(iva_vt, "00.00"), ",", ""))
+                Dim difprec2 As Double = CDbl(Me.txtprecio2.Text) / Val("1." & Replace(Replace(Format(iva_vt, "00.00"), ",", ""), ".", ""))
                 Me.txtpr2.Text = DevPorcent(cst, difprec2)
             Else
                 Me.txtpr2.Text = 0
@@ -225,7 +225,7 @@ Partial Public Class invent
             End If
             Me.lblpreciop3.Text = My_Formati(PriceInDifMoneyUPS(CDbl(Me.txtprecio3.Text), DevMonedaValorcambioInternaDBL(DevMonedaSTR(DevMonedaID(Me.cmbmonedappal.Text)))), decTot, 1)
             If CDbl(Me.txtprecio3.Text) > 0 Then
-                Dim difprec3 As Double = CDbl(Me.txtprecio3.Text) / Val("1." & Replace(Format(iva_vt, "00.00"), ",", ""))
+                Dim difprec3 As Double = CDbl(Me.txtprecio3.Text) / Val("1." & Replace(Replace(Format(iva_vt, "00.00"), ",", ""), ".", ""))
                 Me.txtpr3.Text = DevPorcent(cst, difprec3)
             Else
                 Me.txtpr3.Text = 0
@@ -239,7 +239,7 @@ Partial Public Class invent
             End If
             Me.lblpreciop4.Text = My_Formati(PriceInDifMoneyUPS(CDbl(Me.txtprecio4.Text), DevMonedaValorcambioInternaDBL(DevMonedaSTR(DevMonedaID(Me.cmbmonedappal.Text)))), decTot, 1)
             If CDbl(Me.txtprecio4.Text) > 0 Then
-                Dim difprec4 As Double = CDbl(Me.txtprecio4.Text) / Val("1." & Replace(Format(iva_vt, "00.00"), ",", ""))
+                Dim difprec4 As Double = CDbl(Me.txtprecio4.Text) / Val("1." & Replace(Replace(Format(iva_vt, "00.00"), ",", ""), ".", ""))
                 Me.txtpr4.Text = DevPorcent(cst, difprec4)
             Else
                 Me.txtpr4.Text = 0
@@ -253,7 +253,7 @@ Partial Public Class invent
             End If
             Me.lblpreciop5.Text = My_Formati(PriceInDifMoneyUPS(CDbl(Me.txtprecio5.Text), DevMonedaValorcambioInternaDBL(DevMonedaSTR(DevMonedaID(Me.cmbmonedappal.Text)))), decTot, 1)
             If CDbl(Me.txtprecio5.Text) > 0 Then
-                Dim difprec5 As Double = CDbl(Me.txtprecio5.Text) / Val("1." & Replace(Format(iva_vt, "00.00"), ",", ""))
+                Dim difprec5 As Double = CDbl(Me.txtprecio5.Text) / Val("1." & Replace(Replace(Format(iva_vt, "00.00"), ",", ""), ".", ""))
                 Me.txtpr5.Text = DevPorcent(cst * alt_u, difprec5)
             Else
                 Me.txtpr5.Text = 0
@@ -302,11 +302,11 @@ Partial Public Class invent
         If YesIva = True Then
             extext = " Precio de Venta sin " & IVApais.ToString
             ' txteiva1 is read on both branches and must be numeric even when tax is off.
-            vot_dbl = My_Formati(fig / Val("1." & Replace(Format(CDbl(Me.txteiva1.Text), "00.00"), ",", "")), decTot, 0)
+            vot_dbl = My_Formati(fig / Val("1." & Replace(Replace(Format(CDbl(Me.txteiva1.Text), "00.00"), ",", ""), ".", "")), decTot, 0)
             vot_str = Mone.ToString & " " & vot_dbl
         Else
             extext = " Precio de Venta con " & IVApais.ToString
-            vot_dbl = My_Formati(fig * Val("1." & Replace(Format(CDbl(Me.txteiva1.Text), "00.00"), ",", "")), decTot, 0)
+            vot_dbl = My_Formati(fig * Val("1." & Replace(Replace(Format(CDbl(Me.txteiva1.Text), "00.00"), ",", ""), ".", "")), decTot, 0)
             vot_str = Mone.ToString & " " & vot_dbl
         End If
         ' With a zero or non-numeric price no new tooltip is set, and whatever the label had

@@ -50,9 +50,9 @@ Partial Public Class ventas
         b4 = CDbl(My_Formati(b4 - b4 * porDesc / 100, decTot, 0))
         bex = CDbl(My_Formati(bex - bex * porDesc / 100, decTot, 0))
         b5 = CDbl(My_Formati(b5 - b5 * porDesc / 100, decTot, 0))
-        Dim i1 As Double = CDbl(My_Formati(b1 * Val("0." & Replace(Format(Iva1, "00.00"), ",", "")), decTot, 0))
-        Dim i2 As Double = CDbl(My_Formati(b2 * Val("0." & Replace(Format(Iva2, "00.00"), ",", "")), decTot, 0))
-        Dim i3 As Double = CDbl(My_Formati(b3 * Val("0." & Replace(Format(Iva3, "00.00"), ",", "")), decTot, 0))
+        Dim i1 As Double = CDbl(My_Formati(b1 * Val("0." & Replace(Replace(Format(Iva1, "00.00"), ",", ""), ".", "")), decTot, 0))
+        Dim i2 As Double = CDbl(My_Formati(b2 * Val("0." & Replace(Replace(Format(Iva2, "00.00"), ",", ""), ".", "")), decTot, 0))
+        Dim i3 As Double = CDbl(My_Formati(b3 * Val("0." & Replace(Replace(Format(Iva3, "00.00"), ",", ""), ".", "")), decTot, 0))
         Dim impuestos As Double = CDbl(My_Formati(i1 + i2 + i3, decTot, 0))
         Dim bases As Double = CDbl(My_Formati(b1 + b2 + b3 + b4, decTot, 0))
         Dim neto As Double = bases + bex + b5
@@ -206,7 +206,7 @@ Partial Public Class ventas
             MiPrecio1 = PriceInDifMoneyUPS(MiPrecio1, DevMonedaValorcambioDeCobroDBL(DevMonedaSTR(MonedaAlgoritmo)))
         End If
         If YesIva Then
-            MiPrecio1 = CDbl(My_Formati(MiPrecio1 / Val("1." & Replace(Format(MiTaxNow, "00.00"), ",", "")), decTot, 0))
+            MiPrecio1 = CDbl(My_Formati(MiPrecio1 / Val("1." & Replace(Replace(Format(MiTaxNow, "00.00"), ",", ""), ".", "")), decTot, 0))
         End If
         Dim dcto As Double = NumeroDe(lbldcto_prod.Text)
         If dcto > 0 Then
