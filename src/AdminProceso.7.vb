@@ -321,13 +321,14 @@ Partial Public Class AdminProceso
                     isent = False
                     Datefinishintag = DateAdd(DateInterval.Day, -1, datefinisht)
                     ' A stored booking counts as overlapping when either requested date falls
-                    ' between its start and the day before its finish, so the check-out day stays
+                    ' between its start and the day before its finish, or when the request spans
+                    ' that whole range, so the check-out day stays
                     ' free. For example, a booking from day 10 to 13 covers days 10 to 12, and a
                     ' request starting on day 13 is not counted.
                     If ndate1 >= datestart And ndate1 <= Datefinishintag Then
                         isent = True
                     Else
-                        If ndate2 >= datestart And ndate2 <= Datefinishintag Then
+                        If (ndate2 >= datestart And ndate2 <= Datefinishintag) Or (ndate1 < datestart And ndate2 > Datefinishintag) Then
                             isent = True
                         Else
                             isent = False
@@ -378,7 +379,7 @@ Partial Public Class AdminProceso
                     If datestart1 >= datestart2 And datestart1 <= Datefinishintag Then
                         isent = True
                     Else
-                        If datefinish1 >= datestart2 And datefinish1 <= Datefinishintag Then
+                        If (datefinish1 >= datestart2 And datefinish1 <= Datefinishintag) Or (datestart1 < datestart2 And datefinish1 > Datefinishintag) Then
                             isent = True
                         Else
                             isent = False

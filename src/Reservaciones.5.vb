@@ -32,11 +32,11 @@ Partial Public Class Reservaciones
                     fechaconsecutiva = DateAdd(DateInterval.Day, -1, fecha2)
                     ' The check-out day is excluded, so a stay from the 10th to the 12th occupies
                     ' the 10th and 11th. A booking is counted when the requested check-in or
-                    ' check-out day falls inside that span.
+                    ' check-out day falls inside that span, or when the request spans it whole.
                     If (fecha3 >= fecha1 And fecha3 <= fechaconsecutiva) Then
                         mvalor = True
                     Else
-                        If (fecha4 >= fecha1 And fecha4 <= fechaconsecutiva) Then
+                        If (fecha4 >= fecha1 And fecha4 <= fechaconsecutiva) Or (fecha3 < fecha1 And fecha4 > fechaconsecutiva) Then
                             mvalor = True
                         Else
                             mvalor = False
@@ -72,7 +72,7 @@ Partial Public Class Reservaciones
                     If (fecha1 >= fecha3 And fecha1 <= fechaconsecutiva) Then
                         mvalor = True
                     Else
-                        If (fecha2 >= fecha3 And fecha2 <= fechaconsecutiva) Then
+                        If (fecha2 >= fecha3 And fecha2 <= fechaconsecutiva) Or (fecha1 < fecha3 And fecha2 > fechaconsecutiva) Then
                             mvalor = True
                         Else
                             mvalor = False

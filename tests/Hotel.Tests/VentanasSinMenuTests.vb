@@ -128,6 +128,13 @@ Public Class VentanasSinMenuTests
         Assert.Equal("AP-201|1", CStr(bd.Valor("select group_concat(concat_ws('|',hnrohab,hstatcta)) from habitalock where hidreserva=" & id)))
     End Sub
     <Fact>
+    Public Sub AdminProcesoCuentaLaReservaQueQuedaDentroDeLasFechasPedidas()
+        ' A room booked from day 2 to day 4 is taken for a stay asked from day 1 to day 5.
+        Dim d As Date = Today
+        bd.Valor("INSERT INTO reservlst(pidpresereva,pdatestart,pdatefinish,ptipo,pcate,ptnrohab) VALUES(9901,'" & d.AddDays(2).ToString("yyyy-MM-dd") & "','" & d.AddDays(4).ToString("yyyy-MM-dd") & "',7,17,'AP-301')")
+        Assert.Equal(1, Ventanas.AdminProceso.ObtieneReservasFecha(CStr(d.AddDays(1)), CStr(d.AddDays(5)), 7, 17))
+    End Sub
+    <Fact>
     Public Sub PagosCobraLaVentaQueLeDaVentasYLaEmiteFacturadaAMano()
         bd.Valor("INSERT INTO productos(pcode,pdescribe,pventa1,piva,pexiste,pcosto,pmedida,pdepartamento) VALUES('VS-PLATO','PLATO VS',115,1,10,40,'UND','COMIDAS')")
         ' This station may invoice (by hand, no printer needed).
