@@ -573,7 +573,7 @@ Partial Public Class AdminProceso
 
         ' The list is saved, the total recalculated and the room locked to this account before the
         ' form is cleared, because LocalHabitaclear empties lblnrohab.
-        GuarDarHabitaList(Val(lblidcta.Text))
+        If GuarDarHabitaList(Val(lblidcta.Text)) = False Then MsgBox("¡No se pudo guardar el listado de habitaciones!", vbExclamation + vbOKOnly, "Error en listado de habitaciones")
         SumarReservacion()
         SetRoomLock(lblnrohab.Text, 1, Val(lblidcta.Text), 0)
         LocalHabitaclear()

@@ -66,9 +66,13 @@ Partial Public Class AdminProceso
                     dbreser.Rows.RemoveAt(Slrow1)
                 End If
                 'salvamos la lista en la tabla reservlst 
-                GuarDarHabitaList(Val(lblidcta.Text))
+                Dim listaOk As Boolean = GuarDarHabitaList(Val(lblidcta.Text))
                 LocalHabitaclear()
-                MsgBox("¡Removida Satisfactoriamente!", vbInformation + vbOKOnly, "Removida del listado")
+                If listaOk Then
+                    MsgBox("¡Removida Satisfactoriamente!", vbInformation + vbOKOnly, "Removida del listado")
+                Else
+                    MsgBox("¡No se pudo guardar el listado de habitaciones!", vbExclamation + vbOKOnly, "Error en listado de habitaciones")
+                End If
                 SumarReservacion()
                 CalcularStatusRegistro()
                 TlLooks(False)
@@ -209,7 +213,11 @@ Partial Public Class AdminProceso
                     End If
                 End If
                 'añadimos en el listado de habitaciones reservadas 
-                GuarDarHabitaList(Val(lblidcta.Text))
+                If GuarDarHabitaList(Val(lblidcta.Text)) = False Then
+                    MsgBox("¡No se pudo guardar el listado de habitaciones!", vbExclamation + vbOKOnly, "Error en listado de habitaciones")
+                    Toacc = 1
+                    Exit Sub
+                End If
                 FindCuentaLocal(Val(lblidcta.Text))
                 Ctrls_block(True)
                 OthersA_block(False)
@@ -329,6 +337,8 @@ Partial Public Class AdminProceso
                     nn = False
                 End If
 
+            Else
+                CN_Close(CoN)
             End If
 
             Return nn

@@ -172,7 +172,7 @@ Partial Public Class Reservaciones
         dbreser.Rows.Add(lblnrohab.Text, cmbtipo.Text, cmbnrocamas.Text, Val(lblidplan.Text), My_Formati(precion, decTot, 1), LblmonedaProceso.Text, lbliva.Text, lblnochesi.Text, 0, 0, 0, 0, date1.Value, date2.Value)
         ' The list is saved before totals are recomputed. SumarCuentas refreshes lblasignada to
         ' the row count, which the status comparison below relies on.
-        GuarDarHabitaListReservas(Val(lblidreserva.Text))
+        If GuarDarHabitaListReservas(Val(lblidreserva.Text)) = False Then MsgBox("¡No se pudo guardar el listado de habitaciones!", vbExclamation, "Error en listado de habitaciones")
         SumarCuentas()
         LocalHabitaclear()
         CalcularStausReserva()
@@ -309,8 +309,7 @@ Partial Public Class Reservaciones
         Else
             dbreser.Rows.RemoveAt(Slrow1)
         End If
-        GuarDarHabitaListReservas(Val(lblidreserva.Text))
-        MsgBox("¡Removida Satisfactoriamente!", vbInformation, "Removida del listado")
+        If GuarDarHabitaListReservas(Val(lblidreserva.Text)) Then MsgBox("¡Removida Satisfactoriamente!", vbInformation, "Removida del listado") Else MsgBox("¡No se pudo guardar el listado de habitaciones!", vbExclamation, "Error en listado de habitaciones")
         SumarCuentas()
         Dim nestado As Integer = 1
         If Val(lblrequerida.Text) = Val(lblasignada.Text) Then nestado = 2
