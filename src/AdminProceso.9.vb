@@ -125,6 +125,7 @@ Partial Public Class AdminProceso
             ' such a guest is not linked.
             If Val(parts(6)) = 1 Then
                 MsgBox("¡El Huesped presenta una Observación o Bloqueo motivado a:" & vbCrLf & parts(7) & "!", MsgBoxStyle.Exclamation, "Huesped con Observación")
+                lbladdidhuesped.Text = 0
                 Exit Sub
             End If
             Dim EsPpal As Int32 = 0
@@ -217,7 +218,7 @@ Partial Public Class AdminProceso
         Dim Datos As String = ObtenerDatosHuespeden1Linea(bfind, op)
         Try
             If Datos = "" Then
-                LimpiarHuespedes()
+                LimpiarClientes()
             Else
                 Dim parts() As String = Split(Datos, "|")
                 lblidcliente.Text = Val(parts(0))
@@ -230,7 +231,7 @@ Partial Public Class AdminProceso
                 lblidentifica.Text = DevIdentificaSTR(Val(parts(3)))
             End If
         Catch ex As Exception
-            LimpiarHuespedes()
+            LimpiarClientes()
         End Try
     End Sub
 
