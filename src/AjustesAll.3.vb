@@ -228,7 +228,7 @@ Partial Public Class AjustesAll
         ' After the For loop, i equals the row count, so porci is the average rate over all lines.
         ' For example, rates 10 and 12 on two lines give 11. The second-currency totals use this
         ' average, not each line's own rate.
-        porci = tote / i
+        If i > 0 Then porci = tote / i
         Lbltotalentradasx.Text = My_Formati(PriceInDifMoneyDownS(subt(2), porci), decTot, 1)
         LbltotalsalidasX.Text = My_Formati(PriceInDifMoneyDownS(subt(3), porci), decTot, 1)
 
