@@ -1,5 +1,6 @@
 Partial Public Class AjustesAll
     Inherits System.Windows.Forms.Form
+    Private guardadoFallido As Boolean = False
     Friend Function ADDFilaAjuste(ByVal cuantos As Double, ByVal Extantes As Double, ByVal etipo As Short) As Boolean
         Dim nuevaex As Double = 0, cantid1 As Double = 0, cantid2 As Double = 0
         Dim val1 As Double = 0, val2 As Double = 0
@@ -38,6 +39,7 @@ Partial Public Class AjustesAll
         End If
     End Sub
     Private Sub Guardarhere(ByVal otp As String)
+        guardadoFallido = False
         Try
             FileOpen(1, RutaMain.ToString & EmpFolder & "Cuentas\MAGxByOwn" & otp & ".dat", OpenMode.Output)
             ' The file format is a header line prefixed "Ø" (date, responsible, signature, row
@@ -56,6 +58,7 @@ Partial Public Class AjustesAll
             Next
             FileClose(1)
         Catch ex As Exception
+            guardadoFallido = True
             Errores_locales(Err.Number, ex.Message, "Guardando Productos para Ajustes")
             ' File number 1 is shared with Abrirhere, so it must be closed on failure or the next
             ' open fails.
@@ -185,6 +188,7 @@ Partial Public Class AjustesAll
         ' The list is saved as the shared pending list, which replaces any earlier one. This
         ' user's autosave is then removed.
         Guardarhere("")
+        If guardadoFallido Then Exit Sub
         Killguardado(YoSoy)
         MsgBox("¡Guardado como Autocumsumo Pendiente por Procesar!", MsgBoxStyle.Information, "Almacenado")
         LockPanelA(True)
@@ -296,7 +300,7 @@ Partial Public Class AjustesAll
             elcbte = AumentarNumbers("m"c)
             lblnu1.Text = elcbte
         End If
-        Dim j, i, errs, noagr As Integer
+        Dim j, i, errs, noagr, previos As Integer
         Dim xdx As String = ""
         Dim xdy As String = ""
         Dim Stockx As New Stock
@@ -367,12 +371,15 @@ Partial Public Class AjustesAll
                 ' The per-user file is rewritten after each processed row, so it always holds the
                 ' latest OK/NO status if the run stops midway.
                 Guardarhere(YoSoy)
+            Else
+                previos += 1
             End If
         Next
         ' The loop counter ends equal to the row count, so i > 0 means the list was not empty.
         ' Despite their names, errs counts applied rows and noagr counts failed ones. The voucher
-        ' number is released only when nothing was applied and something failed.
-        If errs = 0 And i > 0 And noagr > 0 Then
+        ' number is released only when nothing was applied, in this or an earlier run, and
+        ' something failed.
+        If errs = 0 And i > 0 And noagr > 0 And previos = 0 Then
             DisminuirNumbers("m"c)
             lblnu1.Text = "0"
             Return False
