@@ -216,7 +216,7 @@ Partial Public Class Facturacion
         Loop Until Cory >= ev.MarginBounds.Bottom OrElse ItemsImpresos > maximoTotal
         ' When the loop stops on the page bottom, the footer is deferred and another page is
         ' requested. Only the page that finishes the rows gets totals, messages and the barcode.
-        If ItemsImpresos >= maximoTotal Then
+        If ItemsImpresos > maximoTotal Then
             If Plt_Opciones(4) = 1 Then 'Informo el total
                 f = New Font(Letra, 6, FontStyle.Bold)
                 ' Because ItemsImpresos is a zero-based index advanced past each printed row, it

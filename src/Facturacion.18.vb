@@ -171,7 +171,7 @@ Partial Public Class Facturacion
 
         ' Last page: skip the unused row slots so the footer lands where it would on a full page.
         ' For example, with maxItems 30 and 12 rows used, Cory moves down 18 * 15 = 270.
-        If ItemsImpresos >= maximoTotal Then
+        If ItemsImpresos > maximoTotal Then
             Cory += (maxItems - ItemsActuales) * 15
 
             rtbx = Cory - 1

@@ -296,7 +296,7 @@ Partial Public Class Facturacion
         Loop Until Cory >= ev.MarginBounds.Bottom OrElse ItemsImpresos > maximoTotal
 
         'opcional si queremos poner algo mas abajo, como el total de importe, en un dis prviado de hotel por ej
-        If ItemsImpresos >= maximoTotal Then
+        If ItemsImpresos > maximoTotal Then
             Cory += (FuenteBold.GetHeight(ev.Graphics) + 2)
             CorX = 0
             FuenteBold = New System.Drawing.Font("Arial", 8, FontStyle.Bold)

@@ -365,7 +365,7 @@ Partial Public Class ReservasNew
         ' This test decides whether the report ends here. If it does, HasMorePages is False. If
         ' not, PrintDocument raises PrintPage again and the fields carry the row index and page
         ' count forward.
-        If ItemsImpresos >= MaximoTotal Then
+        If ItemsImpresos > MaximoTotal Then
             topMargin = topMargin + printSubFont.GetHeight(ev.Graphics)
             ' The footer is drawn 20 below MarginBounds.Bottom, in the bottom margin, on the last
             ' page as well as on continued ones.

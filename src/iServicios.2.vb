@@ -188,7 +188,7 @@ Partial Public Class iServicios
 
         ' On the last page both counters go back to 0, so the next print starts again from the
         ' first row.
-        If ItemsImpresos >= maximoTotal Then
+        If ItemsImpresos > maximoTotal Then
 
             cory = cory + 20
             ' The footer always goes at y = 1020, whatever cory has reached.

@@ -502,7 +502,7 @@ Partial Public Class invent
             YS += MiPixeleria8.GetHeight(ev.Graphics) + 1
 
         Loop While (YS < (ev.MarginBounds.Bottom - 20)) And ItemsImpresos <= maximoTotal
-        If ItemsImpresos >= maximoTotal Then
+        If ItemsImpresos > maximoTotal Then
             YS += MiPixeleria8.GetHeight(ev.Graphics)
             ' The footer is drawn 20 units below the bottom margin, outside the area the rows use.
             ev.Graphics.DrawString("Sistemas DordaBex - Hotel  Versión 1.0.29 Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.dordabex.example", New Font("Arial", 6, FontStyle.Regular), Brushes.Black, XS, ev.MarginBounds.Bottom + 20)
