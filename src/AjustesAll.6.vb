@@ -354,7 +354,7 @@ Partial Public Class AjustesAll
             dbprepara.Rows.Clear()
             ' The delimiter is a semicolon unless the file name ends in "txt", in which case it is
             ' a tab.
-            If Microsoft.VisualBasic.Right(nfile, 3) = "txt" Then
+            If LCase(Microsoft.VisualBasic.Right(nfile, 3)) = "txt" Then
                 cx1 = vbTab
             End If
             Do Until EOF(1)
