@@ -98,13 +98,13 @@ Partial Public Class AutoPagoPedido
 
             ' comprueba si es una etiueta de balanza
             If ComoBuscoAqui = 1 Then
-                If Len(TxtSearch.Text) < 12 Then
+                If Len(TxtSearch.Text) < 13 Then
                     MsgBox("El Código de Etiqueta Especificada debe tener 13 digitos", MsgBoxStyle.Exclamation, "Lectura Inválida")
                     Exit Sub
                 End If
                 ActuaLaBalanza()
             ElseIf ComoBuscoAqui = 2 Then
-                If Len(TxtSearch.Text) < 12 Then
+                If Len(TxtSearch.Text) < 13 Then
                     MsgBox("El Código de Ticket Especificado debe tener 13 digitos", MsgBoxStyle.Exclamation, "Lectura Inválida")
                     Exit Sub
                 End If
@@ -323,6 +323,7 @@ Partial Public Class AutoPagoPedido
             qd = Pro.Set_Combos_Compromete(Me.LblCode.Text, CDbl(Me.txtcant.Text), 0, Not (Val(Me.LblvendeSinEx.Text) = 0))
             If qd = 1 Then
                 AddItem(CDbl(txtcant.Text))
+                Return True
             ElseIf qd = 2 Then
                 MsgBox("¡No hay existencia suficiente para cubrir esta cantidad!", MsgBoxStyle.Exclamation, "Existencia insuficiente")
                 Return False
@@ -336,6 +337,7 @@ Partial Public Class AutoPagoPedido
             Return False
         ElseIf Val(lblden.Text) = 4 Then    ' TIPO PEDIDO
             AddItem(CDbl(txtcant.Text))
+            Return True
         Else
             If Val(lblden.Text) = 5 Then
                 ' Ingredientes para la preparacion de Recetas
