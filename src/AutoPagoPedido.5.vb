@@ -272,7 +272,7 @@ Partial Public Class AutoPagoPedido
         lbli2.Text = My_Formati(v2, decTot, 1)
         lbli3.Text = My_Formati(v3, decTot, 1)
         Lblprd.Text = My_Formati(midesc, decTot, 0)
-        LblDesc1.Text = My_Formati(DescuentosHechosenBase(0) + DescuentosHechosenBase(1) + DescuentosHechosenBase(2) + DescuentosHechosenBase(3), decTot, 1)
+        LblDesc1.Text = My_Formati(DescuentosHechosenBase(0) + DescuentosHechosenBase(1) + DescuentosHechosenBase(2) + DescuentosHechosenBase(3) + DescuentosHechosenBase(4), decTot, 1)
         lblserv1.Text = My_Formati(midservC, decTot, 1)
 
         lblcostos.Text = My_Formati(MiCantBase, decTot, 0)

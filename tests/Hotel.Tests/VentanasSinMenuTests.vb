@@ -93,6 +93,18 @@ Public Class VentanasSinMenuTests
         Assert.Equal("100", r.lblporcent.Text)
     End Sub
     <Fact>
+    Public Sub AutoPagoMuestraElDescuentoTomadoDeLoExento()
+        Using a As New AutoPagoPedido
+            a.IniciarGridPedido()
+            a.db1.Rows.Add("1", "EX-1", "EXENTO", "100", "100", DevTaxNameSTR(0), "UNI", "", "", "0", "", "", "", "", "")
+            a.lblmidesc.Text = "10"
+            a.AutosumaFac()
+            Assert.Equal(My_Formati(90, decTot, 1), a.lblTotalVenta.Text)
+            Assert.Equal(My_Formati(10, decTot, 1), a.LblDesc1.Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub AdminProcesoTomaLaReservaDesdeReservacionesYGuardaLaCuenta()
         Dim hoy As String = Today.ToString("yyyy-MM-dd"), manana As String = Today.AddDays(1).ToString("yyyy-MM-dd")
         bd.Valor("INSERT INTO prereserv(prdatersv,prchin,prchout,prhin,prhout,prnoches,prnrohabita,pradultos,prname,prnamehuesped,prstatus,prcheck) VALUES('" & hoy & "','" & hoy & "','" & manana & "','130000','110000',1,1,2,'TITULAR AP','HUESPED AP',2,0)")
