@@ -201,6 +201,7 @@ Partial Public Class AutoPagoPedido
     ''' error image from Errores. Any exception leaves the box empty.
     ''' </summary>
     Sub BringImage(ByVal bfind As String)
+        If pbImage1.Image IsNot Nothing Then pbImage1.Image.Dispose()
         pbImage1.Image = Nothing
         Try
             If My.Computer.FileSystem.FileExists(RutaMain.ToString + EmpFolder + "Data\" + bfind + ".jpg") = True Then
@@ -362,6 +363,7 @@ Partial Public Class AutoPagoPedido
         lblfind9.Text = 0
         lblseriales.Text = 0
         lblden.Text = ""
+        lblfindexiste.Text = ""
         txtprecio.Text = ""
         lblidDisc.Text = 0
         cmbEmpaque.Text = "N/A"
@@ -390,6 +392,7 @@ Partial Public Class AutoPagoPedido
         lblespecie.Text = ""
         LblvendeSinEx.Text = 0
         lblutcode.Text = ""
+        If pbImage1.Image IsNot Nothing Then pbImage1.Image.Dispose()
         pbImage1.Image = Nothing
     End Sub
 
