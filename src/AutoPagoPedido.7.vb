@@ -232,6 +232,9 @@ Partial Public Class AutoPagoPedido
 
         If ImpressoraSelected = Nothing Then
             CONF_LOCAL_open()
+            TipoSelected = tipoFact.ToString()
+            ImpressoraSelected = ImpFact.ToString()
+            ImpressoraSerie = SerieNroUniqueA
             If ImpressoraSelected = Nothing Then
                 MsgBox("¡No se ha detectado impresora para facturar!", MsgBoxStyle.Critical, "Facturación")
                 Return
