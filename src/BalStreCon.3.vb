@@ -377,8 +377,12 @@ Partial Public Class BalStreCon
         End If
         ' Column 3 holds the decimal setting from cmbdecimal and column 4 always starts at 0. The
         ' send routine reads both through Val, so an empty cell becomes 0.
-        Db2.Rows.Add(cmbbalanzanumber.Text, txtipadd.Text, cmbubicacion.Text, LdevoneINT(cmbdecimal.Text), 0)
-        SaveListBal(Val(LblProfile.Tag))
+        Dim nrow As Integer = Db2.Rows.Add(cmbbalanzanumber.Text, txtipadd.Text, cmbubicacion.Text, LdevoneINT(cmbdecimal.Text), 0)
+        If Not SaveListBal(Val(LblProfile.Tag)) Then
+            Db2.Rows.RemoveAt(nrow)
+            MsgBox("¡No se pudo guardar el listado de balanzas!", MsgBoxStyle.Exclamation, "Listado de Balanzas")
+            Exit Sub
+        End If
         tleditbal.Enabled = False
         tlsave.Enabled = False
         tlcancelsave.Enabled = False
@@ -417,6 +421,7 @@ Partial Public Class BalStreCon
             FileClose(1)
             Return True
         Catch ex As Exception
+            FileClose(1)
             Return False
         End Try
     End Function
