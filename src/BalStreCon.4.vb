@@ -35,7 +35,6 @@ Partial Public Class BalStreCon
             ' With neither file present, the function returns False and the grid has columns but
             ' no rows.
             If Not My.Computer.FileSystem.FileExists(Rut) Then Exit Function
-            My.Computer.FileSystem.DeleteFile(Rutbase)
             BaseOk = True
         End If
 
@@ -113,7 +112,6 @@ Partial Public Class BalStreCon
         If Not My.Computer.FileSystem.FileExists(Rut) Then
             Rut = Rutbase
             If Not My.Computer.FileSystem.FileExists(Rut) Then Exit Function
-            My.Computer.FileSystem.DeleteFile(Rutbase)
             BaseOk = True
         End If
 
@@ -326,8 +324,8 @@ Partial Public Class BalStreCon
 
         For inc = 0 To Dbhotkey.RowCount - 1
 
-            ' Rows up to index 112 are drawn, all on one page.
-            If inc > 112 Then Exit For
+            ' Rows up to index 111 are drawn, all on one page.
+            If inc > 111 Then Exit For
 
             rectProducto = New Rectangle(LeftMargin, YPos, ancho, alto)
             ev.Graphics.DrawString(Dbhotkey.Item(1, inc).Value.ToString.ToUpper, PrintFont, Brushes.Blue, rectProducto, centerMargin)
@@ -365,8 +363,8 @@ Partial Public Class BalStreCon
 
         For inc = 0 To Dbhotkey.RowCount - 1
 
-            ' Rows up to index 226 are drawn, all on one page.
-            If inc > 226 Then Exit For
+            ' Rows up to index 223 are drawn, all on one page.
+            If inc > 223 Then Exit For
 
             rectProducto = New Rectangle(LeftMargin, YPos, ancho, alto)
             ev.Graphics.DrawString(Dbhotkey.Item(1, inc).Value.ToString.ToUpper, PrintFont, Brushes.Blue, rectProducto, centerMargin)
@@ -404,14 +402,8 @@ Partial Public Class BalStreCon
 
         If ntipo = 1 Then
             sql = " where pmedida ='KG'"
-            If nfiltro = 1 Then
-                sql = sql & " and pdepaid=" & nfiltro
-            End If
         ElseIf ntipo = 2 Then
             sql = " where pmedida ='UNI'"
-            If nfiltro = 1 Then
-                sql = sql & " and pdepaid=" & nfiltro
-            End If
         End If
 
         ' A filter clause is joined with " and " after the measure clause, or opens with " where "
@@ -463,13 +455,9 @@ Partial Public Class BalStreCon
 
                         If Not YesIva Then
                             Dim NIva As Double = DevTaxNowValorDbl(DevTaxNameSTR(Val(MyData.Rows(incont)("piva").ToString)))
-                            ' The tax factor is built as text and parsed with Val, which always
-                            ' reads "." as the decimal point. For a rate of 21, Format gives
-                            ' "21,00" or "21.00" depending on locale; removing the comma gives
-                            ' "1.2100" or "1.21.00", and Val reads both as 1.21. A rate of 5
-                            ' becomes "05.00" and gives 1.05. This mapping depends on the
-                            ' two-digit format, so rates must stay below 100.
-                            precio = My_Formati(precio * Val("1." & Replace(Format(NIva, "00.00"), ",", "")), decTot, 0)
+                            ' The tax factor is 1 plus the rate divided by 100: a rate of 21
+                            ' gives 1.21 and a rate of 5 gives 1.05.
+                            precio = My_Formati(precio * (1 + NIva / 100), decTot, 0)
                         End If
 
                         ' Without activation (Ltrue False), only query rows 0 to 4 are listed
@@ -536,7 +524,7 @@ Partial Public Class BalStreCon
 
                 If Not YesIva Then
                     Dim NIva As Double = DevTaxNowValorDbl(DevTaxNameSTR(Val(MyData.Rows(0)("piva").ToString)))
-                    precio = My_Formati(precio * Val("1." & Replace(Format(NIva, "00.00"), ",", "")), decTot, 0)
+                    precio = My_Formati(precio * (1 + NIva / 100), decTot, 0)
                 End If
 
                 If Ltrue = False And row1 > 5 Then
@@ -547,6 +535,7 @@ Partial Public Class BalStreCon
                 Else
                     Db1.Rows.Add(MyData.Rows(row1)("pcode").ToString, MyData.Rows(row1)("pdescribe").ToString, MyData.Rows(row1)("pdepartamento").ToString, MyData.Rows(row1)("pdepaid").ToString, My_Formati(precio, decTot, 1), "", MyData.Rows(row1)("pmedida").ToString, Db1.Rows.Count + 1)
                 End If
+                bd = True
             End If
             CN_Close(CoN)
             Return bd

@@ -801,4 +801,31 @@ Public Class InventarioTests
             hCodiBool = antes
         End Try
     End Sub
+
+    <Fact>
+    Public Sub LasBalanzasCarganLosAccesosDirectosDeLaListaBaseYLaConservan()
+        Dim antes As Boolean = hCodiBool
+        Dim base As String = Carpeta & EmpFolder & "Servicios\Balhotkey1.cfg"
+        IO.Directory.CreateDirectory(Carpeta & EmpFolder & "Servicios")
+        IO.File.WriteAllLines(base, {"1001" & vbTab & "QUESO" & vbTab, "1002" & vbTab & "JAMON" & vbTab})
+        Dim teclas As Integer = -1
+        Try
+            hCodiBool = True
+            Quien_es = "25"
+            Ventanas.BalStreCon = Nothing
+            Dim d As New Dialogos With {.OtraVentana = Function(f)
+                                                            Dim b As BalStreCon = TryCast(f, BalStreCon)
+                                                            If b Is Nothing Then Return False
+                                                            teclas = b.Dbhotkey.RowCount
+                                                            b.Close()
+                                                            Return True
+                                                        End Function}
+            d.Ejecutar(Sub() Ventanas.Main.mnuenviarabalanzas.PerformClick())
+        Finally
+            hCodiBool = antes
+            Ventanas.BalStreCon = Nothing
+        End Try
+        Assert.Equal(2, teclas)
+        Assert.True(IO.File.Exists(base))
+    End Sub
 End Class
