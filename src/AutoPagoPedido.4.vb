@@ -395,7 +395,7 @@ Partial Public Class AutoPagoPedido
             ' This builds the divisor from the tax rate and extracts the tax from a tax-inclusive
             ' price. A 5% rate formats as "05.00", which becomes 1.05, and 12% becomes 1.12. A
             ' price of 112 at 12% is stored as 100.
-            MiPrecio1 = My_Formati(MiPrecio1 / Val("1." & Replace(Format(MiTaxNow, "00.00"), ",", "")), decTot, 0)
+            MiPrecio1 = My_Formati(MiPrecio1 / Val("1." & Replace(Replace(Format(MiTaxNow, "00.00"), ",", ""), ".", "")), decTot, 0)
         End If
 
 

@@ -234,9 +234,9 @@ Partial Public Class AutoPagoPedido
         totaliva4 = My_Formati(totaliva4 - DescuentosHechosenBase(3), decTot, 0)
         otraimp = My_Formati(otraimp - DescuentosHechosenBase(4), decTot, 0)
         'acumulado del iva (.iMP)
-        Dim v1 As Double = My_Formati(totaliva1 * Val("0." & Replace(Format(Iva1, "00.00"), ",", "")), decTot, 0)
-        Dim v2 As Double = My_Formati(totaliva2 * Val("0." & Replace(Format(Iva2, "00.00"), ",", "")), decTot, 0)
-        Dim v3 As Double = My_Formati(totaliva3 * Val("0." & Replace(Format(Iva3, "00.00"), ",", "")), decTot, 0)
+        Dim v1 As Double = My_Formati(totaliva1 * Val("0." & Replace(Replace(Format(Iva1, "00.00"), ",", ""), ".", "")), decTot, 0)
+        Dim v2 As Double = My_Formati(totaliva2 * Val("0." & Replace(Replace(Format(Iva2, "00.00"), ",", ""), ".", "")), decTot, 0)
+        Dim v3 As Double = My_Formati(totaliva3 * Val("0." & Replace(Replace(Format(Iva3, "00.00"), ",", ""), ".", "")), decTot, 0)
         '2.4
 
         Dim SubTotalNK As Double = My_Formati((totaliva1 + totaliva2 + totaliva3 + totaliva4), decTot, 0)

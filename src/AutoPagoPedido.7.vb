@@ -66,10 +66,10 @@ Partial Public Class AutoPagoPedido
                         ' tax-included values go only into the last price columns.
                         If PvpEnOtraMOneda Then
                             lp = PriceInDifMoneyDownS(lp, DevMonedaValorcambioDeCobroDBL(Monex1.ToString))
-                            ' The tax rate is written as "00.00", its comma dropped and "1." put
-                            ' in front, giving a multiplier. For example, a rate of 16 gives
+                            ' The tax rate is written as "00.00", its comma or dot dropped and "1."
+                            ' put in front, giving a multiplier. For example, a rate of 16 gives
                             ' "16,00", then "1600", then "1.1600", which is 1.16.
-                            If YesIva Then lp = My_Formati(lp * Val("1." & Replace(Format(DevTaxNowValorDbl(ivaNames), "00.00"), ",", "")), decTot, False)
+                            If YesIva Then lp = My_Formati(lp * Val("1." & Replace(Replace(Format(DevTaxNowValorDbl(ivaNames), "00.00"), ",", ""), ".", "")), decTot, False)
                             ' The subtotal uses the rounded unit price times the quantity. It is
                             ' not rounded again here.
                             lst = lp * LcantP

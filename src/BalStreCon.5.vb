@@ -55,7 +55,7 @@ Partial Public Class BalStreCon
                     Dim tx As Double = DevTaxNowValorDbl(DevTaxNameSTR(Val(MyData.Rows(0).Item("piva").ToString)))
                     ' Builds the multiplier from the tax percent. For example, 12 gives "12.00",
                     ' then "1.1200", which is 1.12. Tax is added only when YesIva is False.
-                    nvalorItem = My_Formati(nvalorItem * Val("1." & Replace(Format(tx, "00.00"), ",", "")), decTot, 0)
+                    nvalorItem = My_Formati(nvalorItem * Val("1." & Replace(Replace(Format(tx, "00.00"), ",", ""), ".", "")), decTot, 0)
                 End If
 
                 cade = MyData.Rows(0).Item("pdescribe").ToString & "|" & _
