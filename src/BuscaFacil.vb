@@ -76,7 +76,15 @@ Public Class BuscaFacil
         ' Styles are cleared as well as controls because every loader adds four column styles and
         ' one style per row; without this they would pile up.
         TblContornosPrincipal.RowCount = 0
+        Dim viejos(TblContornosPrincipal.Controls.Count - 1) As Control
+        TblContornosPrincipal.Controls.CopyTo(viejos, 0)
         TblContornosPrincipal.Controls.Clear()
+        For Each viejo As Control In viejos
+            For Each hijo As Control In viejo.Controls
+                If TypeOf hijo Is PictureBox AndAlso CType(hijo, PictureBox).Image IsNot Nothing Then CType(hijo, PictureBox).Image.Dispose()
+            Next
+            viejo.Dispose()
+        Next
         TblContornosPrincipal.RowStyles.Clear()
         TblContornosPrincipal.ColumnStyles.Clear()
     End Sub
@@ -157,6 +165,7 @@ Public Class BuscaFacil
             CN_Close(CoN)
         Catch ex As Exception
             CN_Close(CoN)
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, Me.Text)
         End Try
         Dim totalItems As Integer = listItem.Count
         Dim itemsPerRow As Integer = 4
@@ -216,6 +225,7 @@ Public Class BuscaFacil
             CN_Close(CoN)
         Catch ex As Exception
             CN_Close(CoN)
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, Me.Text)
         End Try
         Dim totalItems As Integer = listItem.Count
         Dim itemsPerRow As Integer = 4
@@ -289,6 +299,7 @@ Public Class BuscaFacil
             CN_Close(CoN)
         Catch ex As Exception
             CN_Close(CoN)
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, Me.Text)
         End Try
         Dim totalItems As Integer = listItem.Count
         Dim itemsPerRow As Integer = 4
