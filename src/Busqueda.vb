@@ -95,6 +95,7 @@ Public Class Busqueda
         numcol += 1
         db1.Columns.Add(numcol, "Costo")
         numcol += 1
+        If Me.Tag <> "28" Then db1.Columns(numcol - 1).Visible = False
         db1.Columns.Add(numcol, "Estantería")
         numcol += 1
         db1.Columns.Add(numcol, "Moneda")
@@ -143,7 +144,7 @@ Public Class Busqueda
                 ' "+" counts as a separator, so "tornillo+acero" and "tornillo acero" are both two
                 ' words, and each must appear in the description. Empty entries from repeated
                 ' spaces are skipped but keep their index, so "a  b" yields @p0 and @p2.
-                Dim slo() As String = Split(Replace(Trim(bfind), "+", " "), " ")
+                Dim slo() As String = Split(Trim(Replace(bfind, "+", " ")), " ")
                 Dim slx As Integer
                 Dim wh1 As String = ""
                 For slx = 0 To UBound(slo)
@@ -162,7 +163,7 @@ Public Class Busqueda
                 ' department, and the third and later ones extras, all as "contains". E.g. "cable
                 ' electric 2mm" looks for "cable" in pdescribe, "electric" in pdepartamento and
                 ' "2mm" in pextras.
-                Dim slz() As String = Split(Replace(Trim(bfind), "+", " "), " ")
+                Dim slz() As String = Split(Trim(Replace(bfind, "+", " ")), " ")
                 Dim slx As Integer
                 Dim wh1 As String = ""
                 For slx = 0 To UBound(slz)
@@ -200,6 +201,8 @@ Public Class Busqueda
             ' The grid is cleared only after Fill succeeds. If the query throws, the Catch closes
             ' the connection and the previous results stay on screen.
             db1.Rows.Clear()
+            lblsel.Text = ""
+            TlSeeSucursal.Enabled = False
             lblrightb.Visible = False
             ' Price headers follow the currency chosen in lblmoneda, replacing the base currency
             ' set by MiLocalConfig.
@@ -387,7 +390,7 @@ Public Class Busqueda
                     Exit Sub
                 End If
                 Dim myres As Boolean = BalStreCon.BuscarProductoAqui(abuscar)
-                If myres = True Then MsgBox("¡Agregado el Producto " & db1.Item(2, slrow).Value & "!", vbInformation, "Vinculación Satisfactoria")
+                If myres = True Then MsgBox("¡Agregado el Producto " & db1.Item(1, slrow).Value & "!", vbInformation, "Vinculación Satisfactoria")
             Case "HTablas"
                 Htabla.lbltablecontrol.Text = db1.Item(1, slrow).Value.ToString
                 Htabla.lbltablecontrol.Tag = abuscar
@@ -476,11 +479,12 @@ Public Class Busqueda
         sfd.Filter = "Archivo de Excel (*.csv) |*.csv| Archivo de texto delimitado por tabulaciones (*.txt) |*.txt"
         Try
             If sfd.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                ' Both file types are written with a tab delimiter. Any failure is swallowed
-                ' without a message.
+                ' Both file types are written with a tab delimiter. Any failure is shown to the
+                ' user.
                 ExportarReporteS(db1, "Lista de Productos, Discriminados por " & lblopcionbuscar.Text, sfd.FileName, "", vbTab, True)
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, vbExclamation, "Exportar Listado de Busqueda")
         End Try
     End Sub
 
@@ -584,7 +588,7 @@ Public Class Busqueda
         End Try
     End Sub
     ''' <summary>
-    ''' Fallback layout: every column is 100 wide and visible, and the default search mode is
+    ''' Fallback layout: every column is 100 wide and visible (Costo only for Tag "28"), and the default search mode is
     ''' cleared.
     ''' </summary>
     Public Sub Prepararlas()
@@ -593,7 +597,7 @@ Public Class Busqueda
             cVar = 0
             For cVar = 0 To db1.Columns.Count - 1
                 db1.Columns(cVar).Width = 100
-                db1.Columns(cVar).Visible = True
+                db1.Columns(cVar).Visible = Not (Me.Tag <> "28" And db1.Columns(cVar).HeaderText = "Costo")
             Next
             DejarPredefinidaLaBusquedaPorToolStripMenuItem.CheckState = (CheckState.Unchecked)
             soplin = ""
@@ -705,6 +709,8 @@ Public Class Busqueda
         TextBox1.Enabled = True
         Label2.Text = ""
         db1.Rows.Clear()
+        lblsel.Text = ""
+        TlSeeSucursal.Enabled = False
         TextBox1.Clear()
         TextBox1.Focus()
         If eswich = 0 Then
