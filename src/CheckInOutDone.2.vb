@@ -191,8 +191,9 @@ Partial Public Class CheckInOutDone
                 ' Conversion runs only when the plan's currency differs from the billing currency,
                 ' and precio2 is converted only when it is above 0.
                 If lblMonedaFact.Text <> DevMonedaSTR(monplan) Then
-                    precio1 = PriceInDifMoneyUPS(precio1, factortax)
-                    If precio2 > 0 Then precio2 = PriceInDifMoneyUPS(precio2, factortax)
+                    Dim factorplan As Double = DevMonedaValorcambioInternaDBL(DevMonedaSTR(monplan))
+                    precio1 = PriceInDifMoneyUPS(precio1, factorplan)
+                    If precio2 > 0 Then precio2 = PriceInDifMoneyUPS(precio2, factorplan)
                     precio1 = PriceInDifMoneyDownS(precio1, factortax)
                     If precio2 > 0 Then precio2 = PriceInDifMoneyDownS(precio2, factortax)
                 End If

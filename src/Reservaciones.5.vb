@@ -152,7 +152,7 @@ Partial Public Class Reservaciones
             If lblmoneoriginal1.Text = Mone.ToString Then
                 precion = PriceInDifMoneyDownS(precion, DevMonedaValorcambioInternaDBL(LblmonedaProceso.Text))
             Else
-                precion = PriceInDifMoneyUPS(precion, DevMonedaValorcambioInternaDBL(LblmonedaProceso.Text))
+                precion = PriceInDifMoneyDownS(PriceInDifMoneyUPS(precion, DevMonedaValorcambioInternaDBL(lblmoneoriginal1.Text)), DevMonedaValorcambioInternaDBL(LblmonedaProceso.Text))
             End If
         End If
         Dim subtotal As Double = 0

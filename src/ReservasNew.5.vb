@@ -442,7 +442,7 @@ Partial Public Class ReservasNew
                     Precio2 = CDbl(MyData.Rows(0)("pt2").ToString)
                 End If
 
-                tasaplanState = DevMonedaValorcambioInternaDBL(DevMonedaSTR(CInt(tasaplanState)))
+                If lblMonedaFact.Text <> DevMonedaSTR(pMoneda) Then tasaplanState = DevMonedaValorcambioInternaDBL(DevMonedaSTR(pMoneda))
                 Precio1 = PriceInDifMoneyUPS(Precio1, tasaplanState)
 
                 If Precio2 > 0 Then Precio2 = PriceInDifMoneyUPS(Precio2, tasaplanState)

@@ -195,6 +195,29 @@ Public Class HoteleriaTests
     End Sub
 
     <Fact>
+    Public Sub ElPrecioDelPlanEnOtraMonedaPasaALaMonedaDeLaCuenta()
+        Dim plan As Integer = HabitacionConPlan("PM-1", 1, 4, 10)
+        bd.Valor("UPDATE planes SET pmoneydif=1 WHERE pidplan=" & plan)
+        Dim idh As Integer = Huesped("HUESPED DIVISA", "PM700")
+        Dim cta As Integer = Reserva(1, 4, plan, idh, 2, 400)
+        Dim antes() As Object = {PvpEnOtraMOneda, Vmonexa1, Monex1.ToString}
+        Try
+            PvpEnOtraMOneda = True : Vmonexa1 = 40 : Monex1.Length = 0 : Monex1.Append("USD")
+            Dim c As CheckInOutDone = Ventanas.CheckInOutDone
+            Dim d As New Dialogos
+            d.Ejecutar(Sub()
+                           c.PreparaEntornoCheckINOut(cta, idh, 1)
+                           c.Show()
+                       End Sub)
+            ' A plan of 10 USD a night, at 40, is 400 a night in the account's main currency.
+            Assert.Equal(My_Formati(400, decTot, 1), c.TxtPrecioNoche.Text)
+        Finally
+            PvpEnOtraMOneda = CBool(antes(0)) : Vmonexa1 = CDbl(antes(1))
+            Monex1.Length = 0 : Monex1.Append(CStr(antes(2)))
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub LaCuentaSeFacturaDesdeLaReservaConSuPago()
         Dim plan As Integer = HabitacionConPlan("FA-1", 2, 6, 50)
         Dim idh As Integer = Huesped("HUESPED FACTURA", "FA400")
