@@ -92,7 +92,7 @@ Partial Public Class AdminProceso
         If tlsave.Enabled = True Then Exit Sub
         If Val(lblidcta.Text) = 0 Then Exit Sub
         'Agregar huespedes a la cuenta
-        If Val(lblhuespedrequier.Text) = Val(LblHuespedasign.Text) Then
+        If Val(lblhuespedrequier.Text) <= Val(LblHuespedasign.Text) Then
             MsgBox("¡Ya esta asignado el numero maximo de Huespedes en la Cuenta!", MsgBoxStyle.Exclamation, "Huespedes en cuenta " & lblhuespedrequier.Text & ", Incluidos: " & LblHuespedasign.Text)
             Exit Sub
         End If

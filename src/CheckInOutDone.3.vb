@@ -57,7 +57,7 @@ Partial Public Class CheckInOutDone
 
     Private Sub tladdhuespedes_Click(sender As Object, e As EventArgs) Handles tladdhuespedes.Click
         ' The limit is lblhuespedrequier, which SumarHUespedes sets to adults plus kids.
-        If Val(lblhuespedrequier.Text) = Val(LblHuespedasign.Text) Then
+        If Val(lblhuespedrequier.Text) <= Val(LblHuespedasign.Text) Then
             MsgBox("¡Ya esta asignado el numero maximo de Huespedes en la Cuenta!", vbExclamation, "Huespedes en cuenta " & lblhuespedrequier.Text & ", Incluidos: " & LblHuespedasign.Text)
             Exit Sub
         End If
@@ -89,6 +89,7 @@ Partial Public Class CheckInOutDone
         ' Field 6 equal to 1 marks a blocked guest, and field 7 holds the reason shown.
         If Val(laVar(6)) = 1 Then
             MsgBox("¡El Huesped presenta una Observación o Bloqueo motivado a:" & vbNewLine & laVar(7) & "!", vbExclamation, "Huesped con Observación")
+            lbladdidhuesped.Text = 0
             Exit Sub
         End If
         Dim tTipo As Integer = 0
