@@ -335,8 +335,8 @@ Partial Public Class AdminProceso
 
     Public Function Calcnoches(ByVal dInicio As Date, ByVal dFin As Date) As String
         Dim cuantos As Integer = 0
-        ' Whole days only: 2 days 23 hours counts as 2. The Mod 365 makes 400 days give 35.
-        cuantos = Str(DateDiff(DateInterval.Second, dInicio, dFin) \ 86400 Mod 365)
+        ' Whole days only: 2 days 23 hours counts as 2.
+        cuantos = Str(DateDiff(DateInterval.Second, dInicio, dFin) \ 86400)
         Dim bin As Integer = cuantos
         Return cuantos
     End Function

@@ -166,11 +166,11 @@ Partial Public Class CheckInOutDone
 
     Function Calcnoches(ByVal dInicio As Date, ByVal dFin As Date) As String
         Dim cNumNoches As Integer = 0
-        ' Whole days only: the seconds are integer-divided by 86400, then wrapped by Mod 365.
+        ' Whole days only: the seconds are integer-divided by 86400.
         ' Example: 10:00 on day 1 to 09:00 on day 3 is 169200 s, which gives 1 night. A 366-day
-        ' stay also gives 1. A checkout before check-in gives a negative count, which
+        ' stay gives 366. A checkout before check-in gives a negative count, which
         ' Calcularnoches then forces to 0.
-        cNumNoches = CInt(Str(DateDiff("s", dInicio, dFin) \ 86400 Mod 365))
+        cNumNoches = CInt(Str(DateDiff("s", dInicio, dFin) \ 86400))
         Dim iDd As Integer = cNumNoches
         Calcnoches = (cNumNoches)
     End Function
@@ -195,6 +195,7 @@ Partial Public Class CheckInOutDone
             ' the moment before the reload.
             LlenarHuespedes(Val(lblNroCuenta.Text))
             CheckStatusPasoAll()
+            HlLooks(False)
         End If
     End Sub
 
@@ -310,6 +311,7 @@ Partial Public Class CheckInOutDone
                 LlenarCars = sicorrecto
             Catch ex As Exception
                 CN_Close(Hotel.CoN)
+                MsgBox("No se pudieron cargar los vehiculos de la cuenta: " & ex.Message, vbExclamation, "Error de carga")
                 LlenarCars = False
             End Try
         End If

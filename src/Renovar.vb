@@ -35,9 +35,9 @@ Public Class Renovar
     Public Function Calcnoches(ByVal dInicio As DateTime, ByVal dFin As DateTime) As String
         Dim sRes As Integer
         Dim anos As Integer = 0
-        ' Integer division runs before Mod, so this counts whole 24-hour periods only; 129600
+        ' Integer division counts whole 24-hour periods only; 129600
         ' seconds (a day and a half) gives 1.
-        anos = Str(DateDiff("s", dInicio, dFin) \ 86400 Mod 365)
+        anos = Str(DateDiff("s", dInicio, dFin) \ 86400)
         sRes = anos
         Calcnoches = anos
     End Function

@@ -367,7 +367,7 @@ Partial Public Class Reservaciones
         ' are dropped. For example, 10 June 00:00 to 13 June 00:00 is 259200 s, which gives 3,
         ' while 2 days and 20 hours gives 2. A check-out before the check-in gives a negative
         ' count.
-        vd = Str(DateDiff("s", dInicio, dFin) \ 86400 Mod 365)
+        vd = Str(DateDiff("s", dInicio, dFin) \ 86400)
         Dim mystr As Integer = vd
         Return vd
     End Function

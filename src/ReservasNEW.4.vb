@@ -358,13 +358,12 @@ Partial Public Class ReservasNew
 
 
     ''' <summary>
-    ''' Counts whole 24-hour periods only: 172,800 seconds gives 2 and 172,799 gives 1. Mod binds
-    ''' looser than \, so the day count wraps at 365: a 366-day span gives 1.
+    ''' Counts whole 24-hour periods only: 172,800 seconds gives 2 and 172,799 gives 1.
     ''' </summary>
     Function Calcnoches(dInicio As Date, dFin As Date) As String
         Dim noches As Integer = 0
         ' Str gives a leading space for positive numbers. CInt accepts it.
-        noches = CInt(Str(DateDiff("s", dInicio, dFin) \ 86400 Mod 365))
+        noches = CInt(Str(DateDiff("s", dInicio, dFin) \ 86400))
         Dim pHoras As Integer = noches
         Return noches
     End Function
