@@ -130,6 +130,7 @@ Partial Public Class CheckInOutDone
         ev.Graphics.DrawString(ninfantes.Value, arialFont8B, Brushes.Blue, textRect, sFormat)
         ev.Graphics.DrawRectangle(Pens.Gray, TamCant - 2, topRef, ancho, 12)
 
+        arialFont6.Dispose()
         arialFont6 = New Font("Arial", 5, FontStyle.Regular)
 
         '''' Buscando datos del titular ---------
@@ -236,6 +237,7 @@ Partial Public Class CheckInOutDone
         ev.Graphics.DrawString(lbltelhuesp.Text, arialFont7, Brushes.Black, textRect, sFormat)
         ev.Graphics.DrawRectangle(Pens.Gray, leftMargin - 2, top, ancho, 15)
 
+        arialFont6.Dispose()
         arialFont6 = New Font("Arial", 6, FontStyle.Regular)
         ''''PARA EL  THIRD BLOQUESITO DE DATOS
 
@@ -243,6 +245,7 @@ Partial Public Class CheckInOutDone
         ancho = 400
         ' Values in the address block drop to 6 pt. The same variable is reused at 5 pt for the
         ' regulations text.
+        arialFont7.Dispose()
         arialFont7 = New Font("Arial", 6, FontStyle.Regular)
         leftMargin = ev.MarginBounds.Left - 70
 
@@ -270,6 +273,7 @@ Partial Public Class CheckInOutDone
         ev.Graphics.DrawString(dctudd + " - " + dstad, arialFont7, Brushes.Black, textRect, sFormat)
         ev.Graphics.DrawRectangle(Pens.Gray, leftMargin - 2, top, ancho, 15)
 
+        arialFont6.Dispose()
         arialFont6 = New Font("Arial", 8, FontStyle.Bold)
         yPos += 30
         ancho = 400
@@ -284,6 +288,7 @@ Partial Public Class CheckInOutDone
         top = CInt(yPos + arialFont6.GetHeight(ev.Graphics) + 1)
         yPos += arialFont8B.GetHeight(ev.Graphics)
 
+        arialFont6.Dispose()
         arialFont6 = New Font("Arial", 6, FontStyle.Bold)
         leftMargin = ev.MarginBounds.Left - 70
 
@@ -297,12 +302,13 @@ Partial Public Class CheckInOutDone
         ev.Graphics.DrawString(Strings.Left(dbhuespedes.Columns(3).HeaderText, 20), arialFont6, Brushes.Black, leftMargin, yPos)
 
         yPos += arialFont6.GetHeight(ev.Graphics)
+        arialFont7.Dispose()
         arialFont7 = New Font("Arial", 6, FontStyle.Regular)
         For i As Integer = 0 To Me.dbhuespedes.RowCount - 1
             leftMargin = ev.MarginBounds.Left - 70
             ' The row frame is ancho + 1 = 401 wide and spans all three columns.
             ev.Graphics.DrawRectangle(Pens.Gray, leftMargin - 2, yPos - 1, ancho + 1, arialFont6.GetHeight(ev.Graphics))
-            textRect = New Rectangle(CInt(leftMargin), CInt(yPos), CInt(leftMargin + 230), CInt(arialFont6.GetHeight(ev.Graphics) + 1))
+            textRect = New Rectangle(CInt(leftMargin), CInt(yPos), 230, CInt(arialFont6.GetHeight(ev.Graphics) + 1))
 
             ev.Graphics.DrawString(CStr(Me.dbhuespedes.Item(1, i).Value), arialFont7, Brushes.Black, textRect, sFormat2)
             leftMargin += 240
@@ -351,6 +357,7 @@ Partial Public Class CheckInOutDone
         ev.Graphics.DrawString("REGLAMENTO PARA EL USO DE LAS INSTALACIONES DEL HOTEL / REGULATION OF USE THE FACILITIES AT HOTEL", arialFont6, Brushes.DarkGray, leftMargin, yPos)
         yPos += arialFont6.GetHeight(ev.Graphics) + 3
 
+        arialFont7.Dispose()
         arialFont7 = New Font("Arial", 5, FontStyle.Regular)
 
         ' LeerContrato returns an empty string for a missing file or a read error. Either case
@@ -380,7 +387,17 @@ Partial Public Class CheckInOutDone
 
         yPos += arialFont8N.GetHeight(ev.Graphics) + 10
         ' The footer is placed 20 below the bottom margin, whatever yPos has reached.
-        ev.Graphics.DrawString("Sistemas DordaBex - Hotel  Versión 1.0.29 Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.dordabex.example", New Font("Arial", 6, FontStyle.Regular), Brushes.Black, leftMargin, ev.MarginBounds.Bottom + 20)
+        Dim pieFont As New Font("Arial", 6, FontStyle.Regular)
+        ev.Graphics.DrawString("Sistemas DordaBex - Hotel  Versión 1.0.29 Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.dordabex.example", pieFont, Brushes.Black, leftMargin, ev.MarginBounds.Bottom + 20)
+        pieFont.Dispose()
+        arialFont.Dispose()
+        arialFont8B.Dispose()
+        arialFont6.Dispose()
+        arialFont7.Dispose()
+        arialFont8N.Dispose()
+        Format.Dispose()
+        sFormat.Dispose()
+        sFormat2.Dispose()
         ' The whole card always fits on one page. There is never a second page.
         ev.HasMorePages = False
     End Sub
