@@ -36,7 +36,7 @@ Public Class ComandasAllRead
                 ' accounts of the table.
                 TipoGenera = nroCuenta
             End If
-            If Not GetAllCmdsOrders(NroPuestoMesaoBarra, TipoGenera, TipoPuestoSTR, nroCuenta) Then Exit Sub
+            If Not GetAllCmdsOrders(NroPuestoMesaoBarra, TipoGenera, TipoPuestoSTR, TipoGenera) Then Exit Sub
             Dim a As Short
             Dim AImp As Boolean = False
             Dim BImp As Boolean = False
@@ -1020,10 +1020,10 @@ Public Class ComandasAllRead
                 End If
                 Reportar_InformedeComandas(LaImpJ.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, True)
             End If
-            ' Incta is 0 here, so for table and counter types no account filter applies. Only
-            ' niditem, when given, narrows the reset. Matching rows go back to lcmdr '' and become
+            ' Incta is nroCuenta here, the same account filter the read used. niditem, when given,
+            ' narrows the reset further. Matching rows go back to lcmdr '' and become
             ' pending for EstructurarComandas again.
-            If SetChangeStateCmdsAnular(NitemSignedAfected, NroPuestoMesaoBarra, 0, TipoPuestoSTR) <> 0 Then
+            If SetChangeStateCmdsAnular(NitemSignedAfected, NroPuestoMesaoBarra, nroCuenta, TipoPuestoSTR) <> 0 Then
 
             End If
         Catch ex As Exception
