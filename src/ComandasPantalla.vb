@@ -96,6 +96,7 @@ Public Class ComandasPantalla
         If db1.Rows.Count < 1 Then Return
 
         If e.KeyChar = Chr(13) Then
+            If slrow >= db1.Rows.Count Then Return
             proceder()
         End If
     End Sub
