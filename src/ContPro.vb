@@ -163,7 +163,11 @@ Public Class ContPro
                 txtTarget.Text = array(0)
                 txtTarget2.Text = array(1)
                 txtTarget1.Text = array(2)
+                Dim oldImage As Image = pbTarget.Image
                 pbTarget.Image = Nothing
+                If oldImage IsNot Nothing Then
+                    oldImage.Dispose()
+                End If
                 ' Gray stays visible when the file is missing or fails to load.
                 pbTarget.BackColor = Color.Gray
                 If array.Length > 1 Then
@@ -198,5 +202,15 @@ Public Class ContPro
         If lblcod3.Text <> "" Then
             AsignarContorno(pbc3, lblcod3, lbldescribe3, lbldepart3)
         End If
+    End Sub
+
+    Private Sub ContPro_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        For Each pb As PictureBox In New PictureBox() {pbc1, pbc2, pbc3}
+            Dim oldImage As Image = pb.Image
+            pb.Image = Nothing
+            If oldImage IsNot Nothing Then
+                oldImage.Dispose()
+            End If
+        Next
     End Sub
 End Class
