@@ -35,6 +35,7 @@ Public Class CountryListFrm
 
         Dim lok As Boolean
         db1.Rows.Clear()
+        slrow = 0
         For n = 0 To dblist.Rows.Count - 1
             lok = False
             If licode = "" Then
@@ -120,6 +121,7 @@ Public Class CountryListFrm
             PrintLine(1, paisname)
             Return True
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
             Return False
         Finally
             FileClose(1)
@@ -168,8 +170,7 @@ Public Class CountryListFrm
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        ' The list may have been filtered down since slrow was set, so the row may no longer
-        ' exist.
+        ' A filter may have left no rows.
         If slrow >= db1.Rows.Count Then
             Exit Sub
         End If

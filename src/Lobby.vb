@@ -4,8 +4,8 @@
 ''' </summary>
 Public Class Lobby
     ''' <summary>
-    ''' Index of the selected grid row, used by Laccion1. The click and key handlers refresh it so
-    ''' it points into the rows currently listed.
+    ''' Index of the selected grid row, used by Laccion1. The click and key handlers refresh it, and
+    ''' each reload of the list sets it back to the first row.
     ''' </summary>
     Dim slrow As Integer 'control de la grilla
 
@@ -50,6 +50,7 @@ Public Class Lobby
         ' index 6 is filled in afterwards, so the values in Rows.Add must follow this exact order.
         Dim imgColct As New DataGridViewImageColumn
         whoe = 0 'Inicia el lobby para registros y reservaciones
+        slrow = 0
         Me.Text = "Lobby Principal - Reservas y Estatus"
 
         imgColct.Name = "0"
@@ -265,6 +266,7 @@ Public Class Lobby
         Dim imgColct As New DataGridViewImageColumn
         Dim imgColch As New DataGridViewImageColumn
         whoe = 1 'Inicia el lobby para habitaciones
+        slrow = 0
         Me.Text = "Lobby Principal - Habitaciones y Cuentas"
 
         imgColct.Name = "0"
