@@ -185,7 +185,9 @@ Public Class Delivery
             Call CN_Close(CoN)
             Return retu
         Catch ex As Exception
+            If op Then LblIdCl.Text = 0
             CN_Close(CoN)
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Clientes")
             Return False
         End Try
     End Function
@@ -229,7 +231,7 @@ Public Class Delivery
     Private Sub btnprint_Click(sender As Object, e As EventArgs) Handles btnprint.Click
         ' Nothing is printed until Hacer has moved the status off "Nuevo".
         If lblestatus.Text = "Nuevo" Then Exit Sub
-        If ImpPreFactura.ToString = Nothing Then
+        If PFiscal <> True AndAlso ImpPreFactura.ToString = Nothing Then
             MsgBox("¡No se ha detectado impresora para Pre-Facturas!", MsgBoxStyle.Critical, "Pre-Facturación")
             Exit Sub
         End If
