@@ -1,6 +1,7 @@
 Public Class EditAreas
     Private aCtionTo As Integer
     Private slrow As Integer
+    Private sNombreOrig As String = ""
 
 #Region "MIS SUBS"
     ''' <summary>
@@ -207,7 +208,7 @@ Public Class EditAreas
             ' text. Delete and update match on the name the same way.
             sSQL = "INSERT INTO areatables (aanombre,amesadesde,amesahasta,abarradesde,abarrahasta) VALUES('" & Replace(txdes.Text.ToUpper, "'", "") & "'," & ndesde.Value & "," & nhasta.Value & "," & nbarradesde.Value & "," & nbarrahasta.Value & ");"
         Else
-            sSQL = "UPDATE areatables SET aanombre='" & Replace(txdes.Text.ToUpper, "'", "") & "',amesadesde=" & ndesde.Value & ",amesahasta=" & nhasta.Value & ",abarradesde=" & nbarradesde.Value & ",abarrahasta=" & nbarrahasta.Value & " where aanombre ='" & Replace(txdes.Text, "'", "") & "';"
+            sSQL = "UPDATE areatables SET aanombre='" & Replace(txdes.Text.ToUpper, "'", "") & "',amesadesde=" & ndesde.Value & ",amesahasta=" & nhasta.Value & ",abarradesde=" & nbarradesde.Value & ",abarrahasta=" & nbarrahasta.Value & " where aanombre ='" & Replace(sNombreOrig, "'", "") & "';"
         End If
         ' On failure the form stays in save mode with the fields filled, so the user can correct
         ' them and save again.
@@ -233,6 +234,7 @@ Public Class EditAreas
         Me.Close()
     End Sub
     Private Sub btncancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btncancel.Click
+        Call CArgaLinea()
         Limpiarctrls()
         txdes.Text = ""
         btnnew.Enabled = True
@@ -251,6 +253,7 @@ Public Class EditAreas
             Exit Sub
         End If
         aCtionTo = 1 'editar
+        sNombreOrig = txdes.Text
         btnnew.Enabled = False
         btnsave.Enabled = True
         btncancel.Enabled = True
@@ -261,7 +264,7 @@ Public Class EditAreas
             LVw1.Items.Clear()
         Else
             ' Removing the row being edited keeps wherekow from finding this area's own values as
-            ' duplicates on save; the list is reloaded only after a successful save.
+            ' duplicates on save; the list is reloaded after a successful save or a cancel.
             LVw1.Items.RemoveAt(slrow)
         End If
         LVw1.Enabled = False
