@@ -74,6 +74,9 @@ Public Class EditChangeHabit
             SumarReservacion()
         Catch ex As Exception
             CN_Close(CoN)
+            dbreser.Rows.Clear()
+            SumarReservacion()
+            MsgBox("No se pudieron cargar las habitaciones reservadas: " & ex.Message, MsgBoxStyle.Critical, "Error")
         End Try
     End Sub
 
