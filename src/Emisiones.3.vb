@@ -194,6 +194,7 @@ Partial Public Class Emisiones
         lblPorcenDescGlogalNCD.Text = lblPorcenDescGlogalFCT.Text
         LblPorser.Text = lblprr.Text
         LblPedidoE.Text = 0
+        Dim TasaSinRegistro As Boolean = False
         If opcionalTodos = True Then
             For i1 As Integer = 0 To db1.Rows.Count - 1
                 Dim mxitaxGrids As Double = 0
@@ -222,6 +223,7 @@ Partial Public Class Emisiones
                 If flagMessage = True Then
                     MsgBox("¡No está registrado el valor del " & IVApais.ToString & " " & mxitaxGrids & "!", MsgBoxStyle.Exclamation, IVApais.ToString & " Incorrecto")
                     btnAplicar.Enabled = False
+                    TasaSinRegistro = True
                     Exit For
                 End If
                 ' Each copied line enters the note with 0 in column 18, and the invoice line
@@ -290,6 +292,7 @@ Partial Public Class Emisiones
             AutosumaNotaCredito()
         End If
         PrepararParametrosDevol(lcondicion.Text)
+        If TasaSinRegistro = True Then btnAplicar.Enabled = False
     End Sub
     ''' <summary>
     ''' Fills the payout choices. Cash sales offer stored credit in each configured currency, but
