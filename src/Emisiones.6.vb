@@ -117,6 +117,8 @@ Partial Public Class Emisiones
             ''
             If save1.ShowDialog() = DialogResult.OK Then
                 filename1 = save1.FileName
+            Else
+                Exit Function
             End If
             ''
             Dim LaFacturaEnBytes As New FctDigital
@@ -131,6 +133,7 @@ Partial Public Class Emisiones
             End If
 
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Descargar Documento en PDF")
             PDFDownLoad = False
         End Try
         ''
@@ -150,11 +153,13 @@ Partial Public Class Emisiones
 
             If save1.ShowDialog() = DialogResult.OK Then
                 filename1 = save1.FileName
+            Else
+                Exit Function
             End If
             ''
             Dim LaFacturaEnXLM As New FctDigital
             Dim Elres As Boolean
-            Elres = LaFacturaEnXLM.Descargar_Documento(ImpFact.ToString, filename1, "", ltipo.Text, lctrl.Text, ldoc.Text, "pdf") 'OJOS CON EL LCTRL.TEXT, es el PDF o El XML
+            Elres = LaFacturaEnXLM.Descargar_Documento(ImpFact.ToString, filename1, "", ltipo.Text, lctrl.Text, ldoc.Text, "xml") 'OJOS CON EL LCTRL.TEXT, es el PDF o El XML
             ''
             If Elres Then
                 MsgBox("Documento XML Descargado Satisfactoriamente en la Ruta (" & filename1 & ")", MsgBoxStyle.Information, "Documento " & ldoc.Text & " Satisfactorio")
@@ -164,6 +169,7 @@ Partial Public Class Emisiones
             End If
 
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Descargar Documento en XML")
             XMLDownLoad = False
         End Try
         ''
@@ -313,6 +319,7 @@ Partial Public Class Emisiones
         ' The visible rate changes only when the document is billed in Monex1.
         If lblmoneda.Text = Monex1.ToString Then lbltasacambio1.Text = lblvtasaCambioX.Text
         AutosumaEmisiones()
+        ReajustarLosPreciosaxNewTasa = True
     End Function
 
 End Class
