@@ -85,6 +85,12 @@ Partial Public Class Emisiones
 				MyAdapter.Fill(MyData)
 				' The grid is cleared only after Fill succeeds, so a failed query keeps the old
 				' rows. A conversion error inside the loop leaves only the rows added so far.
+				For Each oldRow As System.Windows.Forms.DataGridViewRow In DbPagos.Rows
+					If oldRow.IsNewRow Then Continue For
+					Dim oldImg As System.Drawing.Image = TryCast(oldRow.Cells(0).Value, System.Drawing.Image)
+					oldRow.Cells(0).Value = Nothing
+					If oldImg IsNot Nothing Then oldImg.Dispose()
+				Next
 				DbPagos.Rows.Clear()
 				If MyData.Rows.Count > 0 Then
 					Dim a As Integer
@@ -185,7 +191,7 @@ Partial Public Class Emisiones
 			DbPagos.Rows.RemoveAt(Slrow3) : borrado = True
 		Else
 			borrado = Inst_Borrar_Pago(Val(DbPagos.Item(7, Slrow3).Value), Val(DbPagos.Item(24, Slrow3).Value))
-			If Val(DbPagos.Item(13, Slrow3).Value) > 0 Then
+			If borrado = True AndAlso Val(DbPagos.Item(13, Slrow3).Value) > 0 Then
 				Dim nexo As Boolean = True
 				If CBool(DbPagos.Item(14, Slrow3).Value) = True Then nexo = False
 				' The bank entry is posted with its side flipped from column 14, so a debit line

@@ -47,6 +47,11 @@ Partial Public Class PagoNew
 
             ' The grid is cleared only after Fill succeeds. If the query fails, the rows already
             ' shown stay.
+            For Each oldRow As DataGridViewRow In DbPagos.Rows
+                Dim oldImg As Image = TryCast(oldRow.Cells(0).Value, Image)
+                oldRow.Cells(0).Value = Nothing
+                If oldImg IsNot Nothing Then oldImg.Dispose()
+            Next
             DbPagos.Rows.Clear()
             If MyData.Rows.Count > 0 Then
                 For i = 0 To MyData.Rows.Count - 1
