@@ -119,7 +119,7 @@ Partial Public Class Espreports
                 sb.Append("<tr><td align='right'>" & RventasNew.LblTit22.Text & " " & RventasNew.Lblmoneda.Text & "</td><td align='right'>" & RventasNew.LblCampo22.Text & "</td></tr>")
 
                 sb.Append("<tr><td align='right'>" & RventasNew.LblTit23.Text & " " & RventasNew.Lblmoneda.Text & "</td><td align='right'>" & RventasNew.LblCampo23.Text & "</td></tr>")
-                sb.Append("<tr><td align='right'>" & RventasNew.LblTit23.Text & " " & RventasNew.Lblmoneda.Text & "</td><td align='right'>" & RventasNew.LblCampo24.Text & "</td></tr>")
+                sb.Append("<tr><td align='right'>" & "Total General + IGTF" & " " & RventasNew.Lblmoneda.Text & "</td><td align='right'>" & RventasNew.LblCampo24.Text & "</td></tr>")
 
 
                 sb.Append("</table>")
@@ -156,12 +156,13 @@ Partial Public Class Espreports
                 sb.Append("<tr><td align='right'>" & RventasNew.lt16.Text & " " & RventasNew.Lblmoneda.Text & "</td><td align='right'>" & RventasNew.lte16.Text & "</td></tr>")
                 sb.Append("</table>")
 
-                ' Close and Dispose run only on this branch, after every label has been read.
-                ' Moving them above the reads would leave nothing to read.
-                RventasNew.Close()
-                RventasNew.Dispose()
             End If
         End If
+
+        ' Close and Dispose run after every label has been read, whether or not the load succeeded.
+        ' Moving them above the reads would leave nothing to read.
+        RventasNew.Close()
+        RventasNew.Dispose()
 
         ' This can return the financial tables alone when the sales load fails or finds no rows.
         Return sb.ToString()
@@ -198,7 +199,7 @@ Partial Public Class Espreports
         ' Zero rows cannot reach this point because of the guard above, so f is at least 0.
         Dim f As Integer = BalanceEmpresa.db1.RowCount - 1
         For i = 0 To f
-            sb.Append("<td>" & i + 1 & "</td> <td align='right'>" & BalanceEmpresa.db1.Item(0, i).Value & "</td><td align='right'>" & BalanceEmpresa.db1.Item(1, i).Value & "</td><td align='right'>" & BalanceEmpresa.db1.Item(2, i).Value & "</td></tr>")
+            sb.Append("<tr><td>" & i + 1 & "</td> <td align='right'>" & BalanceEmpresa.db1.Item(0, i).Value & "</td><td align='right'>" & BalanceEmpresa.db1.Item(1, i).Value & "</td><td align='right'>" & BalanceEmpresa.db1.Item(2, i).Value & "</td></tr>")
         Next
 
         ' The totals are taken from BalanceEmpresa's labels, not summed here. They show whatever
@@ -235,7 +236,11 @@ Partial Public Class Espreports
         End If
 
         ' Lreports.Dbh is read only after both loads above.
-        If Lreports.Dbh.RowCount = 0 Then Return ""
+        If Lreports.Dbh.RowCount = 0 Then
+            Lreports.Close()
+            Lreports.Dispose()
+            Return ""
+        End If
 
         sb.Length = 0
         sb.Append("<h2 style=""color:#039"">Reporte de Ventas por Departamentos</h2>")
@@ -275,7 +280,11 @@ Partial Public Class Espreports
     Public Function RepWeb_ProdAgotados() As String
 
         If aloma.Rep_Product_VenceAgota_list(0) = False Then Return ""
-        If Lreports.Dbh.RowCount = 0 Then Return ""
+        If Lreports.Dbh.RowCount = 0 Then
+            Lreports.Close()
+            Lreports.Dispose()
+            Return ""
+        End If
 
         Dim sb As New System.Text.StringBuilder()
         sb.Length = 0

@@ -15,7 +15,7 @@ Partial Public Class Espreports
         Else
             ' An empty grid gives an empty string, so callers can leave the section out of the
             ' notice.
-            If Lreports.Dbh.RowCount = 0 Then Return ""
+            If Lreports.Dbh.RowCount = 0 Then Lreports.Close() : Lreports.Dispose() : Return ""
 
             Dim cadena1 As New System.Text.StringBuilder
             cadena1.Length = 0
@@ -52,7 +52,7 @@ Partial Public Class Espreports
             Return ""
         Else
 
-            If Lreports.Dbh.RowCount = 0 Then Return ""
+            If Lreports.Dbh.RowCount = 0 Then Lreports.Close() : Lreports.Dispose() : Return ""
 
             Dim cadena1 As New System.Text.StringBuilder
             cadena1.Length = 0
@@ -91,7 +91,7 @@ Partial Public Class Espreports
         If aloma.Rep_PorLugares(Main.lblfecaja.Text, Main.lblfecaja.Text) = False Then
             Return ""
         Else
-            If Lreports.Dbh.RowCount = 0 Then Return ""
+            If Lreports.Dbh.RowCount = 0 Then Lreports.Close() : Lreports.Dispose() : Return ""
 
             Dim cadena1 As New System.Text.StringBuilder
             cadena1.Length = 0
