@@ -337,7 +337,7 @@ Partial Public Class Espreports
                                 "<td align='left'>" & Mone.ToString & "</td><td align='right'>" & My_Formati(vp1, decTot, 1) & "</td></tr>", "", Tamaño.Small1, False, "")
                 ic += 1
             End If
-            If IsNumeric(caja(3)) Then vp1 = caja(3)
+            If IsNumeric(caja(3)) Then vp1 = caja(3) Else vp1 = 0
             If vp1 > 0 Then
                 vn2 = vp1
                 tsm1 += vp1
@@ -345,7 +345,7 @@ Partial Public Class Espreports
                                 "<td align='left'>" & Monex1.ToString & "</td><td align='right'>" & My_Formati(vp1, decTot, 1) & "</td></tr>", "", Tamaño.Small1, False, "")
                 ic += 1
             End If
-            If IsNumeric(caja(4)) Then vp1 = caja(4)
+            If IsNumeric(caja(4)) Then vp1 = caja(4) Else vp1 = 0
             If vp1 > 0 Then
                 vp2 = vp1
                 tsm2 += vp1
@@ -353,63 +353,63 @@ Partial Public Class Espreports
                                 "<td align='left'>" & Monex2.ToString & "</td><td align='right'>" & My_Formati(vp1, decTot, 1) & "</td></tr>", "", Tamaño.Small1, False, "")
                 ic += 1
             End If
-            If IsNumeric(caja(5)) Then vp1 = caja(5)
+            If IsNumeric(caja(5)) Then vp1 = caja(5) Else vp1 = 0
             If vp1 > 0 Then
                 tsu += vp1
                 rhtm_1.PrintHTM("<tr><td>" & ic + 1 & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(2) & "</td>" & _
                                 "<td align='left'>" & Mone.ToString & "</td><td align='right'>" & My_Formati(vp1, decTot, 1) & "</td></tr>", "", Tamaño.Small1, False, "")
                 ic += 1
             End If
-            If IsNumeric(caja(6)) Then vp1 = caja(6)
+            If IsNumeric(caja(6)) Then vp1 = caja(6) Else vp1 = 0
             If vp1 > 0 Then
                 tsm1 += vp1
                 rhtm_1.PrintHTM("<tr><td>" & ic + 1 & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(2) & "</td>" & _
                                 "<td align='left'>" & Monex1.ToString & "</td><td align='right'>" & My_Formati(vp1, decTot, 1) & "</td></tr>", "", Tamaño.Small1, False, "")
                 ic += 1
             End If
-            If IsNumeric(caja(7)) Then vp1 = caja(7)
+            If IsNumeric(caja(7)) Then vp1 = caja(7) Else vp1 = 0
             If vp1 > 0 Then
                 tsm2 += vp1
                 rhtm_1.PrintHTM("<tr><td>" & ic + 1 & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(2) & "</td>" & _
                                 "<td align='left'>" & Monex2.ToString & "</td><td align='right'>" & My_Formati(vp1, decTot, 1) & "</td></tr>", "", Tamaño.Small1, False, "")
                 ic += 1
             End If
-            If IsNumeric(caja(8)) Then vp1 = caja(8)
+            If IsNumeric(caja(8)) Then vp1 = caja(8) Else vp1 = 0
             If vp1 > 0 Then
                 tsu += vp1
                 rhtm_1.PrintHTM("<tr><td>" & ic + 1 & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(3) & "</td>" & _
                                 "<td align='left'>" & Mone.ToString & "</td><td align='right'>" & My_Formati(vp1, decTot, 1) & "</td></tr>", "", Tamaño.Small1, False, "")
                 ic += 1
             End If
-            If IsNumeric(caja(9)) Then vp1 = caja(9)
+            If IsNumeric(caja(9)) Then vp1 = caja(9) Else vp1 = 0
             If vp1 > 0 Then
                 tsm1 += vp1
                 rhtm_1.PrintHTM("<tr><td>" & ic + 1 & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(3) & "</td>" & _
                                 "<td align='left'>" & Monex1.ToString & "</td><td align='right'>" & My_Formati(vp1, decTot, 1) & "</td></tr>", "", Tamaño.Small1, False, "")
                 ic += 1
             End If
-            If IsNumeric(caja(10)) Then vp1 = caja(10)
+            If IsNumeric(caja(10)) Then vp1 = caja(10) Else vp1 = 0
             If vp1 > 0 Then
                 tsm2 += vp1
                 rhtm_1.PrintHTM("<tr><td>" & ic + 1 & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(3) & "</td>" & _
                                 "<td align='left'>" & Monex2.ToString & "</td><td align='right'>" & My_Formati(vp1, decTot, 1) & "</td></tr>", "", Tamaño.Small1, False, "")
                 ic += 1
             End If
-            If IsNumeric(caja(11)) Then vp1 = caja(11)
+            If IsNumeric(caja(11)) Then vp1 = caja(11) Else vp1 = 0
             If vp1 > 0 Then
                 tsu += vp1
                 rhtm_1.PrintHTM("<tr><td>" & ic + 1 & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(4) & "</td>" & _
                                 "<td align='left'>" & Mone.ToString & "</td><td align='right'>" & My_Formati(vp1, decTot, 1) & "</td></tr>", "", Tamaño.Small1, False, "")
                 ic += 1
             End If
-            If IsNumeric(caja(12)) Then vp1 = caja(12)
+            If IsNumeric(caja(12)) Then vp1 = caja(12) Else vp1 = 0
             If vp1 > 0 Then
                 tsm1 += vp1
                 rhtm_1.PrintHTM("<tr><td>" & ic + 1 & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(4) & "</td>" & _
                                 "<td align='left'>" & Monex1.ToString & "</td><td align='right'>" & My_Formati(vp1, decTot, 1) & "</td></tr>", "", Tamaño.Small1, False, "")
                 ic += 1
             End If
-            If IsNumeric(caja(13)) Then vp1 = caja(13)
+            If IsNumeric(caja(13)) Then vp1 = caja(13) Else vp1 = 0
             If vp1 > 0 Then
                 tsm2 += vp1
                 rhtm_1.PrintHTM("<tr><td>" & ic + 1 & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(4) & "</td>" & _
@@ -417,21 +417,21 @@ Partial Public Class Espreports
                 ic += 1
             End If
             'En Pago Movil
-            If IsNumeric(caja(19)) Then vp1 = caja(19)
+            If IsNumeric(caja(19)) Then vp1 = caja(19) Else vp1 = 0
             If vp1 > 0 Then
                 tsu += vp1
                 rhtm_1.PrintHTM("<tr><td>" & ic + 1 & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(4) & "</td>" & _
                                 "<td align='left'>" & Mone.ToString & "</td><td align='right'>" & My_Formati(vp1, decTot, 1) & "</td></tr>", "", Tamaño.Small1, False, "")
                 ic += 1
             End If
-            If IsNumeric(caja(20)) Then vp1 = caja(20)
+            If IsNumeric(caja(20)) Then vp1 = caja(20) Else vp1 = 0
             If vp1 > 0 Then
                 tsm1 += vp1
                 rhtm_1.PrintHTM("<tr><td>" & ic + 1 & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(4) & "</td>" & _
                                 "<td align='left'>" & Monex1.ToString & "</td><td align='right'>" & My_Formati(vp1, decTot, 1) & "</td></tr>", "", Tamaño.Small1, False, "")
                 ic += 1
             End If
-            If IsNumeric(caja(21)) Then vp1 = caja(21)
+            If IsNumeric(caja(21)) Then vp1 = caja(21) Else vp1 = 0
             If vp1 > 0 Then
                 tsm2 += vp1
                 rhtm_1.PrintHTM("<tr><td>" & ic + 1 & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(4) & "</td>" & _
@@ -439,7 +439,7 @@ Partial Public Class Espreports
                 ic += 1
             End If
             '----Delivery
-            If IsNumeric(caja(14)) Then vp1 = caja(14)
+            If IsNumeric(caja(14)) Then vp1 = caja(14) Else vp1 = 0
             If vp1 > 0 Then
                 tsu += vp1
                 rhtm_1.PrintHTM("<tr><td>" & ic + 1 & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(0) & "</td>" & _
@@ -447,21 +447,21 @@ Partial Public Class Espreports
                 ic += 1
             End If
             '----APartados Moneda 1
-            If IsNumeric(caja(15)) Then vp1 = caja(15)
+            If IsNumeric(caja(15)) Then vp1 = caja(15) Else vp1 = 0
             If vp1 > 0 Then
                 tsu += vp1
                 rhtm_1.PrintHTM("<tr><td>" & ic + 1 & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(5) & "</td>" & _
                                 "<td align='left'>" & Mone.ToString & "</td><td align='right'>" & My_Formati(vp1, decTot, 1) & "</td></tr>", "", Tamaño.Small1, False, "")
                 ic += 1
             End If
-            If IsNumeric(caja(16)) Then vp1 = caja(16)
+            If IsNumeric(caja(16)) Then vp1 = caja(16) Else vp1 = 0
             If vp1 > 0 Then
                 tsu += vp1
                 rhtm_1.PrintHTM("<tr><td>" & ic + 1 & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(6) & "</td>" & _
                                 "<td align='left'>" & Mone.ToString & "</td><td align='right'>" & My_Formati(vp1, decTot, 1) & "</td></tr>", "", Tamaño.Small1, False, "")
                 ic += 1
             End If
-            If IsNumeric(caja(17)) Then vp1 = caja(17)
+            If IsNumeric(caja(17)) Then vp1 = caja(17) Else vp1 = 0
             If vp1 > 0 Then
                 tsu += vp1
                 rhtm_1.PrintHTM("<tr><td>" & ic + 1 & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(7) & "</td>" & _
@@ -469,7 +469,7 @@ Partial Public Class Espreports
                 ic += 1
             End If
 
-            If IsNumeric(caja(18)) Then vp1 = caja(18)
+            If IsNumeric(caja(18)) Then vp1 = caja(18) Else vp1 = 0
             If vp1 > 0 Then
                 tsu += vp1
                 rhtm_1.PrintHTM("<tr><td>" & ic + 1 & "</td><td align='left'>Extra</td>" & _
@@ -1174,7 +1174,7 @@ Partial Public Class Espreports
         ' The page opens only if EndtHTM reports that the file was finished. The window is made a
         ' child of the main MDI form.
         If rhtm_1.EndtHTM Then
-            web1.Text = "Vitacora de Usuario " & nuserlo
+            web1.Text = "Vitacora de Usuario " & nuserlob
             web1.EsconderBarra(False)
             ' This path must match the one given to StarHTM, or the browser opens a different
             ' file.
