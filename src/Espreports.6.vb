@@ -96,7 +96,7 @@ Partial Public Class Espreports
             ' ignored. A string with no "~" gives UBound 0 and no rows at all.
             For h = 0 To UBound(ndatosnodivididos) - 1
                 Dim ndatos As String() = ndatosnodivididos(h).Split("|")
-                If IsNumeric(ndatos(h)) = False Then Exit For
+                If IsNumeric(ndatos(0)) = False Then Exit For
 
                 npera = npera + Val(ndatos(0))
                 nperr = nperr + Val(ndatos(1))
@@ -133,8 +133,8 @@ Partial Public Class Espreports
                 nx = nx + Val(ndatos(24))
 
                 ndocntDebito += CDbl(ndatos(25))
-                nx = nx + Val(ndatos(26))
-                ndocntDebito += CDbl(ndatos(27))
+                ndeu = ndeu + Val(ndatos(26))
+                ndocntDebitoMm += CDbl(ndatos(27))
                 ' Rows with an empty field 28 are never checked and never counted as mismatches.
                 If ndatos(28) <> "" Then
                     ' The integrity check sums fields 8, 9, 10, 12, 14, 16, 18, 20 and 22, then

@@ -473,4 +473,13 @@ Public Class DiaYReportesTests
         Assert.Contains("Entradas por Producción", pagina)
         Assert.Contains("<table", pagina)
     End Sub
+
+    <Fact>
+    Public Sub LaEstadisticaGlobalCuentaLasNotasDeDebitoAparteDeLasDeCredito()
+        bd.Valor("INSERT INTO stadisplaces(stdate,invoice_made,invoice_amount,ncd_made,ncd_amount,ndb_made,ndb_amount) VALUES('2003-02-01',3,900,2,100,1,40)")
+        Assert.True(New Espreports().RepEstadisticaGlobaldePuestosyAcciones("01/02/2003", "01/02/2003"))
+        Dim pagina As String = IO.File.ReadAllText(Ventanas.web1.wbro1.Direccion.Replace("\"c, IO.Path.DirectorySeparatorChar))
+        Assert.Contains("<td>Notas de Crédito</td><td>2</td><td>100</td>", pagina)
+        Assert.Contains("<td>Notas de Débito</td><td>1</td><td>40</td>", pagina)
+    End Sub
 End Class
