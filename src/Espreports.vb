@@ -115,13 +115,13 @@ Partial Public Class Espreports
                         Case 3
                             cad = VirtualGrid(0, inumx).Value & " Mesas Reservadas"
                     End Select
-                    icount = icount + VirtualGrid(0, inumx).Value
+                    If VirtualGrid(2, inumx).Value <> 0 Then icount = icount + VirtualGrid(0, inumx).Value
                     Dim strer As String = "<td class='ftit5'>" + cad + "</td>"
                     htm1.PrintHTM(strer, "tr", 0, False, "")
                 Next
                 htm1.PrintHTM("</tr></table>", "", 0, False, "")
-                ' icount adds up every listed row, free ones included. For example, MaxMesas = 20
-                ' with rows of 5 and 3 shows 12.
+                ' icount adds up every listed row except free ones. For example, MaxMesas = 20
+                ' with an occupied row of 5 and a free row of 3 shows 15.
                 htm1.PrintHTM("<br />Existen " + (MaxMesas - icount).ToString + " Mesas Disponibles!", "span", 2, True, "<br />")
             End If
             'LISTA DE Barras LIBRES
@@ -146,7 +146,7 @@ Partial Public Class Espreports
                     End Select
                     Dim strer As String = "<td class='ftit5'>" + cad + "</td>"
                     htm1.PrintHTM(strer, "tr", 0, False, "")
-                    icount = icount + VirtualGrid(0, inumx).Value
+                    If VirtualGrid(2, inumx).Value <> 0 Then icount = icount + VirtualGrid(0, inumx).Value
                 Next
                 htm1.PrintHTM("</tr></table>", "", 0, False, "")
                 ' Same arithmetic as for tables, using MaxBarras.
