@@ -84,6 +84,7 @@ Partial Public Class Facturacion
         maximoTotal = Val(objtt.Rows.Count) - 1 'resto porque el ultimo rw es la suma
 
         Dim docPrint As New System.Drawing.Printing.PrintDocument
+        Dim CopiasImpresas As Integer = 0
         ' "Ticket" and "Ticket SF 40" set tipoTicket to 0, while "Ticket Mini" and "Ticket SF 30"
         ' set it to 1. The CF and SF handlers read it to pick the layout.
         Select Case ModelodeImpresionDoc
@@ -122,12 +123,13 @@ Partial Public Class Facturacion
                             docPrint.PrintController = New System.Drawing.Printing.StandardPrintController()
 
                             docPrint.Print()
+                            CopiasImpresas += 1
                         Next
                         Return True
                     Catch ex As Exception
                         ' Only a number taken above is given back. On a reprint the counter never
                         ' moved, so nothing is undone.
-                        If nrft = "0" Then
+                        If nrft = "0" AndAlso CopiasImpresas = 0 Then
                             DisminuirNumbers("q"c)
                         End If
 
@@ -155,6 +157,8 @@ Partial Public Class Facturacion
                         pView.Document.DefaultPageSettings.Landscape = False
 
                         pView.ShowDialog()
+                        pView.Dispose()
+                        docPrint.Dispose()
 
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
@@ -185,10 +189,11 @@ Partial Public Class Facturacion
                             docPrint.PrintController = New System.Drawing.Printing.StandardPrintController()
 
                             docPrint.Print()
+                            CopiasImpresas += 1
                         Next
                         Return True
                     Catch ex As Exception
-                        If nrft = "0" Then
+                        If nrft = "0" AndAlso CopiasImpresas = 0 Then
                             DisminuirNumbers("q"c)
                         End If
 
@@ -209,6 +214,8 @@ Partial Public Class Facturacion
                         pView.Document.DefaultPageSettings.Landscape = False
 
                         pView.ShowDialog()
+                        pView.Dispose()
+                        docPrint.Dispose()
 
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
@@ -238,10 +245,11 @@ Partial Public Class Facturacion
                             docPrint.PrintController = New System.Drawing.Printing.StandardPrintController()
 
                             docPrint.Print()
+                            CopiasImpresas += 1
                         Next
                         Return True
                     Catch ex As Exception
-                        If nrft = "0" Then
+                        If nrft = "0" AndAlso CopiasImpresas = 0 Then
                             DisminuirNumbers("q"c)
                         End If
 
@@ -262,6 +270,8 @@ Partial Public Class Facturacion
                         pView.Document.DefaultPageSettings.Landscape = False
 
                         pView.ShowDialog()
+                        pView.Dispose()
+                        docPrint.Dispose()
 
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
@@ -291,10 +301,11 @@ Partial Public Class Facturacion
                             docPrint.PrintController = New System.Drawing.Printing.StandardPrintController()
 
                             docPrint.Print()
+                            CopiasImpresas += 1
                         Next
                         Return True
                     Catch ex As Exception
-                        If nrft = "0" Then
+                        If nrft = "0" AndAlso CopiasImpresas = 0 Then
                             DisminuirNumbers("q"c)
                         End If
 
@@ -315,6 +326,8 @@ Partial Public Class Facturacion
                         pView.Document.DefaultPageSettings.Landscape = False
 
                         pView.ShowDialog()
+                        pView.Dispose()
+                        docPrint.Dispose()
 
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
@@ -344,10 +357,11 @@ Partial Public Class Facturacion
                             docPrint.PrintController = New System.Drawing.Printing.StandardPrintController()
 
                             docPrint.Print()
+                            CopiasImpresas += 1
                         Next
                         Return True
                     Catch ex As Exception
-                        If nrft = "0" Then
+                        If nrft = "0" AndAlso CopiasImpresas = 0 Then
                             DisminuirNumbers("q"c)
                         End If
 
@@ -367,6 +381,8 @@ Partial Public Class Facturacion
                         pView.Document.DefaultPageSettings.Landscape = False
 
                         pView.ShowDialog()
+                        pView.Dispose()
+                        docPrint.Dispose()
 
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)

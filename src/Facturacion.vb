@@ -311,6 +311,8 @@ Partial Public Class Facturacion
                         printPreview.Document = pdFactFiscal
                         printPreview.Document.DefaultPageSettings.Landscape = False
                         printPreview.ShowDialog()
+                        printPreview.Dispose()
+                        pdFactFiscal.Dispose()
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                     End Try
@@ -374,6 +376,8 @@ Partial Public Class Facturacion
                         printPreview.Document = pdFactFiscal
                         printPreview.Document.DefaultPageSettings.Landscape = False
                         printPreview.ShowDialog()
+                        printPreview.Dispose()
+                        pdFactFiscal.Dispose()
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                     End Try
@@ -429,6 +433,8 @@ Partial Public Class Facturacion
                         printPreview.Document = pdFactFiscal
                         printPreview.Document.DefaultPageSettings.Landscape = False
                         printPreview.ShowDialog()
+                        printPreview.Dispose()
+                        pdFactFiscal.Dispose()
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                     End Try
@@ -484,6 +490,8 @@ Partial Public Class Facturacion
                         printPreview.Document = pdFactFiscal
                         printPreview.Document.DefaultPageSettings.Landscape = False
                         printPreview.ShowDialog()
+                        printPreview.Dispose()
+                        pdFactFiscal.Dispose()
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                     End Try
@@ -539,6 +547,8 @@ Partial Public Class Facturacion
                         printPreview.Document = pdFactFiscal
                         printPreview.Document.DefaultPageSettings.Landscape = False
                         printPreview.ShowDialog()
+                        printPreview.Dispose()
+                        pdFactFiscal.Dispose()
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                     End Try
