@@ -146,7 +146,7 @@ Partial Public Class Facturacion
         ' Runs once per page. ItemsActuales counts printed lines on this page, including wrapped
         ' description lines, while ItemsImpresos is the grid row index carried across pages. Rows
         ' are read while that index is at most maximoTotal.
-        Do Until ItemsActuales = maxItems
+        Do Until ItemsActuales >= maxItems
 
             If ItemsImpresos > maximoTotal Then
                 Exit Do
@@ -243,7 +243,7 @@ Partial Public Class Facturacion
             If mystr.Length > Plt_Opciones(42) Then
                 ItemsActuales += 1
                 Cory += LngRenglon03
-                ev.Graphics.DrawString(Mid(mystr, Plt_Opciones(42) + 1, Plt_Opciones(42)), Font, Brushes.Black, Plt_Opciones(35), Cory)
+                ev.Graphics.DrawString(Mid(mystr.Replace("total", "t*tal").Replace("TOTAL", "T*TAL"), Plt_Opciones(42) + 1, Plt_Opciones(42)), Font, Brushes.Black, Plt_Opciones(35), Cory)
             End If
 
             ItemsImpresos += 1
@@ -257,7 +257,7 @@ Partial Public Class Facturacion
             Cory += LngRenglon03
         End If
 
-        If ItemsImpresos >= maximoTotal Then
+        If ItemsImpresos > maximoTotal Then
 
             'Esto se hace para el codigo de barras.
             Cory += (maxItems - ItemsActuales) * LngRenglon03

@@ -168,7 +168,7 @@ Partial Public Class Facturacion
             If Len(objtt(2, Me.ItemsImpresos).Value) > Plt_Opciones(42) Then
                 Me.ItemsActuales += 1
                 Me.CorY += 15
-                ev.Graphics.DrawString(Microsoft.VisualBasic.Mid(Desc1, Plt_Opciones(42) + 1, Plt_Opciones(42)), m_TypeFont, Brushes.Black, Plt_Opciones(35), Me.CorY)
+                ev.Graphics.DrawString(Microsoft.VisualBasic.Mid(Desc1.Replace("total", "t*tal").Replace("TOTAL", "T*TAL"), Plt_Opciones(42) + 1, Plt_Opciones(42)), m_TypeFont, Brushes.Black, Plt_Opciones(35), Me.CorY)
             End If
 
             Me.ItemsActuales += 1

@@ -142,8 +142,7 @@ Partial Public Class Facturacion
             ' The lot suffix is added only when both column 12 and column 13 are non-empty.
             If objtt.Item(12, ItemsImpresos).Value <> "" And objtt.Item(13, ItemsImpresos).Value <> "" Then prodlote = " Lote # " & objtt.Item(12, ItemsImpresos).Value & "-" & objtt.Item(13, ItemsImpresos).Value
             Dim prodctex As String = objtt.Item(1, ItemsImpresos).Value & prodlote
-            ' The "total" replacement applies only to this first line and not to the continuation
-            ' line.
+            ' The "total" replacement applies to this first line and to the continuation line.
             ev.Graphics.DrawString(Strings.Left(prodctex.Replace("total", "t*tal").Replace("TOTAL", "T*TAL"), Plt_Opciones(42)), productsFont, Brushes.Black, Plt_Opciones(35), Cory)
 
             ' Only one continuation line is printed. With Plt_Opciones(42) = 40, a 95-character
@@ -152,7 +151,7 @@ Partial Public Class Facturacion
             If Len(prodctex) > Plt_Opciones(42) Then
                 ItemsActuales += 1
                 Cory += 15
-                ev.Graphics.DrawString(Mid(prodctex, Plt_Opciones(42) + 1, Plt_Opciones(42)), productsFont, Brushes.Black, Plt_Opciones(35), Cory)
+                ev.Graphics.DrawString(Mid(prodctex.Replace("total", "t*tal").Replace("TOTAL", "T*TAL"), Plt_Opciones(42) + 1, Plt_Opciones(42)), productsFont, Brushes.Black, Plt_Opciones(35), Cory)
             End If
             If Plt_Opciones(30) = 1 Then
                 ev.Graphics.DrawString(Format(CDbl(objtt.Item(4, ItemsImpresos).Value), "#,##0.00"), productsFont, Brushes.Black, Plt_Opciones(37), Cory, strformat) 'UNITA
