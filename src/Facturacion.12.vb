@@ -35,6 +35,7 @@ Partial Public Class Facturacion
             ev.Graphics.DrawString(Microsoft.VisualBasic.Left(NombreEmpresa.ToString(), LineasPorPagina), fuente, Brushes.Blue, 0, Cory)
             Cory += incremento
 
+            fuente.Dispose()
             fuente = New Font("Arial", 7, FontStyle.Regular)
             ev.Graphics.DrawString(Microsoft.VisualBasic.Left(IDpais.ToString() & ": " & RifEmpresa.ToString(), LineasPorPagina), fuente, Brushes.Black, 0, Cory)
             Cory += incremento
@@ -44,6 +45,7 @@ Partial Public Class Facturacion
             Cory += incremento
         End If
 
+        fuente.Dispose()
         fuente = New Font(FontVariable, 10, FontStyle.Bold)
         If Plt_Opciones(8) = 1 Then
             ev.Graphics.DrawString("Orden de Entrega # " & NNotadeEntrega, fuente, Brushes.Black, 0, Cory)
@@ -51,6 +53,7 @@ Partial Public Class Facturacion
         End If
 
 
+        fuente.Dispose()
         fuente = New Font(FontVariable, 8, FontStyle.Regular)
 
         ev.Graphics.DrawString("Fecha Emisión: " + FechaEmite1.ToString(), fuente, Brushes.Black, 0, Cory)
@@ -67,10 +70,12 @@ Partial Public Class Facturacion
         ev.Graphics.DrawString(ClienteSTR.ToString, fuente, Brushes.Black, 0, Cory)
         Cory += incremento
 
+        fuente.Dispose()
         fuente = New Font(FontVariable, 8, FontStyle.Bold)
         ev.Graphics.DrawString(Microsoft.VisualBasic.Left(clinti1.ToString(), LineasPorPagina), fuente, Brushes.Black, 0, Cory)
         Cory += incremento
 
+        fuente.Dispose()
         fuente = New Font(FontVariable, 8, FontStyle.Regular)
         ev.Graphics.DrawString(IDpais.ToString() & ": " + cii1.ToString, fuente, Brushes.Black, 0, Cory)
         Cory += incremento
@@ -101,10 +106,12 @@ Partial Public Class Facturacion
             Cory += incremento
         End If
 
+        fuente.Dispose()
         fuente = New Font(FontVariable, 7, FontStyle.Bold)
         ev.Graphics.DrawString("Hora: " + Lahora1.ToString(), fuente, Brushes.Black, 0, Cory)
         Cory += incremento
 
+        fuente.Dispose()
         fuente = New Font(FontVariable, 7, FontStyle.Bold)
 
         If Plt_Opciones(61) = 1 Then
@@ -118,16 +125,18 @@ Partial Public Class Facturacion
         End If
 
         If diri1.ToString() <> vbNullString Then
+            fuente.Dispose()
             fuente = New Font(FontVariable, 7, FontStyle.Bold)
             ev.Graphics.DrawString(Microsoft.VisualBasic.Left("Dirección:", LineasPorPagina), fuente, Brushes.Black, 0, Cory)
             Cory += incremento
 
+            fuente.Dispose()
             fuente = New Font(FontVariable, 8, FontStyle.Regular)
             ev.Graphics.DrawString(Microsoft.VisualBasic.Left(diri1.ToString(), LineasPorPagina), fuente, Brushes.Black, 0, Cory)
             Cory += incremento
-            ' A second address line is drawn only when the address is longer than width + 1. It
+            ' A second address line is drawn only when the address is longer than width. It
             ' holds up to 40 characters starting at position width + 1.
-            If Len(diri1.ToString()) > LineasPorPagina + 1 Then
+            If Len(diri1.ToString()) > LineasPorPagina Then
                 ev.Graphics.DrawString(Mid(diri1.ToString(), LineasPorPagina + 1, 40), fuente, Brushes.Black, 0, Cory)
                 Cory += incremento
             End If
@@ -187,9 +196,9 @@ Partial Public Class Facturacion
             If Plt_Opciones(32) = 1 Then
                 If CDbl(objtt.Item(0, ItemsImpresos).Value) > 0 Then
                     Dim ExentoSTR As Double = DevTaxNowValorDbl(objtt.Item(5, ItemsImpresos).Value)
-                    strIndicadorImp2 = " E"
+                    StrIndicadorImp = " E"
                     If ExentoSTR > 0 Then
-                        strIndicadorImp2 = " G"
+                        StrIndicadorImp = " G"
                     End If
                 End If
             End If
@@ -226,12 +235,14 @@ Partial Public Class Facturacion
         ' After the loop, ItemsImpresos is maximoTotal + 1, which is the row count. For example,
         ' rows 0 to 4 print "Total Items 5".
         If ItemsImpresos >= maximoTotal Then
+            fuente.Dispose()
             fuente = New Font(FontVariable, 7, FontStyle.Bold)
             If Plt_Opciones(4) = 1 Then
                 ev.Graphics.DrawString("Total Items " & ItemsImpresos, fuente, Brushes.Black, CorX, Cory)
                 Cory += incremento
             End If
 
+            fuente.Dispose()
             fuente = New Font(FontVariable, 8, FontStyle.Regular)
             ev.Graphics.DrawString(StrDup(LineasPorPagina, "-"), fuente, Brushes.Black, 0, Cory)
             Cory += incremento
@@ -271,11 +282,15 @@ Partial Public Class Facturacion
 
             Cory += incremento
             ' The X position of the notice comes from Plt_Opciones(24).
-            ev.Graphics.DrawString("¡Sin Derecho a Credito Fiscal!", New Font("Arial", 10, FontStyle.Regular), Brushes.Black, Plt_Opciones(24), Cory)
+            fuente.Dispose()
+            fuente = New Font("Arial", 10, FontStyle.Regular)
+            ev.Graphics.DrawString("¡Sin Derecho a Credito Fiscal!", fuente, Brushes.Black, Plt_Opciones(24), Cory)
             ' Blank feed after the notice, in steps of 20 pixels. For example, Plt_Opciones(21) =
             ' 3 adds 60 pixels.
             Cory += CInt(Val(Plt_Opciones(21)) * 20)
-            ev.Graphics.DrawString("-", New Font(FontVariable, 8, FontStyle.Regular), Brushes.Black, 0, Cory)
+            fuente.Dispose()
+            fuente = New Font(FontVariable, 8, FontStyle.Regular)
+            ev.Graphics.DrawString("-", fuente, Brushes.Black, 0, Cory)
             ' Resetting these fields lets the next print of this form start again at row 0 and the
             ' top of the page.
             ItemsImpresos = 0
@@ -284,6 +299,7 @@ Partial Public Class Facturacion
             Cory = 0
             ev.HasMorePages = False
         End If
+        fuente.Dispose()
     End Sub
 
 End Class
