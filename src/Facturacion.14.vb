@@ -121,6 +121,8 @@ Partial Public Class Facturacion
                         printPrvDia.Document.DefaultPageSettings.Landscape = False
                         ' Muestro el control
                         printPrvDia.ShowDialog()
+                        printPrvDia.Dispose()
+                        pdoc.Dispose()
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                     End Try
