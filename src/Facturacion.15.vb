@@ -132,7 +132,7 @@ Partial Public Class Facturacion
 
         ' Fills at most maxItems lines per page; ItemsImpresos is the grid row index and carries
         ' over between pages, so each page resumes at the first unprinted row.
-        While ItemsActuales <> maxItems
+        While ItemsActuales < maxItems
             If ItemsImpresos > maximoTotal Then Exit While
 
             ' The quantity is drawn only when it is above zero; code and description print either
@@ -179,7 +179,7 @@ Partial Public Class Facturacion
 
 
         ' Last page: footer, notes, signature and barcode are drawn only here.
-        If Me.ItemsImpresos >= Me.maximoTotal Then
+        If Me.ItemsImpresos > Me.maximoTotal Then
 
             ' Skips the unused item lines so the footer stays at the same height; with maxItems 30
             ' and 12 lines used, CorY moves down 18 * 15 = 270.

@@ -130,7 +130,7 @@ Partial Public Class Facturacion
         productsFont = New System.Drawing.Font("Arial", Plt_Opciones(48), FontStyle.Regular)
         ' maxItems is the row capacity of one page. A wrapped description also counts toward it
         ' (see below), so long names reduce the number of products that fit on the page.
-        While ItemsActuales <> maxItems
+        While ItemsActuales < maxItems
             'chequea si cant. de Items es mayor al total de registros solicitados
             If ItemsImpresos > maximoTotal Then Exit While
 

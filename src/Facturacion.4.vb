@@ -160,7 +160,7 @@ Partial Public Class Facturacion
 
         ' ItemsImpresos indexes rows of objtt across all pages, while ItemsActuales counts lines
         ' used on this page. A wrapped description counts as two lines toward maxItems.
-        While ItemsActuales <> maxItems
+        While ItemsActuales < maxItems
             ' Stops once the grid index has passed maximoTotal, even if the page still has free
             ' lines.
             If ItemsImpresos > maximoTotal Then Exit While
@@ -227,7 +227,7 @@ Partial Public Class Facturacion
 
         ' Last-page branch, taken once every row has been printed. Otherwise the else branch asks
         ' for another page and keeps ItemsImpresos.
-        If ItemsImpresos >= maximoTotal Then
+        If ItemsImpresos > maximoTotal Then
             ' Pads Cory by the unused item lines so the totals block always starts at the same
             ' height. Example: maxItems 20, 12 lines used, DY1 15 gives 120 more units.
             Cory += (maxItems - ItemsActuales) * DY1
