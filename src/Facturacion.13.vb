@@ -204,7 +204,7 @@ Partial Public Class Facturacion
             End If
             ' The overflow of a long description goes on one extra line, starting right after the
             ' first CompletText characters and capped at MaxCaracterXLine characters.
-            If DESc.Length > CompletText + 1 Then
+            If DESc.Length > CompletText Then
                 Cory += f.GetHeight(ev.Graphics)
 
                 ev.Graphics.DrawString(Mid(DESc, CompletText + 1, MaxCaracterXLine), f, Brushes.Black, 0, Cory)

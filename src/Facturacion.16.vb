@@ -83,7 +83,7 @@ Partial Public Class Facturacion
             Cory += vi
             ' The address continues on a second line from character [let] + 1, with up to 40 more
             ' characters.
-            If Len(diri1.ToString) > [let] + 1 Then
+            If Len(diri1.ToString) > [let] Then
                 ev.Graphics.DrawString(Mid(diri1.ToString, [let] + 1, 40), fuente, Brushes.Black, 0, Cory)
                 Cory += vi
             End If
@@ -118,7 +118,7 @@ Partial Public Class Facturacion
             ' 26 characters, and the rest continues from character 27 with up to [let] more.
             iniX = [let] - 14
             ev.Graphics.DrawString(Strings.Left(cad1, iniX), fuente, Brushes.Black, 0, Cory)
-            If cad1.Length > iniX + 1 Then
+            If cad1.Length > iniX Then
                 Cory += vi
                 ev.Graphics.DrawString(Mid(cad1, iniX + 1, [let]), fuente, Brushes.Black, 0, Cory)
 
@@ -342,7 +342,7 @@ Partial Public Class Facturacion
             linea = Strings.Left(cad1 & Space(lon), lon)
 
             ev.Graphics.DrawString(linea, fuente, Brushes.Black, 0, Cory)
-            If cad1.Length > lon + 1 Then
+            If cad1.Length > lon Then
                 Cory += fuente.GetHeight(ev.Graphics)
                 ev.Graphics.DrawString(Mid(cad1, lon + 1, [let]), fuente, Brushes.Black, 0, Cory)
             End If
@@ -357,9 +357,9 @@ Partial Public Class Facturacion
                 Exit Do
             End If
         Loop
-        ' The footer and the end of the job come once ItemsImpresos reaches maximoTotal; otherwise
+        ' The footer and the end of the job come once ItemsImpresos passes maximoTotal; otherwise
         ' another page is requested.
-        If ItemsImpresos >= maximoTotal Then
+        If ItemsImpresos > maximoTotal Then
             If Plt_Opciones(4) = 1 Then
                 fuente = New Font(FuenteX, 6, FontStyle.Bold)
                 ev.Graphics.DrawString("Total Items " & ItemsImpresos, fuente, Brushes.Black, 0, Cory)

@@ -274,7 +274,7 @@ Partial Public Class Facturacion
             ' Text past the first LenP characters goes on one extra line of up to LongiCaracter
             ' characters, and anything beyond that is not printed. With LenP 21, a 70-character
             ' description prints characters 1-21 and then 22-61.
-            If CadenaD.Length > LenP + 1 Then
+            If CadenaD.Length > LenP Then
                 Cory += printFont.GetHeight(ev.Graphics)
                 ev.Graphics.DrawString(Mid(CadenaD, LenP + 1, LongiCaracter), printFont, Brushes.Black, 0, Cory)
             End If

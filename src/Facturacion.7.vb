@@ -216,7 +216,7 @@ Partial Public Class Facturacion
             End If
             ' A longer name continues on its own line, starting after the characters already shown
             ' and cut to MaxCarac characters.
-            If NOMBRE.Length > Wx + 1 Then
+            If NOMBRE.Length > Wx Then
                 Cory += printFont.GetHeight(ev.Graphics)
                 ev.Graphics.DrawString(Mid(NOMBRE, Wx + 1, MaxCarac), printFont, Brushes.Black, 0, CFloat(Cory))
             End If
