@@ -64,6 +64,7 @@ Partial Public Class Facturacion
         ' gives -1.
         maximoTotal = Val(objtt.Rows.Count) - 1
         Dim pdoc As New PrintDocument
+        Dim CopiasImpresas As Integer = 0
         ' valdiar que item esta sellecionado
         Select Case ModelodeImpresionDoc
             Case "Ticket"
@@ -97,12 +98,13 @@ Partial Public Class Facturacion
                             ' that the default controller displays.
                             pdoc.PrintController = New Printing.StandardPrintController
                             pdoc.Print()
+                            CopiasImpresas += 1
                         Next
                         Return True
                     Catch ex As Exception
-                        ' Only a number taken in this call is given back with DisminuirNumbers. A
-                        ' reprint consumed no number, so nothing is returned.
-                        If nrft = "0" Then DisminuirNumbers("d")
+                        ' Only a number taken in this call, and only while no copy went out, is
+                        ' given back with DisminuirNumbers. A reprint consumed no number.
+                        If nrft = "0" And CopiasImpresas = 0 Then DisminuirNumbers("d")
                         MsgBox("No se puede imprimir, Error: " + ex.ToString, MsgBoxStyle.Critical, Title:="Error de impresora")
                         Return False
                     End Try
@@ -145,10 +147,11 @@ Partial Public Class Facturacion
                             pdoc.DefaultPageSettings.Landscape = False
                             pdoc.PrintController = New Printing.StandardPrintController
                             pdoc.Print()
+                            CopiasImpresas += 1
                         Next
                         Return True
                     Catch ex As Exception
-                        If nrft = "0" Then DisminuirNumbers("d")
+                        If nrft = "0" And CopiasImpresas = 0 Then DisminuirNumbers("d")
                         MsgBox("No se puede imprimir, Error: " + ex.ToString, MsgBoxStyle.Critical, Title:="Error de impresora")
                         Return False
                     End Try
@@ -186,10 +189,11 @@ Partial Public Class Facturacion
                             pdoc.DefaultPageSettings.Landscape = False
                             pdoc.PrintController = New Printing.StandardPrintController
                             pdoc.Print()
+                            CopiasImpresas += 1
                         Next
                         Return True
                     Catch ex As Exception
-                        If nrft = "0" Then DisminuirNumbers("d")
+                        If nrft = "0" And CopiasImpresas = 0 Then DisminuirNumbers("d")
                         MsgBox("No se puede imprimir, Error: " + ex.ToString, MsgBoxStyle.Critical, Title:="Error de impresora")
                         Return False
                     End Try
@@ -227,10 +231,11 @@ Partial Public Class Facturacion
                             pdoc.DefaultPageSettings.Landscape = False
                             pdoc.PrintController = New Printing.StandardPrintController
                             pdoc.Print()
+                            CopiasImpresas += 1
                         Next
                         Return True
                     Catch ex As Exception
-                        If nrft = "0" Then DisminuirNumbers("d")
+                        If nrft = "0" And CopiasImpresas = 0 Then DisminuirNumbers("d")
                         MsgBox("No se puede imprimir, Error: " + ex.ToString, MsgBoxStyle.Critical, Title:="Error de impresora")
                         Return False
                     End Try
@@ -266,10 +271,11 @@ Partial Public Class Facturacion
                             pdoc.DefaultPageSettings.Landscape = False
                             pdoc.PrintController = New Printing.StandardPrintController
                             pdoc.Print()
+                            CopiasImpresas += 1
                         Next
                         Return True
                     Catch ex As Exception
-                        If nrft = "0" Then DisminuirNumbers("d")
+                        If nrft = "0" And CopiasImpresas = 0 Then DisminuirNumbers("d")
                         MsgBox("No se puede imprimir, Error: " + ex.ToString, MsgBoxStyle.Critical, Title:="Error de impresora")
                         Return False
                     End Try

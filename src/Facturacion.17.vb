@@ -72,6 +72,7 @@ Partial Public Class Facturacion
         ' gives -1.
         maximoTotal = Val(objtt.Rows.Count) - 1
         Dim TicketGuia As New PrintDocument
+        Dim CopiasImpresas As Integer = 0
         Select Case ModelodeImpresionDoc
             Case "Ticket"
                 ' "Ticket" and "Ticket SF 40" use tipoTicket 0, while "Ticket Mini" and "Ticket SF
@@ -105,14 +106,14 @@ Partial Public Class Facturacion
                             ' dialog that PrintDocument shows by default.
                             TicketGuia.PrintController = New StandardPrintController
                             TicketGuia.Print()
+                            CopiasImpresas += 1
                         Next
                         GuiaTraslados = True
 
                     Catch ex As Exception
-                        ' Only a number taken in this call is given back. The rollback happens if
-                        ' any Print in the loop throws, including one after earlier copies went
-                        ' out.
-                        If nrft = "0" Then
+                        ' Only a number taken in this call is given back. The rollback happens
+                        ' only if a Print in the loop throws before any copy went out.
+                        If nrft = "0" And CopiasImpresas = 0 Then
                             DisminuirNumbers("d"c)
                         End If
                         ' The full exception text, not only the message, is shown to the user.
@@ -132,6 +133,7 @@ Partial Public Class Facturacion
                         VistaPrevia.Document.DefaultPageSettings.Landscape = False
                         ' ShowDialog blocks until the preview window is closed.
                         VistaPrevia.ShowDialog()
+                        VistaPrevia.Dispose()
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                     End Try
@@ -155,11 +157,12 @@ Partial Public Class Facturacion
                             TicketGuia.DefaultPageSettings.Landscape = False
                             TicketGuia.PrintController = New StandardPrintController
                             TicketGuia.Print()
+                            CopiasImpresas += 1
                         Next
                         GuiaTraslados = True
 
                     Catch ex As Exception
-                        If nrft = "0" Then
+                        If nrft = "0" And CopiasImpresas = 0 Then
                             DisminuirNumbers("d"c)
                         End If
                         MsgBox("No se puede imprimir, Error: " & ex.ToString, vbCritical, "Error de impresora")
@@ -174,6 +177,7 @@ Partial Public Class Facturacion
                         VistaPrevia.Document = TicketGuia
                         VistaPrevia.Document.DefaultPageSettings.Landscape = False
                         VistaPrevia.ShowDialog()
+                        VistaPrevia.Dispose()
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                     End Try
@@ -198,12 +202,13 @@ Partial Public Class Facturacion
                             TicketGuia.DefaultPageSettings.Landscape = False
                             TicketGuia.PrintController = New StandardPrintController
                             TicketGuia.Print()
+                            CopiasImpresas += 1
 
                         Next
                         GuiaTraslados = True
 
                     Catch ex As Exception
-                        If nrft = "0" Then
+                        If nrft = "0" And CopiasImpresas = 0 Then
                             DisminuirNumbers("d"c)
                         End If
                         MsgBox("No se puede imprimir, Error: " & ex.ToString, vbCritical, "Error de impresora")
@@ -218,6 +223,7 @@ Partial Public Class Facturacion
                         VistaPrevia.Document = TicketGuia
                         VistaPrevia.Document.DefaultPageSettings.Landscape = False
                         VistaPrevia.ShowDialog()
+                        VistaPrevia.Dispose()
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                     End Try
@@ -242,12 +248,13 @@ Partial Public Class Facturacion
                             TicketGuia.DefaultPageSettings.Landscape = False
                             TicketGuia.PrintController = New StandardPrintController
                             TicketGuia.Print()
+                            CopiasImpresas += 1
 
                         Next
                         GuiaTraslados = True
 
                     Catch ex As Exception
-                        If nrft = "0" Then
+                        If nrft = "0" And CopiasImpresas = 0 Then
                             DisminuirNumbers("d"c)
                         End If
                         MsgBox("No se puede imprimir, Error: " & ex.ToString, vbCritical, "Error de impresora")
@@ -262,6 +269,7 @@ Partial Public Class Facturacion
                         VistaPrevia.Document = TicketGuia
                         VistaPrevia.Document.DefaultPageSettings.Landscape = False
                         VistaPrevia.ShowDialog()
+                        VistaPrevia.Dispose()
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                     End Try
@@ -287,12 +295,13 @@ Partial Public Class Facturacion
                             TicketGuia.DefaultPageSettings.Landscape = False
                             TicketGuia.PrintController = New StandardPrintController
                             TicketGuia.Print()
+                            CopiasImpresas += 1
 
                         Next
                         GuiaTraslados = True
 
                     Catch ex As Exception
-                        If nrft = "0" Then
+                        If nrft = "0" And CopiasImpresas = 0 Then
                             DisminuirNumbers("d"c)
                         End If
                         MsgBox("No se puede imprimir, Error: " & ex.ToString, vbCritical, "Error de impresora")
@@ -307,6 +316,7 @@ Partial Public Class Facturacion
                         VistaPrevia.Document = TicketGuia
                         VistaPrevia.Document.DefaultPageSettings.Landscape = False
                         VistaPrevia.ShowDialog()
+                        VistaPrevia.Dispose()
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                     End Try
