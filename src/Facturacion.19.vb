@@ -37,27 +37,27 @@ Partial Public Class Facturacion
         If (Plt_Opciones(3) = 1) Then
             ev.Graphics.DrawString(Microsoft.VisualBasic.Left(NombreEmpresa.ToString, ancho), prnFont, Brushes.Blue, 0, Cory)
             Cory += espacio
-            prnFont = New Font("Arial", 7, FontStyle.Regular)
+            prnFont.Dispose() : prnFont = New Font("Arial", 7, FontStyle.Regular)
             ev.Graphics.DrawString(Microsoft.VisualBasic.Left((IDpais.ToString & ": " & RifEmpresa.ToString), ancho), prnFont, Brushes.Black, 0, Cory) : Cory += espacio ' RIF DE LA EMPRESA
             ev.Graphics.DrawString(Microsoft.VisualBasic.Left(DirEmpresa.ToString, ancho), prnFont, Brushes.Black, 0, Cory) : Cory += espacio ' DIRECCION DE LA EMPRESA
             ev.Graphics.DrawString(Microsoft.VisualBasic.Left(TelEmpresa.ToString, ancho), prnFont, Brushes.Black, 0, Cory) : Cory += espacio ' TELEFONO DE LA EMPRESA
         End If
 
         ' IMPRIMO EL ENCABEZADO DE LA FACTURA 
-        prnFont = New Font(nc0, 10, FontStyle.Bold)
+        prnFont.Dispose() : prnFont = New Font(nc0, 10, FontStyle.Bold)
         If (Plt_Opciones(8) = 1) Then
             ev.Graphics.DrawString("Guía de Traslado # " & NGuiaDespacho, prnFont, Brushes.Black, 0, Cory)
             Cory += espacio
         End If
-        prnFont = New Font(nc0, 8, FontStyle.Regular)
+        prnFont.Dispose() : prnFont = New Font(nc0, 8, FontStyle.Regular)
         ev.Graphics.DrawString("Fecha Emisión: " & FechaEmite1.ToString, prnFont, Brushes.Black, 0, Cory) : Cory += espacio
         ev.Graphics.DrawString("Traslado, No Representa venta", prnFont, Brushes.Black, 0, Cory) : Cory += espacio
         ev.Graphics.DrawString("Motivo: ", prnFont, Brushes.Black, 0, Cory) : Cory += espacio
         ev.Graphics.DrawString(Microsoft.VisualBasic.Left(NdetallesExtras.ToString & ", " & mensajeNuevo1.ToString, ancho), prnFont, Brushes.Black, 0, Cory) : Cory += espacio
         ev.Graphics.DrawString(ClienteSTR.ToString, prnFont, Brushes.Black, 0, Cory) : Cory += espacio  ' CODIGO DEL CLIENTE
-        prnFont = New Font(nc0, 8, FontStyle.Bold)
+        prnFont.Dispose() : prnFont = New Font(nc0, 8, FontStyle.Bold)
         ev.Graphics.DrawString(Microsoft.VisualBasic.Left(clinti1.ToString, ancho), prnFont, Brushes.Black, 0, Cory) : Cory += espacio   'NOMBRE DEL CLIENTE
-        prnFont = New Font(nc0, 8, FontStyle.Regular)
+        prnFont.Dispose() : prnFont = New Font(nc0, 8, FontStyle.Regular)
         ev.Graphics.DrawString(IDpais.ToString & ": " & cii1.ToString, prnFont, Brushes.Black, 0, Cory) : Cory += espacio  ' CEDULA DEL CLIENTE
         ' In Visual Basic, comparing a string with Nothing treats Nothing as an empty string,
         ' so this line prints only when the phone text is non-empty.
@@ -69,7 +69,7 @@ Partial Public Class Facturacion
         End If
         If (diri1.ToString <> Nothing) Then
             ev.Graphics.DrawString(Microsoft.VisualBasic.Left(diri1.ToString, ancho), prnFont, Brushes.Black, 0, Cory) : Cory += espacio  ' direccion del cliente
-            If (Len(diri1.ToString) > ancho + 1) Then
+            If (Len(diri1.ToString) > ancho) Then
                 ' The continuation starts at character ancho + 1 and takes at most 40
                 ' characters.
                 ev.Graphics.DrawString(Mid(diri1.ToString, ancho + 1, 40), prnFont, Brushes.Black, 0, Cory) : Cory += espacio  ' CONTINUACION DE LA DIRECCION DEL CLIENTE
@@ -85,7 +85,6 @@ Partial Public Class Facturacion
         ev.Graphics.DrawString(Microsoft.VisualBasic.Left("Origen: " & det_pago1.ToString, ancho), prnFont, Brushes.Black, 0, Cory) : Cory += espacio
         ev.Graphics.DrawString(Microsoft.VisualBasic.Left("Destino: " & FechaVence1.ToString, ancho), prnFont, Brushes.Black, 0, Cory) : Cory += espacio
         ev.Graphics.DrawString(Microsoft.VisualBasic.Left("Cantidad de Items: " & prdes1, ancho), prnFont, Brushes.Black, 0, Cory) : Cory += espacio
-        ev.Graphics.DrawString(Microsoft.VisualBasic.Left("Transporte: " & Transportes1.ToString, ancho), prnFont, Brushes.Black, 0, Cory) : Cory += espacio    ' cuando la compañia asume Transporte
 
         ev.Graphics.DrawString(Microsoft.VisualBasic.Left("Peso Aprox: " & cajasbulticos1.ToString, ancho), prnFont, Brushes.Black, 0, Cory) : Cory += espacio    ' cajas y bultos
 
@@ -117,18 +116,12 @@ Partial Public Class Facturacion
         ' The loop exits only when ItemsImpresos is greater than maximoTotal, so this footer
         ' block always runs after it.
         If (ItemsImpresos >= maximoTotal) Then ''AHORA IMPRIMO EL PIE DE LA GUIA
-            prnFont = New Font(nc0, 8, FontStyle.Regular)
+            prnFont.Dispose() : prnFont = New Font(nc0, 8, FontStyle.Regular)
             If (Plt_Opciones(4) = 1) Then
                 ev.Graphics.DrawString("Total Items " & ItemsImpresos, prnFont, Brushes.Black, Plt_Opciones(24), Cory)
                 Cory += espacio
             End If
             ev.Graphics.DrawString(StrDup(ancho, "-"), prnFont, Brushes.Black, 0, Cory) : Cory += espacio
-            If (Plt_Opciones(4) = 1) Then
-                prnFont = New Font(nc0, 6, FontStyle.Bold)
-                ev.Graphics.DrawString("Total Items " & ItemsImpresos, prnFont, Brushes.Black, 0, Cory)
-                Cory += espacio
-                prnFont = New Font(nc0, 8, FontStyle.Regular)
-            End If
             ' These two checks only add blank space. Nothing is drawn here.
             If (Plt_Opciones(2) = 1 And mensajeNuevo1.ToString <> Nothing) Then
                 Cory += espacio
@@ -158,7 +151,7 @@ Partial Public Class Facturacion
             ' Plt_Opciones(21) adds extra feed in steps of 20. For example, 3 moves the cursor
             ' down by 60.
             Cory = Cory + Val(Plt_Opciones(21)) * 20 '' SALTO DE LINEAS
-            ev.Graphics.DrawString("-", New Font(nc0, 8, FontStyle.Regular), Brushes.Black, 0, Cory)     'GUIA DE TRASLADO
+            ev.Graphics.DrawString("-", prnFont, Brushes.Black, 0, Cory)     'GUIA DE TRASLADO
             ' The counters and position are reset so the next print job starts again from the
             ' first grid row at the top margin.
             ItemsImpresos = 0
@@ -167,5 +160,6 @@ Partial Public Class Facturacion
             Cory = 0
             ev.HasMorePages = False
         End If
+        prnFont.Dispose()
     End Sub
 End Class
