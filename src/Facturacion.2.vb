@@ -192,6 +192,7 @@ Partial Public Class Facturacion
         ' One PrintDocument is used for all copies, and its handler is attached once before the
         ' loop. Attaching it inside the loop would run the page handler several times per print.
         Dim pd As New PrintDocument
+        Dim copiasEnviadas As Integer = 0
 
         ' The model name must match one of these strings exactly. Any other value reaches Case
         ' Else and returns False, with nothing printed and no number taken.
@@ -234,14 +235,15 @@ Partial Public Class Facturacion
                         ' dialog that Windows Forms shows by default.
                         pd.PrintController = New StandardPrintController()
                         pd.Print()
+                        copiasEnviadas += 1
                     Next
                     Return True
 
                 Catch ex As Exception
                     ' The counter is stepped back only when this call advanced it. A number passed
-                    ' in through nrft is left alone. The step back also happens when the exception
-                    ' comes after earlier copies were already sent.
-                    If nrft = "0" Then
+                    ' in through nrft is left alone. No step back happens once a copy has been
+                    ' sent, since that number is already on paper.
+                    If nrft = "0" AndAlso copiasEnviadas = 0 Then
                         DisminuirNumbers("b"c)
                     End If
 
@@ -281,11 +283,12 @@ Partial Public Class Facturacion
                         End If
                         pd.PrintController = New StandardPrintController()
                         pd.Print()
+                        copiasEnviadas += 1
                     Next
                     Return True
 
                 Catch ex As Exception
-                    If nrft = "0" Then
+                    If nrft = "0" AndAlso copiasEnviadas = 0 Then
                         DisminuirNumbers("b"c)
                     End If
 
@@ -322,11 +325,12 @@ Partial Public Class Facturacion
                         End If
                         pd.PrintController = New StandardPrintController()
                         pd.Print()
+                        copiasEnviadas += 1
                     Next
                     Return True
 
                 Catch ex As Exception
-                    If nrft = "0" Then
+                    If nrft = "0" AndAlso copiasEnviadas = 0 Then
                         DisminuirNumbers("b"c)
                     End If
 
@@ -363,11 +367,12 @@ Partial Public Class Facturacion
                         End If
                         pd.PrintController = New StandardPrintController()
                         pd.Print()
+                        copiasEnviadas += 1
                     Next
                     Return True
 
                 Catch ex As Exception
-                    If nrft = "0" Then
+                    If nrft = "0" AndAlso copiasEnviadas = 0 Then
                         DisminuirNumbers("b"c)
                     End If
 
@@ -404,11 +409,12 @@ Partial Public Class Facturacion
                         End If
                         pd.PrintController = New StandardPrintController()
                         pd.Print()
+                        copiasEnviadas += 1
                     Next
                     Return True
 
                 Catch ex As Exception
-                    If nrft = "0" Then
+                    If nrft = "0" AndAlso copiasEnviadas = 0 Then
                         DisminuirNumbers("b"c)
                     End If
 
@@ -428,7 +434,7 @@ Partial Public Class Facturacion
 
                     Dim docVirtual As New dPdf
 
-                    If docVirtual.PDFDocFiscal(RutaMain.ToString & EmpFolder & "Clientes\" & "FCT" & NFacturaGeneral & ".pdf",
+                    If docVirtual.PDFDocFiscal(RutaMain.ToString & EmpFolder & "Clientes\" & "NCD" & NCreditoGeneral & ".pdf",
                                           NCreditoGeneral, NControlft, 1, Obji, montoSub, montoApagar1, MontoTotalThirds, prdes1, Tot_Desc, prRec1, Tot_Recargo1, CBool(Cond_pago1.ToString),
                                          clinti1.ToString, cii1.ToString, diri1.ToString, tili1.ToString, FechaEmite1.ToString, FechaVence1.ToString, Vendedor1.ToString,
                                           Transportes1.ToString, cajasbulticos1.ToString, MontosPagados, MontosPagadosDet, Mipago1, mensajeNuevo1.ToString, CInt(PedNum1),
@@ -436,6 +442,9 @@ Partial Public Class Facturacion
                         MsgBox("Documento PDF Satisfactorio en Ruta (" & RutaMain.ToString & EmpFolder & "Clientes\", MsgBoxStyle.Information, "Documento satisfactorio")
                         Return True
                     Else
+                        If nrft = "0" Then
+                            DisminuirNumbers("b"c)
+                        End If
                         Return False
                     End If
 

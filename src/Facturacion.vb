@@ -257,6 +257,7 @@ Partial Public Class Facturacion
         ' A new PrintDocument is made on every call, so no PrintPage handler attached by an
         ' earlier invoice stays attached to this one.
         Dim pdFactFiscal As New System.Drawing.Printing.PrintDocument
+        Dim copiasImpresas As Integer = 0
 
         ' Model names must match exactly. Any other text matches no case and leaves the result
         ' False.
@@ -288,12 +289,13 @@ Partial Public Class Facturacion
                             ' dialog.
                             pdFactFiscal.PrintController = New System.Drawing.Printing.StandardPrintController()
                             pdFactFiscal.Print()
+                            copiasImpresas += 1
                         Next
                         FCTMake = True
                     Catch ex As Exception
                         ' The number is handed back only when this call took a new one, that is
                         ' when nrft is "0". A reprint keeps its existing number.
-                        If nrft = "0" Then DisminuirNumbers("a"c)
+                        If nrft = "0" AndAlso copiasImpresas = 0 Then DisminuirNumbers("a"c)
                         MsgBox("No se puede imprimir, Error: " & ex.ToString, MsgBoxStyle.Critical, "Error de impresora")
                         FCTMake = False
                     End Try
@@ -350,10 +352,11 @@ Partial Public Class Facturacion
                             pdFactFiscal.DefaultPageSettings.Landscape = False
                             pdFactFiscal.PrintController = New System.Drawing.Printing.StandardPrintController()
                             pdFactFiscal.Print()
+                            copiasImpresas += 1
                         Next
                         FCTMake = True
                     Catch ex As Exception
-                        If nrft = "0" Then DisminuirNumbers("a"c)
+                        If nrft = "0" AndAlso copiasImpresas = 0 Then DisminuirNumbers("a"c)
                         MsgBox("No se puede imprimir, Error: " & ex.ToString, MsgBoxStyle.Critical, "Error de impresora")
                         FCTMake = False
                     End Try
@@ -408,10 +411,11 @@ Partial Public Class Facturacion
                             pdFactFiscal.DefaultPageSettings.Landscape = False
                             pdFactFiscal.PrintController = New System.Drawing.Printing.StandardPrintController()
                             pdFactFiscal.Print()
+                            copiasImpresas += 1
                         Next
                         FCTMake = True
                     Catch ex As Exception
-                        If nrft = "0" Then DisminuirNumbers("a"c)
+                        If nrft = "0" AndAlso copiasImpresas = 0 Then DisminuirNumbers("a"c)
                         MsgBox("No se puede imprimir, Error: " & ex.ToString, MsgBoxStyle.Critical, "Error de impresora")
                         FCTMake = False
                     End Try
@@ -465,10 +469,11 @@ Partial Public Class Facturacion
                             pdFactFiscal.DefaultPageSettings.Landscape = False
                             pdFactFiscal.PrintController = New System.Drawing.Printing.StandardPrintController()
                             pdFactFiscal.Print()
+                            copiasImpresas += 1
                         Next
                         FCTMake = True
                     Catch ex As Exception
-                        If nrft = "0" Then DisminuirNumbers("a"c)
+                        If nrft = "0" AndAlso copiasImpresas = 0 Then DisminuirNumbers("a"c)
                         MsgBox("No se puede imprimir, Error: " & ex.ToString, MsgBoxStyle.Critical, "Error de impresora")
                         FCTMake = False
                     End Try
@@ -522,10 +527,11 @@ Partial Public Class Facturacion
                             pdFactFiscal.DefaultPageSettings.Landscape = False
                             pdFactFiscal.PrintController = New System.Drawing.Printing.StandardPrintController()
                             pdFactFiscal.Print()
+                            copiasImpresas += 1
                         Next
                         FCTMake = True
                     Catch ex As Exception
-                        If nrft = "0" Then DisminuirNumbers("a"c)
+                        If nrft = "0" AndAlso copiasImpresas = 0 Then DisminuirNumbers("a"c)
                         MsgBox("No se puede imprimir, Error: " & ex.ToString, MsgBoxStyle.Critical, "Error de impresora")
                         FCTMake = False
                     End Try
@@ -571,6 +577,7 @@ Partial Public Class Facturacion
                     MsgBox("Documento PDF Satisfactorio en Ruta (" & RutaMain.ToString & EmpFolder & "Clientes\", MsgBoxStyle.Information, "Documento satisfactorio")
                     FCTMake = True
                 Else
+                    If nrft = "0" Then DisminuirNumbers("a"c)
                     FCTMake = False
                 End If
         End Select
