@@ -105,7 +105,7 @@ Partial Public Class Facturacion
                 ' The first address line holds lectura - 11 characters because "DIRECCION: " takes
                 ' 11.
                 If Len(diri1.ToString) > lectura - 11 Then
-                    ev.Graphics.DrawString(Mid(diri1.ToString(), 29, lectura), font1, Brushes.Black, 0, Cory)
+                    ev.Graphics.DrawString(Mid(diri1.ToString(), lectura - 10, lectura), font1, Brushes.Black, 0, Cory)
                     Cory += font1.GetHeight(ev.Graphics)
                 End If
             End If
@@ -177,7 +177,7 @@ Partial Public Class Facturacion
             End If
             ' A longer description continues on a second line from character ta+1, up to lectura
             ' characters; anything past that is not printed.
-            If itemstr_1.Length > ta + 1 Then
+            If itemstr_1.Length > ta Then
                 Cory += font1.GetHeight(ev.Graphics)
                 ev.Graphics.DrawString(Mid(itemstr_1, ta + 1, lectura), font1, Brushes.Black, 0, Cory)
             End If
@@ -191,6 +191,7 @@ Partial Public Class Facturacion
             ' Column 16 is checked as numeric before CDbl, so a blank or text cell does not throw.
             If IsNumeric(objtt.Item(16, ItemsImpresos).Value) Then
                 If Plt_Opciones(50) = 1 And CDbl(objtt.Item(16, ItemsImpresos).Value) > 0 Then
+                    Cory += font1.GetHeight(ev.Graphics)
                     ev.Graphics.DrawString(Microsoft.VisualBasic.Left("** Descuento ** " + Microsoft.VisualBasic.Format(CDbl(objtt.Item(16, ItemsImpresos).Value), "00.00"), lectura), font1, Brushes.Black, 0, Cory)
                 End If
             End If
@@ -204,7 +205,7 @@ Partial Public Class Facturacion
         ' Footer and reset happen only on the last page. With 5 rows maximoTotal is 4, the loop
         ' ends with ItemsImpresos at 5, and "Total Items 5" is printed. An empty grid gives
         ' maximoTotal -1, so no item prints and the footer follows the header directly.
-        If ItemsImpresos >= maximoTotal Then
+        If ItemsImpresos > maximoTotal Then
 
 
             If Plt_Opciones(4) = 1 Then
@@ -381,6 +382,7 @@ Partial Public Class Facturacion
         Dim Report As New PrintDocument()
         Dim size As New PageSettings
         Dim Prints As New PrintPreviewDialog
+        OrdendeCompra = True
         'Verifica que ModelodeImp lo que quiere ver imprimir  
         Select Case ModelodeImpresionDoc
             Case "Estandar" '<<--------------- es el formato normal
@@ -393,6 +395,7 @@ Partial Public Class Facturacion
                         ' Print uses.
                         printDialog.Document = Report
                         Dim dr As DialogResult = printDialog.ShowDialog()
+                        printDialog.Dispose()
                         If dr = System.Windows.Forms.DialogResult.OK Then
                             AddHandler Report.PrintPage, AddressOf OrdendeCompra_leg
                             ' Portrait is forced after the dialog, overriding any orientation
@@ -407,6 +410,8 @@ Partial Public Class Facturacion
                         ' preview only shows the message and falls through.
                         MsgBox("No se puede imprimir, Error: " + ex.ToString(), MsgBoxStyle.Critical, "Error de impresora")
                         OrdendeCompra = False
+                        Prints.Dispose()
+                        Report.Dispose()
                         Exit Function
                     End Try
                 Else
@@ -436,6 +441,7 @@ Partial Public Class Facturacion
                         Report.DefaultPageSettings = size
                         printDialog.Document = Report
                         Dim dr As DialogResult = printDialog.ShowDialog()
+                        printDialog.Dispose()
                         If dr = System.Windows.Forms.DialogResult.OK Then
                             AddHandler Report.PrintPage, AddressOf OrdendeCompraTicket_legal
                             Report.DefaultPageSettings.Landscape = False
@@ -445,6 +451,8 @@ Partial Public Class Facturacion
                     Catch ex As Exception
                         MsgBox("No se puede imprimir, Error: " + ex.ToString(), MsgBoxStyle.Critical, "Error de impresora")
                         OrdendeCompra = False
+                        Prints.Dispose()
+                        Report.Dispose()
                         Exit Function
                     End Try
                 Else
@@ -473,6 +481,7 @@ Partial Public Class Facturacion
                         Report.DefaultPageSettings = size
                         printDialog.Document = Report
                         Dim dr As DialogResult = printDialog.ShowDialog()
+                        printDialog.Dispose()
                         If dr = System.Windows.Forms.DialogResult.OK Then
                             AddHandler Report.PrintPage, AddressOf OrdendeCompraTicket_legal
                             Report.DefaultPageSettings.Landscape = False
@@ -482,6 +491,8 @@ Partial Public Class Facturacion
                     Catch ex As Exception
                         MsgBox("No se puede imprimir, Error: " + ex.ToString(), MsgBoxStyle.Critical, "Error de impresora")
                         OrdendeCompra = False
+                        Prints.Dispose()
+                        Report.Dispose()
                         Exit Function
                     End Try
                 Else
@@ -499,6 +510,8 @@ Partial Public Class Facturacion
                 End If
 
         End Select
+        Prints.Dispose()
+        Report.Dispose()
 
     End Function
 End Class

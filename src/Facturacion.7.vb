@@ -129,7 +129,7 @@ Partial Public Class Facturacion
                 ' 11 is the length of "DIRECCION: ", so this tests whether the address did not fit
                 ' on the first line.
                 If Len(diri1.ToString) > MaxCarac - 11 Then
-                    ev.Graphics.DrawString(Mid(diri1.ToString, 29, MaxCarac), printFont, Brushes.Black, 0, CFloat(Cory))
+                    ev.Graphics.DrawString(Mid(diri1.ToString, MaxCarac - 10, MaxCarac), printFont, Brushes.Black, 0, CFloat(Cory))
                     Cory += printFont.GetHeight(ev.Graphics)
                 End If
             End If

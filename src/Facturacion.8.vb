@@ -129,7 +129,7 @@ Partial Public Class Facturacion
                 ' The "DIRECCION: " label takes 11 characters. At width 40, 29 address characters
                 ' fit on the first line, and a second line is drawn only for longer addresses.
                 If Len(diri1.ToString()) > numeroCar - 11 Then
-                    ev.Graphics.DrawString(Mid(diri1.ToString(), 29, numeroCar), fuente, Brushes.Black, CorX, Cory)
+                    ev.Graphics.DrawString(Mid(diri1.ToString(), numeroCar - 10, numeroCar), fuente, Brushes.Black, CorX, Cory)
                     Cory += saltoCar
 
                 End If
