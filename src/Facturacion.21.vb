@@ -213,11 +213,11 @@ Partial Public Class Facturacion
             ' The row that crosses the limit is still printed. The page breaks only after it, 85
             ' units above the bottom margin.
             If CorY >= ev.MarginBounds.Bottom - 085 Then Exit Do
-        Loop While ItemsImpresos < maximoTotal
+        Loop While ItemsImpresos <= maximoTotal
 
         ' Totals print only once every row is out. Otherwise the page ends with the continuation
         ' note.
-        If ItemsImpresos >= maximoTotal Then
+        If ItemsImpresos > maximoTotal Then
             ' Pads down by the unused row slots so the totals sit at a fixed height. For example,
             ' maxItems 20 with 12 rows on this page moves down 8 lines. If more than maxItems rows
             ' were printed, the offset is negative and moves up.

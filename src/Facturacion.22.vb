@@ -293,10 +293,10 @@ Partial Public Class Facturacion
         '****CAMBIO
         'ItemsImpresos++, el ultimo item impreso es Total_items-1, por el incremento en la lectura
         'se debe validar el Total_items incll la descripcion extra del ultimo item
-        If ItemsImpresos >= maximoTotal Then
+        If ItemsImpresos > maximoTotal Then
 
 
-            ' The footer is reached only once ItemsImpresos is at least maximoTotal. Otherwise the
+            ' The footer is reached only once ItemsImpresos is past maximoTotal. Otherwise the
             ' Else branch requests another page.
             Linea = New System.Drawing.Rectangle(0, Cory, anchoRec, 5)
 

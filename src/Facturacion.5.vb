@@ -316,10 +316,10 @@ Partial Public Class Facturacion
             End If
         Loop
 
-        ' The footer (totals, amount in words, codes) prints only once the row index has reached
+        ' The footer (totals, amount in words, codes) prints only once the row index has passed
         ' maximoTotal. Otherwise the Else branch asks for another page, and the next call redraws
         ' the whole header before continuing from ItemsImpresos.
-        If ItemsImpresos >= maximoTotal Then
+        If ItemsImpresos > maximoTotal Then
 
             If Plt_Opciones(55) = 1 Then
 

@@ -248,7 +248,7 @@ Partial Public Class Facturacion
             If Cory >= ev.MarginBounds.Bottom OrElse ItemsImpresos > maximoTotal Then Exit While
         End While
         '----------------No hay mas inems para imprimir
-        If ItemsImpresos >= maximoTotal Then
+        If ItemsImpresos > maximoTotal Then
 
             ' Totals, notes, codes and the final feed print only once the items are exhausted;
             ' otherwise the Else branch requests another page.
