@@ -388,9 +388,10 @@ Partial Public Class Facturacion
             End If
 
 
-            ' Clears the row counters so a later print run starts again from row 0. page1 is not
-            ' reset here.
+            ' Clears the row counters and page number so a later print run starts again from row 0
+            ' on page 1.
             ItemsImpresos = 0
+            page1 = 1
             ItemsActuales = 0
             CorX = 0
             CorY = 20

@@ -106,6 +106,8 @@ Partial Public Class Facturacion
                 printdoc.DefaultPageSettings = defaultPageSettings
                 pdi.Document = printdoc
                 Dim dr As DialogResult = pdi.ShowDialog
+                pdi.Dispose()
+                preview.Dispose()
                 If dr = DialogResult.OK Then
                     ' The page handler is attached only after the user presses OK, so cancelling
                     ' the dialog prints nothing. Each call creates a new PrintDocument, so the
@@ -117,6 +119,7 @@ Partial Public Class Facturacion
                     ' default controller shows.
                     printdoc.PrintController = New StandardPrintController
                     printdoc.Print()
+                    clix = True
                 End If
             Catch ex As Exception
                 MsgBox("No se puede imprimir, Error " & ex.ToString, MsgBoxStyle.Critical, "Error de impresora")
@@ -136,6 +139,8 @@ Partial Public Class Facturacion
                 preview.Document = printdoc
                 preview.Document.DefaultPageSettings.Landscape = False
                 preview.ShowDialog()
+                clix = True
+                preview.Dispose()
             Catch ex As Exception
                 MessageBox.Show(ex.Message)
             End Try
@@ -217,7 +222,7 @@ Partial Public Class Facturacion
 
 
         ' los telefo
-        Cory += fntx.GetHeight(ev.Graphics) + 2
+        Cory += Math.Max(fntx.GetHeight(ev.Graphics), ev.Graphics.MeasureString(diri1.ToString.ToUpper, fntx, tamañomaxi.Width, alini).Height) + 2
         fntx = New Font("Arial", 7, FontStyle.Regular)
         ev.Graphics.DrawString("Teléfonos y Correos", fntx, Brushes.Black, CorX, Cory)
         Cory += fntx.GetHeight(ev.Graphics)
@@ -271,6 +276,7 @@ Partial Public Class Facturacion
         ' The body runs before the exit test, so each page prints at least one row.
         Do
 
+            fntx.Dispose()
             fntx = New Font("Arial", 7, FontStyle.Regular)
             CorX = 90
 
@@ -440,9 +446,10 @@ Partial Public Class Facturacion
             End If
 
 
-            ' Resets the row cursor, so a new run of the same document, such as printing from the
-            ' preview window, starts again at row 0.
+            ' Resets the row cursor and page number, so a new run of the same document, such as
+            ' printing from the preview window, starts again at row 0 on page 1.
             ItemsImpresos = 0
+            page1 = 1
             ItemsActuales = 0
             CorX = 0
             Cory = 20
@@ -457,5 +464,6 @@ Partial Public Class Facturacion
             ev.HasMorePages = True
         End If
 
+        fntx.Dispose()
     End Sub
 End Class
