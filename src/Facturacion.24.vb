@@ -261,6 +261,7 @@ Partial Public Class Facturacion
                 End If
         End Select
 
+        Return True
     End Function
 
     Private Sub OrdendeServicio_print(ByVal sender As Object, ByVal ev As PrintPageEventArgs)
@@ -504,6 +505,7 @@ Partial Public Class Facturacion
             ItemsImpresos = 0
             CorX = 0
             Cory = 20
+            page1 = 1
             ev.HasMorePages = False
         Else
             ' A page that ends before the last row gets this note, and the next page redraws the
