@@ -53,6 +53,7 @@ Partial Public Class Facturacion
             ' into two printed lines.
             Dim Linrs() As String = Split(casos.ToString + "|", "|")
 
+            _Font.Dispose()
             _Font = New Font(_FontRegular, 8, FontStyle.Regular)
 
             For g4 As Integer = 0 To UBound(Linrs) - 1
@@ -65,6 +66,8 @@ Partial Public Class Facturacion
             Next
         Catch ex As Exception
 
+        Finally
+            _Font.Dispose()
         End Try
 
         ' Everything goes on one page. Lines past the bottom edge are not carried over to a second
@@ -372,6 +375,7 @@ Partial Public Class Facturacion
 
 
         End Select
+        Return True
     End Function
 
 End Class
