@@ -91,7 +91,7 @@ Partial Public Class Facturacion
 
         ' ItemsImpresos is the grid row and carries over between pages. ItemsActuales counts the
         ' lines used on this page.
-        Do Until ItemsActuales = maxItems
+        Do Until ItemsActuales >= maxItems
             If ItemsImpresos > (maximoTotal) Then Exit Do
             VtaFont = New Font("Arial", Plt_Opciones(48), FontStyle.Regular)
             ' Rows with a quantity of zero or less are text-only rows. They print only the code
@@ -106,7 +106,7 @@ Partial Public Class Facturacion
             If Ltrue = False And LdemoX <> 2 Then z1 = "VERSIÓN DEMOSTRATIVA "
             Dim cade1 As String = z1 & objtt.Item(2, ItemsImpresos).Value
 
-            ' Only the exact forms "total" and "TOTAL" in the first segment are masked.
+            ' Only the exact forms "total" and "TOTAL" are masked, on both lines.
             ev.Graphics.DrawString(Strings.Left(cade1.Replace("total", "t*tal").Replace("TOTAL", "T*TAL"), Plt_Opciones(42)), VtaFont, Brushes.Black, Plt_Opciones(35), Cory)
             ' A description longer than Plt_Opciones(42) characters gets one continuation line
             ' holding the next Plt_Opciones(42) characters, and anything beyond is not printed.
@@ -116,7 +116,7 @@ Partial Public Class Facturacion
             If cade1.Length > (Plt_Opciones(42)) Then
                 ItemsActuales += 1
                 Cory += LineaX
-                ev.Graphics.DrawString(Mid(cade1, Plt_Opciones(42) + 1, Plt_Opciones(42)), VtaFont, Brushes.Black, Plt_Opciones(35), Cory)
+                ev.Graphics.DrawString(Mid(cade1.Replace("total", "t*tal").Replace("TOTAL", "T*TAL"), Plt_Opciones(42) + 1, Plt_Opciones(42)), VtaFont, Brushes.Black, Plt_Opciones(35), Cory)
             End If
 
             If CDbl(objtt.Item(0, ItemsImpresos).Value) > 0 Then
@@ -170,7 +170,7 @@ Partial Public Class Facturacion
         Loop
 
         ' Totals, amount in words and messages print only once every row has been printed.
-        If ItemsImpresos >= maximoTotal Then
+        If ItemsImpresos > maximoTotal Then
             ' Unused lines push the totals down by 15 each. With maxItems 30 and 12 lines used,
             ' that is 270.
             Cory += (maxItems - ItemsActuales) * 15
