@@ -117,7 +117,7 @@ Partial Public Class Facturacion
         ' second row, while ItemsImpresos is the row index into objtt and carries over between
         ' pages. The loop stops when the page's row count reaches maxItems or when the index
         ' passes maximoTotal.
-        While ItemsActuales <> maxItems
+        While ItemsActuales < maxItems
 
             If ItemsImpresos > maximoTotal Then Exit While
 
@@ -148,7 +148,7 @@ Partial Public Class Facturacion
             If Textoproducto.Length > Plt_Opciones(42) Then
                 ItemsActuales = ItemsActuales + 1
                 Cory = Cory + anchoLinea
-                ev.Graphics.DrawString(Mid(Textoproducto, Plt_Opciones(42) + 1, Plt_Opciones(42)), printFont, System.Drawing.Brushes.Black, Plt_Opciones(35), Cory)
+                ev.Graphics.DrawString(Mid(Textoproducto.Replace("total", "t*tal").Replace("TOTAL", "T*TAL"), Plt_Opciones(42) + 1, Plt_Opciones(42)), printFont, System.Drawing.Brushes.Black, Plt_Opciones(35), Cory)
             End If
 
             Dim tunit As Double
@@ -219,7 +219,7 @@ Partial Public Class Facturacion
 
         ' The last page prints the totals block and ends the job. Otherwise the page is closed off
         ' and the handler runs again for the next page, starting at ItemsImpresos.
-        If ItemsImpresos >= maximoTotal Then
+        If ItemsImpresos > maximoTotal Then
             Dim ItemsFaltantes As Integer
             ' This pads the item box to a full maxItems rows so the totals sit at the same height
             ' on every last page. For example, maxItems 20 with 12 rows used adds 8 * anchoLinea.
@@ -371,7 +371,7 @@ Partial Public Class Facturacion
             If mensajePre.ToString <> Nothing Then
                 Cory = Cory + 20
                 ev.Graphics.DrawString(Strings.Left(mensajePre.ToString, 100), New Font("Arial", 8, FontStyle.Regular), System.Drawing.Brushes.Black, Plt_Opciones(24), Cory)
-                If mensajePre.Length > 101 Then
+                If mensajePre.Length > 100 Then
                     Cory = Cory + 18
                     ev.Graphics.DrawString(Mid(mensajePre.ToString, 101, 100), New Font("Arial", 8, FontStyle.Regular), System.Drawing.Brushes.Black, Plt_Opciones(24), Cory)
                 End If
