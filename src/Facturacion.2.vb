@@ -438,7 +438,7 @@ Partial Public Class Facturacion
                                           NCreditoGeneral, NControlft, 1, Obji, montoSub, montoApagar1, MontoTotalThirds, prdes1, Tot_Desc, prRec1, Tot_Recargo1, CBool(Cond_pago1.ToString),
                                          clinti1.ToString, cii1.ToString, diri1.ToString, tili1.ToString, FechaEmite1.ToString, FechaVence1.ToString, Vendedor1.ToString,
                                           Transportes1.ToString, cajasbulticos1.ToString, MontosPagados, MontosPagadosDet, Mipago1, mensajeNuevo1.ToString, CInt(PedNum1),
-                                         BasesImpo, TaxAmount, BasesImpoThrids, TaxAmountThirds, MonedaSe.ToString, MoneTCambio, 0, 0, NdocAfectado1.ToString, FechaVence1.ToString, NmontoIGTF) = True Then
+                                         BasesImpo, TaxAmount, BasesImpoThrids, TaxAmountThirds, MonedaSe.ToString, MoneTCambio, 0, 0, NdocAfectado1.ToString, FechaAfecta1.ToString, NmontoIGTF) = True Then
                         MsgBox("Documento PDF Satisfactorio en Ruta (" & RutaMain.ToString & EmpFolder & "Clientes\", MsgBoxStyle.Information, "Documento satisfactorio")
                         Return True
                     Else

@@ -232,6 +232,7 @@ Partial Public Class Facturacion
 
 
         Dim pd1 As New System.Drawing.Printing.PrintDocument
+        Dim copiasHechas As Integer = 0
 
         ' A model name that matches no case falls to Case Else. Nothing is printed, no number is
         ' taken, and the function returns False.
@@ -274,13 +275,14 @@ Partial Public Class Facturacion
                         ' Forms shows by default.
                         pd1.PrintController = New System.Drawing.Printing.StandardPrintController
                         pd1.Print()
+                        copiasHechas += 1
 
                     Next
                     exito = True
                 Catch ex As Exception
-                    ' The number is given back even when some copies had already printed before
-                    ' the exception.
-                    If nrft = "0" Then
+                    ' The number is given back only when no copy had printed before the
+                    ' exception.
+                    If nrft = "0" AndAlso copiasHechas = 0 Then
                         DisminuirNumbers("c"c)
                     End If
                     MsgBox("No se puede imprimir, Error: " & ex.ToString, MsgBoxStyle.Critical, "Error de impresora")
@@ -321,11 +323,12 @@ Partial Public Class Facturacion
                         End If
                         pd1.PrintController = New System.Drawing.Printing.StandardPrintController
                         pd1.Print()
+                        copiasHechas += 1
 
                     Next
                     exito = True
                 Catch ex As Exception
-                    If nrft = "0" Then
+                    If nrft = "0" AndAlso copiasHechas = 0 Then
                         DisminuirNumbers("c"c)
                     End If
                     MsgBox("No se puede imprimir, Error: " & ex.ToString, MsgBoxStyle.Critical, "Error de impresora")
@@ -361,11 +364,12 @@ Partial Public Class Facturacion
                         End If
                         pd1.PrintController = New System.Drawing.Printing.StandardPrintController
                         pd1.Print()
+                        copiasHechas += 1
 
                     Next
                     exito = True
                 Catch ex As Exception
-                    If nrft = "0" Then
+                    If nrft = "0" AndAlso copiasHechas = 0 Then
                         DisminuirNumbers("c"c)
                     End If
                     MsgBox("No se puede imprimir, Error: " & ex.ToString, MsgBoxStyle.Critical, "Error de impresora")
@@ -401,11 +405,12 @@ Partial Public Class Facturacion
                         End If
                         pd1.PrintController = New System.Drawing.Printing.StandardPrintController
                         pd1.Print()
+                        copiasHechas += 1
 
                     Next
                     exito = True
                 Catch ex As Exception
-                    If nrft = "0" Then
+                    If nrft = "0" AndAlso copiasHechas = 0 Then
                         DisminuirNumbers("c"c)
                     End If
                     MsgBox("No se puede imprimir, Error: " & ex.ToString, MsgBoxStyle.Critical, "Error de impresora")
@@ -440,11 +445,12 @@ Partial Public Class Facturacion
                         End If
                         pd1.PrintController = New System.Drawing.Printing.StandardPrintController
                         pd1.Print()
+                        copiasHechas += 1
 
                     Next
                     exito = True
                 Catch ex As Exception
-                    If nrft = "0" Then
+                    If nrft = "0" AndAlso copiasHechas = 0 Then
                         DisminuirNumbers("c"c)
                     End If
                     MsgBox("No se puede imprimir, Error: " & ex.ToString, MsgBoxStyle.Critical, "Error de impresora")
@@ -461,14 +467,13 @@ Partial Public Class Facturacion
                     End If
 
                     Dim pdfDoc As New dPdf
-                    Dim exito_ven_pdf As Boolean = pdfDoc.PDFDocFiscal(RutaMain.ToString & EmpFolder & "Clientes\FCT" & NFacturaGeneral & ".pdf", NDebitogeneral, NControlft, 2, Obji, montoSub, montoApagar1, MontoTotalThirds, prdes1, Tot_Desc, prRec1, Tot_Recargo1, Cond_pago1.ToString, clinti1.ToString, cii1.ToString, diri1.ToString, tili1.ToString, FechaEmite1.ToString, FechaVence1.ToString, Vendedor1.ToString, Transportes1.ToString, cajasbulticos1.ToString,
+                    Dim exito_ven_pdf As Boolean = pdfDoc.PDFDocFiscal(RutaMain.ToString & EmpFolder & "Clientes\NDB" & NDebitogeneral & ".pdf", NDebitogeneral, NControlft, 2, Obji, montoSub, montoApagar1, MontoTotalThirds, prdes1, Tot_Desc, prRec1, Tot_Recargo1, Cond_pago1.ToString, clinti1.ToString, cii1.ToString, diri1.ToString, tili1.ToString, FechaEmite1.ToString, FechaVence1.ToString, Vendedor1.ToString, Transportes1.ToString, cajasbulticos1.ToString,
                                                             MontosPagados, MontosPagadosDet, Mipago1, mensajeNuevo1.ToString, PedNum1, BasesImpo, TaxAmount, BasesImpoThrids, TaxAmountThirds,
-                                                            MonedaSe.ToString, MoneTCambio, 0, 0, NdocAfectado1.ToString, FechaVence1.ToString, NmontoIGTF)
+                                                            MonedaSe.ToString, MoneTCambio, 0, 0, NdocAfectado1.ToString, FechaAfecta1.ToString, NmontoIGTF)
 
 
 
-                    ' A False result leaves the number taken, because DisminuirNumbers runs only
-                    ' in the Catch.
+                    ' A False result gives back a newly taken number, as the Catch does.
                     If exito_ven_pdf Then
 
                         MsgBox("Documento PDF Satisfactorio en Ruta (" & RutaMain.ToString & EmpFolder & "Clientes\", MsgBoxStyle.Information, "Documento satisfactorio")
@@ -476,6 +481,9 @@ Partial Public Class Facturacion
                         Exit Select
 
                     Else
+                        If nrft = "0" Then
+                            DisminuirNumbers("c"c)
+                        End If
                         exito = False
                     End If
 
