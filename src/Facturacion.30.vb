@@ -268,10 +268,10 @@ Partial Public Class Facturacion
         ev.Graphics.DrawLine(Pens.Black, 0, Cory, colimY, Cory)
 
 
-        ' Totals and closing notes print only on the page where ItemsImpresos reaches maximoTotal.
+        ' Totals and closing notes print only on the page where ItemsImpresos passes maximoTotal.
         ' Otherwise the Else branch asks for another page and keeps ItemsImpresos where the loop
         ' stopped.
-        If ItemsImpresos >= maximoTotal Then
+        If ItemsImpresos > maximoTotal Then
             If Plt_Opciones(4) = 1 Then
                 Fuente = New System.Drawing.Font(_FntTitulos, 6, FontStyle.Bold)
                 ev.Graphics.DrawString("Total Items " & ItemsImpresos, Fuente, Brushes.Black, 0, Cory)
