@@ -143,15 +143,16 @@ Partial Public Class Facturacion
                         ' The preview uses fresh page settings for the default printer, so
                         ' ImpresoraAsignada plays no part in the preview.
                         Dim pageSetup As New System.Drawing.Printing.PageSettings
-                        Dim printPreviewDlg As New System.Windows.Forms.PrintPreviewDialog
-                        Doc.DefaultPageSettings = pageSetup
-                        AddHandler Doc.PrintPage, AddressOf PedidoTicket
-                        printPreviewDlg.Document = Doc
-                        printPreviewDlg.Document.DefaultPageSettings.Landscape = False
-                        ' The dialog blocks until it is closed. It renders the pages through the
-                        ' same handler, so the fields set above must stay unchanged while it is
-                        ' open.
-                        printPreviewDlg.ShowDialog()
+                        Using printPreviewDlg As New System.Windows.Forms.PrintPreviewDialog
+                            Doc.DefaultPageSettings = pageSetup
+                            AddHandler Doc.PrintPage, AddressOf PedidoTicket
+                            printPreviewDlg.Document = Doc
+                            printPreviewDlg.Document.DefaultPageSettings.Landscape = False
+                            ' The dialog blocks until it is closed. It renders the pages through the
+                            ' same handler, so the fields set above must stay unchanged while it is
+                            ' open.
+                            printPreviewDlg.ShowDialog()
+                        End Using
                     Catch ex As Exception
                         System.Windows.Forms.MessageBox.Show(ex.Message)
                     End Try
@@ -177,13 +178,14 @@ Partial Public Class Facturacion
                 Else
                     Try
                         Dim pageSetup As New System.Drawing.Printing.PageSettings
-                        Dim printPreviewDlg As New System.Windows.Forms.PrintPreviewDialog
-                        Doc.DefaultPageSettings = pageSetup
-                        AddHandler Doc.PrintPage, AddressOf PedidoTicket
-                        printPreviewDlg.Document = Doc
+                        Using printPreviewDlg As New System.Windows.Forms.PrintPreviewDialog
+                            Doc.DefaultPageSettings = pageSetup
+                            AddHandler Doc.PrintPage, AddressOf PedidoTicket
+                            printPreviewDlg.Document = Doc
 
-                        printPreviewDlg.Document.DefaultPageSettings.Landscape = False
-                        printPreviewDlg.ShowDialog()
+                            printPreviewDlg.Document.DefaultPageSettings.Landscape = False
+                            printPreviewDlg.ShowDialog()
+                        End Using
                     Catch ex As Exception
                         System.Windows.Forms.MessageBox.Show(ex.Message)
                     End Try
@@ -212,12 +214,13 @@ Partial Public Class Facturacion
                 Else
                     Try
                         Dim pageSetup As New System.Drawing.Printing.PageSettings
-                        Dim printPreviewDlg As New System.Windows.Forms.PrintPreviewDialog
-                        Doc.DefaultPageSettings = pageSetup
-                        AddHandler Doc.PrintPage, AddressOf PedidoTicketSF
-                        printPreviewDlg.Document = Doc
-                        printPreviewDlg.Document.DefaultPageSettings.Landscape = False
-                        printPreviewDlg.ShowDialog()
+                        Using printPreviewDlg As New System.Windows.Forms.PrintPreviewDialog
+                            Doc.DefaultPageSettings = pageSetup
+                            AddHandler Doc.PrintPage, AddressOf PedidoTicketSF
+                            printPreviewDlg.Document = Doc
+                            printPreviewDlg.Document.DefaultPageSettings.Landscape = False
+                            printPreviewDlg.ShowDialog()
+                        End Using
                     Catch ex As Exception
                         System.Windows.Forms.MessageBox.Show(ex.Message)
                     End Try
@@ -243,13 +246,14 @@ Partial Public Class Facturacion
                 Else
                     Try
                         Dim pageSetup As New System.Drawing.Printing.PageSettings
-                        Dim printPreviewDlg As New System.Windows.Forms.PrintPreviewDialog
-                        Doc.DefaultPageSettings = pageSetup
-                        AddHandler Doc.PrintPage, AddressOf PedidoTicketSF
-                        printPreviewDlg.Document = Doc
+                        Using printPreviewDlg As New System.Windows.Forms.PrintPreviewDialog
+                            Doc.DefaultPageSettings = pageSetup
+                            AddHandler Doc.PrintPage, AddressOf PedidoTicketSF
+                            printPreviewDlg.Document = Doc
 
-                        printPreviewDlg.Document.DefaultPageSettings.Landscape = False
-                        printPreviewDlg.ShowDialog()
+                            printPreviewDlg.Document.DefaultPageSettings.Landscape = False
+                            printPreviewDlg.ShowDialog()
+                        End Using
                     Catch ex As Exception
                         System.Windows.Forms.MessageBox.Show(ex.Message)
                     End Try
@@ -273,12 +277,13 @@ Partial Public Class Facturacion
                 Else
                     Try
                         Dim pageSetup As New System.Drawing.Printing.PageSettings
-                        Dim printPreviewDlg As New System.Windows.Forms.PrintPreviewDialog
-                        Doc.DefaultPageSettings = pageSetup
-                        AddHandler Doc.PrintPage, AddressOf PedidoCarta
-                        printPreviewDlg.Document = Doc
-                        printPreviewDlg.Document.DefaultPageSettings.Landscape = False
-                        printPreviewDlg.ShowDialog()
+                        Using printPreviewDlg As New System.Windows.Forms.PrintPreviewDialog
+                            Doc.DefaultPageSettings = pageSetup
+                            AddHandler Doc.PrintPage, AddressOf PedidoCarta
+                            printPreviewDlg.Document = Doc
+                            printPreviewDlg.Document.DefaultPageSettings.Landscape = False
+                            printPreviewDlg.ShowDialog()
+                        End Using
                     Catch ex As Exception
                         System.Windows.Forms.MessageBox.Show(ex.Message)
                     End Try
