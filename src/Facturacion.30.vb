@@ -407,8 +407,7 @@ Partial Public Class Facturacion
                     Dim posx As Integer
                     posx = 20
                     ' Box height grows with the text: 20 up to 60 characters, 40 up to 80, and 60
-                    ' beyond. Cory then moves by the height minus 20, so a short note adds no
-                    ' advance of its own.
+                    ' beyond. Cory then moves past the whole box.
                     If Coletillas.Length > 60 Then posx = 40
                     If Coletillas.Length > 80 Then posx = 60
 
@@ -416,7 +415,7 @@ Partial Public Class Facturacion
                     Dim RectMontox As New Rectangle(0, Cory, colimY, posx)
                     Fuente = New System.Drawing.Font("Arial", 7, FontStyle.Regular)
                     ev.Graphics.DrawString(Coletillas, Fuente, Brushes.Black, RectMontox, formatx)
-                    Cory += posx - 20
+                    Cory += posx
                 End If
 
             End If

@@ -83,7 +83,7 @@ Partial Public Class Facturacion
                 ' "DIRECCION: " label, which is 29 on 80 mm paper. Longer addresses continue on a
                 ' second line, and anything beyond that line is cut off.
                 If Microsoft.VisualBasic.Len(diri1.ToString) > (col_Izq - 11) Then
-                    ev.Graphics.DrawString(Microsoft.VisualBasic.Mid(diri1.ToString, 29, col_Izq), FontTitulo, Brushes.Black, 0, Cory)
+                    ev.Graphics.DrawString(Microsoft.VisualBasic.Mid(diri1.ToString, col_Izq - 10, col_Izq), FontTitulo, Brushes.Black, 0, Cory)
                     Cory += FontTitulo.GetHeight(ev.Graphics)
 
                 End If
@@ -159,7 +159,7 @@ Partial Public Class Facturacion
 
             ' Description text past lm characters goes on one extra line, limited to col_Izq
             ' characters.
-            If strProducto.Length > lm + 1 Then
+            If strProducto.Length > lm Then
                 Cory += FontTitulo.GetHeight(ev.Graphics)
                 ev.Graphics.DrawString(Microsoft.VisualBasic.Mid(strProducto, lm + 1, col_Izq), FontTitulo, Brushes.Black, 0, Cory)
 
@@ -172,6 +172,7 @@ Partial Public Class Facturacion
                 If Plt_Opciones(50) = 1 And CDbl(objtt.Item(16, ItemsImpresos).Value) > 0 Then
                     ' The "00.00" format pads the whole part, so a discount of 5 prints as
                     ' "05.00".
+                    Cory += FontTitulo.GetHeight(ev.Graphics)
                     ev.Graphics.DrawString(Microsoft.VisualBasic.Left("** Descuento ** " & Format(CDbl(objtt.Item(16, ItemsImpresos).Value), "00.00"), col_Izq), FontTitulo, Brushes.Black, 0, Cory)
                 End If
             End If
@@ -191,9 +192,9 @@ Partial Public Class Facturacion
         Dim rect1 As Rectangle = New Rectangle(0, Cory, col_Der, FontTitulo.GetHeight(ev.Graphics) * 2)
         ev.Graphics.DrawString("PEDIDO NO VÁLIDO COMO FACTURA - SIN DERECHO A CREDITO FISCAL", FontTitulo, Brushes.LightGray, rect1, formato2)
         Cory += FontTitulo.GetHeight(ev.Graphics) * 2
-        ' The totals, messages and counter reset happen only once the counter has reached
+        ' The totals, messages and counter reset happen only once the counter has passed
         ' maximoTotal. Any other outcome takes the Else branch and asks for another page.
-        If ItemsImpresos >= maximoTotal Then
+        If ItemsImpresos > maximoTotal Then
 
 
             ' Without option 55, the last page has no totals block, but it still prints the
@@ -303,8 +304,8 @@ Partial Public Class Facturacion
                 If Plt_Opciones(56) = 1 Then
                     Cory += FontTitulo.GetHeight(ev.Graphics)
                     ' Box height grows with the text length: 20 up to 60 characters, 40 up to 80,
-                    ' and 60 beyond. The cursor then moves only the extra height, so 90 characters
-                    ' move it 40.
+                    ' and 60 beyond. The cursor then moves past the whole box, so 90 characters
+                    ' move it 60.
                     Dim coleta As String = ColetillaTasaCambio(montoApagar1, b1, i1, be, LocalTaxIGTF)
                     Dim tamr As Integer = 20
                     If coleta.Length > 60 Then tamr = 40
@@ -312,7 +313,7 @@ Partial Public Class Facturacion
                     Dim rect3 As Rectangle = New Rectangle(0, Cory, col_Der, tamr)
                     FontTitulo = New Font("Arial", 7, FontStyle.Regular)
                     ev.Graphics.DrawString(coleta, FontTitulo, Brushes.Black, rect3, formato2)
-                    Cory += tamr - 20
+                    Cory += tamr
 
                 End If
 

@@ -453,15 +453,15 @@ Partial Public Class Facturacion
                     Dim textoME As String = ColetillaTasaCambio(montoApagar1, b1, i1, be, LocalTaxIGTF)
                     Dim leAu As Integer = 20
                     ' The box height grows with the text length: up to 60 characters gives 20
-                    ' units, 61-80 gives 40, and more than 80 gives 60. Cory then moves by
-                    ' leAu-20, so 90 characters move it 40 past the blank line added above.
+                    ' units, 61-80 gives 40, and more than 80 gives 60. Cory then moves past
+                    ' the whole box, so 90 characters move it 60.
                     If textoME.Length > 60 Then leAu = 40
                     If textoME.Length > 80 Then leAu = 60
 
                     Dim recMO As New Rectangle(0, Cory, XInicioMonedas, leAu)
                     printFont = New System.Drawing.Font("Arial", 7.0!, FontStyle.Regular)
                     ev.Graphics.DrawString(textoME, printFont, Brushes.Black, recMO, sfTitle)
-                    Cory += leAu - 20
+                    Cory += leAu
                 End If
             End If
 

@@ -391,10 +391,8 @@ Partial Public Class Facturacion
                     Dim Linea3 As New Rectangle(0, CInt(Cory), AnchoTicket, heig)
                     printFont = New Font("Arial", 7, FontStyle.Regular)
                     ev.Graphics.DrawString(cad, printFont, Brushes.Black, Linea3, centerFormat)
-                    ' The first 20 units were already covered by the line height added before the
-                    ' text, so only the extra height is added here. A 70-character text moves Cory
-                    ' by 20.
-                    Cory += heig - 20
+                    ' Cory moves past the whole box. A 70-character text moves it by 40.
+                    Cory += heig
                 End If
             End If
 
