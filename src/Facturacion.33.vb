@@ -29,6 +29,7 @@ Partial Public Class Facturacion
             ev.Graphics.DrawString(Microsoft.VisualBasic.Left(NombreEmpresa.ToString, ctr), printFont, System.Drawing.Brushes.Blue, 0, Cory) : Cory += molong
             ' The 7pt font only applies when the header is printed. Otherwise the whole ticket
             ' stays at 8pt.
+            printFont.Dispose()
             printFont = New System.Drawing.Font("Arial", 7, System.Drawing.FontStyle.Regular)
             ev.Graphics.DrawString(Microsoft.VisualBasic.Left(IDpais.ToString & " " & RifEmpresa.ToString, ctr), printFont, System.Drawing.Brushes.Black, 0, Cory) : Cory += molong
             ev.Graphics.DrawString(Microsoft.VisualBasic.Left(DirEmpresa.ToString, ctr), printFont, System.Drawing.Brushes.Black, 0, Cory) : Cory += molong
@@ -80,7 +81,7 @@ Partial Public Class Facturacion
             ev.Graphics.DrawString(sant, printFont, System.Drawing.Brushes.Black, 0, Cory)
             ' The remainder of a long description continues on the next line, starting right after
             ' the lc1 characters already printed.
-            If c1.Length > lc1 + 1 Then Cory += molong : ev.Graphics.DrawString(Microsoft.VisualBasic.Mid(c1, lc1 + 1, ctr), printFont, System.Drawing.Brushes.Black, 0, Cory)
+            If c1.Length > lc1 Then Cory += molong : ev.Graphics.DrawString(Microsoft.VisualBasic.Mid(c1, lc1 + 1, ctr), printFont, System.Drawing.Brushes.Black, 0, Cory)
             ItemsImpresos += 1
             ItemsActuales += 1
             Cory += molong
@@ -125,7 +126,7 @@ Partial Public Class Facturacion
                 If b4 > 0 Then ev.Graphics.DrawString(Microsoft.VisualBasic.Left("Total " & DevTaxNameSTR(4) & " " & Microsoft.VisualBasic.Space(ctr), ctr - 21) & " " & Microsoft.VisualBasic.Right(Microsoft.VisualBasic.Space(19) & My_Formati(LTmonedaCH(LocalVmoneda1, b4, MonedaSe.ToString), decTot, 1), 20), printFont, System.Drawing.Brushes.Black, 0, Cory) : Cory += molong
 
 
-                ev.Graphics.DrawString(Microsoft.VisualBasic.Left("TOTAL    " & Microsoft.VisualBasic.Space(ctr), ctr - 21) & " " & Microsoft.VisualBasic.Right(Microsoft.VisualBasic.Space(16) & My_Formati(LTmonedaCH(LocalVmoneda1, montoApagar1, MonedaSe.ToString), decTot, 1), 20), printFont, System.Drawing.Brushes.Black, 0, Cory) : Cory += molong
+                ev.Graphics.DrawString(Microsoft.VisualBasic.Left("TOTAL    " & Microsoft.VisualBasic.Space(ctr), ctr - 21) & " " & Microsoft.VisualBasic.Right(Microsoft.VisualBasic.Space(19) & My_Formati(LTmonedaCH(LocalVmoneda1, montoApagar1, MonedaSe.ToString), decTot, 1), 20), printFont, System.Drawing.Brushes.Black, 0, Cory) : Cory += molong
 
                 ' The amount in words is cut to ctr characters. Its x position comes from
                 ' Plt_Opciones(24), not 0.
@@ -150,5 +151,6 @@ Partial Public Class Facturacion
             Cory = molong
             ev.HasMorePages = False
         End If
+        printFont.Dispose()
     End Sub
 End Class
