@@ -118,7 +118,8 @@ Partial Public Class Facturacion
         ' One call prints one page. ItemsActuales counts the rows used on this page and is capped
         ' by maxItems. ItemsImpresos is the grid row index and carries over from page to page, so
         ' the next page resumes where this one stopped.
-        While (ItemsActuales <> maxItems)
+        Dim fuenteItems As New Font("Arial", Plt_Opciones(48), FontStyle.Regular)
+        While (ItemsActuales < maxItems)
 
             If ItemsImpresos > maximoTotal Then
                 Exit While
@@ -130,10 +131,10 @@ Partial Public Class Facturacion
                 If Plt_Opciones(49) = 1 Then
                     AddSerie = "  " & objtt(6, ItemsImpresos).Value
                 End If
-                ev.Graphics.DrawString(objtt(0, ItemsImpresos).Value & AddSerie, New Font("Arial", Plt_Opciones(48), FontStyle.Regular), Brushes.Black, Plt_Opciones(33), Cory, sf)
+                ev.Graphics.DrawString(objtt(0, ItemsImpresos).Value & AddSerie, fuenteItems, Brushes.Black, Plt_Opciones(33), Cory, sf)
             End If
             If Plt_Opciones(27) = 1 Then
-                ev.Graphics.DrawString(objtt(1, ItemsImpresos).Value, New Font("Arial", Plt_Opciones(48), FontStyle.Regular), Brushes.Black, Plt_Opciones(34), Cory)
+                ev.Graphics.DrawString(objtt(1, ItemsImpresos).Value, fuenteItems, Brushes.Black, Plt_Opciones(34), Cory)
             End If
 
             Dim ss As String = ""
@@ -145,7 +146,7 @@ Partial Public Class Facturacion
             Dim ccontent As String = objtt(2, ItemsImpresos).Value & ss
             ' Only the exact spellings "total" and "TOTAL" are altered; "Total" passes unchanged.
             ' The first row is cut to Plt_Opciones(42) characters.
-            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(ccontent.Replace("total", "t*tal").Replace("TOTAL", "T*TAL"), Plt_Opciones(42)), New Font("Arial", Plt_Opciones(48), FontStyle.Regular), Brushes.Black, Plt_Opciones(35), Cory)
+            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(ccontent.Replace("total", "t*tal").Replace("TOTAL", "T*TAL"), Plt_Opciones(42)), fuenteItems, Brushes.Black, Plt_Opciones(35), Cory)
 
             ' Only the description column is measured here, not the text with the lot suffix. The
             ' second row shows just the next Plt_Opciones(42) characters. With a width of 40 and a
@@ -155,22 +156,22 @@ Partial Public Class Facturacion
                 ' slot against maxItems.
                 ItemsActuales += 1
                 Cory += PaddingItems
-                ev.Graphics.DrawString(Mid(ccontent, (Plt_Opciones(42) + 1), Plt_Opciones(42)), New Font("Arial", Plt_Opciones(48), FontStyle.Regular), Brushes.Black, Plt_Opciones(35), Cory)
+                ev.Graphics.DrawString(Mid(ccontent.Replace("total", "t*tal").Replace("TOTAL", "T*TAL"), (Plt_Opciones(42) + 1), Plt_Opciones(42)), fuenteItems, Brushes.Black, Plt_Opciones(35), Cory)
             End If
             If Plt_Opciones(29) = 1 Then
-                ev.Graphics.DrawString(objtt(7, ItemsImpresos).Value, New Font("Arial", Plt_Opciones(48), FontStyle.Regular), Brushes.Black, Plt_Opciones(36), Cory)
+                ev.Graphics.DrawString(objtt(7, ItemsImpresos).Value, fuenteItems, Brushes.Black, Plt_Opciones(36), Cory)
             End If
             If CDbl(objtt(0, ItemsImpresos).Value) > 0 Then
                 If Plt_Opciones(30) = 1 Then
-                    ev.Graphics.DrawString(Format(LTmonedaCH(LocalVmoneda1, objtt(3, ItemsImpresos).Value, MonedaSe.ToString), "#,##0.00"), New Font("Arial", Plt_Opciones(48), FontStyle.Regular), Brushes.Black, Plt_Opciones(37), Cory, sf)
+                    ev.Graphics.DrawString(Format(LTmonedaCH(LocalVmoneda1, objtt(3, ItemsImpresos).Value, MonedaSe.ToString), "#,##0.00"), fuenteItems, Brushes.Black, Plt_Opciones(37), Cory, sf)
                 End If
                 If Plt_Opciones(31) = 1 Then
-                    ev.Graphics.DrawString(Format(LTmonedaCH(LocalVmoneda1, objtt(4, ItemsImpresos).Value, MonedaSe.ToString), "#,##0.00"), New Font("Arial", Plt_Opciones(48), FontStyle.Regular), Brushes.Black, Plt_Opciones(38), Cory, sf)
+                    ev.Graphics.DrawString(Format(LTmonedaCH(LocalVmoneda1, objtt(4, ItemsImpresos).Value, MonedaSe.ToString), "#,##0.00"), fuenteItems, Brushes.Black, Plt_Opciones(38), Cory, sf)
                 End If
                 ' The discount column is left empty when the value is not numeric or is zero.
                 If IsNumeric(objtt(16, ItemsImpresos).Value) Then
                     If Plt_Opciones(50) = 1 And CDbl(objtt(16, ItemsImpresos).Value) > 0 Then
-                        ev.Graphics.DrawString(Format(CDbl(objtt(16, ItemsImpresos).Value), "00.00"), New Font("Arial", Plt_Opciones(48), FontStyle.Regular), Brushes.Black, Plt_Opciones(51), Cory)
+                        ev.Graphics.DrawString(Format(CDbl(objtt(16, ItemsImpresos).Value), "00.00"), fuenteItems, Brushes.Black, Plt_Opciones(51), Cory)
                     End If
                 End If
             End If
@@ -182,7 +183,7 @@ Partial Public Class Facturacion
                     If Impuesto > 0 Then
                         valImp = My_Formati(Impuesto, decTot, 0)
                     End If
-                    ev.Graphics.DrawString(valImp, New Font("Arial", Plt_Opciones(48), FontStyle.Regular), Brushes.Black, Plt_Opciones(39), Cory, sf)
+                    ev.Graphics.DrawString(valImp, fuenteItems, Brushes.Black, Plt_Opciones(39), Cory, sf)
 
                 End If
             End If
@@ -191,11 +192,12 @@ Partial Public Class Facturacion
             ItemsActuales += 1
             Cory += PaddingItems
         End While
+        fuenteItems.Dispose()
 
         ' Last page: the gap for unused row slots is added so the totals block always starts at
         ' the same height. For example, maxItems 20, 12 rows used and PaddingItems 15 push it 120
         ' units down.
-        If ItemsImpresos >= maximoTotal Then
+        If ItemsImpresos > maximoTotal Then
             Cory += (maxItems - ItemsActuales) * PaddingItems
             If Plt_Opciones(5) = 1 Then
                 ev.Graphics.DrawString("Total Items " & ItemsImpresos, New Font("Arial", 8, FontStyle.Bold), Brushes.Black, Plt_Opciones(24), Cory)

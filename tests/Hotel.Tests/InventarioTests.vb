@@ -533,7 +533,7 @@ Public Class InventarioTests
     ''' <summary>
     ''' Draws the pages of a document on a bitmap, as the print preview does, and counts them.
     ''' </summary>
-    Private Function PaginasDibujadas(ByVal doc As Drawing.Printing.PrintDocument) As Integer
+    Friend Shared Function PaginasDibujadas(ByVal doc As Drawing.Printing.PrintDocument) As Integer
         Dim pagina As [Delegate] = DibujoDePaginas(doc)
         Dim paginas As Integer = 0
         Using bmp As New Bitmap(850, 1100), g As Graphics = Graphics.FromImage(bmp)
