@@ -141,7 +141,7 @@ Partial Public Class Facturacion
         ev.Graphics.DrawString("Area: " + icorreo1.ToString().ToUpper(), penFont, Brushes.Black, CorX, Cory)
 
         Cory += ffsi
-        penFont = New Font(fuentetype, TamLetra(0), FontStyle.Bold)
+        penFont = CambiarFuente(penFont, New Font(fuentetype, TamLetra(0), FontStyle.Bold))
 
         Dim tipo As String
         tipo = "PREPARAR ESTA ORDEN "
@@ -152,21 +152,21 @@ Partial Public Class Facturacion
 
         Cory += ffsi
         Cory += ffsi
-        penFont = New Font(fuentetype, TamLetra(1), FontStyle.Regular)
+        penFont = CambiarFuente(penFont, New Font(fuentetype, TamLetra(1), FontStyle.Regular))
 
         ev.Graphics.DrawString("Fecha: " + FechaEmite1.ToString() + "   Hora: " + FechaVence1.ToString(), penFont, Brushes.Black, CorX, Cory)
 
         Cory += ffsi
-        penFont = New Font(fuentetype, TamLetra(0), FontStyle.Bold)
+        penFont = CambiarFuente(penFont, New Font(fuentetype, TamLetra(0), FontStyle.Bold))
 
         ev.Graphics.DrawString("Documento Interno: " + cii1.ToString(), penFont, Brushes.Black, CorX, Cory)
 
-        penFont = New Font(fuentetype, TamLetra(1), FontStyle.Regular)
+        penFont = CambiarFuente(penFont, New Font(fuentetype, TamLetra(1), FontStyle.Regular))
 
         Cory += ffsi + 2
         ev.Graphics.DrawString("#: ID UNICO: " + ventas.LblPedido.Text, penFont, Brushes.Black, CorX, Cory)
 
-        penFont = New Font(fuentetype, TamLetra(1), FontStyle.Regular)
+        penFont = CambiarFuente(penFont, New Font(fuentetype, TamLetra(1), FontStyle.Regular))
 
         Cory += ffsi + 2
         ' A table value of "0" prints only the place type, with no table number.
@@ -212,7 +212,7 @@ Partial Public Class Facturacion
         ev.Graphics.DrawString(StrDup(CHaracter, "-"), penFont, Brushes.Black, CorX, Cory)
 
         Cory += ffsi
-        penFont = New Font(fuentetype, TamLetra(1), FontStyle.Bold)
+        penFont = CambiarFuente(penFont, New Font(fuentetype, TamLetra(1), FontStyle.Bold))
         Dim imp As Boolean
         Dim i2 As Int16
         Dim x As Byte = 0
@@ -243,7 +243,7 @@ Partial Public Class Facturacion
                     If Val(objtt.Item(16, i2).Value) = 3 Then
                         If x = 0 Then
                             fuentetype = "Arial"
-                            penFont = New Font(fuentetype, TamLetra(1) + 6, FontStyle.Bold)
+                            penFont = CambiarFuente(penFont, New Font(fuentetype, TamLetra(1) + 6, FontStyle.Bold))
                             ev.Graphics.DrawString("DESPACHAR PRIMERO", penFont, Brushes.Black, CorX, Cory)
                             x += 1
                             Cory += ffsi + 6
@@ -252,7 +252,7 @@ Partial Public Class Facturacion
                     ElseIf Val(objtt.Item(16, i2).Value) = 2 Then
                         If y = 0 Then
                             fuentetype = "Arial"
-                            penFont = New Font(fuentetype, TamLetra(1) + 4, FontStyle.Bold)
+                            penFont = CambiarFuente(penFont, New Font(fuentetype, TamLetra(1) + 4, FontStyle.Bold))
                             ev.Graphics.DrawString("DESPACHAR DE SEGUNDO", penFont, Brushes.Black, CorX, Cory)
                             Cory += ffsi + 4
                             y += 1
@@ -260,14 +260,14 @@ Partial Public Class Facturacion
                     ElseIf Val(objtt.Item(16, i2).Value) = 1 Then
                         If z = 0 Then
                             fuentetype = "Arial"
-                            penFont = New Font(fuentetype, TamLetra(1) + 2, FontStyle.Bold)
+                            penFont = CambiarFuente(penFont, New Font(fuentetype, TamLetra(1) + 2, FontStyle.Bold))
                             ev.Graphics.DrawString("DESPACHAR DE ULTIMO", penFont, Brushes.Black, CorX, Cory)
                             Cory += ffsi + 2
                             z += 1
                         End If
                     End If
                     fuentetype = "Arial"
-                    penFont = New Font(fuentetype, TamLetra(1), FontStyle.Bold)
+                    penFont = CambiarFuente(penFont, New Font(fuentetype, TamLetra(1), FontStyle.Bold))
                     Dim CadeticComanda As String
 
                     ' The quantity is right-aligned in 5 characters: "2" becomes "    2". A longer
@@ -296,7 +296,7 @@ Partial Public Class Facturacion
                         If DesCmd(0) <> "" Then
                             Cory += ffsi
                             fuentetype = "Arial"
-                            penFont = New Font(fuentetype, TamLetra(1), FontStyle.Regular)
+                            penFont = CambiarFuente(penFont, New Font(fuentetype, TamLetra(1), FontStyle.Regular))
                             ev.Graphics.DrawString("  *** " + Strings.Left("(" & DesCmd(0) & ")" & DesCmd(1), CHaracter), penFont, Brushes.Black, CorX, Cory)
                         End If
                     End If
@@ -307,7 +307,7 @@ Partial Public Class Facturacion
                         If DesCmd(0) <> "" Then
                             Cory += ffsi
                             fuentetype = "Arial"
-                            penFont = New Font(fuentetype, TamLetra(1), FontStyle.Regular)
+                            penFont = CambiarFuente(penFont, New Font(fuentetype, TamLetra(1), FontStyle.Regular))
                             ev.Graphics.DrawString("  *** " + Strings.Left("(" & DesCmd(0) & ")" & DesCmd(1), CHaracter), penFont, Brushes.Black, CorX, Cory)
                         End If
                     End If
@@ -318,7 +318,7 @@ Partial Public Class Facturacion
                         If DesCmd(0) <> "" Then
                             Cory += ffsi
                             fuentetype = "Arial"
-                            penFont = New Font(fuentetype, TamLetra(1), FontStyle.Regular)
+                            penFont = CambiarFuente(penFont, New Font(fuentetype, TamLetra(1), FontStyle.Regular))
                             ev.Graphics.DrawString("  *** " + Strings.Left("(" & DesCmd(0) & ")" & DesCmd(1), CHaracter), penFont, Brushes.Black, CorX, Cory)
                         End If
                     End If
@@ -345,7 +345,7 @@ Partial Public Class Facturacion
         Cory += (ffsi)
         If Transportes1.ToString() <> "" Then
             ' The footer uses a fixed 6-point font and is followed by a 20-unit gap.
-            penFont = New Font(fuentetype, 6, FontStyle.Regular)
+            penFont = CambiarFuente(penFont, New Font(fuentetype, 6, FontStyle.Regular))
             ev.Graphics.DrawString(Transportes1.ToString(), penFont, Brushes.Black, CorX, Cory)
             Cory += (20)
         End If
@@ -357,6 +357,7 @@ Partial Public Class Facturacion
         ev.Graphics.DrawString(" ", penFont, Brushes.Black, CorX, Cory)
         Cory += ffsi
         ev.Graphics.DrawString("-", penFont, Brushes.Black, CorX, Cory)
+        penFont.Dispose()
 
         ' CorX and Cory are fields, so they are reset here after the page is drawn.
         CorX = 0
@@ -364,4 +365,9 @@ Partial Public Class Facturacion
         ev.HasMorePages = False
 
     End Sub
+
+    Private Function CambiarFuente(ByVal viejo As Font, ByVal nuevo As Font) As Font
+        viejo.Dispose()
+        Return nuevo
+    End Function
 End Class
