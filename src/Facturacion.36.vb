@@ -86,6 +86,7 @@ Partial Public Class Facturacion
                             ' Higher priorities get bigger headings: 14, 12 and 10 points. Cory
                             ' moves an extra 6, 4 or 2 so the taller text does not overlap the
                             ' next line.
+                            MiFont.Dispose()
                             MiFont = New Font(TextoCrear, fuente + 6, FontStyle.Bold)
                             ev.Graphics.DrawString("DESPACHAR PRIMERO", MiFont, Brushes.Black, 0, Cory)
                             pl1 = pl1 + 1
@@ -93,6 +94,7 @@ Partial Public Class Facturacion
                         End If
                     ElseIf Val(objtt.Item(16, n1).Value) = 2 Then
                         If pl2 = 0 Then
+                            MiFont.Dispose()
                             MiFont = New Font(TextoCrear, fuente + 4, FontStyle.Bold)
                             ev.Graphics.DrawString("DESPACHAR DE SEGUNDO", MiFont, Brushes.Black, 0, Cory)
                             Cory += NextLinea + 4
@@ -100,6 +102,7 @@ Partial Public Class Facturacion
                         End If
                     ElseIf Val(objtt.Item(16, n1).Value) = 1 Then
                         If pl3 = 0 Then
+                            MiFont.Dispose()
                             MiFont = New Font(TextoCrear, fuente + 2, FontStyle.Bold)
                             ev.Graphics.DrawString("DESPACHAR DE ULTIMO", MiFont, Brushes.Black, 0, Cory)
                             Cory += NextLinea + 2
@@ -109,6 +112,7 @@ Partial Public Class Facturacion
 
                     ' The heading branches replace MiFont, so item text goes back to regular 8 pt
                     ' here.
+                    MiFont.Dispose()
                     MiFont = New Font(TextoCrear, 8, FontStyle.Regular)
 
                     ' The quantity from column 0 is right-aligned in 5 characters, then the name
@@ -162,7 +166,7 @@ Partial Public Class Facturacion
                         Do
                             Cory += NextLinea
                             ev.Graphics.DrawString(Mid(ModoImpresionCocina, T + 1, AnchoLinea), MiFont, Brushes.Black, 0, Cory)
-                            T = T + 30
+                            T = T + AnchoLinea
                         Loop While T < k
                     End If
 
@@ -172,7 +176,7 @@ Partial Public Class Facturacion
             End If
         Next
 
-        Cory = NextLinea
+        Cory += NextLinea
 
 
         If Transportes1.ToString <> "" Then
@@ -363,7 +367,7 @@ Partial Public Class Facturacion
                         Do
                             Cory += NextLinea
                             ev.Graphics.DrawString(Mid(ModoImpresionCocina, T + 1, AnchoLinea), MiFont, Brushes.Black, 0, Cory)
-                            T = T + 30
+                            T = T + AnchoLinea
                         Loop While T < k
                     End If
 
@@ -465,6 +469,7 @@ Partial Public Class Facturacion
         maximoTotal = objtt.Rows.Count - 1
 
         Dim pd As New PrintDocument
+        Dim CopiasImpresas As Integer = 0
 
         Try
 
@@ -512,15 +517,16 @@ Partial Public Class Facturacion
                     vista.Document = pd
                     vista.Document.DefaultPageSettings.Landscape = False
                     vista.ShowDialog()
+                    vista.Dispose()
                 End If
+                CopiasImpresas += 1
             Next
             ExitoOcurrido = True
 
         Catch ex As Exception
-            ' Any exception rolls the number back, even one raised after some copies have already
-            ' printed.
-            DisminuirNumbers("e"c)
-            ExitoOcurrido = True
+            ' The number is rolled back only when no copy has printed yet.
+            If CopiasImpresas = 0 Then DisminuirNumbers("e"c)
+            ExitoOcurrido = False
         End Try
 
         Return ExitoOcurrido
