@@ -190,7 +190,7 @@ Partial Public Class Facturacion
 
             If Not supersquiba Then
                 ' Label in MaxChar - 16 characters, with the amount right-aligned in the last 16.
-                ev.Graphics.DrawString(Microsoft.VisualBasic.Left(" SUB TOTAL " & Microsoft.VisualBasic.Space(MaxChar - 16), MaxChar - 16) + Microsoft.VisualBasic.Right(Microsoft.VisualBasic.Space(16) + My_Formati(CType(My_Formati(montoSub, decTot, 0) & My_Formati(i1, decTot, 0), Double), decTot, 1), 16),
+                ev.Graphics.DrawString(Microsoft.VisualBasic.Left(" SUB TOTAL " & Microsoft.VisualBasic.Space(MaxChar - 16), MaxChar - 16) + Microsoft.VisualBasic.Right(Microsoft.VisualBasic.Space(16) + My_Formati(CType(My_Formati(montoSub, decTot, 0), Double) + CType(My_Formati(i1, decTot, 0), Double), decTot, 1), 16),
                                        FontTitulo,
                                        Brushes.Black, 0,
                                        Cory)
