@@ -427,47 +427,47 @@ Partial Public Class AjustesAll
         ev.Graphics.DrawString("ACTA DE AJUSTE # " & lblnu1.Text, FechaFit, Brushes.Blue, xx, StringAc)
         start += FechaFit.GetHeight(ev.Graphics)
 
-        stdVerdana7 = CambiaFuente(stdVerdana7, 9, FontStyle.Bold)
+        stdVerdana7 = CambiarFuente(stdVerdana7, New Font("Arial", 9, FontStyle.Bold))
         ev.Graphics.DrawString("Responsable", stdVerdana7, Brushes.Black, 140, start, RightAlign)
-        stdVerdana7 = CambiaFuente(stdVerdana7, 9, FontStyle.Regular)
+        stdVerdana7 = CambiarFuente(stdVerdana7, New Font("Arial", 9, FontStyle.Regular))
         ev.Graphics.DrawString(txtresponsable.Text.ToUpper, stdVerdana7, Brushes.Black, 150, start)
         start += stdVerdana7.GetHeight(ev.Graphics) + 3
 
-        stdVerdana7 = CambiaFuente(stdVerdana7, 9, FontStyle.Bold)
+        stdVerdana7 = CambiarFuente(stdVerdana7, New Font("Arial", 9, FontStyle.Bold))
         ev.Graphics.DrawString("Fecha de Ajuste", stdVerdana7, Brushes.Black, 140, start, RightAlign)
-        stdVerdana7 = CambiaFuente(stdVerdana7, 9, FontStyle.Regular)
+        stdVerdana7 = CambiarFuente(stdVerdana7, New Font("Arial", 9, FontStyle.Regular))
         ev.Graphics.DrawString(lblfechaajuste.Text, stdVerdana7, Brushes.Black, 150, start)
         start += stdVerdana7.GetHeight(ev.Graphics) + 3
 
-        stdVerdana7 = CambiaFuente(stdVerdana7, 9, FontStyle.Bold)
+        stdVerdana7 = CambiarFuente(stdVerdana7, New Font("Arial", 9, FontStyle.Bold))
         ev.Graphics.DrawString("Aprobado por", stdVerdana7, Brushes.Black, 140, start, RightAlign)
-        stdVerdana7 = CambiaFuente(stdVerdana7, 9, FontStyle.Regular)
+        stdVerdana7 = CambiarFuente(stdVerdana7, New Font("Arial", 9, FontStyle.Regular))
         ev.Graphics.DrawString(txtfirmaajuste.Text, stdVerdana7, Brushes.Black, 150, start)
         start += stdVerdana7.GetHeight(ev.Graphics) + 3
 
-        stdVerdana7 = CambiaFuente(stdVerdana7, 9, FontStyle.Bold)
+        stdVerdana7 = CambiarFuente(stdVerdana7, New Font("Arial", 9, FontStyle.Bold))
         ev.Graphics.DrawString("Entradas ", stdVerdana7, Brushes.Black, 140, start, RightAlign)
-        stdVerdana7 = CambiaFuente(stdVerdana7, 9, FontStyle.Regular)
+        stdVerdana7 = CambiarFuente(stdVerdana7, New Font("Arial", 9, FontStyle.Regular))
         ev.Graphics.DrawString(lbltentradas.Text, stdVerdana7, Brushes.Black, 150, start)
 
 
 
-        stdVerdana7 = CambiaFuente(stdVerdana7, 9, FontStyle.Bold)
+        stdVerdana7 = CambiarFuente(stdVerdana7, New Font("Arial", 9, FontStyle.Bold))
         ev.Graphics.DrawString("Total Entradas en " & Mone.ToString, stdVerdana7, Brushes.Black, 400, start, RightAlign)
-        stdVerdana7 = CambiaFuente(stdVerdana7, 9, FontStyle.Regular)
+        stdVerdana7 = CambiarFuente(stdVerdana7, New Font("Arial", 9, FontStyle.Regular))
         ev.Graphics.DrawString(lbltottalentradas.Text, stdVerdana7, Brushes.Black, 410, start)
 
         start += stdVerdana7.GetHeight(ev.Graphics) + 3
 
-        stdVerdana7 = CambiaFuente(stdVerdana7, 9, FontStyle.Bold)
+        stdVerdana7 = CambiarFuente(stdVerdana7, New Font("Arial", 9, FontStyle.Bold))
         ev.Graphics.DrawString("Salidas ", stdVerdana7, Brushes.Black, 140, start, RightAlign)
-        stdVerdana7 = CambiaFuente(stdVerdana7, 9, FontStyle.Regular)
+        stdVerdana7 = CambiarFuente(stdVerdana7, New Font("Arial", 9, FontStyle.Regular))
         ev.Graphics.DrawString(lbltsalidas.Text, stdVerdana7, Brushes.Black, 150, start)
 
 
-        stdVerdana7 = CambiaFuente(stdVerdana7, 9, FontStyle.Bold)
+        stdVerdana7 = CambiarFuente(stdVerdana7, New Font("Arial", 9, FontStyle.Bold))
         ev.Graphics.DrawString("Total Salidas en " & Mone.ToString, stdVerdana7, Brushes.Black, 400, start, RightAlign)
-        stdVerdana7 = CambiaFuente(stdVerdana7, 9, FontStyle.Regular)
+        stdVerdana7 = CambiarFuente(stdVerdana7, New Font("Arial", 9, FontStyle.Regular))
         ev.Graphics.DrawString(lbltotalsalidas.Text, stdVerdana7, Brushes.Black, 410, start)
         start += stdVerdana7.GetHeight(ev.Graphics) + 3
 
@@ -475,7 +475,7 @@ Partial Public Class AjustesAll
         ev.Graphics.DrawLine(Pens.Gray, start2, start, ev.MarginBounds.Width() + 160, start)
         start += 10
 
-        stdVerdana7 = CambiaFuente(stdVerdana7, 7, FontStyle.Bold)
+        stdVerdana7 = CambiarFuente(stdVerdana7, New Font("Arial", 7, FontStyle.Bold))
         ev.Graphics.DrawString("Codigo", stdVerdana7, Brushes.Black, start2, start)
         ' These x offsets (95, 280, 80, 50, 130, 100, 10) are repeated in the row loop and in the
         ' totals block. Changing one place but not the others makes headers and values drift
@@ -496,7 +496,7 @@ Partial Public Class AjustesAll
         ev.Graphics.DrawString("Motivo y Observaciones", stdVerdana7, Brushes.Black, start2, start)
 
         start += stdVerdana7.GetHeight(ev.Graphics) + 2
-        stdVerdana7 = CambiaFuente(stdVerdana7, 7, FontStyle.Regular)
+        stdVerdana7 = CambiarFuente(stdVerdana7, New Font("Arial", 7, FontStyle.Regular))
         start2 = ev.MarginBounds.Left - 70
         Do
             ev.Graphics.DrawString(dbajuste.Item(0, ItemsImpresos).Value, stdVerdana7, Brushes.Black, start2, start)
@@ -514,9 +514,9 @@ Partial Public Class AjustesAll
             start2 += 100
             ev.Graphics.DrawString(My_Formati(dbajuste.Item(5, ItemsImpresos).Value, decTot, 1), stdVerdana7, Brushes.Black, start2, start, RightAlign)
             start2 += 10
-            stdVerdana7 = CambiaFuente(stdVerdana7, 6, FontStyle.Regular)
+            stdVerdana7 = CambiarFuente(stdVerdana7, New Font("Arial", 6, FontStyle.Regular))
             ev.Graphics.DrawString(dbajuste.Item(8, ItemsImpresos).Value & " - " & dbajuste.Item(22, ItemsImpresos).Value, stdVerdana7, Brushes.Black, start2, start)
-            stdVerdana7 = CambiaFuente(stdVerdana7, 7, FontStyle.Regular)
+            stdVerdana7 = CambiarFuente(stdVerdana7, New Font("Arial", 7, FontStyle.Regular))
             start2 = ev.MarginBounds.Left - 70
 
             Dim lotex As String = ""
@@ -542,7 +542,7 @@ Partial Public Class AjustesAll
         If ItemsImpresos > maximoTotal Then
             start += stdVerdana7.GetHeight(ev.Graphics)
             ev.Graphics.DrawLine(Pens.Gray, start2, start, ev.MarginBounds.Width() + 160, start)
-            stdVerdana7 = CambiaFuente(stdVerdana7, 7, FontStyle.Bold)
+            stdVerdana7 = CambiarFuente(stdVerdana7, New Font("Arial", 7, FontStyle.Bold))
             start2 += 95
             start2 += 280
             ev.Graphics.DrawString(lbltentradas.Text, stdVerdana7, Brushes.Black, start2, start, RightAlign)
@@ -550,7 +550,7 @@ Partial Public Class AjustesAll
             ev.Graphics.DrawString(lbltsalidas.Text, stdVerdana7, Brushes.Black, start2, start, RightAlign)
             start2 += 50
             start2 += 130
-            stdVerdana7 = CambiaFuente(stdVerdana7, 6, FontStyle.Bold)
+            stdVerdana7 = CambiarFuente(stdVerdana7, New Font("Arial", 6, FontStyle.Bold))
             ev.Graphics.DrawString(Mone.ToString & " " & lbltottalentradas.Text, stdVerdana7, Brushes.Black, start2, start, RightAlign)
             start2 += 100
             ev.Graphics.DrawString(Mone.ToString & " " & lbltotalsalidas.Text, stdVerdana7, Brushes.Black, start2, start, RightAlign)
@@ -564,7 +564,7 @@ Partial Public Class AjustesAll
             start2 += 80
             start2 += 50
             start2 += 130
-            stdVerdana7 = CambiaFuente(stdVerdana7, 6, FontStyle.Bold)
+            stdVerdana7 = CambiarFuente(stdVerdana7, New Font("Arial", 6, FontStyle.Bold))
             ev.Graphics.DrawString(Monex1.ToString & " " & Lbltotalentradasx.Text, stdVerdana7, Brushes.Black, start2, start, RightAlign)
             start2 += 100
             ev.Graphics.DrawString(Monex1.ToString & " " & LbltotalsalidasX.Text, stdVerdana7, Brushes.Black, start2, start, RightAlign)
@@ -572,7 +572,7 @@ Partial Public Class AjustesAll
             start2 = ev.MarginBounds.Left - 70
             start += stdVerdana7.GetHeight(ev.Graphics)
             '-------------------------------
-            stdVerdana7 = CambiaFuente(stdVerdana7, 6, FontStyle.Regular)
+            stdVerdana7 = CambiarFuente(stdVerdana7, New Font("Arial", 6, FontStyle.Regular))
             ev.Graphics.DrawString("Sistemas Ejemplo - Hotel  Versión 1.0.29 Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.sistemas-ejemplo.example", stdVerdana7, Brushes.Black, start2, ev.MarginBounds.Bottom + 20)
 
             ItemsImpresos = 0
@@ -582,7 +582,7 @@ Partial Public Class AjustesAll
             ev.Graphics.DrawString("Continua en la siguiente pagina ... ", stdVerdana7, Brushes.Black, start2, start)
 
             start += stdVerdana7.GetHeight(ev.Graphics)
-            stdVerdana7 = CambiaFuente(stdVerdana7, 6, FontStyle.Regular)
+            stdVerdana7 = CambiarFuente(stdVerdana7, New Font("Arial", 6, FontStyle.Regular))
             ev.Graphics.DrawString("Sistemas Ejemplo - Hotel  Versión 1.0.29 Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.sistemas-ejemplo.example", stdVerdana7, Brushes.Black, start2, ev.MarginBounds.Bottom + 20)
             page1 += 1
             ev.HasMorePages = True
@@ -590,9 +590,4 @@ Partial Public Class AjustesAll
         FechaFit.Dispose()
         stdVerdana7.Dispose()
     End Sub
-
-    Private Function CambiaFuente(ByVal anterior As Font, ByVal tamano As Single, ByVal estilo As FontStyle) As Font
-        anterior.Dispose()
-        Return New Font("Arial", tamano, estilo)
-    End Function
 End Class

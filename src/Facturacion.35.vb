@@ -365,9 +365,4 @@ Partial Public Class Facturacion
         ev.HasMorePages = False
 
     End Sub
-
-    Private Function CambiarFuente(ByVal viejo As Font, ByVal nuevo As Font) As Font
-        viejo.Dispose()
-        Return nuevo
-    End Function
 End Class

@@ -459,4 +459,12 @@ Partial Module ModMain
 
     End Function
 
+    ''' <summary>
+    ''' Swaps a print font: the old one is disposed and the new one returned in its place.
+    ''' </summary>
+    Friend Function CambiarFuente(ByVal viejo As Font, ByVal nuevo As Font) As Font
+        viejo.Dispose()
+        Return nuevo
+    End Function
+
 End Module
