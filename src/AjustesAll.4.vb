@@ -1,6 +1,5 @@
 Partial Public Class AjustesAll
     Inherits System.Windows.Forms.Form
-    Private guardadoFallido As Boolean = False
     Friend Function ADDFilaAjuste(ByVal cuantos As Double, ByVal Extantes As Double, ByVal etipo As Short) As Boolean
         Dim nuevaex As Double = 0, cantid1 As Double = 0, cantid2 As Double = 0
         Dim val1 As Double = 0, val2 As Double = 0
@@ -38,8 +37,7 @@ Partial Public Class AjustesAll
             My.Computer.FileSystem.DeleteFile(RutaMain.ToString & EmpFolder & "Cuentas\MAGxByOwn" & otp & ".dat")
         End If
     End Sub
-    Private Sub Guardarhere(ByVal otp As String)
-        guardadoFallido = False
+    Private Function Guardarhere(ByVal otp As String) As Boolean
         Try
             FileOpen(1, RutaMain.ToString & EmpFolder & "Cuentas\MAGxByOwn" & otp & ".dat", OpenMode.Output)
             ' The file format is a header line prefixed "Ø" (date, responsible, signature, row
@@ -57,14 +55,15 @@ Partial Public Class AjustesAll
                 PrintLine(1, "ƒ" & EncryptStr(Variable1.ToString, "4789"))
             Next
             FileClose(1)
+            Return True
         Catch ex As Exception
-            guardadoFallido = True
             Errores_locales(Err.Number, ex.Message, "Guardando Productos para Ajustes")
             ' File number 1 is shared with Abrirhere, so it must be closed on failure or the next
             ' open fails.
             FileClose(1)
+            Return False
         End Try
-    End Sub
+    End Function
     Private Function Abrirhere(ByVal otp As String) As Boolean
         Try
             Dim linea As String
@@ -187,8 +186,7 @@ Partial Public Class AjustesAll
         If opt1 = 7 Then Exit Sub
         ' The list is saved as the shared pending list, which replaces any earlier one. This
         ' user's autosave is then removed.
-        Guardarhere("")
-        If guardadoFallido Then Exit Sub
+        If Not Guardarhere("") Then Exit Sub
         Killguardado(YoSoy)
         MsgBox("¡Guardado como Autocumsumo Pendiente por Procesar!", MsgBoxStyle.Information, "Almacenado")
         LockPanelA(True)
