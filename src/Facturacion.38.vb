@@ -43,7 +43,7 @@ Partial Public Class Facturacion
 
 
         'imprimo TITULO DE TICKET ******************************************************
-        Fuente = New Drawing.Font("Arial", 10, System.Drawing.FontStyle.Bold)
+        Fuente = CambiarFuente(Fuente, New Drawing.Font("Arial", 10, System.Drawing.FontStyle.Bold))
 
         Dim rect_area1 As New Rectangle(CorX, CorY, ancho, CInt(Fuente.GetHeight(ev.Graphics)))
         ev.Graphics.DrawString("PRESUPUESTO", Fuente, Drawing.Brushes.Black, rect_area1, format1)
@@ -54,10 +54,10 @@ Partial Public Class Facturacion
 
         CorY += Fuente.GetHeight(ev.Graphics) + 10
 
-        Fuente = New Drawing.Font(fuente1, 9, System.Drawing.FontStyle.Bold)
+        Fuente = CambiarFuente(Fuente, New Drawing.Font(fuente1, 9, System.Drawing.FontStyle.Bold))
         ev.Graphics.DrawString("Numero de Secuencia # " & NlocalDoc1, Fuente, Brushes.Black, CInt(ancho), Cory, dibujo)
         CorY += Fuente.GetHeight(ev.Graphics)
-        Fuente = New Drawing.Font(fuente1, 8, System.Drawing.FontStyle.Bold)
+        Fuente = CambiarFuente(Fuente, New Drawing.Font(fuente1, 8, System.Drawing.FontStyle.Bold))
         ev.Graphics.DrawString("Fecha: " & FechaEmite1.ToString, Fuente, Brushes.Black, CInt(ancho), Cory, dibujo)
         CorY += Fuente.GetHeight(ev.Graphics)
         ev.Graphics.DrawString("Hora: " & Format(TimeOfDay, "hh:mm tt"), Fuente, Brushes.Black, CInt(ancho), Cory, dibujo)
@@ -69,7 +69,7 @@ Partial Public Class Facturacion
 
 
         CorY += Fuente.GetHeight(ev.Graphics)
-        Fuente = New Drawing.Font(fuente1, 8, System.Drawing.FontStyle.Bold)
+        Fuente = CambiarFuente(Fuente, New Drawing.Font(fuente1, 8, System.Drawing.FontStyle.Bold))
         ev.Graphics.DrawLine(Pens.Black, 0, CorY, ancho, CorY)
         CorY += Fuente.GetHeight(ev.Graphics)
         ev.Graphics.DrawString("DETALLE DE PRODUCTOS " & "", Fuente, Drawing.Brushes.Black, CorX, CorY)
@@ -77,7 +77,7 @@ Partial Public Class Facturacion
         ev.Graphics.DrawLine(Pens.Black, 0, CorY, ancho, CorY)
 
         CorY += Fuente.GetHeight(ev.Graphics)
-        Fuente = New Drawing.Font(fuente1, 8, System.Drawing.FontStyle.Regular)
+        Fuente = CambiarFuente(Fuente, New Drawing.Font(fuente1, 8, System.Drawing.FontStyle.Regular))
         ' Rows ItemsImpresos through maximoTotal are all drawn on this one page, with no check
         ' against the page height, so a long order runs past the bottom of the slip.
         While ItemsImpresos <= maximoTotal
@@ -133,14 +133,14 @@ Partial Public Class Facturacion
         ' Each tax rate prints its base and tax only when its tax amount is above zero. Both
         ' values pass through LTmonedaCH with the same rate and currency.
         If i1 > 0 Then
-            Fuente = New Drawing.Font(fuente1, 7, Drawing.FontStyle.Bold)
+            Fuente = CambiarFuente(Fuente, New Drawing.Font(fuente1, 7, Drawing.FontStyle.Bold))
             ev.Graphics.DrawString("BASE IMP. " & Iva1 & " % " & Mone.ToString, Fuente, Drawing.Brushes.Black, 0, CorY)
-            Fuente = New Drawing.Font(fuente1, 8, Drawing.FontStyle.Regular)
+            Fuente = CambiarFuente(Fuente, New Drawing.Font(fuente1, 8, Drawing.FontStyle.Regular))
             ev.Graphics.DrawString(My_Formati((CDbl(LTmonedaCH(LocalVmoneda1, b1, MonedaSe.ToString))), decTot, 1), Fuente, Drawing.Brushes.Black, CInt(ancho), CorY, dibujo)
             CorY += Fuente.GetHeight(ev.Graphics)
-            Fuente = New Drawing.Font(fuente1, 7, Drawing.FontStyle.Bold)
+            Fuente = CambiarFuente(Fuente, New Drawing.Font(fuente1, 7, Drawing.FontStyle.Bold))
             ev.Graphics.DrawString(IVApais.ToString & " " & Iva1 & " % " & Mone.ToString, Fuente, Drawing.Brushes.Black, 0, CorY)
-            Fuente = New Drawing.Font(fuente1, 8, Drawing.FontStyle.Regular)
+            Fuente = CambiarFuente(Fuente, New Drawing.Font(fuente1, 8, Drawing.FontStyle.Regular))
             ev.Graphics.DrawString(My_Formati((CDbl(LTmonedaCH(LocalVmoneda1, i1, MonedaSe.ToString))), decTot, 1), Fuente, Drawing.Brushes.Black, CInt(ancho), CorY, dibujo)
             CorY += Fuente.GetHeight(ev.Graphics)
 
@@ -148,26 +148,26 @@ Partial Public Class Facturacion
 
 
         If i2 > 0 Then
-            Fuente = New Drawing.Font(fuente1, 7, Drawing.FontStyle.Bold)
+            Fuente = CambiarFuente(Fuente, New Drawing.Font(fuente1, 7, Drawing.FontStyle.Bold))
             ev.Graphics.DrawString("BASE IMP. " & Iva2 & " % " & Mone.ToString, Fuente, Drawing.Brushes.Black, 0, CorY)
-            Fuente = New Drawing.Font(fuente1, 8, Drawing.FontStyle.Regular)
+            Fuente = CambiarFuente(Fuente, New Drawing.Font(fuente1, 8, Drawing.FontStyle.Regular))
             ev.Graphics.DrawString(My_Formati((CDbl(LTmonedaCH(LocalVmoneda1, b2, MonedaSe.ToString))), decTot, 1), Fuente, Drawing.Brushes.Black, CInt(ancho), CorY, dibujo)
             CorY += Fuente.GetHeight(ev.Graphics)
 
 
             Dim vs As String
             vs = IVApais.ToString
-            Fuente = New Drawing.Font(fuente1, 7, Drawing.FontStyle.Bold)
+            Fuente = CambiarFuente(Fuente, New Drawing.Font(fuente1, 7, Drawing.FontStyle.Bold))
             ev.Graphics.DrawString(vs & " " & Iva2 & " % " & Mone.ToString, Fuente, Drawing.Brushes.Black, 0, CorY)
-            Fuente = New Drawing.Font(fuente1, 8, Drawing.FontStyle.Regular)
+            Fuente = CambiarFuente(Fuente, New Drawing.Font(fuente1, 8, Drawing.FontStyle.Regular))
             ev.Graphics.DrawString(My_Formati((CDbl(LTmonedaCH(LocalVmoneda1, i2, MonedaSe.ToString))), decTot, 1), Fuente, Drawing.Brushes.Black, CInt(ancho), CorY, dibujo)
             CorY += Fuente.GetHeight(ev.Graphics)
 
         End If
         If i3 > 0 Then
-            Fuente = New Drawing.Font(fuente1, 7, Drawing.FontStyle.Bold)
+            Fuente = CambiarFuente(Fuente, New Drawing.Font(fuente1, 7, Drawing.FontStyle.Bold))
             ev.Graphics.DrawString("BASE IMP. " & Iva3 & " % " & Mone.ToString, Fuente, Drawing.Brushes.Black, 0, CorY)
-            Fuente = New Drawing.Font(fuente1, 8, Drawing.FontStyle.Regular)
+            Fuente = CambiarFuente(Fuente, New Drawing.Font(fuente1, 8, Drawing.FontStyle.Regular))
             ev.Graphics.DrawString(My_Formati((CDbl(LTmonedaCH(LocalVmoneda1, b3, MonedaSe.ToString))), decTot, 1), Fuente, Drawing.Brushes.Black, CInt(ancho), CorY, dibujo)
             CorY += Fuente.GetHeight(ev.Graphics)
 
@@ -181,9 +181,9 @@ Partial Public Class Facturacion
                 vh = "IPO CONSUMO"
             End If
 
-            Fuente = New Drawing.Font(fuente1, 7, Drawing.FontStyle.Bold)
+            Fuente = CambiarFuente(Fuente, New Drawing.Font(fuente1, 7, Drawing.FontStyle.Bold))
             ev.Graphics.DrawString(vh & " " & Iva3 & " % " & Mone.ToString, Fuente, Drawing.Brushes.Black, 0, CorY)
-            Fuente = New Drawing.Font(fuente1, 8, Drawing.FontStyle.Regular)
+            Fuente = CambiarFuente(Fuente, New Drawing.Font(fuente1, 8, Drawing.FontStyle.Regular))
             ev.Graphics.DrawString(My_Formati((CDbl(LTmonedaCH(LocalVmoneda1, i3, MonedaSe.ToString))), decTot, 1), Fuente, Drawing.Brushes.Black, CInt(ancho), CorY, dibujo)
             CorY += Fuente.GetHeight(ev.Graphics)
 
@@ -243,7 +243,7 @@ Partial Public Class Facturacion
 
             Cantidad = Cantidad + 1
 
-            Fuente = New Drawing.Font("Arial", 9, System.Drawing.FontStyle.Regular)
+            Fuente = CambiarFuente(Fuente, New Drawing.Font("Arial", 9, System.Drawing.FontStyle.Regular))
             rect_area1 = New Rectangle(CorX, CorY, ancho, CInt(Cantidad * Fuente.GetHeight(ev.Graphics)))
 
             ev.Graphics.DrawString(mensajePre.ToString, Fuente, Drawing.Brushes.Black, rect_area1, format1)
@@ -266,6 +266,7 @@ Partial Public Class Facturacion
 
         ' The whole slip is a single page.
         ev.HasMorePages = False
+        Fuente.Dispose()
         Return
 
     End Sub
@@ -311,9 +312,9 @@ Partial Public Class Facturacion
             pr.Print()
             Return True
         Catch ex As Exception
-            ' The function returns True whether or not printing throws, so a caller cannot detect
+            ' The function returns False when printing throws, so a caller can detect
             ' a failed print from the result.
-            Return True
+            Return False
 
         End Try
 
