@@ -71,7 +71,9 @@ Partial Public Class Facturacion
             End If
             ' DrawImage takes width before height, so NsizeLogoH is the drawn width and NsizeLogoW
             ' the drawn height.
-            ev.Graphics.DrawImage(Drawing.Image.FromFile(RutaMain.ToString & EmpFolder & "Servicios\logo.png"), Corextmp, Corey, NsizeLogoH, NsizeLogoW)
+            Using logoImg As Drawing.Image = Drawing.Image.FromFile(RutaMain.ToString & EmpFolder & "Servicios\logo.png")
+                ev.Graphics.DrawImage(logoImg, Corextmp, Corey, NsizeLogoH, NsizeLogoW)
+            End Using
         End If
 
         ' Text starts below the logo only in the modes that set DAESPECI. Otherwise it shares the
@@ -92,7 +94,7 @@ Partial Public Class Facturacion
         Dim ancho As Integer = (ev.MarginBounds.Width + 160 - DCorrecX)
         ev.Graphics.DrawLine(Pens.Blue, Corex + CorrecX, Corey, ancho, Corey)
         Corey += 1
-        s_tit5 = New Font("Arial", 6, FontStyle.Regular)
+        s_tit5 = CambiarFuente(s_tit5, New Font("Arial", 6, FontStyle.Regular))
         ev.Graphics.DrawString(DirEmpresa.ToString, s_tit5, Brushes.Black,
                                Corex + CorrecX, Corey)
         Corey += s_tit5.GetHeight(ev.Graphics) + 1
@@ -105,7 +107,7 @@ Partial Public Class Facturacion
                                Corex + CorrecX, Corey)
         End If
 
-        s_tit5 = New Font("Arial", 8, FontStyle.Regular)
+        s_tit5 = CambiarFuente(s_tit5, New Font("Arial", 8, FontStyle.Regular))
 
         ' Corey is not advanced after the phone or message line, so the date prints on that same
         ' line, at the right.
@@ -114,10 +116,12 @@ Partial Public Class Facturacion
 
         Corey += s_tit5.GetHeight(ev.Graphics)
 
-        s_tit5 = New Font("Arial", 9, FontStyle.Bold)
+        s_tit5 = CambiarFuente(s_tit5, New Font("Arial", 9, FontStyle.Bold))
         ev.Graphics.DrawString("Pagina: " & LaPagina, s_tit5, Brushes.Black,
                                ancho, Corey, drawFormat)
         Corey += s_tit5.GetHeight(ev.Graphics)
+        cabeza.Dispose() : s_tit5.Dispose()
+        drawFormat.Dispose() : drawFormat1.Dispose() : drawFormat3.Dispose()
         Return Corey
     End Function
 
@@ -153,6 +157,7 @@ Partial Public Class Facturacion
 
         ' Fixed gap of 10 before the report body.
         corey += 10
+        s_tit51.Dispose()
 
         Return corey
     End Function
@@ -179,8 +184,9 @@ Partial Public Class Facturacion
            siIMprimeLogo = 1 Then
             ' Centers the fixed 130 square logo. Example: width 280 gives 140 - 65 = 75.
             x_logo = (tam_ancho / 2) - 65
-            ev.Graphics.DrawImage(Drawing.Image.FromFile(RutaMain.ToString & EmpFolder & "Servicios\logo.png"), _
-                                  x_logo, corey, 130, 130)
+            Using logoImg As Drawing.Image = Drawing.Image.FromFile(RutaMain.ToString & EmpFolder & "Servicios\logo.png")
+                ev.Graphics.DrawImage(logoImg, x_logo, corey, 130, 130)
+            End Using
             ' Advancing 140 leaves 10 below the 130 high logo.
             corey += 140
         End If
@@ -200,7 +206,7 @@ Partial Public Class Facturacion
         ev.Graphics.DrawLine(Pens.Blue, corex, corey, ancho, corey)
         corey += 1
 
-        S_tit5 = New Font("Arial", 8, FontStyle.Regular)
+        S_tit5 = CambiarFuente(S_tit5, New Font("Arial", 8, FontStyle.Regular))
         rect = New Rectangle(corex, corey, tam_ancho, (S_tit5.GetHeight(ev.Graphics)))
         ev.Graphics.DrawString(DirEmpresa.ToString, S_tit5, Brushes.Black, rect, drawFormat1)
 
@@ -231,6 +237,8 @@ Partial Public Class Facturacion
         End If
         ' One more blank line follows the header.
         corey += S_tit5.GetHeight(ev.Graphics)
+        Cabeza.Dispose() : S_tit5.Dispose()
+        drawFormat.Dispose() : drawFormat1.Dispose() : drawFormat3.Dispose()
 
         Return corey
     End Function
@@ -246,7 +254,9 @@ Partial Public Class Facturacion
             ' StandardPrintController prints without the progress dialog.
             LaImpresoraG.PrintController = New System.Drawing.Printing.StandardPrintController
             LaImpresoraG.Print()
+            Return True
         Catch ex As Exception
+            Return False
         End Try
     End Function
 
@@ -258,10 +268,10 @@ Partial Public Class Facturacion
 
 
         ' Both sequences are drawn at the origin of the same page.
-        ev.Graphics.DrawString(Secuencia1, New Font("Arial", 8, FontStyle.Regular), Brushes.Black,
-                               0, 0)
-        ev.Graphics.DrawString(SecuenciaCorte, New Font("Arial", 8, FontStyle.Regular), Brushes.Black,
-                               0, 0)
+        Using f As New Font("Arial", 8, FontStyle.Regular)
+            ev.Graphics.DrawString(Secuencia1, f, Brushes.Black, 0, 0)
+            ev.Graphics.DrawString(SecuenciaCorte, f, Brushes.Black, 0, 0)
+        End Using
         ev.HasMorePages = False
 
     End Sub
@@ -365,6 +375,7 @@ Partial Public Class Facturacion
 
                 LaImpresora.PrintController = New System.Drawing.Printing.StandardPrintController
                 LaImpresora.Print()
+                Return True
             End If
         Catch ex As Exception
             ' Errors are shown to the user instead of being raised.
@@ -395,7 +406,7 @@ Partial Public Class Facturacion
         Cory = 40
         ev.Graphics.DrawString(Microsoft.VisualBasic.Left(NombreEmpresa.ToString, tam_ancho), S_tit5, Brushes.Blue, 0, Cory)
         Cory += tam_espacio
-        S_tit5 = New Font("Arial", 7, FontStyle.Regular)
+        S_tit5 = CambiarFuente(S_tit5, New Font("Arial", 7, FontStyle.Regular))
         ev.Graphics.DrawString(Microsoft.VisualBasic.Left(IDpais.ToString & ": " & RifEmpresa.ToString, tam_ancho), S_tit5, Brushes.Black, 0, Cory)
         Cory += tam_espacio
         ev.Graphics.DrawString(Microsoft.VisualBasic.Left(DirEmpresa.ToString, tam_ancho), S_tit5, Brushes.Black, 0, Cory)
@@ -403,7 +414,7 @@ Partial Public Class Facturacion
         ev.Graphics.DrawString(Microsoft.VisualBasic.Left(TelEmpresa.ToString, tam_ancho), S_tit5, Brushes.Black, 0, Cory)
         Cory += tam_espacio
 
-        S_tit5 = New Font(fuente_ticket_normal1, 8, FontStyle.Regular)
+        S_tit5 = CambiarFuente(S_tit5, New Font(fuente_ticket_normal1, 8, FontStyle.Regular))
 
         ev.Graphics.DrawString(" " & Main.lblfecaja.Text, S_tit5, Brushes.Black, 0, Cory)
         Cory += tam_espacio
@@ -416,9 +427,9 @@ Partial Public Class Facturacion
             ' Rows starting with "***" are section titles printed on one line without the marker.
             ' Other rows take two lines, the label and then the value.
             If Microsoft.VisualBasic.Left(CStr(Lreports.Dbh(0, RegistrosImpresos).Value), 3) = "***" Then
-                S_tit5 = New Font(fuente_ticket_normal1, 9, FontStyle.Bold)
+                S_tit5 = CambiarFuente(S_tit5, New Font(fuente_ticket_normal1, 9, FontStyle.Bold))
                 ev.Graphics.DrawString(Microsoft.VisualBasic.Mid(CStr(Lreports.Dbh(0, RegistrosImpresos).Value), 4, tam_ancho), S_tit5, Brushes.Black, 0, Cory)
-                S_tit5 = New Font(fuente_ticket_normal1, 8, FontStyle.Regular)
+                S_tit5 = CambiarFuente(S_tit5, New Font(fuente_ticket_normal1, 8, FontStyle.Regular))
             Else
                 ev.Graphics.DrawString(Microsoft.VisualBasic.Left(CStr(Lreports.Dbh(0, RegistrosImpresos).Value), tam_ancho), S_tit5, Brushes.Black, 0, Cory)
                 Cory += tam_espacio
@@ -439,6 +450,7 @@ Partial Public Class Facturacion
         ev.Graphics.DrawString(Microsoft.VisualBasic.Left(Microsoft.VisualBasic.StrDup(tam_ancho, "-"), tam_ancho), S_tit5, Brushes.Black, 0, Cory)
         ev.Graphics.DrawString("-", S_tit5, Brushes.Black, 0, Cory)
         Cory += tam_espacio
+        S_tit5.Dispose()
         ev.HasMorePages = False
     End Sub
 
@@ -478,13 +490,13 @@ Partial Public Class Facturacion
         ' Option 44 set to 1 prints the logo.
         Cory = TituloReportesTicket_Best(ev, Cory, CorX, tam_ancho, (x_final1), Val(Plt_Opciones(44)))
 
-        S_tit5 = New Font(fuente_ticket_normal1, 9, FontStyle.Bold)
+        S_tit5 = CambiarFuente(S_tit5, New Font(fuente_ticket_normal1, 9, FontStyle.Bold))
 
         ev.Graphics.DrawString(Microsoft.VisualBasic.Left(Main.lblfecaja.Text, tam_ancho), S_tit5,
                                Brushes.Black, x_final1, Cory, drawFormat)
 
         Cory += S_tit5.GetHeight(ev.Graphics) + 2
-        S_tit5 = New Font(fuente_ticket_normal1, 8, FontStyle.Regular)
+        S_tit5 = CambiarFuente(S_tit5, New Font(fuente_ticket_normal1, 8, FontStyle.Regular))
         ' The rectangle is only 5 high. NoClip lets the row of "=" draw past it, centered within
         ' x_final1.
         Dim rect1 As New Rectangle(0, Cory, x_final1, 5)
@@ -494,16 +506,16 @@ Partial Public Class Facturacion
         For RegistrosImpresos = 0 To Lreports.Dbh.Rows.Count - 1
 
             If Microsoft.VisualBasic.Left(CStr(Lreports.Dbh(0, RegistrosImpresos).Value), 3) = "***" Then
-                S_tit5 = New Font(fuente_ticket_normal1, 9, FontStyle.Bold)
+                S_tit5 = CambiarFuente(S_tit5, New Font(fuente_ticket_normal1, 9, FontStyle.Bold))
                 ev.Graphics.DrawString(Microsoft.VisualBasic.Mid(CStr(Lreports.Dbh(0, RegistrosImpresos).Value), 4, tam_ancho), S_tit5, Brushes.Black, 0, Cory)
-                S_tit5 = New Font(fuente_ticket_normal1, 8, FontStyle.Regular)
+                S_tit5 = CambiarFuente(S_tit5, New Font(fuente_ticket_normal1, 8, FontStyle.Regular))
             Else
                 ' Labels print at 7 pt. The font goes back to 8 pt after the value, so the next
                 ' advance uses the 8 pt height.
-                S_tit5 = New Font(fuente_ticket_normal1, 7, FontStyle.Regular)
+                S_tit5 = CambiarFuente(S_tit5, New Font(fuente_ticket_normal1, 7, FontStyle.Regular))
                 ev.Graphics.DrawString(Microsoft.VisualBasic.Left(CStr(Lreports.Dbh(0, RegistrosImpresos).Value), tam_ancho), S_tit5, Brushes.Black, 0, Cory)
                 Cory += S_tit5.GetHeight(ev.Graphics)
-                S_tit5 = New Font(fuente_ticket_normal1, 8, FontStyle.Regular)
+                S_tit5 = CambiarFuente(S_tit5, New Font(fuente_ticket_normal1, 8, FontStyle.Regular))
                 ev.Graphics.DrawString(CStr(Lreports.Dbh(1, RegistrosImpresos).Value), S_tit5, Brushes.Black, x_final1, Cory, drawFormat)
             End If
 
@@ -521,6 +533,8 @@ Partial Public Class Facturacion
         ' is printed.
         Cory += S_tit5.GetHeight(ev.Graphics) * 5
         ev.Graphics.DrawString("-", S_tit5, Brushes.Black, 0, Cory)
+        S_tit5.Dispose()
+        drawFormat.Dispose() : drawFormat1.Dispose() : drawFormat3.Dispose()
         ev.HasMorePages = False
     End Sub
 
