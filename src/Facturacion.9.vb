@@ -311,10 +311,10 @@ Partial Public Class Facturacion
 			Plt_Opciones(79) = 1
 			Plt_Opciones(80) = 1
 			Plt_Opciones(81) = 1
-			' Slots 56 and 25 must be set before these copies. That gives 0 for slots 82 and 83
+			' Slots 54 and 25 must be set before these copies. That gives 350 for slots 82 and 83
 			' and 600 for slots 84 and 85.
-			Plt_Opciones(82) = Plt_Opciones(56)
-			Plt_Opciones(83) = Plt_Opciones(56)
+			Plt_Opciones(82) = Plt_Opciones(54)
+			Plt_Opciones(83) = Plt_Opciones(54)
 			Plt_Opciones(84) = Plt_Opciones(25)
 			Plt_Opciones(85) = Plt_Opciones(25)
 			Plt_Opciones(86) = 1
