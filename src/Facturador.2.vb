@@ -67,9 +67,9 @@ Partial Public Class Facturador
             Dim lcurkl As Double = dbCuentas.Item(22, 0).Value
             Dim lnroha As Double = dbCuentas.Item(13, 0).Value
             ' The stored rate is restored only when the row has a rate and something already
-            ' invoiced. It is read from the last query result still held in MyData.
+            ' invoiced. It is read from the rate column of that grid row.
             If (lcurkl > 0) And (lnroha > 0) Then
-                lblTasaCambioGeneral.Text = CDbl(MyData.Rows(0).Item("ctasacambio").ToString)
+                lblTasaCambioGeneral.Text = lcurkl
 
             End If
         Else
@@ -173,6 +173,8 @@ Partial Public Class Facturador
         If dinu = 0 Then Return False
         If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then Return False
         Dim lAbio As Boolean = False
+        Dim nFilasIni As Integer = dbCuentas.Rows.Count
+        Dim nRestIni As Double = nmontoGresturan
         Try
             MyData = New DataTable
             MyCommand.Connection = CoN
@@ -242,7 +244,7 @@ Partial Public Class Facturador
                                Val(MyData.Rows(n).Item("cidcliente").ToString),
                                Val(MyData.Rows(n).Item("cfor").ToString),
                                cfor,
-                               My_Formati(ncosTC, decTot, 1))
+                               ncosTC)
                     ' The status code picks the row icon. Codes other than 1 to 3 get the error
                     ' icon.
                     Select Case Val(MyData.Rows(n).Item("cone").ToString)
@@ -265,6 +267,10 @@ Partial Public Class Facturador
             Return lAbio
         Catch ex As Exception
             CN_Close(CoN)
+            While dbCuentas.Rows.Count > nFilasIni
+                dbCuentas.Rows.RemoveAt(nFilasIni)
+            End While
+            nmontoGresturan = nRestIni
             Return False
         End Try
 

@@ -262,6 +262,18 @@ Public Class HoteleriaTests
     End Sub
 
     <Fact>
+    Public Sub LaCuentaYaFacturadaConservaSuTasaAunqueOtraCuentaNoTengaFilas()
+        Dim plan As Integer = HabitacionConPlan("TC-1", 1, 8, 30)
+        Dim idh As Integer = Huesped("HUESPED TASA", "TC600")
+        Dim cta As Integer = Reserva(1, 8, plan, idh, 1, 30)
+        bd.Valor("UPDATE cuentavinc SET cfacturado=10,ctasacambio=36.1234 WHERE cctaid=" & cta)
+        Dim f As Facturador = Ventanas.Facturador
+        Dim d As New Dialogos
+        d.Ejecutar(Sub() f.PreparaEntornoFacturar(0, 0, {cta, cta + 1000}, idh, 1, 0, "TC600", "HUESPED TASA", "", "", "", Mone.ToString, 40, 0))
+        Assert.Equal(36.1234, CDbl(f.lblTasaCambioGeneral.Text))
+    End Sub
+
+    <Fact>
     Public Sub ElCheckOutLiberaLaHabitacionParaLimpiezaYCierraLaCuenta()
         Dim plan As Integer = HabitacionConPlan("CO-1", 1, 7, 20)
         Dim idh As Integer = Huesped("HUESPED CHECKOUT", "CO500")
