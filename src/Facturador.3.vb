@@ -288,7 +288,7 @@ Partial Public Class Facturador
             lblbases.Text = My_Formati(sumaTotalVenta, decTot, 1)
             LblTotalImpuestos.Text = My_Formati(SumaIVA, decTot, 1)
 
-            LblDesc1.Text = My_Formati(montosdesc(0) + montosdesc(1) + montosdesc(2) + montosdesc(3), decTot, 1)
+            LblDesc1.Text = My_Formati(montosdesc(0) + montosdesc(1) + montosdesc(2) + montosdesc(3) + montosdesc(4), decTot, 1)
             lblserv1.Text = My_Formati(sumaTotalServicio, decTot, 1)
             lbltotalarticulos.Text = FormatearTotalesenCantidades(My_Formati(mCant, 3, 1))
             lblcosto.Text = My_Formati(mcosto, decTot, 0)
