@@ -89,7 +89,7 @@ Public Class FctDig_CGImprenta
             request.Headers.Add("Authorization", "Bearer " & TokenBearer)
             Dim rTexto As String = ""
             Dim nCheck As Byte = 1
-            Dim response As WebResponse = request.GetResponse()
+            Using response As WebResponse = request.GetResponse()
 
             Dim httpResponse As HttpWebResponse = CType(response, System.Net.HttpWebResponse)
             Dim IsResponse = CType(httpResponse.StatusCode, Integer)
@@ -102,6 +102,7 @@ Public Class FctDig_CGImprenta
                 rTexto = Resp
                 nCheck = 0
             End If
+            End Using
 
             If nCheck = 1 Then
                 rTexto = ""
@@ -390,15 +391,6 @@ Public Class FctDig_CGImprenta
     End Function
 
     ''' <summary>
-    ''' Serializing a string yields it quoted and escaped, and the outer quotes are cut off. For
-    ''' example, a"b becomes "a\"b" and then a\"b. Nothing becomes an empty string.
-    ''' </summary>
-    Private Function JsonTexto(valor As String) As String
-        Dim s As String = New JavaScriptSerializer().Serialize(If(valor, ""))
-        Return s.Substring(1, s.Length - 2)
-    End Function
-
-    ''' <summary>
     ''' The appended ":" makes index 1 always exist. An index beyond the parts returns "".
     ''' </summary>
     Friend Function DevStrSecond(alm As String, nint As Integer) As String
@@ -436,7 +428,7 @@ Public Class FctDig_CGImprenta
                 postStream.Write(byteData, 0, byteData.Length)
             End Using
             ' Obtener la respuesta
-            Dim response As WebResponse = request.GetResponse()
+            Using response As WebResponse = request.GetResponse()
 
             Dim respostringX As String = ""
             Dim httpResponse As HttpWebResponse = CType(response, System.Net.HttpWebResponse)
@@ -452,12 +444,13 @@ Public Class FctDig_CGImprenta
                 respostringX = aa & "|" & Resp
             End If
             myAnswer = respostringX
+            End Using
 
 
         Catch ex As Exception
-            ' The text compared is the localized .NET message for a 401. A new token is fetched,
-            ' but this request is not repeated and still returns 199.
-            If Err.Description = "Error en el servidor remoto: (401) No autorizado." Then
+            ' The text compared is the localized .NET message for a 401. A new token is fetched
+            ' when a bearer was sent, but this request is not repeated and still returns 199.
+            If Err.Description = "Error en el servidor remoto: (401) No autorizado." And TokenBearer <> "" Then
                 ObtenerTokenValid()
             End If
             myAnswer = "199|" & Err.Number & " " & Err.Description
@@ -1029,9 +1022,8 @@ Public Class FctDig_CGImprenta
             Dim cant_m_proforma_cut As Double = My_Formati(cant_m_proforma - Monto_taxxx, decTot, 0)
             Dim monto_desc As Double = My_Formati(cant_m_proforma_cut * prdes / 100.0, decTot, 0)
             Dim monto_recargo As Double = My_Formati(cant_m_proforma_cut * prRec / 100.0, decTot, 0)
-            ' Discount and surcharge are both subtracted from the net line amount, so a surcharge
-            ' lowers Amount just as a discount does.
-            cant_m_proforma_cut = My_Formati(cant_m_proforma_cut - (monto_desc + monto_recargo), decTot, 0)
+            ' The discount is subtracted from the net line amount and the surcharge is added to it.
+            cant_m_proforma_cut = My_Formati(cant_m_proforma_cut - monto_desc + monto_recargo, decTot, 0)
             Dim Monto_taxxx_total As Double = My_Formati(Monto_taxxx + monto_desc - monto_recargo, decTot, 0)
             acum_Descuentos = acum_Descuentos + (monto_desc)
             Dim CantidadImpuestoSale As Double = 0
@@ -1072,7 +1064,7 @@ Public Class FctDig_CGImprenta
             bufferItems3.Append("""TaxAmountThirdVES"":" & PrepararMontosDBLparaDB(TaxAmountThirds(0)) & ",")
             bufferItems3.Append("""TaxBaseThirdVES"":" & PrepararMontosDBLparaDB(BasesImpoThrids(0)) & ",")
             bufferItems3.Append("""TaxPercentThirdVES"":" & PrepararMontosDBLparaDB(Iva1) & ",")
-            bufferItems3.Append("""TotalThirdVES"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, MontoTotalThirds, NtipoMOnedaX)) & ",")
+            bufferItems3.Append("""TotalThirdVES"":" & PrepararMontosDBLparaDB(MontoTotalThirds) & ",")
             bufferItems3.Append("""IsThird"":true,")
         End If
 
@@ -1082,7 +1074,7 @@ Public Class FctDig_CGImprenta
            "{""SerieStrongId"":""" & strongIdTemp & """," &
            """DocumentType"":""" & StrTipodoc & """," &
            """Number"":""" & nNumDoc & """," &
-            """EmissionDateAndTime"":""" & "2025 - 2 - 11T16:10:53.249Z" & """," &
+            """EmissionDateAndTime"":""" & FechaEmisionIso(FechaEmite) & """," &
             """Name"":""" & JsonTexto(clinti) & """," &
            """FiscalRegistry"":""" & JsonTexto(cii) & """," &
           """Address"":""" & JsonTexto(Ndireccione) & """," &
@@ -1302,7 +1294,7 @@ Public Class FctDig_CGImprenta
            "{""SerieStrongId"":""" & strongIdTemp & """," &
            """DocumentType"":""" & StrTipodoc & """," &
            """Number"":""" & nNumDoc & """," &
-            """EmissionDateAndTime"":""" & "2025 - 2 - 11T16:10:53.249Z" & """," &
+            """EmissionDateAndTime"":""" & FechaEmisionIso(FechaEmite) & """," &
             """Name"":""" & JsonTexto(clinti) & """," &
            """FiscalRegistry"":""" & JsonTexto(cii) & """," &
           """Address"":""" & JsonTexto(Ndireccione) & """," &
@@ -1336,8 +1328,8 @@ Public Class FctDig_CGImprenta
             Nresponse = "201|" & LocalAnswer
         Else
             Nresponse = "199|" & LocalAnswer
-            ' Only type 3 gives the reserved "d" number back when creation fails.
-            If Idtipoc = 3 Then
+            ' Both guide types give the reserved "d" number back when creation fails.
+            If Idtipoc = 3 Or Idtipoc = 4 Then
                 If Nrft = "0" Then
                     DisminuirNumbers("d"c)
                 End If
