@@ -110,6 +110,7 @@ Public Class FctDig_Serdimpre
 
                 respuestaOption = 0
             End If
+            response.Close()
 
             If respuestaOption = 1 Then
                 serverResp = ""
@@ -340,8 +341,8 @@ Public Class FctDig_Serdimpre
     ''' <summary>
     ''' Returns True only for a "201" answer whose hasErrors is false. As a side effect it sets
     ''' LocalAnswer to "result-flag|result|hasErrors|information|success|0". An empty input returns
-    ''' False and leaves the "199|Sin datos recibidos" text. Any other failure writes a fixed
-    ''' failure answer and shows a message box.
+    ''' False and leaves the "199|Sin datos recibidos" text. Any other failure writes a failure
+    ''' answer carrying the service's error text and shows a message box.
     ''' </summary>
     Friend Function AdministraResultadoLoc(ByVal errltexto As String) As Boolean
 
@@ -395,6 +396,7 @@ Public Class FctDig_Serdimpre
                 LocalAnswer = retonresule & "|" & result & "|" & hasErrors & "|" & TextInformes & "|" & msgResumen & "|0"
                 Return True
             End If
+            LocalAnswer = retonresule & "|" & result & "|" & hasErrors & "|" & TextInformes & "|" & msgResumen & "|0"
 
 
         End If
@@ -402,7 +404,7 @@ Public Class FctDig_Serdimpre
         If retorNoerror = True Then
             ' A modal message box blocks the calling thread until the user closes it, even on the
             ' invoice path.
-            LocalAnswer = "false||" & True & "|error|sucesos|0"
+            If itemsServer(0) <> "201" Then LocalAnswer = "false||" & True & "|" & itemsServer(1) & "|sucesos|0"
             MsgBox("Error ", vbExclamation, "Resultado con Errores")
             Return False
         End If
@@ -458,6 +460,8 @@ Public Class FctDig_Serdimpre
             Dim DataStream As System.IO.Stream = response.GetResponseStream
             Dim reader As New System.IO.StreamReader(DataStream)
             Dim ServerTokenJ As String = reader.ReadToEnd()
+            reader.Close()
+            response.Close()
 
             If respStatus = 200 Then
                 serverResp = "201|" & ServerTokenJ
@@ -468,9 +472,11 @@ Public Class FctDig_Serdimpre
             Return serverResp
         Catch ex As Exception
             ' This compares against the localized .NET message text, so it only matches when that
-            ' message comes out in Spanish. ObtenerTokenValid runs here, but this call still
+            ' message comes out in Spanish. For a call that sent a bearer (not the login itself) the
+            ' cached expiry is cleared and ObtenerTokenValid logs in again, but this call still
             ' returns the 199 error, so any retry is up to the caller.
-            If Err.Description = "Error en el servidor remoto: (401) No autorizado." Then
+            If Err.Description = "Error en el servidor remoto: (401) No autorizado." And TokenBearer <> "" Then
+                DateExpireToken = ""
                 ObtenerTokenValid()
             End If
             Return "199|" & Err.Number & " " & Err.Description
@@ -1195,11 +1201,11 @@ Public Class FctDig_Serdimpre
         cabezael.Append("{" & """SerieStrongId"":""" & strongIdTemp & """," _
                                     & """DocumentType"":""" & tipofct & """," _
                                     & """Number"":""" & Nnrofact & """," _
-                                    & """EmissionDateAndTime"":""" & "2025 - 2 - 11T16:10:53.249Z" & """," _
-                                    & """Name"":""" & clinti & """," _
+                                    & """EmissionDateAndTime"":""" & FechaEmisionIso(FechaEmite) & """," _
+                                    & """Name"":""" & JsonTexto(clinti) & """," _
                                     & """FiscalRegistryCode"":""" & tipoRifcliente & """," _
                                     & """FiscalRegistry"":""" & treifcliet & """," _
-                                    & """Address"":""" & Ndireccione & """," _
+                                    & """Address"":""" & JsonTexto(Ndireccione) & """," _
                                     & """Phone"":""" & Ntelefcliente & """," _
                                     & """EmailTo"":""" & Nemail & """," _
                                     & """PaymentType"":""" & det_Pago & """," _
@@ -1417,10 +1423,10 @@ Public Class FctDig_Serdimpre
         cabezael.Append("{""SerieStrongId"":""" & strongIdTemp & """," _
                                     & """DocumentType"":""" & tipofct & """," _
                                     & """Number"":""" & Nnrofact & """," _
-                                    & """EmissionDateAndTime"":""" & "2025 - 2 - 11T16:10:53.249Z" & """," _
-                                    & """Name"":""" & clinti & """," _
+                                    & """EmissionDateAndTime"":""" & FechaEmisionIso(FechaEmite) & """," _
+                                    & """Name"":""" & JsonTexto(clinti) & """," _
                                     & """FiscalRegistry"":""" & cii & """," _
-                                    & """Address"":""" & Ndireccione & """," _
+                                    & """Address"":""" & JsonTexto(Ndireccione) & """," _
                                     & """Phone"":""" & Ntelefcliente & """," _
                                     & """EmailTo"":""" & Nemail & """," _
                                     & """PaymentType"":""" & det_Pago & """," _
@@ -1457,7 +1463,7 @@ Public Class FctDig_Serdimpre
             Errstr = "199|" & LocalAnswer
 
             'Retornando facturas
-            If Idtipoc = 3 Then
+            If Idtipoc = 3 Or Idtipoc = 4 Then
                 If Nrft = "0" Then
                     DisminuirNumbers("d")
                 End If
