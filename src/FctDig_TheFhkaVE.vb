@@ -616,6 +616,8 @@ Public Class FctDig_TheFhkaVE
             dataStream = response.GetResponseStream()
             Dim reader As New StreamReader(dataStream)
             Dim textoString As String = reader.ReadToEnd()
+            reader.Close()
+            response.Close()
             LteststringFinal = textoString
 
             ' HTTP 200 is rewritten to "201" because every caller tests index 0 against "201".
@@ -677,6 +679,8 @@ Public Class FctDig_TheFhkaVE
             dataStream = Response.GetResponseStream()
             Dim reader As New StreamReader(dataStream)
             Dim textoString As String = reader.ReadToEnd()
+            reader.Close()
+            Response.Close()
 
             Dim LteststringFinal As String = "Ninguna"
             LteststringFinal = textoString
@@ -1362,6 +1366,9 @@ Public Class FctDig_TheFhkaVE
                                """,""fechaEmisionCR"":""" & fechamisioncompro &
                                """,""totalIVA"":""" & PrepararMontosDBLparaDB(TotalTax) &
                                """,""totalRetenido"":""" & PrepararMontosDBLparaDB(TotalRetenido) &
+                               """,""totalISRL"":""" & PrepararMontosDBLparaDB(TotalIslr) &
+                               """,""totalIGTF"":""" & PrepararMontosDBLparaDB(TotalIGTF) &
+                               """,""tipoComprobante"":""" & TipoComprobatente &
                                """}}")
 
         Dim LinkBase As String = UrlLink & "" & "AplicarRetencion"
@@ -2436,8 +2443,8 @@ Public Class FctDig_TheFhkaVE
             LocalAnsewer = "199|" & LocalAnswer
 
             ' Any non-success decrements the counter taken above: b for type 1, c for 2, d for 3,
-            ' and a for everything else. This includes a transport error after which the service's
-            ' own state is unknown.
+            ' none for 4, and a for everything else. This includes a transport error after which
+            ' the service's own state is unknown.
             If Idtipoc = 1 Then
                 If Nrft = "0" Then
                     DisminuirNumbers("b"c)
@@ -2454,7 +2461,7 @@ Public Class FctDig_TheFhkaVE
 
                 End If
 
-            Else
+            ElseIf Idtipoc <> 4 Then
                 If Nrft = "0" Then
                     DisminuirNumbers("a"c)
 
