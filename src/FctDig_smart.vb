@@ -21,35 +21,37 @@ Public Class FctDig_smart
         ' Settings reload while NovaToken is empty. A failed load leaves it empty, so the next
         ' call tries again.
         If NovaToken = "" Then AbrirConfLocal()
-        ' ObtenerIPaction(3) adds no path, so this is the base service URL. WebRequest.Create is
-        ' outside the Try here too.
+        ' ObtenerIPaction(3) adds no path, so this is the base service URL. WebRequest.Create runs
+        ' inside the Try here.
         Dim LApikey As String = ObtenerIPaction(3)
         Dim strB As New Text.StringBuilder
         strB.Clear()
 
-        Dim myReq As System.Net.WebRequest = System.Net.WebRequest.Create(LApikey)
-        myReq.Method = "GET"
-        myReq.ContentType = "application/x-www-form-urlencoded"
         Dim resultConnec As Boolean = False
         Dim showmsgerror As String = "No hay conexión con la plataforma de Smart, verifique su conexión a internet o comuniquese con el proveedor del servicio"
         Dim resultError As Byte = 1
         Try
+            Dim myReq As System.Net.WebRequest = System.Net.WebRequest.Create(LApikey)
+            myReq.Method = "GET"
+            myReq.ContentType = "application/x-www-form-urlencoded"
 
-            Dim response As System.Net.WebResponse = myReq.GetResponse()
-            Dim response_code = DirectCast(response, Net.HttpWebResponse).StatusCode
-            If response_code = 200 Then
+            Using response As System.Net.WebResponse = myReq.GetResponse()
+                Dim response_code = DirectCast(response, Net.HttpWebResponse).StatusCode
+                If response_code = 200 Then
 
-                Dim objReader As New System.IO.StreamReader(response.GetResponseStream())
-                Dim getAnswer As String = objReader.ReadToEnd()
+                    Using objReader As New System.IO.StreamReader(response.GetResponseStream())
+                        Dim getAnswer As String = objReader.ReadToEnd()
 
-                ' Reachable only on HTTP 200 with one of these two exact bodies; any other body
-                ' shows the warning. Exceptions, including 4xx and 5xx replies, return False
-                ' without a message.
-                If getAnswer = "API Trabajando OK!" Or getAnswer = "SMART - Derechos Reservados - 2023" Then
-                    resultConnec = True
-                    resultError = 0
+                        ' Reachable only on HTTP 200 with one of these two exact bodies; any other body
+                        ' shows the warning. Exceptions, including 4xx and 5xx replies, return False
+                        ' without a message.
+                        If getAnswer = "API Trabajando OK!" Or getAnswer = "SMART - Derechos Reservados - 2023" Then
+                            resultConnec = True
+                            resultError = 0
+                        End If
+                    End Using
                 End If
-            End If
+            End Using
 
             If resultError = 1 Then
                 MessageBox.Show(showmsgerror, "Error en respuesta de la plataforma", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -67,14 +69,16 @@ Public Class FctDig_smart
         Dim _Byte As Byte = 1
         Dim USerControl As String = NroControl
         Dim TipoDocSmar As Byte = 1
-        ' Service document types: Idtipoc 1 gives 3, 2 gives 2, 3 gives 4, and any other value
-        ' gives 1.
+        ' Service document types: Idtipoc 1 gives 3, 2 gives 2, 3 gives 4, 4 gives 5, and any
+        ' other value gives 1.
         If Idtipoc = 1 Then
             TipoDocSmar = 3 'Nota de credito
         ElseIf Idtipoc = 2 Then
             TipoDocSmar = 2 'Nota de debito
         ElseIf Idtipoc = 3 Then
             TipoDocSmar = 4 'Nota de entrega
+        ElseIf Idtipoc = 4 Then
+            TipoDocSmar = 5 'Guia de despacho
         Else
             TipoDocSmar = 1 'Factura
         End If
@@ -340,29 +344,32 @@ Public Class FctDig_smart
         Dim strdatos As String
 
         Dim strUri As String = laadressStr
-        ' WebRequest.Create runs before the Try. An empty or malformed URL, such as an empty
-        ' UrlLink when the settings never loaded, throws to the caller instead of returning a 199
-        ' string.
-        Dim requestWeb As System.Net.WebRequest = System.Net.WebRequest.Create(strUri)
-        requestWeb.Method = "POST"
-        requestWeb.ContentType = "application/json"
-        ' Callers always pass "Bearer " plus the token, so this header is sent even when the token
-        ' is empty.
-        If TokenBearer <> "" Then requestWeb.Headers.Add("Authorization", TokenBearer)
-
         Dim myEnc As New System.Text.UTF8Encoding()
         Dim data As Byte() = myEnc.GetBytes(paramSTR)
         Try
+            ' WebRequest.Create runs inside the Try, so an empty or malformed URL, such as an empty
+            ' UrlLink when the settings never loaded, returns a 199 string.
+            Dim requestWeb As System.Net.WebRequest = System.Net.WebRequest.Create(strUri)
+            requestWeb.Method = "POST"
+            requestWeb.ContentType = "application/json"
+            ' Callers always pass "Bearer " plus the token, so this header is sent even when the token
+            ' is empty.
+            If TokenBearer <> "" Then requestWeb.Headers.Add("Authorization", TokenBearer)
+
             Using stream As IO.Stream = requestWeb.GetRequestStream()
                 stream.Write(data, 0, data.Length)
             End Using
             ' HttpWebRequest.GetResponse throws on 4xx and 5xx replies. Those replies end in the
             ' Catch as "199|" plus the error number and text, without the reply body.
-            Dim response As System.Net.WebResponse = requestWeb.GetResponse()
             Dim strresult As String = "Ninguna"
-            Dim response_code = DirectCast(response, Net.HttpWebResponse).StatusCode
-            Dim streamReader As New IO.StreamReader(response.GetResponseStream())
-            Dim strEnson As String = streamReader.ReadToEnd()
+            Dim response_code As Net.HttpStatusCode
+            Dim strEnson As String
+            Using response As System.Net.WebResponse = requestWeb.GetResponse()
+                response_code = DirectCast(response, Net.HttpWebResponse).StatusCode
+                Using streamReader As New IO.StreamReader(response.GetResponseStream())
+                    strEnson = streamReader.ReadToEnd()
+                End Using
+            End Using
             strresult = strEnson
             ' Only HTTP 200 becomes the "201" prefix that AdministraResultadoCL accepts. Any other
             ' status that reaches this line keeps its own code and is treated as an error.
@@ -386,14 +393,12 @@ Public Class FctDig_smart
             ' option, 5 SMS option, 18 branch address, 19 service URL. A missing file gives one
             ' empty field and returns False here.
             Dim rst As String() = Split(OpenConfDfacture, "||")
-            If UBound(rst) < 8 Then Return False
+            If UBound(rst) < 19 Then Return False
 
             NovaToken = rst(0)
             RifEmisor = rst(1)
             nombreSucursal = rst(2)
-            ' With 9 to 19 fields this index throws, and the Catch returns False. Token, RIF and
-            ' branch name are already set by then, so NovaToken is no longer empty and later calls
-            ' do not reload.
+            ' Fields 18 and 19 exist here, because the check above needs at least 20 fields.
             direccSucursal = rst(18)
             UrlLink = rst(19)
 
@@ -771,8 +776,8 @@ Public Class FctDig_smart
 
         If TipomonedaInt = 1 Then
             Dim auxmessaje As String = "\r -&gt;"
-            ' The separator is added only when there is no seller note.
-            If NCextraStr <> "" Then auxmessaje = ""
+            ' The separator is added only after a seller note.
+            If NCextraStr = "" Then auxmessaje = ""
             ' NCextraStr goes into the observation field with no further escaping, so every piece
             ' added to it must already be JSON-safe. Only the seller part is escaped above.
             NCextraStr = NCextraStr & auxmessaje & ColetillaTasaCambioFiscal(MontoTotalPropio + MontoTotalThirds, 0)
@@ -920,8 +925,8 @@ Public Class FctDig_smart
 
             Dim descuentoItAux As Double = My_Formati(ObaseImponble * prdes / 100, decTot)
             Dim recargoAux As Double = My_Formati(ObaseImponble * prRec / 100, decTot)
-            ' Both the discount and the surcharge are subtracted from the base.
-            ObaseImponble = My_Formati(ObaseImponble - (descuentoItAux + recargoAux), decTot)
+            ' The discount is subtracted from the base and the surcharge is added to it.
+            ObaseImponble = My_Formati(ObaseImponble - descuentoItAux + recargoAux, decTot)
             Dim Montototaldesct As Double = My_Formati(montoiva + descuentoItAux - recargoAux, decTot)
 
             ' The running discount total is subtracted from Nsubtotal for the header subtotal.
