@@ -169,6 +169,7 @@ Public Class FindInDocs
             If epno > 0 Then Return True
             Return False
         Catch ex As Exception
+            CN_Close(CoN)
             Return False
         End Try
     End Function
@@ -182,9 +183,12 @@ Public Class FindInDocs
             If Exportar1.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 If ExportarReporteS(db1, lblestado.Text & " en Documentos", Exportar1.FileName, "", vbTab, True) = True Then
                     MsgBox("¡Exportado Satisfactoriamente!", MsgBoxStyle.Information, "Exportar")
+                Else
+                    MsgBox("¡Imposible exportar información!", MsgBoxStyle.Exclamation, "Exportar")
                 End If
             End If
         Catch ex As Exception
+            MsgBox("¡Imposible exportar información! " & ex.Message, MsgBoxStyle.Exclamation, "Exportar")
         End Try
     End Sub
     Private Sub btnprint_Click(sender As Object, e As EventArgs) Handles tlprint.Click
@@ -231,6 +235,7 @@ Public Class FindInDocs
                 End If
             End If
         Catch ex As Exception
+            MsgBox("No se pudo crear el documento PDF: " & ex.Message, MsgBoxStyle.Critical, "Documento PDF")
         End Try
     End Sub
     Private Sub db1_Click(sender As Object, e As EventArgs) Handles db1.Click
