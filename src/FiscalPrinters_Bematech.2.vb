@@ -26,7 +26,7 @@ Partial Public Class FiscalPrinters_Bematech
                 Return False
             End If
         Catch ex As Exception
-
+            NFacturaGeneral = 0
         End Try
     End Function
 
@@ -106,7 +106,7 @@ Partial Public Class FiscalPrinters_Bematech
             If lret = 1 Then
                 lastdoc = Val(lerror) + 1
                 lret = Bematech_FI_NumeroComprobanteFiscal(lerror)
-                If lret = 1 Then lastZ = Val(lerror) + 1
+                If lret = 1 Then lastZ = Val(lerror)
             End If
             ' If either counter read fails, the text ends with no number.
             Dim retorno As String = "Ultimo Documento Fiscal " & lastZ
@@ -141,6 +141,7 @@ Partial Public Class FiscalPrinters_Bematech
     End Function
 
     Public Function BM_FechaPrinter() As Boolean
+        Pfdate.Length = 0
         BM_Fecha()
         Hoyes.Length = 0
         ' The program date is rebuilt as six digits ddMMyy so it can be compared directly with the
@@ -315,7 +316,7 @@ Partial Public Class FiscalPrinters_Bematech
             pmvs = Split(parametros, "|")
             Dim lasvar As String
             lasvar = "INFORME OPERADOR " & pmvs(1) & vbCrLf : Bematech_FI_InformeGerencial(lasvar)
-            lasvar = "Fecha de Reporte: " & Main.lblfecaja.Text
+            lasvar = "Fecha de Reporte: " & Main.lblfecaja.Text & vbCrLf
             Bematech_FI_InformeGerencial(lasvar)
             lasvar = StrDup(isizes, "-") & vbCrLf : Bematech_FI_InformeGerencial(lasvar)
             lasvar = "Equipo: " & pmvs(0) & vbCrLf : Bematech_FI_InformeGerencial(lasvar)
@@ -364,7 +365,7 @@ Partial Public Class FiscalPrinters_Bematech
                     lasvar = Left(CStr(accions & "" & objTT1.Item(0, i).Value & Space(isizes)), isizes - 18) & " " & Microsoft.VisualBasic.Right(CStr(Space(17) & objTT1.Item(1, i).Value & " " & dsigno), 17) & vbCrLf
                     Bematech_FI_InformeGerencial(lasvar)
                 Next
-                lasvar = "Total Ingresos extra en " & Mone.ToString & pmvs(19)
+                lasvar = "Total Ingresos extra en " & Mone.ToString & pmvs(19) & vbCrLf
                 Bematech_FI_InformeGerencial(lasvar)
                 If pmvs(20) > 0 Then
                     lasvar = "Total Ingresos extra en " & Monex1.ToString & " " & pmvs(20) & vbCrLf
@@ -374,7 +375,7 @@ Partial Public Class FiscalPrinters_Bematech
                     lasvar = "Total Ingresos extra en " & Monex2.ToString & pmvs(21) & vbCrLf
                     Bematech_FI_InformeGerencial(lasvar)
                 End If
-                lasvar = "Total Salidas extra en " & Mone.ToString & pmvs(22)
+                lasvar = "Total Salidas extra en " & Mone.ToString & pmvs(22) & vbCrLf
                 Bematech_FI_InformeGerencial(lasvar)
                 If pmvs(23) > 0 Then
                     lasvar = "Total Salidas extra en " & Monex1.ToString & " " & pmvs(23) & vbCrLf
@@ -396,13 +397,13 @@ Partial Public Class FiscalPrinters_Bematech
                     Dim accions As String = "(<)"
                     Dim dsigno As String = Valuep1
                     ' The objTT2 rule is reversed. A positive column 2 gives "(>)" showing column
-                    ' 3, otherwise "(<)" showing column 2. Width is (isizes - 15) + 1 + 14.
-                    If Valuep1 > 0 Then accions = "(>)" : dsigno = Valuep2 Else dsigno = Valuep1
+                    ' 2, otherwise "(<)" showing column 3. Width is (isizes - 15) + 1 + 14.
+                    If Valuep1 > 0 Then accions = "(>)" : dsigno = Valuep1 Else dsigno = Valuep2
 
                     lasvar = Left(CStr(accions & "" & objTT2.Item(1, i).Value & Space(isizes)), isizes - 15) & " " & Microsoft.VisualBasic.Right(Space(14) & CStr(dsigno), 14) & vbCrLf
                     Bematech_FI_InformeGerencial(lasvar)
                 Next
-                lasvar = "Total cuadre Operador " & Mone.ToString & " " & pmvs(13)
+                lasvar = "Total cuadre Operador " & Mone.ToString & " " & pmvs(13) & vbCrLf
                 Bematech_FI_InformeGerencial(lasvar)
                 If pmvs(14) > 0 Then
                     lasvar = "Total cuadre Operador " & Monex1.ToString & " " & pmvs(14) & vbCrLf
