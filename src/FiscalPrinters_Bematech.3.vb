@@ -109,16 +109,16 @@ Partial Public Class FiscalPrinters_Bematech
                         Bematech_FI_InformeGerencial(Dataa)
                         If Txtdet.Length > isizes Then 'mas de 50 catracteres
                             For Ddd1 = isizes + 1 To Txtdet.Length
-                                If Ddd2 = isizes Or Ddd1 = Txtdet.Length Then
+                                If Ddd2 = isizes - 1 Or Ddd1 = Txtdet.Length Then
                                     Ddd3 = 1
                                     Ddd2 = 0
                                 Else
                                     Ddd2 = Ddd2 + 1
                                 End If
                                 If Ddd3 = 1 Then
-                                    ' The continuation line takes characters isizes+1 to 2*isizes.
-                                    ' Example: with isizes 40, characters 41 to 80.
-                                    Dataa = Mid(Txtdet, isizes + 1, isizes) & vbNewLine
+                                    ' Each continuation line takes the next isizes characters.
+                                    ' Example: with isizes 40, characters 41 to 80, then 81 to 120.
+                                    Dataa = Mid(Txtdet, ((Ddd1 - isizes - 1) \ isizes + 1) * isizes + 1, isizes) & vbNewLine
                                     Bematech_FI_InformeGerencial(Dataa)
                                     Ddd3 = 0
                                 End If
@@ -363,6 +363,7 @@ Partial Public Class FiscalPrinters_Bematech
             End If
             'El IGTF debe ir de primero
             Dim ElVuelto As Double = Mipago
+            If ElIGTF > 0 Then ElVuelto = My_Formati(Mipago - ElIGTF, decTot, 0)
             Select Case MedioP
                 Case Produc.DevCategoriaMedioPagoSTR(10) 'Euros [Moneda Extranjera IGTF]
                     If ElIGTF > 0 Then
