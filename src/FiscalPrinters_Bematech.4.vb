@@ -120,7 +120,7 @@ Partial Public Class FiscalPrinters_Bematech
                 resp = 0
                 cant1 = "Ser"
                 codgra1 = "SERVICIO (" & porce & " %)"
-                valor = Format(Tot_Recargo, "0.00")
+                valor = Replace(Format(Tot_Recargo, "0.00"), ".", ",")
                 resp = Bematech_FI_VendeArticulo(cant1, codgra1, "II", "I", 1, 2, valor, "%", "0000")
                 If resp = 1 Then
                     PFNerror = False
@@ -169,6 +169,7 @@ Partial Public Class FiscalPrinters_Bematech
                     valor = 0
                     resp = Bematech_FI_IniciaCierreCuponIGTF(valor)
                 End If
+                If resp <> 1 Then PFNerror = True
 
             Catch ex As Exception
                 PFNerror = True
@@ -226,17 +227,17 @@ Partial Public Class FiscalPrinters_Bematech
             If aDet <> "" Then trfact1.Append(aDet)
 
             ' Only messages longer than 2 characters are printed. Characters 1-38 form one line,
-            ' 39-76 a second when the length exceeds 39, and the rest is dropped, so 50 characters
+            ' 39-76 a second when the length exceeds 38, and the rest is dropped, so 50 characters
             ' give 38 + 12.
             If FisMsgDynamic.Length > 2 Then
                 trfact1.Append(Left(FisMsgDynamic.ToString, 38))
-                If FisMsgDynamic.Length > 39 Then
+                If FisMsgDynamic.Length > 38 Then
                     trfact1.Append(Mid(FisMsgDynamic.ToString, 39, 38))
                 End If
             End If
             If Transporte <> Nothing Then
                 trfact1.Append(Left(Transporte, 38))
-                If Transporte.Length > 39 Then
+                If Transporte.Length > 38 Then
                     trfact1.Append(Mid(Transporte, 39, 38))
                 End If
             End If
@@ -383,7 +384,7 @@ Partial Public Class FiscalPrinters_Bematech
                 Registro3 = "II"
                 Registro4 = "I"
                 Registro5 = 1
-                Registro6 = Format(Tot_Recargo, "0.00")
+                Registro6 = Replace(Format(Tot_Recargo, "0.00"), ".", ",")
                 resp = Bematech_FI_VendeArticulo(Registro1, Registro2, Registro3, Registro4, Registro5, 2, Registro6, "%", "0000")
                 If resp = 1 Then
                     PFNerror = False
@@ -424,9 +425,10 @@ Partial Public Class FiscalPrinters_Bematech
                     Registro1 = 0
                     resp = Bematech_FI_IniciaCierreCuponIGTF(Registro1)
                 End If
+                If resp <> 1 Then PFNerror = True
 
             Catch ex As Exception
-
+                PFNerror = True
             End Try
             resp = 0
             If Cond_pago = True Then
@@ -473,7 +475,7 @@ Partial Public Class FiscalPrinters_Bematech
 
             If Transporte <> Nothing Then
                 trfact1.Append(Left(Transporte, 38))
-                If Transporte.Length > 39 Then
+                If Transporte.Length > 38 Then
                     trfact1.Append(Mid(Transporte, 39, 38))
                 End If
             End If
