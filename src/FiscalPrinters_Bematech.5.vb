@@ -29,14 +29,14 @@ Partial Public Class FiscalPrinters_Bematech
             strMensaje = Left("Despachar en: " & det(2), isizes) & vbNewLine
             Bematech_FI_InformeGerencial(strMensaje)
             ' "Despachar en: " takes 14 characters, so the first line carries isizes - 14 address
-            ' characters. Mid is 1-based: with isizes 40, the second line starts at character 26
-            ' and the third at character 66.
+            ' characters. Mid is 1-based: with isizes 40, the second line starts at character 27
+            ' and the third at character 67.
             If det(2).Length > isizes - 14 Then
-                strMensaje = Mid(det(2), isizes - 14, isizes) & vbNewLine
+                strMensaje = Mid(det(2), isizes - 13, isizes) & vbNewLine
                 Bematech_FI_InformeGerencial(strMensaje)
             End If
             If det(2).Length > (isizes - 14) + isizes Then
-                strMensaje = Mid(det(2), (isizes - 14 + isizes), isizes) & vbNewLine
+                strMensaje = Mid(det(2), (isizes - 13 + isizes), isizes) & vbNewLine
                 Bematech_FI_InformeGerencial(strMensaje)
             End If
             strMensaje = Left("[- Productos Despachados en Pedido -]", isizes) & vbNewLine
@@ -271,7 +271,7 @@ Partial Public Class FiscalPrinters_Bematech
                 MiuniMedi = "I"
                 canRecar = 1
                 DecValoDes2 = 2
-                BMstrMonto = Format(CDbl(Tot_Recargo), "0.00")
+                BMstrMonto = Replace(Format(CDbl(Tot_Recargo), "0.00"), ".", ",")
                 BMtipRecar = "%"
                 BMstrDes2 = "0000"
                 ifuncReturn = Bematech_FI_VendeArticulo(BMartRecar, descrecar, TipoIVAr, MiuniMedi, canRecar, DecValoDes2, BMstrMonto, BMtipRecar, BMstrDes2)
@@ -295,8 +295,8 @@ Partial Public Class FiscalPrinters_Bematech
                 End If
             End If
             ifuncReturn = 0
-            ' This runs even with no IGTF, sending "0". Exceptions are swallowed, and the return
-            ' code is overwritten on the next step, so this call never decides success.
+            ' This runs even with no IGTF, sending "0". A failure or exception sets PFNerror, so the
+            ' receipt is cancelled at the close check.
             Try
                 If NmontoIGTF > 0 Then
                     BMstrDes2 = Format(NmontoIGTF, "0.00")
@@ -305,8 +305,9 @@ Partial Public Class FiscalPrinters_Bematech
                     BMstrDes2 = CStr(0)
                     ifuncReturn = Bematech_FI_IniciaCierreCuponIGTF(BMstrDes2)
                 End If
+                If ifuncReturn <> 1 Then PFNerror = True
             Catch ex As Exception
-
+                PFNerror = True
             End Try
 
             ifuncReturn = 0
@@ -363,13 +364,13 @@ Partial Public Class FiscalPrinters_Bematech
             ' characters 1 to 76.
             If (FisMsgDynamic.Length > 2) Then
                 MiConst.Append(Left(FisMsgDynamic.ToString, 38))
-                If (FisMsgDynamic.Length > 39) Then
+                If (FisMsgDynamic.Length > 38) Then
                     MiConst.Append(Mid(FisMsgDynamic.ToString, 39, 38))
                 End If
             End If
             If Transporte <> Nothing Then
                 MiConst.Append(Left(Transporte, 38))
-                If (Transporte.Length > 39) Then
+                If (Transporte.Length > 38) Then
                     MiConst.Append(Mid(Transporte, 39, 38))
                 End If
             End If
