@@ -147,7 +147,7 @@ Partial Public Class FiscalPrinters_Bematech
                 Dim icfi As String = "I"
                 Dim ccn1 As String = 1
                 Dim deci As Integer = 2
-                Dim rec1 As String = Format(Tot_Recargo, "0.00")
+                Dim rec1 As String = Replace(Format(Tot_Recargo, "0.00"), ".", ",")
 
                 moneda = "%"
 
@@ -177,8 +177,7 @@ Partial Public Class FiscalPrinters_Bematech
                 End If
             End If
             ' Zero is sent when there is no foreign-currency tax, so the closing always starts
-            ' through this call. Its result and any exception are discarded; only the payment
-            ' result below decides success.
+            ' through this call. A failure or exception sets PFNerror.
             Try
                 If NmontoIGTF > 0 Then
                     Dim TotAle As String = Format(NmontoIGTF, "0.00")
@@ -187,7 +186,9 @@ Partial Public Class FiscalPrinters_Bematech
                     Dim TotAle As String = 0
                     Resp = Bematech_FI_IniciaCierreCuponIGTF(TotAle)
                 End If
+                If Resp <> 1 Then PFNerror = True
             Catch ex As Exception
+                PFNerror = True
             End Try
 
             Resp = 0
@@ -255,7 +256,7 @@ Partial Public Class FiscalPrinters_Bematech
 
             If Transporte <> Nothing Then
                 msgFiscal.Append(Left(Transporte, 38))
-                If FisMsgDynamic.Length > 39 Then
+                If Transporte.Length > 38 Then
                     msgFiscal.Append(Mid(Transporte, 39, 38))
                 End If
 
@@ -417,7 +418,7 @@ Partial Public Class FiscalPrinters_Bematech
                 Dim icfi As String = "I"
                 Dim ccn1 As String = 1
                 Dim deci As Integer = 2
-                Dim rec1 As String = Format(Tot_Recargo, "0.00")
+                Dim rec1 As String = Replace(Format(Tot_Recargo, "0.00"), ".", ",")
                 Dim moneda As String
 
                 moneda = "%"
@@ -521,14 +522,14 @@ Partial Public Class FiscalPrinters_Bematech
             ' past 76 is dropped.
             If FisMsgDynamic.Length > 2 Then
                 msgFiscal.Append(Left(FisMsgDynamic.ToString, 38))
-                If FisMsgDynamic.Length > 39 Then
+                If FisMsgDynamic.Length > 38 Then
                     msgFiscal.Append(Mid(FisMsgDynamic.ToString, 39, 38))
                 End If
             End If
 
             If Transporte <> Nothing Then
                 msgFiscal.Append(Left(Transporte, 38))
-                If FisMsgDynamic.Length > 39 Then
+                If Transporte.Length > 38 Then
                     msgFiscal.Append(Mid(Transporte, 39, 38))
                 End If
             End If
