@@ -147,7 +147,7 @@ Partial Public Class FiscalPrinters_Bematech
 
                     ' The service surcharge prints as one exempt unit priced at Tot_Recargo. For
                     ' example, prRec 10 labels it "SERVICIO (10.00 %)".
-                    EstadoNC = Bematech_FI_VendeArticulo("Ser", "SERVICIO (" & RE & " %)", "II", "I", CStr(1), 2, Format(Tot_Recargo, "0.00"), "%", "0000")
+                    EstadoNC = Bematech_FI_VendeArticulo("Ser", "SERVICIO (" & RE & " %)", "II", "I", CStr(1), 2, Replace(Format(Tot_Recargo, "0.00"), ".", ","), "%", "0000")
 
                     If EstadoNC = 1 Then
                         PFNerror = False
@@ -249,7 +249,7 @@ Partial Public Class FiscalPrinters_Bematech
 
                 If Transporte <> Nothing Then
                     bufer.Append(Left(Transporte, 38))
-                    If FisMsgDynamic.Length > 39 Then
+                    If Transporte.Length > 38 Then
                         bufer.Append(Mid(Transporte, 39, 38))
                     End If
                 End If
