@@ -206,9 +206,9 @@ Public Class FiscalPrinters_CorpEcrs
         Try
             QUO_Iniciopts()
             Dim respustaex As Integer
-            Dfiscal.ReporteZ()
+            respustaex = Dfiscal.ReporteZ()
             QUO_CerrarPuerto()
-            Return True
+            Return respustaex <= 0
         Catch er As Exception
             MsgBox("Ocurrio un Error al realizar el cierre diario Z ", 16, "Impresora Fiscal")
             QUO_GetReadStatus()
@@ -221,9 +221,9 @@ Public Class FiscalPrinters_CorpEcrs
         Try
             QUO_Iniciopts()
             Dim respustaex As Integer
-            Dfiscal.ReporteX()
+            respustaex = Dfiscal.ReporteX()
             QUO_CerrarPuerto()
-            Return True
+            Return respustaex <= 0
         Catch er As Exception
             MsgBox("Ocurrio un Error al realizar el cierre X ", 16, "Impresora Fiscal")
             QUO_GetReadStatus()
@@ -294,6 +294,11 @@ Public Class FiscalPrinters_CorpEcrs
             PFNerror = False
         End If
     End Sub
+    Private Function QUO_AbortarDNF() As Boolean
+        Dfiscal.CerrarDNF()
+        QUO_CerrarPuerto()
+        Return False
+    End Function
     Friend Function QUO_RepMemAuditoriaNro(desde As String, hasta As String, tipa As String) As Boolean
         ' desde must be numeric, otherwise nothing is sent.
         If Not IsNumeric(desde) Then Return False
@@ -429,7 +434,7 @@ Public Class FiscalPrinters_CorpEcrs
             ' If the title line fails, False is returned before any other line is printed.
             StatusRes = Dfiscal.LineaDNF_TextoEnriquecido(Left("INFORME OPERADOR " & mipart(1), isizes), True, False, False, False, False, False, 0, 0, 0, False)
             If StatusRes > 0 Then
-                Return False
+                Return QUO_AbortarDNF()
             End If
             Dfiscal.LineaDNF("Fecha de Reporte: " & Main.lblfecaja.Text)
             Dfiscal.LineaDNF(StrDup(isizes, "-"))
@@ -623,10 +628,10 @@ Public Class FiscalPrinters_CorpEcrs
                 Dim ikj As Int32 = Dfiscal.AbrirDNF() ' abre el documento 
                 HeaderDocsPrint(isizes)
                 ikj = Dfiscal.LineaDNF("   ")
-                ' If the first blank line fails, the method returns False without closing the
-                ' document.
+                ' If the first blank line fails, the document and port are closed and False is
+                ' returned.
                 If ikj > 0 Then
-                    Return False
+                    Return QUO_AbortarDNF()
                 End If
                 For jk = 0 To UBound(datoFiscal) - 1
                     ' Each file line is cut to isizes characters.
@@ -666,9 +671,9 @@ Public Class FiscalPrinters_CorpEcrs
             Dim ReciboData2 As ReciboDatosInlude
             ReciboData2 = alldata
             'DATOS DE LA COMENCIA O PROVEEDOR
-            ModMain.Impr_thfka.SendCmd("80*" & Left(ReciboData.reciboNro & Format(Val(ModMain.NreciboX), "000000"), isizes))
+            Dfiscal.LineaDNF(Left(ReciboData.reciboNro & Format(Val(ModMain.NreciboX), "000000"), isizes))
             Dfiscal.LineaDNF(Left(ReciboData.nombre, isizes))
-            ModMain.Impr_thfka.SendCmd("80*" & Left(ReciboData2.nombre, isizes))
+            Dfiscal.LineaDNF(Left(ReciboData2.nombre, isizes))
             Dfiscal.LineaDNF(Left(ReciboData.rifCedula & " " & ReciboData2.rifCedula, isizes))
 
             Dfiscal.LineaDNF(Left(ReciboData.concepto, isizes))
@@ -712,18 +717,9 @@ Public Class FiscalPrinters_CorpEcrs
                     If construir <> "" Then
                         Dfiscal.LineaDNF(Left(construir, isizes))
                         If construir.Length > isizes Then
-                            Dim wala, jwala, cwala As Integer
-                            For wala = isizes + 1 To construir.Length
-                                If jwala = isizes Or wala = construir.Length Then
-                                    cwala = 1
-                                    jwala = 0
-                                Else
-                                    jwala += 1
-                                End If
-                                If cwala = 1 Then
-                                    Dfiscal.LineaDNF(Mid(construir, isizes + 1, isizes))
-                                    cwala = 0
-                                End If
+                            Dim wala As Integer
+                            For wala = isizes + 1 To construir.Length Step isizes
+                                Dfiscal.LineaDNF(Mid(construir, wala, isizes))
                             Next
                         End If
                     End If
@@ -733,10 +729,11 @@ Public Class FiscalPrinters_CorpEcrs
             Dfiscal.LineaDNF(Left(ReciboData2.totalRecibo, isizes))
             'NOMBRE DE LA EMPRESA
             Dfiscal.LineaDNF(Left(NombreEmpresa.ToString & " - " & RifEmpresa.ToString, isizes))
+            Dim cierreDNF As Int32 = Dfiscal.CerrarDNF()
 
             Dim respuestaOpera As Boolean = False
-            ' The result reflects only the AbrirDNF status.
-            If StatusRes > 0 Then
+            ' The result reflects the AbrirDNF and CerrarDNF statuses.
+            If StatusRes > 0 Or cierreDNF > 0 Then
                 QUO_GetReadStatus()
                 respuestaOpera = False
             Else
@@ -761,7 +758,7 @@ Public Class FiscalPrinters_CorpEcrs
         mybs = Replace(Format(t1, "000000.00"), ",", "")
         Dim elcaso As Integer = 0
         Nzeta = Dfiscal.ConfigurarTasa(CULng(mybs))
-        elcaso += 1
+        If Nzeta = 0 Then elcaso += 1
         If elcaso > 0 Then
             Return True
         End If
@@ -776,7 +773,7 @@ Public Class FiscalPrinters_CorpEcrs
             StatusRes = Dfiscal.AbrirDNF() ' abre el documento 
             HeaderDocsPrint(42)
             StatusRes = Dfiscal.LineaDNF("   ")
-            If StatusRes > 0 Then Return False
+            If StatusRes > 0 Then Return QUO_AbortarDNF()
             StatusRes = Dfiscal.LineaDNF(textTest)
             'Print saltos blancos
             Dfiscal.LineaDNF("     ")
@@ -825,7 +822,9 @@ Public Class FiscalPrinters_CorpEcrs
         If Resulsx = 0 Then Resulsx = Dfiscal.ConfigurarLineasEncabezado(4, t4) : elcasix += 1
         If Resulsx = 0 Then Resulsx = Dfiscal.ConfigurarLineasEncabezado(5, t5) : elcasix += 1
         If Resulsx = 0 Then Resulsx = Dfiscal.ConfigurarLineasEncabezado(6, t6) : elcasix += 1
-        If elcasix > 0 Then Return True
+        If Resulsx = 0 Then Resulsx = Dfiscal.ConfigurarLineasEncabezado(7, t7) : elcasix += 1
+        If Resulsx = 0 Then Resulsx = Dfiscal.ConfigurarLineasEncabezado(8, t8) : elcasix += 1
+        If Resulsx = 0 Then Return True
         Return False
     End Function
     ''' <summary>
@@ -840,7 +839,9 @@ Public Class FiscalPrinters_CorpEcrs
         If Resulsx = 0 Then Resulsx = Dfiscal.ConfigurarLineasCola(4, t4) : elcasix += 1
         If Resulsx = 0 Then Resulsx = Dfiscal.ConfigurarLineasCola(5, t5) : elcasix += 1
         If Resulsx = 0 Then Resulsx = Dfiscal.ConfigurarLineasCola(6, t6) : elcasix += 1
-        If elcasix > 0 Then Return True
+        If Resulsx = 0 Then Resulsx = Dfiscal.ConfigurarLineasCola(7, t7) : elcasix += 1
+        If Resulsx = 0 Then Resulsx = Dfiscal.ConfigurarLineasCola(8, t8) : elcasix += 1
+        If Resulsx = 0 Then Return True
         Return False
     End Function
     ''' <summary>
@@ -1012,7 +1013,7 @@ Public Class FiscalPrinters_CorpEcrs
                 End If
             End If
             'cambia medio de pagos para el debug del sistema
-            If elcaso > 1 And pagoffin > 0 Then
+            If elcaso > 0 And pagoffin > 0 Then
                 Dim MpagosCH As String
                 MpagosCH = Replace(My_Formati(pagoffin, decTot, 0), ",", "")
                 StatusRes = Dfiscal.PagoCF(1, variosPagos.DevCategoriaMedioPagoSTR(4), MpagosCH, False)
@@ -1290,7 +1291,7 @@ Public Class FiscalPrinters_CorpEcrs
 
                 StatusRes = Dfiscal.PagoCF(1, det_Pago, Mpagos, False)
             Else
-                StatusRes = CInt(CBool(QUO_MediosdePagos(det_Pago, MontosPagados, MontosPagadosDet, Mipago1, MontoTotalPropio)))
+                StatusRes = If(QUO_MediosdePagos(det_Pago, MontosPagados, MontosPagadosDet, Mipago1, MontoTotalPropio), 0, 1)
             End If
             If StatusRes > 0 Then
                 If QUO_GetReadStatus() Then QUO_CancelTR()
@@ -1510,7 +1511,7 @@ Public Class FiscalPrinters_CorpEcrs
 
                 StatusRes = Dfiscal.PagoCF(1, det_Pago, Mpagos, False)
             Else
-                StatusRes = CInt(CBool(QUO_MediosdePagos(det_Pago, MontosPagados, MontosPagadosDet, Mipago1, MontoTotalPropio)))
+                StatusRes = If(QUO_MediosdePagos(det_Pago, MontosPagados, MontosPagadosDet, Mipago1, MontoTotalPropio), 0, 1)
             End If
             If StatusRes > 0 Then
                 If QUO_GetReadStatus() Then QUO_CancelTR()
@@ -1561,19 +1562,19 @@ Public Class FiscalPrinters_CorpEcrs
             StatusRes = Dfiscal.AbrirDNF() ' abre el documento 
             ' "COPIA" prints before the header. If that first line fails, False is returned.
             StatusRes = Dfiscal.LineaDNF("COPIA")
-            If StatusRes > 0 Then Return False
+            If StatusRes > 0 Then Return QUO_AbortarDNF()
             HeaderDocsPrint(isizes)
             If clinti <> Nothing Then
                 StatusRes = Dfiscal.LineaDNF("CLIENTE: " & Left(clinti, isizes - 9))
             End If
-            If clinti <> Nothing And clinti.Length > isizes - 9 Then Dfiscal.LineaDNF(Mid(UCase(clinti), isizes - 9 + 1, isizes))
+            If clinti <> Nothing AndAlso clinti.Length > isizes - 9 Then Dfiscal.LineaDNF(Mid(UCase(clinti), isizes - 9 + 1, isizes))
             If cii <> Nothing Then
                 StatusRes = Dfiscal.LineaDNF(Left(IDpais.ToString & ": " & cii, isizes))
             End If
             If diri <> Nothing Then
                 StatusRes = Dfiscal.LineaDNF(Left(diri, isizes))
             End If
-            If diri <> Nothing And diri.Length > isizes Then
+            If diri <> Nothing AndAlso diri.Length > isizes Then
                 StatusRes = Dfiscal.LineaDNF(Mid(diri, isizes + 1, isizes))
             End If
             If tili <> Nothing Then
@@ -1651,7 +1652,7 @@ Public Class FiscalPrinters_CorpEcrs
                 Else
                     tipoDcto = "(E)"
                 End If
-                If IsNumeric(DbT1.Item(16, j).Value) Then TasaDb = DbT1.Item(16, j).Value
+                If IsNumeric(DbT1.Item(16, j).Value) Then TasaDb = DbT1.Item(16, j).Value Else TasaDb = 0
                 ' The unit price is reduced by the row discount percentage in column 16. Example:
                 ' price 100 with 10 gives 90, and quantity 3 gives 270.
                 mm3 = CDbl(DbT1.Item(3, j).Value) - CDbl(DbT1.Item(3, j).Value) * TasaDb / 100
@@ -1767,7 +1768,7 @@ Public Class FiscalPrinters_CorpEcrs
                 HeaderDocsPrint(isizes)
                 Dim ntz() As String = Split(Detmon, "|")
                 StatusRes = Dfiscal.LineaDNF("   ")
-                If StatusRes > 0 Then Return False
+                If StatusRes > 0 Then Return QUO_AbortarDNF()
 
                 StatusRes = Dfiscal.LineaDNF("CUPON DE SORTEO")
                 StatusRes = Dfiscal.LineaDNF(Left("CLIENTE: " & ntz(2), isizes))
@@ -1819,7 +1820,7 @@ Public Class FiscalPrinters_CorpEcrs
             HeaderDocsPrint(isizes)
             'DETALLES DEL DOCUMENTO NO FISCAL
             StatusRes = Dfiscal.LineaDNF("PEDIDO #: " & npedido)
-            If StatusRes > 0 Then Return False
+            If StatusRes > 0 Then Return QUO_AbortarDNF()
             StatusRes = Dfiscal.LineaDNF(StrDup(isizes, "-"))
             StatusRes = Dfiscal.LineaDNF(Left(IDpais.ToString & ": " & n2, isizes))
             StatusRes = Dfiscal.LineaDNF(Left("CLIENTE: " & n3, isizes))
@@ -1847,7 +1848,7 @@ Public Class FiscalPrinters_CorpEcrs
                 Else
                     tipoDcto = "(E)"
                 End If
-                If IsNumeric(DbT1.Item(16, j).Value) Then tasaDb = DbT1.Item(16, j).Value
+                If IsNumeric(DbT1.Item(16, j).Value) Then tasaDb = DbT1.Item(16, j).Value Else tasaDb = 0
                 mm3 = CDbl(DbT1.Item(3, j).Value) - CDbl(DbT1.Item(3, j).Value) * tasaDb / 100
                 MontoT = mm3 * CDbl(DbT1.Item(0, j).Value)
                 Dim produz As String = DbT1.Item(2, j).Value
@@ -1963,7 +1964,7 @@ Public Class FiscalPrinters_CorpEcrs
             Else : StatusRes = Dfiscal.LineaDNF(Left("DETALLE DE CUENTA ", isizes))
             End If
 
-            If StatusRes > 0 Then Return False
+            If StatusRes > 0 Then Return QUO_AbortarDNF()
             StatusRes = Dfiscal.LineaDNF(Left(MesOx, isizes))
             StatusRes = Dfiscal.LineaDNF(StrDup(isizes, "-"))
             StatusRes = Dfiscal.LineaDNF(StrDup(isizes, "-"))
@@ -2067,19 +2068,19 @@ Public Class FiscalPrinters_CorpEcrs
                 HeaderDocsPrint(isizes)
                 Dim Deliverys() As String = Split(detalles, "|")
                 StatusRes = Dfiscal.LineaDNF(Left(":: DELIVERY - DESPACHO A DOMICILIO ::", isizes))
-                If StatusRes > 0 Then Return False
+                If StatusRes > 0 Then Return QUO_AbortarDNF()
                 StatusRes = Dfiscal.LineaDNF(StrDup(isizes, "-"))
                 StatusRes = Dfiscal.LineaDNF(Left(" Fecha: " & fechaemite, isizes))
                 StatusRes = Dfiscal.LineaDNF(Left("  Hora: " & Format(TimeOfDay, "hh:mm tt"), isizes))
 
                 StatusRes = Dfiscal.LineaDNF(Left("Recibe: " & Deliverys(0), isizes))
-                If Deliverys(0).Length > isizes - 8 Then StatusRes = Dfiscal.LineaDNF(Mid(Deliverys(0), isizes - 8, isizes))
+                If Deliverys(0).Length > isizes - 8 Then StatusRes = Dfiscal.LineaDNF(Mid(Deliverys(0), isizes - 8 + 1, isizes))
                 ' despachar en 
                 StatusRes = Dfiscal.LineaDNF(Left("Despachar en: " & Deliverys(2), isizes))
                 ' The address continues onto up to two more lines when it exceeds the space left
                 ' after "Despachar en: " (14 characters).
-                If Deliverys(2).Length > isizes - 14 Then StatusRes = Dfiscal.LineaDNF(Mid(Deliverys(2), isizes - 14, isizes))
-                If Deliverys(2).Length > (isizes - 14) + isizes Then StatusRes = Dfiscal.LineaDNF(Mid(Deliverys(2), (isizes - 14) + isizes, isizes))
+                If Deliverys(2).Length > isizes - 14 Then StatusRes = Dfiscal.LineaDNF(Mid(Deliverys(2), isizes - 14 + 1, isizes))
+                If Deliverys(2).Length > (isizes - 14) + isizes Then StatusRes = Dfiscal.LineaDNF(Mid(Deliverys(2), (isizes - 14) + isizes + 1, isizes))
                 StatusRes = Dfiscal.LineaDNF(StrDup(isizes, "-"))
                 StatusRes = Dfiscal.LineaDNF(Left("[- Productos Despachados en Pedido -]", isizes))
                 StatusRes = Dfiscal.LineaDNF(StrDup(isizes, "-"))
@@ -2141,7 +2142,7 @@ Public Class FiscalPrinters_CorpEcrs
             StatusRes = Dfiscal.AbrirDNF() ' abre el documento 
             HeaderDocsPrint(isizes)
             StatusRes = Dfiscal.LineaDNF(Left(":: RECIBI PROPINA ::", isizes))
-            If StatusRes > 0 Then Return False
+            If StatusRes > 0 Then Return QUO_AbortarDNF()
             StatusRes = Dfiscal.LineaDNF(StrDup(isizes, "-"))
             StatusRes = Dfiscal.LineaDNF(Left(" Fecha: " & fechaemite, isizes))
             StatusRes = Dfiscal.LineaDNF(Left("  Hora: " & Format(TimeOfDay, "hh:mm tt"), isizes))
