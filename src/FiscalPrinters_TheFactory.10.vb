@@ -95,9 +95,9 @@ Partial Public Class FiscalPrinters_TheFactory
                 End If
 
 
-                ' Names longer than 41 characters continue in upper case from the 41st character,
+                ' Names longer than 40 characters continue in upper case from the 41st character,
                 ' on fixed line "i00", outside the isii numbering.
-                If clinti.Length > maxLengthCB + 1 Then
+                If clinti.Length > maxLengthCB Then
                     rpttrans = SendCmdToLast("i00" & Mid(UCase(clinti), maxLengthCB + 1, maxLengthCB), 50)
                 End If
 
@@ -107,7 +107,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     ' "i01", the second into "i02", and so on.
                     isii += 1
                     rpttrans = SendCmdToLast("i" & Format(isii, "00") & Left(diri, maxLengthCB), 50)
-                    If diri.Length > maxLengthCB + 1 Then
+                    If diri.Length > maxLengthCB Then
                         isii += 1
                         rpttrans = SendCmdToLast("i" & Format(isii, "00") & Mid(diri, maxLengthCB + 1, maxLengthCB), 50)
                     End If
@@ -350,7 +350,7 @@ regresa:
                 End If
             End If
 
-            If mensajeNuevo.Length > 2 Then
+            If Len(nota1) > 2 Then
                 ' icMsg numbers the footer lines separately, so they start again at "i01".
                 icMsg += 1
                 rpttrans = SendCmdToLast("i" & Format(icMsg, "00") & Left(nota1, maxLengthCB), 50)
@@ -360,7 +360,7 @@ regresa:
             If FisMsgDynamic.Length > 2 Then
                 icMsg += 1
                 rpttrans = SendCmdToLast("i" & Format(icMsg, "00") & Left(FisMsgDynamic.ToString, maxLengthCB), 50)
-                If FisMsgDynamic.Length > maxLengthCB + 1 Then
+                If FisMsgDynamic.Length > maxLengthCB Then
                     icMsg += 1
                     rpttrans = SendCmdToLast("i" & Format(icMsg, "00") & Mid(FisMsgDynamic.ToString, maxLengthCB + 1, maxLengthCB), 50)
                 End If
@@ -513,7 +513,7 @@ regresa:
             If diri <> vbNullString Then
                 isii += 1
                 rpttrans = SendCmdToLast("i" & Format(isii, "00") & Left(diri, maxLengthCB), 50)
-                If diri.Length > maxLengthCB + 1 Then
+                If diri.Length > maxLengthCB Then
                     isii += 1
                     rpttrans = SendCmdToLast("i" & Format(isii, "00") & Mid(diri, maxLengthCB + 1, maxLengthCB), 50)
                 End If
