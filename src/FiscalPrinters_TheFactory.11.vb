@@ -55,9 +55,9 @@ Partial Public Class FiscalPrinters_TheFactory
             If diri <> Nothing Then
                 cnt5 += 1
                 IntResp = SendCmdToLast("i" & Strings.Format(CShort(cnt5), "00") & Strings.Left(diri, Str_Max_Char), 50)
-                ' Only addresses longer than Str_Max_Char + 1 get a second line, which carries
+                ' Only addresses longer than Str_Max_Char get a second line, which carries
                 ' characters 41 to 80.
-                If diri.Length > Str_Max_Char + 1 Then
+                If diri.Length > Str_Max_Char Then
                     cnt5 += 1
                     IntResp = SendCmdToLast("i" & Strings.Format(CShort(cnt5), "00") & Strings.Mid(diri, Str_Max_Char + 1, Str_Max_Char), 50)
                 End If
@@ -275,11 +275,11 @@ RepeatCmdSend:
                 If Not IntResp Then BIO_CancelTR() : Return False : Exit Function
                 IntResp = SendCmdToLast("iS*" & Strings.Left(clinti, 34), 50)
                 If Not IntResp Then BIO_CancelTR() : Return False : Exit Function
-                If clinti.Length > 35 Then IntResp = SendCmdToLast("i00" & Mid(UCase(clinti), Str_Max_Char + 1, Str_Max_Char), 50)
+                If clinti.Length > 34 Then IntResp = SendCmdToLast("i00" & Mid(UCase(clinti), 35, Str_Max_Char), 50)
                 If diri <> Nothing Then
                     cnt5 += 1
                     IntResp = SendCmdToLast("i" & Strings.Format(CShort(cnt5), "00") & Strings.Left(diri, Str_Max_Char), 50)
-                    If diri.Length > Str_Max_Char + 1 Then
+                    If diri.Length > Str_Max_Char Then
                         cnt5 += 1
                         IntResp = SendCmdToLast("i" & Strings.Format(CShort(cnt5), "00") & Strings.Mid(diri, Str_Max_Char + 1, Str_Max_Char), 50)
                     End If
@@ -438,18 +438,18 @@ RepeatCmdSend:
                 If Not IntResp Then BIO_CancelTR() : Return False : Exit Function
             End If
 
-            If mensajeNuevo.Length > 2 Then
+            If Len(nota1) > 2 Then
                 cnt1 += 1
                 IntResp = SendCmdToLast("i" & Strings.Format(cnt1, "00") & Strings.Left(nota1, Str_Max_Char), 50)
             End If
 
 
-            ' A message longer than Str_Max_Char + 1 continues on a second footer line with
+            ' A message longer than Str_Max_Char continues on a second footer line with
             ' characters 49 to 96.
             If FisMsgDynamic.Length > 2 Then
                 cnt1 += 1
                 IntResp = SendCmdToLast("i" & Strings.Format(cnt1, "00") & Strings.Left(FisMsgDynamic.ToString, Str_Max_Char), 50)
-                If FisMsgDynamic.Length > Str_Max_Char + 1 Then
+                If FisMsgDynamic.Length > Str_Max_Char Then
                     cnt1 += 1
                     IntResp = SendCmdToLast("i" & Strings.Format(cnt1, "00") & Strings.Mid(FisMsgDynamic.ToString, Str_Max_Char + 1, Str_Max_Char), 50)
                 End If
