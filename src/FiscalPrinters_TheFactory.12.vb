@@ -96,7 +96,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 salir = SendCmdToLast("i" & Format(numcorrefe, "00") & Microsoft.VisualBasic.Left(diri, anchod), 50)
                 ' The second address line carries characters 49 to 96. Anything past that is
                 ' dropped.
-                If diri.Length > anchod + 1 Then
+                If diri.Length > anchod Then
                     numcorrefe = numcorrefe + 1
                     salir = SendCmdToLast("i" & Format(numcorrefe, "00") & Microsoft.VisualBasic.Mid(diri, anchod + 1, anchod), 50)
                 End If
@@ -389,7 +389,7 @@ pagoitem:       If Myitem <> "" Then
             If diri <> Nothing Then
                 numcorrefe = numcorrefe + 1
                 salir = SendCmdToLast("i" & Format(numcorrefe, "00") & Microsoft.VisualBasic.Left(diri, anchod), 50)
-                If diri.Length > anchod + 1 Then
+                If diri.Length > anchod Then
                     numcorrefe = numcorrefe + 1
                     salir = SendCmdToLast("i" & Format(numcorrefe, "00") & Microsoft.VisualBasic.Mid(diri, anchod + 1, anchod), 50)
                 End If
