@@ -77,16 +77,16 @@ Partial Public Class FiscalPrinters_TheFactory
                     Return False
                 End If
 
-                If clinti.Length > Tpcarac - 13 + 1 Then
+                If clinti.Length > Tpcarac - 13 Then
                     Resp01 = SendCmdToLast("i00" & Microsoft.VisualBasic.Mid(UCase(clinti), Tpcarac - 13 + 1, Tpcarac), 50)
                 End If
 
                 If diri <> Nothing Then
                     numlineascliente = numlineascliente + 1
-                    ' The address takes 40 characters per line. Addresses longer than 41
+                    ' The address takes 40 characters per line. Addresses longer than 40
                     ' characters continue from character 41 on the next numbered header line.
                     Resp01 = SendCmdToLast("i" & Format(numlineascliente, "00") & Microsoft.VisualBasic.Left(diri, Tpcarac), 50)
-                    If diri.Length > Tpcarac + 1 Then
+                    If diri.Length > Tpcarac Then
                         numlineascliente = numlineascliente + 1
                         Resp01 = SendCmdToLast("i" & Format(numlineascliente, "00") & Microsoft.VisualBasic.Mid(diri, Tpcarac + 1, Tpcarac), 50)
                     End If
@@ -156,17 +156,19 @@ Partial Public Class FiscalPrinters_TheFactory
                     Dim NumIntentos As Integer = 0
 
                     Resp01 = SendCmdToLast(strRecord, 50)
-                    ' Waits 50 ms per pass, for at most 15 passes (750 ms). It leaves after the
-                    ' first pass when the send succeeded.
+                    ' Waits 50 ms per pass, for at most 15 passes (750 ms), sending the line again
+                    ' while it fails. It leaves after the first pass when the send succeeded.
                     Do
                         System.Threading.Thread.Sleep(50)
                         NumIntentos = NumIntentos + 1
+                        If Resp01 = False Then Resp01 = SendCmdToLast(strRecord, 50)
                     Loop Until (Resp01 = True) Or NumIntentos = 15
 
                     If NumIntentos = 15 And Resp01 = False Then
                         TotalWorkBs = pr1
                         BIO_GetReadStatus()
                         BIO_CancelTR()
+                        Return False
 
                     End If
 
@@ -283,13 +285,13 @@ Partial Public Class FiscalPrinters_TheFactory
 
             If mensajeNuevo.Length > 2 Then
                 numlineaspie = numlineaspie + 1
-                Resp01 = SendCmdToLast("i" & Format(numlineaspie, "00") & Microsoft.VisualBasic.Left(nota1, Tpcarac), 50)
+                Resp01 = SendCmdToLast("i" & Format(numlineaspie, "00") & Microsoft.VisualBasic.Left(mensajeNuevo, Tpcarac), 50)
             End If
 
             If FisMsgDynamic.Length > 2 Then
                 numlineaspie = numlineaspie + 1
                 Resp01 = SendCmdToLast("i" & Format(numlineaspie, "00") & Microsoft.VisualBasic.Left(FisMsgDynamic.ToString, Tpcarac), 50)
-                If FisMsgDynamic.Length > Tpcarac + 1 Then
+                If FisMsgDynamic.Length > Tpcarac Then
                     numlineaspie = numlineaspie + 1
                     Resp01 = SendCmdToLast("i" & Format(numlineaspie, "00") & Microsoft.VisualBasic.Mid(FisMsgDynamic.ToString, Tpcarac + 1, Tpcarac), 50)
                 End If
@@ -411,7 +413,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 Return False
             End If
 
-            If clinti.Length > Tpcarac - 13 + 1 Then
+            If clinti.Length > Tpcarac - 13 Then
                 Resp01 = SendCmdToLast("i00" & Microsoft.VisualBasic.Mid(UCase(clinti), Tpcarac - 13 + 1, Tpcarac), 50)
             End If
 
@@ -583,12 +585,12 @@ Partial Public Class FiscalPrinters_TheFactory
 
             Dim linea1 As String
 
-            ' This line continues the header numbering, while vendor and later lines use the
-            ' separate footer counter starting at 01.
+            ' This line is the first footer line, and vendor and later lines follow it on the
+            ' same footer counter.
             linea1 = Microsoft.VisualBasic.Left("ID UNICO: " & PedNum, Tpcarac)
 
-            numlineascliente = numlineascliente + 1
-            Resp01 = SendCmdToLast("i" & Format(numlineascliente, "00") & Microsoft.VisualBasic.Left(linea1, Tpcarac), 50)
+            numlineaspie = numlineaspie + 1
+            Resp01 = SendCmdToLast("i" & Format(numlineaspie, "00") & Microsoft.VisualBasic.Left(linea1, Tpcarac), 50)
 
             If vendedor.Length > 2 Then
                 numlineaspie = numlineaspie + 1
