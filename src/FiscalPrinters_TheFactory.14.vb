@@ -74,7 +74,7 @@ Partial Public Class FiscalPrinters_TheFactory
 
         Try
             Maxstr = 40
-            If clinti <> Nothing And cii <> Nothing Then
+            If clinti = Nothing Or cii = Nothing Then
                 If clinti = "" Then clinti = "No Aplica"
                 If cii = "" Then cii = "No Aplica"
             End If
@@ -97,7 +97,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 Exit Function
             End If
 
-            If clinti.Length > (Maxstr - 13) + 1 Then
+            If clinti.Length > (Maxstr - 13) Then
                 ' The continuation is uppercased and its reply is not checked.
                 Reply = SendCmdToLast("i00" + Microsoft.VisualBasic.Mid(UCase(clinti), (Maxstr - 13) + 1, Maxstr), 50)
             End If
@@ -209,6 +209,8 @@ Partial Public Class FiscalPrinters_TheFactory
                         TotalWorkBs = tipoMont
                         BIO_GetReadStatus()
                         BIO_CancelTR()
+                        Pantum_LegNotaDebito = False
+                        Exit Function
                     End If
                     '----------------------------- fin controlando 
                 End If
@@ -476,16 +478,16 @@ Partial Public Class FiscalPrinters_TheFactory
                     Exit Function
                 End If
                 ' Here the name is split at 40. A continuation from character 41 is sent only for
-                ' names longer than 41.
-                If clinti.Length > Maxstr + 1 Then
+                ' names longer than 40.
+                If clinti.Length > Maxstr Then
                     Reply = SendCmdToLast("i00" + Microsoft.VisualBasic.Mid(UCase(clinti), Maxstr + 1, Maxstr), 50)
                 End If
 
                 If diri <> Nothing Then
                     am = am + 1
                     Reply = SendCmdToLast("i" + Microsoft.VisualBasic.Format(am, "00") + Microsoft.VisualBasic.Left(diri, Maxstr), 50)
-                    ' Addresses longer than 41 characters get a second line from character 41.
-                    If diri.Length > Maxstr + 1 Then
+                    ' Addresses longer than 40 characters get a second line from character 41.
+                    If diri.Length > Maxstr Then
                         am = am + 1
                         Reply = SendCmdToLast("i" + Microsoft.VisualBasic.Format(am, "00") + Microsoft.VisualBasic.Mid(diri, Maxstr + 1, Maxstr), 50)
                     End If
@@ -685,17 +687,17 @@ Partial Public Class FiscalPrinters_TheFactory
 
             '----------INICIO TEXTO ALTERNO----------------------   
 
-            If mensajeNuevo.Length > 2 Then
+            If Len(nota1) > 2 Then
                 be = be + 1
                 Reply = SendCmdToLast("i" & Microsoft.VisualBasic.Format(be, "00") & Microsoft.VisualBasic.Left(nota1, Maxstr), 50)
             End If
 
-            ' Messages longer than 41 characters continue on a second line from character 41.
+            ' Messages longer than 40 characters continue on a second line from character 41.
             If FisMsgDynamic.Length > 2 Then
                 be = be + 1
                 Reply = SendCmdToLast("i" & Microsoft.VisualBasic.Format(be, "00") & Microsoft.VisualBasic.Left(FisMsgDynamic.ToString, Maxstr), 50)
 
-                If FisMsgDynamic.Length > Maxstr + 1 Then
+                If FisMsgDynamic.Length > Maxstr Then
                     be = be + 1
                     Reply = SendCmdToLast("i" & Microsoft.VisualBasic.Format(be, "00") & Microsoft.VisualBasic.Mid(FisMsgDynamic.ToString, Maxstr + 1, Maxstr), 50)
                 End If
