@@ -152,13 +152,13 @@ Partial Public Class FiscalPrinters_TheFactory
                         VLc = VLc + 1
                     Loop Until Resp = True Or VLc = 15
                     ' A line that fails keeps its amount (price × quantity) in TotalWorkBs, reads
-                    ' the printer status and cancels the note. The loop still goes on to the next
-                    ' row.
+                    ' the printer status, cancels the note and returns False.
                     If VLc = 15 And Resp = False Then
                         'Posible correcion aqui para que no se vaya totalmente el ticket sin firmar
                         TotalWorkBs = VlMonto  ' Valorizo para evitar error con eventos criticos en Impresión de Tk
                         BIO_GetReadStatus() ' Take Log Error Message from Prt
                         BIO_CancelTR()  'End Tickets whith Status
+                        Return False
                     End If
                 End If
                 ' With Fis3, characters 128 to 254 of a long description go out as an extra
@@ -250,14 +250,16 @@ Partial Public Class FiscalPrinters_TheFactory
                 Resp = BIO_MediosdePagos(det_Pago, MontosPagados, MontosPagadosDet, Mipago1, MontoTotalPropio, NmontoIGTF)
                 Thread.Sleep(50)
             End If
+            If Resp = False Then PFNerror = True
 
             'Parte final de facturación imprimiendo información comercial
             If VlFlag50 = 1 Then
                 Resp = SendCmdToLast("199", 50)
+                If Resp = False Then PFNerror = True
             End If
 
-            ' Only PFNerror decides the result. The Resp values from payment and "199" are not
-            ' consulted, and the port is closed only on this path.
+            ' Only PFNerror decides the result. A failed payment or "199" sets it, and the port
+            ' is closed only on this path.
             If PFNerror = False Then
                 BIO_Closeport()
                 Return True
@@ -391,7 +393,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     Linea = "G" & FiscCom & VlLetra & Sprcio & "||" & canti & "||" & Microsoft.VisualBasic.Left(ReemP(VlCadena), MaxiLargo)
                     Dim VLc As Integer = 0
                     ' This wait does not resend the line. A failure waits about 750 ms, then
-                    ' cancels, and the loop goes on to the next row.
+                    ' cancels and returns False.
                     Resp = SendCmdToLast(Linea, 50)
                     Do
                         Thread.Sleep(50)
@@ -402,6 +404,7 @@ Partial Public Class FiscalPrinters_TheFactory
                         TotalWorkBs = VlMonto  ' Valorizo para evitar error con eventos criticos en Impresión de Tk
                         BIO_GetReadStatus() ' Take Log Error Message from Prt
                         BIO_CancelTR()  'End Tickets whith Status
+                        Return False
                     End If
                 End If
                 If Fis3 And VlCadena.Length > MaxiLargo Then
@@ -477,10 +480,12 @@ Partial Public Class FiscalPrinters_TheFactory
                 Resp = BIO_MediosdePagos(det_Pago, MontosPagados, MontosPagadosDet, Mipago1, MontoTotalPropio, NmontoIGTF)
                 Thread.Sleep(50)
             End If
+            If Resp = False Then PFNerror = True
 
             'Parte final de facturación imprimiendo información comercial
             If VlFlag50 = 1 Then
                 Resp = SendCmdToLast("199", 50)
+                If Resp = False Then PFNerror = True
             End If
 
             ' Only PFNerror decides the result, and the port is closed only on this path.
