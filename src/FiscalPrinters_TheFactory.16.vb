@@ -56,7 +56,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     Respu1 = SendCmdToLast("i" & Format(Nch2, "00") & Microsoft.VisualBasic.Left(diri, Nch), 50)
                     ' The address continues from the 40th character, so at most 78 address
                     ' characters are printed.
-                    If diri.Length > Nch + 1 Then
+                    If diri.Length > Nch Then
                         Nch2 = Nch2 + 1
                         Respu1 = SendCmdToLast("i" & Format(Nch2, "00") & Microsoft.VisualBasic.Mid(diri, Nch + 1, Nch), 50)
                     End If
@@ -117,6 +117,7 @@ Partial Public Class FiscalPrinters_TheFactory
                         TotalWorkBs = Montorec
                         BIO_GetReadStatus()
                         BIO_CancelTR()
+                        Return False
                     End If
                 End If
                 If Fis3 And ltx1.Length > nrc Then Respu1 = SendCmdToLast("@" & Microsoft.VisualBasic.Mid(ltx1, nrc + 1, nrc), 50)
@@ -204,7 +205,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 Respu1 = SendCmdToLast("i" & Format(Nch1, "00") & Microsoft.VisualBasic.Left(FisMsgDynamic.ToString(), Nch), 50)
                 ' The dynamic message uses at most two footer lines. Text past 78 characters is
                 ' dropped.
-                If FisMsgDynamic.Length > Nch + 1 Then
+                If FisMsgDynamic.Length > Nch Then
                     Nch1 = Nch1 + 1
                     Respu1 = SendCmdToLast("i" & Format(Nch1, "00") & Microsoft.VisualBasic.Mid(FisMsgDynamic.ToString(), Nch + 1, Nch), 50)
                 End If
@@ -349,6 +350,7 @@ Partial Public Class FiscalPrinters_TheFactory
                         TotalWorkBs = Montorec
                         BIO_GetReadStatus()
                         BIO_CancelTR()
+                        Return False
                     End If
                 End If
 
@@ -408,9 +410,9 @@ Partial Public Class FiscalPrinters_TheFactory
             If Cond_pago Then Emit1 = Microsoft.VisualBasic.Left("CREDITO, Vence: " & FechaVence, Nch)
             ' The ID line is cut to 39 characters, so a long due date can be truncated.
             Dim dirs As String = Microsoft.VisualBasic.Left("ID UNICO: " & PedNum & " " & Emit1 & " ", Nch)
-            Nch2 = Nch2 + 1
-            Respu1 = SendCmdToLast("i" & Format(Nch2, "00") & Microsoft.VisualBasic.Left(dirs, Nch), 50)
             Dim emdi1 As Short = 0
+            emdi1 = emdi1 + 1
+            Respu1 = SendCmdToLast("i" & Format(emdi1, "00") & Microsoft.VisualBasic.Left(dirs, Nch), 50)
             If vendedor.Length > 2 Then
                 emdi1 = emdi1 + 1
                 Respu1 = SendCmdToLast("i" & Format(emdi1, "00") & Microsoft.VisualBasic.Left("Vendedor: " & vendedor, Nch), 50)
