@@ -16,7 +16,7 @@ Partial Public Class FiscalPrinters_TheFactory
         Dim subto As Double
         Dim totalItem As Double
 
-        ' C1 is the width of one header or footer text line. Text longer than C1 + 1 characters
+        ' C1 is the width of one header or footer text line. Text longer than C1 characters
         ' gets a second line from character C1 + 1. For example, a 70-character address prints
         ' characters 1–40, then 41–70.
         Const C1 As Integer = 40
@@ -59,7 +59,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     Me.BIO_CancelTR()
                     Return False
                 End If
-                If clinti.Length > C1 + 1 Then
+                If clinti.Length > C1 Then
                     ' The name continuation goes on "i00" in upper case. c is not advanced, so the
                     ' first address line is still i01.
                     targ = Me.SendCmdToLast("i00" & Microsoft.VisualBasic.Mid(UCase(clinti), C1 + 1, C1), Wait)
@@ -69,7 +69,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     ' c numbers header lines as two digits. For example, c = 3 sends "i03".
                     c = (c + 1)
                     targ = Me.SendCmdToLast("i" & Format(c, "00") & Microsoft.VisualBasic.Left(diri, C1), Wait)
-                    If diri.Length > C1 + 1 Then
+                    If diri.Length > C1 Then
                         c = (c + 1)
                         targ = Me.SendCmdToLast("i" & Format(c, "00") & Microsoft.VisualBasic.Mid(diri, C1 + 1, C1), Wait)
                     End If
@@ -247,7 +247,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 End If
             End If
             'FISMSGDYNAMIC
-            If mensajeNuevo.Length > 2 Then
+            If Len(nota1) > 2 Then
                 i = (i + 1)
                 targ = Me.SendCmdToLast("i" & Format(i, "00") & Microsoft.VisualBasic.Left(nota1, C1), Wait)
             End If
@@ -256,7 +256,7 @@ Partial Public Class FiscalPrinters_TheFactory
             If FisMsgDynamic.Length > 2 Then
                 i = (i + 1)
                 targ = Me.SendCmdToLast("i" & Format(i, "00") & Microsoft.VisualBasic.Left(ModMain.FisMsgDynamic.ToString(), C1), Wait)
-                If FisMsgDynamic.Length > C1 + 1 Then
+                If FisMsgDynamic.Length > C1 Then
                     i = (i + 1)
                     targ = Me.SendCmdToLast("i" & Format(i, "00") & Microsoft.VisualBasic.Mid(ModMain.FisMsgDynamic.ToString(), C1 + 1, C1), Wait)
                 End If
@@ -370,7 +370,7 @@ Partial Public Class FiscalPrinters_TheFactory
             If diri <> Nothing Then
                 c = (c + 1)
                 targ = Me.SendCmdToLast("i" & Format(c, "00") & Microsoft.VisualBasic.Left(diri, C1), Wait)
-                If diri.Length > C1 + 1 Then
+                If diri.Length > C1 Then
                     c = (c + 1)
                     targ = Me.SendCmdToLast("i" & Format(c, "00") & Microsoft.VisualBasic.Mid(diri, C1 + 1, C1), Wait)
                 End If
