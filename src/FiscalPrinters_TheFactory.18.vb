@@ -45,6 +45,7 @@ Partial Public Class FiscalPrinters_TheFactory
 
 
             If resp3 = False Then
+                BIO_Closeport()
                 Return False
             End If
 
@@ -57,7 +58,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 SendCmdToLast("800" & "CLIENTE: " & Left(clinti, isizes - 9), 50)
             End If
 
-            If clinti <> Nothing And clinti.Length > isizes - 9 Then
+            If clinti <> Nothing AndAlso clinti.Length > isizes - 9 Then
                 SendCmdToLast("800" & Mid(UCase(clinti), isizes - 9 + 1, isizes), 50)
             End If
 
@@ -70,7 +71,7 @@ Partial Public Class FiscalPrinters_TheFactory
             End If
 
 
-            If diri <> Nothing And diri.Length > isizes Then
+            If diri <> Nothing AndAlso diri.Length > isizes Then
                 SendCmdToLast("800" & Mid(diri, isizes + 1, isizes), 50)
             End If
 
@@ -325,6 +326,7 @@ Partial Public Class FiscalPrinters_TheFactory
             End If
 
             If resp3 = False Then
+                BIO_Closeport()
                 Return False
             End If
 
