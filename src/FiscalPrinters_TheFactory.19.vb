@@ -41,6 +41,7 @@ Partial Public Class FiscalPrinters_TheFactory
             ' Only the header command stops the slip early; the results of the following commands
             ' are overwritten.
             If pasox = False Then
+                BIO_Closeport()
                 Return False
             End If
 
@@ -50,18 +51,18 @@ Partial Public Class FiscalPrinters_TheFactory
             pasox = SendCmdToLast("800" & Left("  Hora: " & Format(TimeOfDay, "hh:mm tt"), isizes), 50)
             pasox = SendCmdToLast("800" & Left("Recibe: " & SubDetalles(0), isizes), 50)
             ' "Recibe: " is 8 characters. With isizes 40, a name longer than 32 characters gets a
-            ' second line starting at character 32.
+            ' second line starting at character 33.
             If SubDetalles(0).Length > isizes - 8 Then
-                pasox = SendCmdToLast("800" & Mid(SubDetalles(0), isizes - 8, isizes), 50)
+                pasox = SendCmdToLast("800" & Mid(SubDetalles(0), isizes - 7, isizes), 50)
             End If
             pasox = SendCmdToLast("800" & Left("Despachar en: " & SubDetalles(2), isizes), 50)
             ' "Despachar en: " is 14 characters. With isizes 40, the address continues from
-            ' character 26 and then from character 66, so it prints on at most three lines.
+            ' character 27 and then from character 67, so it prints on at most three lines.
             If SubDetalles(2).Length > isizes - 14 Then
-                pasox = SendCmdToLast("800" & Mid(SubDetalles(2), isizes - 14, isizes), 50)
+                pasox = SendCmdToLast("800" & Mid(SubDetalles(2), isizes - 13, isizes), 50)
             End If
             If SubDetalles(2).Length > isizes - 14 + isizes Then
-                pasox = SendCmdToLast("800" & Mid(SubDetalles(2), isizes - 14 + isizes, isizes), 50)
+                pasox = SendCmdToLast("800" & Mid(SubDetalles(2), isizes - 13 + isizes, isizes), 50)
             End If
             '-------------------------------------------------------------------------------------------
             ' lista de los productos 
@@ -128,6 +129,7 @@ Partial Public Class FiscalPrinters_TheFactory
         Try
             pasox = SendCmdToLast("80$" & Left(":: RECIBI PROPINA ::", isizes), 50)
             If pasox = False Then
+                BIO_Closeport()
                 Return False
             End If
             pasox = SendCmdToLast("800" & StrDup(isizes, "-"), 50)
