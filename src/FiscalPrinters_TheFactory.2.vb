@@ -13,12 +13,12 @@ Partial Public Class FiscalPrinters_TheFactory
 
 #Region "Metodos Nuevos BIO 19/08/2016 "
     Friend Function BIO_CambiarTasasIva(ByVal t1 As Double, ByVal t2 As Double, ByVal t3 As Double) As Boolean
-        ' Each rate is formatted to five characters and the comma is removed. Where the decimal
+        ' Each rate is formatted to five characters and the decimal separator is removed. Where the decimal
         ' separator is a comma, 16 becomes "16,00" and then "1600". A rate of 100 or more gives an
         ' extra digit and shifts the fields after it.
-        Dim ti1 As String = Replace(Format(CDbl(t1), "00.00"), ",", "")
-        Dim ti2 As String = Replace(Format(CDbl(t2), "00.00"), ",", "")
-        Dim ti3 As String = Replace(Format(CDbl(t3), "00.00"), ",", "")
+        Dim ti1 As String = Replace(Replace(Format(CDbl(t1), "00.00"), ",", ""), ".", "")
+        Dim ti2 As String = Replace(Replace(Format(CDbl(t2), "00.00"), ",", ""), ".", "")
+        Dim ti3 As String = Replace(Replace(Format(CDbl(t3), "00.00"), ",", ""), ".", "")
         Dim bol As Boolean
         BIO_Iniciopts()
         ' Each rate gets a leading 0. Rates 16, 8 and 0 (comma culture) give "PT016000080000000".
@@ -52,7 +52,7 @@ Partial Public Class FiscalPrinters_TheFactory
         If bol Then
             bol = SendCmdToLast("PF" & chora, 50)
             BIO_Closeport()
-            Return True
+            Return bol
         Else
             BIO_Closeport()
             Return False
@@ -72,14 +72,14 @@ Partial Public Class FiscalPrinters_TheFactory
         System.Threading.Thread.Sleep(50)
         If bols Then
             bols = SendCmdToLast("PH02" & Left(t2, 40), 50)
-            bols = SendCmdToLast("PH03" & Left(t3, 40), 50)
-            bols = SendCmdToLast("PH04" & Left(t4, 40), 50)
-            bols = SendCmdToLast("PH05" & Left(t5, 40), 50)
-            bols = SendCmdToLast("PH06" & Left(t6, 40), 50)
-            bols = SendCmdToLast("PH07" & Left(t7, 40), 50)
-            bols = SendCmdToLast("PH08" & Left(t8, 40), 50)
+            bols = bols And SendCmdToLast("PH03" & Left(t3, 40), 50)
+            bols = bols And SendCmdToLast("PH04" & Left(t4, 40), 50)
+            bols = bols And SendCmdToLast("PH05" & Left(t5, 40), 50)
+            bols = bols And SendCmdToLast("PH06" & Left(t6, 40), 50)
+            bols = bols And SendCmdToLast("PH07" & Left(t7, 40), 50)
+            bols = bols And SendCmdToLast("PH08" & Left(t8, 40), 50)
             BIO_Closeport()
-            Return True
+            Return bols
         Else
             BIO_Closeport()
             Return False
@@ -98,19 +98,19 @@ Partial Public Class FiscalPrinters_TheFactory
         If bols Then
             bols = SendCmdToLast("PH92" & Left(t2, 40), 50)
             System.Threading.Thread.Sleep(50)
-            bols = SendCmdToLast("PH93" & Left(t3, 40), 50)
+            bols = bols And SendCmdToLast("PH93" & Left(t3, 40), 50)
             System.Threading.Thread.Sleep(50)
-            bols = SendCmdToLast("PH94" & Left(t4, 40), 50)
+            bols = bols And SendCmdToLast("PH94" & Left(t4, 40), 50)
             System.Threading.Thread.Sleep(50)
-            bols = SendCmdToLast("PH95" & Left(t5, 40), 50)
+            bols = bols And SendCmdToLast("PH95" & Left(t5, 40), 50)
             System.Threading.Thread.Sleep(50)
-            bols = SendCmdToLast("PH96" & Left(t6, 40), 50)
+            bols = bols And SendCmdToLast("PH96" & Left(t6, 40), 50)
             System.Threading.Thread.Sleep(50)
-            bols = SendCmdToLast("PH97" & Left(t7, 40), 50)
+            bols = bols And SendCmdToLast("PH97" & Left(t7, 40), 50)
             System.Threading.Thread.Sleep(50)
-            bols = SendCmdToLast("PH98" & Left(t8, 40), 50)
+            bols = bols And SendCmdToLast("PH98" & Left(t8, 40), 50)
             BIO_Closeport()
-            Return True
+            Return bols
         Else
             BIO_Closeport()
             Return False
@@ -669,12 +669,16 @@ Partial Public Class FiscalPrinters_TheFactory
             If Val(dato.Bit_Slip) <> 1 Then
                 '//Bit_Slip
                 MsgBox("¡No esta Colocado el Cheque en el Slip de Impresión!", MsgBoxStyle.Exclamation, "No esta el Cheque en el Slip")
+                BIO_Closeport()
                 Return False
             End If
             '//Activamos el Modo Manual
             bols = SendCmdToLast(":1", 50)
             '//48
-            If bols = False Then Return False
+            If bols = False Then
+                BIO_Closeport()
+                Return False
+            End If
 
             ' IdBsFormat must be set before this call. Commas are removed from the formatted
             ' amount, just as in the rate and payment commands.
