@@ -21,6 +21,7 @@ Partial Public Class FiscalPrinters_TheFactory
             ' Any slip value other than 1 counts as no cheque, and nothing is sent to the printer.
             If Val(S6Status.Bit_Slip) <> 1 Then
                 MsgBox("¡No esta Colocado el Cheque en el Slip de Impresión!", MsgBoxStyle.Exclamation, "No esta el Cheque en el Slip")
+                BIO_Closeport()
                 Return False
             End If
 
@@ -28,6 +29,7 @@ Partial Public Class FiscalPrinters_TheFactory
             System.Threading.Thread.Sleep(50)
             ' If the opening command fails, no field line is sent.
             If resp = False Then
+                BIO_Closeport()
                 Return False
             End If
             If f1 <> "" Then resp = SendCmdToLast("=1" + Left(f1, 30), 50)
@@ -69,6 +71,7 @@ Partial Public Class FiscalPrinters_TheFactory
         S6Status = Impr_thfka.GetS6PrinterData()
         If Val(S6Status.Bit_Slip) <> 1 Then
             MsgBox("¡No esta Colocado el Cheque en el Slip de Impresión!", MsgBoxStyle.Exclamation, "No esta el Cheque en el Slip")
+            BIO_Closeport()
             Return ""
         End If
 
@@ -202,6 +205,7 @@ Partial Public Class FiscalPrinters_TheFactory
             ' printed.
             resp = SendCmdToLast("80$" + Left("INFORME OPERADOR " + strArr(1), isizes), 50)
             If resp = False Then
+                BIO_Closeport()
                 Return False
             End If
 
@@ -386,6 +390,7 @@ Partial Public Class FiscalPrinters_TheFactory
 
             resp = SendCmdToLast("80$" + Left(TituloSTR, isizes), 50)
             If resp = False Then
+                BIO_Closeport()
                 Return False
             End If
 
