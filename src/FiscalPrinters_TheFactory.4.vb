@@ -160,14 +160,14 @@ Partial Public Class FiscalPrinters_TheFactory
                         If s.Length > isizes Then
                             Dim u As Integer
                             For u = isizes + 1 To s.Length
-                                If contador = isizes Or u = s.Length Then
+                                If contador = isizes - 1 Or u = s.Length Then
                                     flagEnter = 1
                                     contador = 0
                                 Else
                                     contador += 1
                                 End If
                                 If flagEnter = 1 Then
-                                    SendCmdToLast("800" & Mid(s, isizes + 1, isizes), 50)
+                                    SendCmdToLast("800" & Mid(s, ((u - 1) \ isizes) * isizes + 1, isizes), 50)
                                     flagEnter = 0
                                 End If
 
