@@ -50,7 +50,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 End If
                 ' "CLIENTE: " takes 9 of the 56 characters, leaving 47 for the name. A longer name
                 ' continues from character 48 on its own numbered line.
-                If clinti.Length > LongMaximaAuxi - 9 + 1 Then
+                If clinti.Length > LongMaximaAuxi - 9 Then
                     Posicion = Posicion + 1
                     statuserr = SendCmdToLast("i" & Format(Posicion, "00") & Mid(UCase(clinti), LongMaximaAuxi - 9 + 1, LongMaximaAuxi), 50)
                 End If
@@ -59,7 +59,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     statuserr = SendCmdToLast("i" & Format(Posicion, "00") & Microsoft.VisualBasic.Left(diri, LongMaximaAuxi), 50)
                     ' Addresses longer than one 56-character line continue from character 57 on
                     ' the next numbered line.
-                    If diri.Length > LongMaximaAuxi + 1 Then
+                    If diri.Length > LongMaximaAuxi Then
                         Posicion = Posicion + 1
                         statuserr = SendCmdToLast("i" & Format(Posicion, "00") & Mid(diri, LongMaximaAuxi + 1, LongMaximaAuxi), 50)
                     End If
@@ -142,10 +142,10 @@ Partial Public Class FiscalPrinters_TheFactory
                     ' digits, and the description after ReemP, cut to 37 characters.
                     Dim Simulacion = TaxeGravadoc & Cadena1 & Cadena2 & Microsoft.VisualBasic.Left(ReemP(EsinPLU), LongMaxima)
                     Dim cii2 As Integer = 0
-                    statuserr = SendCmdToLast(Simulacion, 50)
-                    ' Waits up to 15 × 50 ms for the item's send result before the item is
-                    ' abandoned and the document cancelled.
+                    ' Sends the item up to 15 times, 50 ms apart, before the item is abandoned and
+                    ' the document cancelled.
                     Do
+                        statuserr = SendCmdToLast(Simulacion, 50)
                         Thread.Sleep(50)
                         cii2 = cii2 + 1
                     Loop Until statuserr = True Or cii2 = 15
@@ -153,6 +153,7 @@ Partial Public Class FiscalPrinters_TheFactory
                         TotalWorkBs = TotalRowi
                         BIO_GetReadStatus()
                         BIO_CancelTR()
+                        Return False
                     End If
                 End If
 
@@ -187,7 +188,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 Dim CadPrRec As String = Format(CDbl(prRec), "00.00")
                 Dim CadenaPonderar As String = Format(Tot_Recargo, IdBsFormat)
                 Dim Simulacion2 = Format(1, "00000.000")
-                statuserr = SendCmdToLast(" " & Replace(CadenaPonderar, ",", "") & Replace(Simulacion2, ",", "") & "SERVICIO (" & CadPrRec & " %)", 50)
+                statuserr = SendCmdToLast(" " & Replace(Replace(CadenaPonderar, ",", ""), ".", "") & Replace(Replace(Simulacion2, ",", ""), ".", "") & "SERVICIO (" & CadPrRec & " %)", 50)
                 Thread.Sleep(50)
             End If
             ' Only the result of this command decides whether to cancel before the barcode,
@@ -226,7 +227,7 @@ Partial Public Class FiscalPrinters_TheFactory
 
             ' Footer lines keep their own counter, PosicionFinal, which starts again at 1 and is
             ' separate from the header's Posicion.
-            If mensajeNuevo.Length > 2 Then
+            If Len(nota1) > 2 Then
                 PosicionFinal = PosicionFinal + 1
                 statuserr = SendCmdToLast("i" & Format(PosicionFinal, "00") & Microsoft.VisualBasic.Left(nota1, LongMaximaAuxi), 50)
             End If
@@ -235,7 +236,7 @@ Partial Public Class FiscalPrinters_TheFactory
             If FisMsgDynamic.Length > 2 Then
                 PosicionFinal = PosicionFinal + 1
                 statuserr = SendCmdToLast("i" & Format(PosicionFinal, "00") & Microsoft.VisualBasic.Left(FisMsgDynamic.ToString, LongMaximaAuxi), 50)
-                If FisMsgDynamic.Length > LongMaximaAuxi + 1 Then
+                If FisMsgDynamic.Length > LongMaximaAuxi Then
                     PosicionFinal = PosicionFinal + 1
                     statuserr = SendCmdToLast("i" & Format(PosicionFinal, "00") & Mid(FisMsgDynamic.ToString, LongMaximaAuxi + 1, LongMaximaAuxi), 50)
                 End If
@@ -323,14 +324,14 @@ Partial Public Class FiscalPrinters_TheFactory
                     BIO_CancelTR()
                     Return False
                 End If
-                If clinti.Length > LongMaximaAuxi2 - 9 + 1 Then
+                If clinti.Length > LongMaximaAuxi2 - 9 Then
                     Posicion = Posicion + 1
                     statuserr = SendCmdToLast("i" & Format(Posicion, "00") & Mid(UCase(clinti), LongMaximaAuxi2 - 9 + 1, LongMaximaAuxi2), 50)
                 End If
                 If diri <> Nothing Then
                     Posicion = Posicion + 1
                     statuserr = SendCmdToLast("i" & Format(Posicion, "00") & Microsoft.VisualBasic.Left(diri, LongMaximaAuxi2), 50)
-                    If diri.Length > LongMaximaAuxi2 + 1 Then
+                    If diri.Length > LongMaximaAuxi2 Then
                         Posicion = Posicion + 1
                         statuserr = SendCmdToLast("i" & Format(Posicion, "00") & Mid(diri, LongMaximaAuxi2 + 1, LongMaximaAuxi2), 50)
                     End If
@@ -387,8 +388,8 @@ Partial Public Class FiscalPrinters_TheFactory
                     Dim Cadena2 As String = Replace(Replace(Format(CDbl(DataI(0, PartArtc).Value), "00000.000"), ",", ""), ".", "")
                     Dim Simulacion = "d" & TaxeGravadoc & Cadena1 & Cadena2 & Microsoft.VisualBasic.Left(ReemP(EsinPLU), LongMaximaAuxi)
                     Dim cii2 As Integer = 0
-                    statuserr = SendCmdToLast(Simulacion, 50)
                     Do
+                        statuserr = SendCmdToLast(Simulacion, 50)
                         Thread.Sleep(50)
                         cii2 = cii2 + 1
                     Loop Until statuserr = True Or cii2 = 15
@@ -396,6 +397,7 @@ Partial Public Class FiscalPrinters_TheFactory
                         TotalWorkBs = TotalRowi
                         BIO_GetReadStatus()
                         BIO_CancelTR()
+                        Return False
                     End If
                 End If
 
@@ -407,7 +409,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 Dim CadPrRec As String = Format(CDbl(prRec), "00.00")
                 Dim CadenaPonderar As String = Format(Tot_Recargo, IdBsFormat)
                 Dim Simulacion2 = Format(1, "00000.000")
-                statuserr = SendCmdToLast("d0" & Replace(CadenaPonderar, ",", "") & Replace(Simulacion2, ",", "") & "SERVICIO (" & CadPrRec & " %)", 50)
+                statuserr = SendCmdToLast("d0" & Replace(Replace(CadenaPonderar, ",", ""), ".", "") & Replace(Replace(Simulacion2, ",", ""), ".", "") & "SERVICIO (" & CadPrRec & " %)", 50)
                 Thread.Sleep(50)
             End If
             statuserr = SendCmdToLast("3", 50)
