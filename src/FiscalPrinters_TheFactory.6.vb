@@ -65,7 +65,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 ' "CLIENTE: " is 9 characters, so 47 name characters fit on a 56-character line.
                 ' The rest of the name goes on one more line starting at character 48, up to 56
                 ' more.
-                If clinti.Length > ndc - 9 + 1 Then
+                If clinti.Length > ndc - 9 Then
                     contadorlineasdatos = contadorlineasdatos + 1
                     retSendCmd = SendCmdToLast("i" + Format(contadorlineasdatos, "00") + Mid(UCase(clinti), ndc - 9 + 1, ndc), 50)
                 End If
@@ -75,7 +75,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     retSendCmd = SendCmdToLast("i" + Format(contadorlineasdatos, "00") + Left(diri, ndc), 50)
                     ' The second address line starts at character 57 and holds up to 56 more
                     ' characters. Anything beyond that is not printed.
-                    If diri.Length > ndc + 1 Then
+                    If diri.Length > ndc Then
                         contadorlineasdatos = contadorlineasdatos + 1
                         retSendCmd = SendCmdToLast("i" + Format(contadorlineasdatos, "00") + Mid(diri, ndc + 1, ndc), 50)
                     End If
@@ -178,8 +178,8 @@ Partial Public Class FiscalPrinters_TheFactory
                     ' description as it is.
                     Dim comando1 As String = TipoIva + Punidad + Cantidad + Left(ModMain.ReemP(notadeFacturaFiscal), LimiteCaracteresDesc)
                     Dim contador1 As Integer = 0
-                    retSendCmd = SendCmdToLast(comando1, 50)
                     Do
+                        retSendCmd = SendCmdToLast(comando1, 50)
                         System.Threading.Thread.Sleep(50)
                         contador1 = contador1 + 1
                     Loop Until retSendCmd = True Or contador1 = 15
@@ -222,7 +222,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 Dim impoT3 As String = Format(Tot_Recargo, IdBsFormat)
                 Dim CantidadT3 As String = Format(1, "00000.000")
                 retSendCmd = SendCmdToLast( _
-                " " & Replace(impoT3, ",", "") + Replace(CantidadT3, ",", "") + "SERVICIO (" & porcent2 & " %)", 50)
+                " " & Replace(Replace(impoT3, ",", ""), ".", "") + Replace(Replace(CantidadT3, ",", ""), ".", "") + "SERVICIO (" & porcent2 & " %)", 50)
                 System.Threading.Thread.Sleep(50)
             End If
 
@@ -344,7 +344,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     BIO_CancelTR()
                     Return False
                 End If
-                If clinti.Length > ndc - 9 + 1 Then
+                If clinti.Length > ndc - 9 Then
                     contadorlineasdatos = contadorlineasdatos + 1
                     retSendCmd = SendCmdToLast("i" + Format(contadorlineasdatos, "00") + Mid(UCase(clinti), ndc - 9 + 1, ndc), 50)
                 End If
@@ -352,7 +352,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 If diri <> Nothing Then
                     contadorlineasdatos = contadorlineasdatos + 1
                     retSendCmd = SendCmdToLast("i" + Format(contadorlineasdatos, "00") + Left(diri, ndc), 50)
-                    If diri.Length > ndc + 1 Then
+                    If diri.Length > ndc Then
                         contadorlineasdatos = contadorlineasdatos + 1
                         retSendCmd = SendCmdToLast("i" + Format(contadorlineasdatos, "00") + Mid(diri, ndc + 1, ndc), 50)
                     End If
@@ -413,8 +413,8 @@ Partial Public Class FiscalPrinters_TheFactory
                     Dim Cantidad As String = Replace(Replace(Format(CDbl(grid1.Item(0, r).Value), "00000.000"), ",", ""), ".", "")
                     Dim comando1 As String = idTipoNota + TipoIva + Punidad + Cantidad + Left(ModMain.ReemP(notadeFacturaFiscal), LimiteCaracteresDesc)
                     Dim contador1 As Integer = 0
-                    retSendCmd = SendCmdToLast(comando1, 50)
                     Do
+                        retSendCmd = SendCmdToLast(comando1, 50)
                         System.Threading.Thread.Sleep(50)
                         contador1 = contador1 + 1
                     Loop Until retSendCmd = True Or contador1 = 15
@@ -435,7 +435,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 Dim impoT3 As String = Format(Tot_Recargo, IdBsFormat)
                 Dim CantidadT3 As String = Format(1, "00000.000")
                 retSendCmd = SendCmdToLast( _
-                 idTipoNota & "0" & Replace(impoT3, ",", "") + Replace(CantidadT3, ",", "") + "SERVICIO (" & porcent2 & " %)", 50)
+                 idTipoNota & "0" & Replace(Replace(impoT3, ",", ""), ".", "") + Replace(Replace(CantidadT3, ",", ""), ".", "") + "SERVICIO (" & porcent2 & " %)", 50)
                 System.Threading.Thread.Sleep(50)
             End If
 
