@@ -162,10 +162,10 @@ Partial Public Class FiscalPrinters_TheFactory
                     ' characters.
                     Dim LineaPRE As String = TasaIva & TarSTR & cantST & Left(ReemP(impuesto), lenghtdoc)
                     Dim contador As Integer = 0
-                    resp = SendCmdToLast(LineaPRE, 50)
-                    ' With resp already True this ends after a single 50 ms pause; otherwise it
-                    ' makes all 15 passes, about 750 ms, before the check below.
+                    ' The line is sent again on each pass, up to 15 times 50 ms apart, until the
+                    ' printer accepts it.
                     Do
+                        resp = SendCmdToLast(LineaPRE, 50)
                         System.Threading.Thread.Sleep(50)
                         contador = contador + 1
                     Loop Until resp = True Or contador = 15
@@ -176,6 +176,7 @@ Partial Public Class FiscalPrinters_TheFactory
                         TotalWorkBs = totalPartida
                         BIO_GetReadStatus()
                         BIO_CancelTR()
+                        Return False
                     End If
 
 
@@ -207,7 +208,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 Dim prRecSTR As String = Format(CDbl(prRec), "00.00")
                 Dim preuSTR As String = Format(Tot_Recargo, IdBsFormat)
                 Dim cantSTR As String = Format(1, "00000.000")
-                resp = SendCmdToLast(" " & Replace(preuSTR, ",", "") & Replace(cantSTR, ",", "") & "SERVICIO (" & prRecSTR & " %)", 50)
+                resp = SendCmdToLast(" " & Replace(Replace(preuSTR, ",", ""), ".", "") & Replace(Replace(cantSTR, ",", ""), ".", "") & "SERVICIO (" & prRecSTR & " %)", 50)
                 System.Threading.Thread.Sleep(50)
             End If
 
@@ -398,8 +399,8 @@ Partial Public Class FiscalPrinters_TheFactory
                     ' The layout matches the invoice item line except for the leading "d".
                     Dim LineaPRE As String = "d" & TasaIva & TarSTR & cantST & Left(ReemP(impuesto), lenghtdoc)
                     Dim contador As Integer = 0
-                    resp = SendCmdToLast(LineaPRE, 50)
                     Do
+                        resp = SendCmdToLast(LineaPRE, 50)
                         System.Threading.Thread.Sleep(50)
                         contador = contador + 1
                     Loop Until resp = True Or contador = 15
@@ -408,6 +409,7 @@ Partial Public Class FiscalPrinters_TheFactory
                         TotalWorkBs = totalPartida
                         BIO_GetReadStatus()
                         BIO_CancelTR()
+                        Return False
                     End If
 
 
@@ -422,7 +424,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 Dim preuSTR As String = Format(Tot_Recargo, IdBsFormat)
                 Dim cantSTR As String = Format(1, "00000.000")
                 ' The surcharge goes out as a credit line with rate code "0".
-                resp = SendCmdToLast("d0" & Replace(preuSTR, ",", "") & Replace(cantSTR, ",", "") & "SERVICIO (" & prRecSTR & " %)", 50)
+                resp = SendCmdToLast("d0" & Replace(Replace(preuSTR, ",", ""), ".", "") & Replace(Replace(cantSTR, ",", ""), ".", "") & "SERVICIO (" & prRecSTR & " %)", 50)
                 System.Threading.Thread.Sleep(50)
             End If
 
