@@ -135,8 +135,8 @@ Partial Public Class FiscalPrinters_TheFactory
                     ' quantity digits, then at most iMAXrEN characters of text.
                     Dim Fis5 As String = TipoIVA & Fis3 & Fis4 & Left(ReemP(PLU1), iMAXrEN)
                     Dim intento As Integer = 0
-                    Reterror = SendCmdToLast(Fis5, 50)
                     Do
+                        Reterror = SendCmdToLast(Fis5, 50)
                         System.Threading.Thread.Sleep(50)
                         intento = intento + 1
                     Loop Until Reterror = True Or intento = 15
@@ -144,6 +144,7 @@ Partial Public Class FiscalPrinters_TheFactory
                         TotalWorkBs = totfact
                         BIO_GetReadStatus()
                         BIO_CancelTR()
+                        Return False
                     End If
                 End If
                 If Fis3 = True Then
@@ -162,7 +163,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 Dim precreg1 As String = Format(CDbl(prRec), "00.00")
                 Dim precreg2 As String = Format(Tot_Recargo, IdBsFormat)
                 Dim precreg3 As String = Format(1, "00000.000")
-                Reterror = SendCmdToLast(" " & Replace(precreg2, ",", "") & Replace(precreg3, ",", "") & "SERVICIO (" & precreg1 & " %)", 50)
+                Reterror = SendCmdToLast(" " & Replace(Replace(precreg2, ",", ""), ".", "") & Replace(Replace(precreg3, ",", ""), ".", "") & "SERVICIO (" & precreg1 & " %)", 50)
                 System.Threading.Thread.Sleep(50)
             End If
             ' The discount and payment commands come after this one. If it fails, the ticket is
@@ -364,8 +365,8 @@ Partial Public Class FiscalPrinters_TheFactory
                     Dim Fis4 As String = Replace(Replace(Format(CDbl(Dtg(0, FilaI).Value), "00000.000"), ",", ""), ".", "")
                     Dim Fis5 As String = "d" & TipoIVA & Fis3 & Fis4 & Left(ReemP(PLU1), iMAXrEN)
                     Dim intento As Integer = 0
-                    Reterror = SendCmdToLast(Fis5, 50)
                     Do
+                        Reterror = SendCmdToLast(Fis5, 50)
                         System.Threading.Thread.Sleep(50)
                         intento = intento + 1
                     Loop Until Reterror = True Or intento = 15
@@ -373,6 +374,7 @@ Partial Public Class FiscalPrinters_TheFactory
                         TotalWorkBs = totfact
                         BIO_GetReadStatus()
                         BIO_CancelTR()
+                        Return False
                     End If
                 End If
             Next
@@ -381,7 +383,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 Dim precreg2 As String = Format(Tot_Recargo, IdBsFormat)
                 Dim precreg3 As String = Format(1, "00000.000")
                 ' "d0" puts the service charge in the same tax class as index 0.
-                Reterror = SendCmdToLast("d0" & Replace(precreg2, ",", "") & Replace(precreg3, ",", "") & "SERVICIO (" & precreg1 & " %)", 50)
+                Reterror = SendCmdToLast("d0" & Replace(Replace(precreg2, ",", ""), ".", "") & Replace(Replace(precreg3, ",", ""), ".", "") & "SERVICIO (" & precreg1 & " %)", 50)
                 System.Threading.Thread.Sleep(50)
             End If
             Reterror = SendCmdToLast("3", 50)
