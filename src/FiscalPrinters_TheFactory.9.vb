@@ -103,7 +103,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     timeoutpolicy = SendCmdToLast("i" + Format(SL, "00") + Left(diri, longmax2l), 50)
                     ' The second address line carries characters 41-80. Anything past 80 is not
                     ' printed.
-                    If diri.Length > (longmax2l + 1) Then
+                    If diri.Length > longmax2l Then
                         SL += 1
                         timeoutpolicy = SendCmdToLast("i" + Format(SL, "00") + Mid(diri, longmax2l + 1, longmax2l), 50)
                     End If
@@ -213,19 +213,19 @@ Partial Public Class FiscalPrinters_TheFactory
                     Dim MboU As String = Replace(Replace(Format(CDbl(Ava.Item(0, i).Value), "00000.000"), ",", ""), ".", "")
                     Dim MbosU As String = Imp_tx + MboS + MboU + Left(ReemP(MonPro), Long_max_linea)
                     Dim timeoutpolic As Integer = 0
-                    timeoutpolicy = SendCmdToLast(MbosU, 50)
-                    ' timeoutpolicy is not reassigned inside this loop. It exits after one 50 ms
-                    ' pause on success, and after 15 pauses (about 750 ms) on failure.
+                    ' The item is sent again on each pass, up to 15 times 50 ms apart, until the
+                    ' printer accepts it.
                     Do
+                        timeoutpolicy = SendCmdToLast(MbosU, 50)
                         Threading.Thread.Sleep(50)
                         timeoutpolic += 1
                     Loop While Not (timeoutpolicy = True Or timeoutpolic = 15)
-                    ' On failure the document is cancelled here, but the loop goes on with the
-                    ' next row.
+                    ' On failure the document is cancelled here and no further rows are sent.
                     If timeoutpolic = 15 And timeoutpolicy = False Then
                         TotalWorkBs = montoIVa
                         Dim Abb As Boolean = BIO_GetReadStatus()
                         BIO_CancelTR()
+                        Return False
                     End If
                 End If
 
@@ -273,7 +273,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 Dim MboS As String = Format(CDbl(prRec), "00.00")
                 Dim MboU As String = Format(Tot_Recargo, IdBsFormat)
                 Dim MboV As String = Format(1, "00000.000")
-                timeoutpolicy = SendCmdToLast(" " + Replace(MboU, ",", "") + Replace(MboV, ",", "") + "SERVICIO (" + MboS + " %)", 50)
+                timeoutpolicy = SendCmdToLast(" " + Replace(Replace(MboU, ",", ""), ".", "") + Replace(Replace(MboV, ",", ""), ".", "") + "SERVICIO (" + MboS + " %)", 50)
                 Threading.Thread.Sleep(50)
             End If
 
@@ -323,9 +323,9 @@ Partial Public Class FiscalPrinters_TheFactory
                 SLPie += 1
                 timeoutpolicy = SendCmdToLast("i" + Format(SLPie, "00") + Left(ModMain.FisMsgDynamic.ToString(), longmax2l), 50)
 
-                ' Messages longer than 41 characters continue on a second footer line with
+                ' Messages longer than 40 characters continue on a second footer line with
                 ' characters 41-80.
-                If ModMain.FisMsgDynamic.Length > longmax2l + 1 Then
+                If ModMain.FisMsgDynamic.Length > longmax2l Then
 
                     SLPie += 1
                     timeoutpolicy = SendCmdToLast("i" + Format(SLPie, "00") + Mid(ModMain.FisMsgDynamic.ToString(), longmax2l + 1, longmax2l), 50)
@@ -462,7 +462,7 @@ Partial Public Class FiscalPrinters_TheFactory
             If diri <> Nothing Then
                 SL += 1
                 timeoutpolicy = SendCmdToLast("i" + Format(SL, "00") + Left(diri, longmax2l), 50)
-                If diri.Length > (longmax2l + 1) Then
+                If diri.Length > longmax2l Then
                     SL += 1
                     timeoutpolicy = SendCmdToLast("i" + Format(SL, "00") + Mid(diri, longmax2l + 1, longmax2l), 50)
                 End If
@@ -521,8 +521,8 @@ Partial Public Class FiscalPrinters_TheFactory
                     ' the invoice: tax, price digits, eight quantity digits, description.
                     Dim MbosU As String = "d" + Imp_tx + MboS + MboU + Left(ReemP(MonPro), Long_max_linea)
                     Dim timeoutpolic As Integer = 0
-                    timeoutpolicy = SendCmdToLast(MbosU, 50)
                     Do
+                        timeoutpolicy = SendCmdToLast(MbosU, 50)
                         Threading.Thread.Sleep(50)
                         timeoutpolic += 1
                     Loop While Not (timeoutpolicy = True Or timeoutpolic = 15)
@@ -530,6 +530,7 @@ Partial Public Class FiscalPrinters_TheFactory
                         TotalWorkBs = montoIVa
                         Dim Abb As Boolean = BIO_GetReadStatus()
                         BIO_CancelTR()
+                        Return False
                     End If
                 End If
 
@@ -548,7 +549,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 Dim MboU As String = Format(Tot_Recargo, IdBsFormat)
                 Dim MboV As String = Format(1, "00000.000")
                 ' The surcharge goes as a credit line with tax digit 0 and quantity 1.
-                timeoutpolicy = SendCmdToLast("d0" + Replace(MboU, ",", "") + Replace(MboV, ",", "") + "SERVICIO (" + MboS + " %)", 50)
+                timeoutpolicy = SendCmdToLast("d0" + Replace(Replace(MboU, ",", ""), ".", "") + Replace(Replace(MboV, ",", ""), ".", "") + "SERVICIO (" + MboS + " %)", 50)
                 Threading.Thread.Sleep(50)
             End If
 
