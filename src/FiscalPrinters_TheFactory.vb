@@ -167,6 +167,7 @@ reintento:
             BIO_Closeport()
             Return cRsp
         Catch ex As Exception
+            BIO_Closeport()
             Return False
         End Try
     End Function
@@ -182,7 +183,7 @@ reintento:
             ' program date.
             Pfdate.Append(Replace(Left(dataS1.CurrentPrinterDateTime.Date, 10), "/", ""))
             pftime.Length = 0
-            pftime.Append(dataS1.CurrentPrinterDateTime.Date.TimeOfDay)
+            pftime.Append(dataS1.CurrentPrinterDateTime.TimeOfDay)
             SerialMaquinaN.Length = 0
             SerialMaquinaN.Append(dataS1.RegisteredMachineNumber)
             FraudeRif.Length = 0
@@ -256,6 +257,7 @@ reintento:
                 Return True
             Catch ex As Exception
                 BIO_GetReadStatus()
+                BIO_Closeport()
                 Return False
             End Try
         Else
@@ -273,6 +275,9 @@ reintento:
                 End If
                 Return False
             Catch ex As Exception
+                BIO_GetReadStatus()
+                BIO_Closeport()
+                Return False
 
             End Try
         End If
@@ -289,6 +294,7 @@ reintento:
                 Return True
             Catch ex As Exception
                 BIO_GetReadStatus()
+                BIO_Closeport()
                 Return False
             End Try
         Else
@@ -309,6 +315,9 @@ reintento:
                 End If
                 Return False
             Catch ex As Exception
+                BIO_GetReadStatus()
+                BIO_Closeport()
+                Return False
             End Try
         End If
 
@@ -328,6 +337,7 @@ reintento:
         Catch ex As Exception
             MsgBox("Ocurrio un Error al realizar el cierre diario Z ", MsgBoxStyle.Critical, "Impresora Fiscal")
             BIO_GetReadStatus()
+            BIO_Closeport()
         End Try
     End Function
     Friend Function BIO_CierreX() As Boolean
@@ -339,6 +349,7 @@ reintento:
         Catch ex As Exception
             MsgBox("Ocurrio un Error al realizar el cierre X ", MsgBoxStyle.Critical, "Impresora Fiscal")
             BIO_GetReadStatus()
+            BIO_Closeport()
         End Try
     End Function
 
@@ -414,6 +425,7 @@ reintento:
                 MsgBox("¡El Buffer de la impresora esta lleno! ", vbExclamation, "Buffer lleno (70)")
                 ' Prints an X report from inside the status check, straight after the warning.
                 BIO_CierreX()
+                BIO_Iniciopts()
                 Return True
             Case "80"
                 MsgBox("Posibles Fallas" & vbCrLf & "1. Comando Invalido" & vbCrLf & "2. Error de Comunicación", vbExclamation, "No hay respuesta Error(80)")
