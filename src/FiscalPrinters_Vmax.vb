@@ -618,19 +618,19 @@ Public Class FiscalPrinters_Vmax
                     If Cadenamedio <> "" Then
                         Retorno = VmaxHere.TextoNoFiscal(Left(Cadenamedio, isizes))
 
-                        ' Only characters isizes + 1 through 2 × isizes of a long entry ever reach
-                        ' the paper, because every overflow print uses that same slice.
+                        ' The rest of a long entry is printed in slices of isizes characters
+                        ' until the whole entry has reached the paper.
                         If Cadenamedio.Length > isizes Then
                             Dim contX As Integer
                             Dim final_cont As Integer
                             For counter3 As Integer = isizes + 1 To Cadenamedio.Length
-                                If contX = isizes Or counter3 = Cadenamedio.Length Then
+                                If contX = isizes - 1 Or counter3 = Cadenamedio.Length Then
                                     final_cont = 1 : contX = 0
                                 Else
                                     contX += 1
                                 End If
                                 If final_cont = 1 Then
-                                    Retorno = VmaxHere.TextoNoFiscal(Mid(Cadenamedio, isizes + 1, isizes))
+                                    Retorno = VmaxHere.TextoNoFiscal(Mid(Cadenamedio, ((counter3 - 1) \ isizes) * isizes + 1, isizes))
                                     final_cont = 0
                                 End If
                             Next
@@ -671,7 +671,7 @@ Public Class FiscalPrinters_Vmax
             If Not detmon = Nothing Then
                 Dim direccionruta_bno As String = detmon
                 Dim ThisExiste_bno As Boolean = My.Computer.FileSystem.FileExists(direccionruta_bno)
-                If Not ThisExiste_bno Then Return False : Exit Try
+                If Not ThisExiste_bno Then Rtn = VmaxHere.CerrarDNF : Vx_Closeport() : Return False : Exit Try
 
                 Dim linstring As String = ""
                 Try
@@ -759,7 +759,7 @@ Public Class FiscalPrinters_Vmax
                 End Select
 
 
-                If IsNumeric(DataTp.Item(16, Printer_proccessing).Value) Then Morecio_Btem = CDbl(DataTp.Item(16, Printer_proccessing).Value) 'descuento en articulo 
+                If IsNumeric(DataTp.Item(16, Printer_proccessing).Value) Then Morecio_Btem = CDbl(DataTp.Item(16, Printer_proccessing).Value) Else Morecio_Btem = 0 'descuento en articulo 
                 ' The price after the item discount is price minus price × discount / 100, and the
                 ' line total is quantity times that. A price of 100 at 10% gives 90, and 3 units
                 ' give 270.
@@ -912,7 +912,6 @@ Public Class FiscalPrinters_Vmax
     Friend Function Vx_CambiarEncabezados(ByVal t1 As String, ByVal t2 As String, ByVal t3 As String, ByVal t4 As String, ByVal t5 As String, ByVal t6 As String, ByVal t7 As String, ByVal t8 As String, ByVal isizes As Short) As Boolean
         Vx_Inicia()
         Dim Retorno_valor As Integer = VmaxHere.ConfigurarLineasEncabezado(1, Left(t1, isizes))
-        Vx_Closeport()
 
         If Retorno_valor = 0 Then
             Retorno_valor = VmaxHere.ConfigurarLineasEncabezado(2, Left(t2, isizes))
@@ -921,9 +920,11 @@ Public Class FiscalPrinters_Vmax
             Retorno_valor = VmaxHere.ConfigurarLineasEncabezado(5, Left(t5, isizes))
 
             Retorno_valor = VmaxHere.ConfigurarLineasEncabezado(6, Left(t6, isizes))
+            Vx_Closeport()
 
             Return True
         Else
+            Vx_Closeport()
             Return False
         End If
     End Function
@@ -932,15 +933,16 @@ Public Class FiscalPrinters_Vmax
     Friend Function Vx_CambiarPiedePagina(ByVal t1 As String, ByVal t2 As String, ByVal t3 As String, ByVal t4 As String, ByVal t5 As String, ByVal t6 As String, ByVal t7 As String, ByVal t8 As String, ByVal isizes As Short) As Boolean
         Vx_Inicia()
         Dim Resp_Modo As Integer = VmaxHere.ConfigurarLineasCola(1, Left(t1, isizes))
-        Vx_Closeport()
 
         If Resp_Modo = 0 Then
             Resp_Modo = VmaxHere.ConfigurarLineasCola(2, Left(t2, isizes))
             Resp_Modo = VmaxHere.ConfigurarLineasCola(3, Left(t3, isizes))
             Resp_Modo = VmaxHere.ConfigurarLineasCola(4, Left(t4, isizes))
+            Vx_Closeport()
 
             Return True
         Else
+            Vx_Closeport()
             Return False
         End If
     End Function
@@ -1097,6 +1099,7 @@ Public Class FiscalPrinters_Vmax
                 ' priced at the total charge. Its label is cut to 20 characters, and "SERVICIO
                 ' (10.00 %)" fits in 18.
                 Retorno = VmaxHere.Item(Left("SERVICIO " & "(" & def & " %)", 20), Replace(CStr(cantd), ",", "."), Replace(Format(CDbl(Tot_Recargo), "0.00"), ",", "."), "0", 1, isizes)
+                If Retorno > 0 Then PFNerror = True
             End If
             Retorno = 0
             If PFNerror Then Vx_CancelDF() : Exit Try
@@ -1108,12 +1111,12 @@ Public Class FiscalPrinters_Vmax
 
                 ' The global discount is split by tax bucket, each being the bucket total times
                 ' prdes over 100. For example, a general-rate total of 200 at 10 gives "20.00".
-                descs(0) = Replace(Format(CDbl(Tot_iva1 * prdes) / 100, "0.00"), ",", "")
-                descs(1) = Replace(Format(CDbl(Tot_iva2 * prdes) / 100, "0.00"), ",", "")
-                descs(2) = Replace(Format(CDbl(Tot_iva3 * prdes) / 100, "0.00"), ",", "")
-                descs(3) = Replace(Format(CDbl(TeXE * prdes) / 100, "0.00"), ",", "")
-                descs(4) = Replace(Format(CDbl(Tot_ByOtrOS * prdes) / 100, "0.00"), ",", "")
-                descs(5) = Replace(Format(CDbl(Tot_ByOtrOS * prdes) / 100, "0.00"), ",", "")
+                descs(0) = Replace(Format(CDbl(Tot_iva1 * prdes) / 100, "0.00"), ",", ".")
+                descs(1) = Replace(Format(CDbl(Tot_iva2 * prdes) / 100, "0.00"), ",", ".")
+                descs(2) = Replace(Format(CDbl(Tot_iva3 * prdes) / 100, "0.00"), ",", ".")
+                descs(3) = Replace(Format(CDbl(TeXE * prdes) / 100, "0.00"), ",", ".")
+                descs(4) = Replace(Format(CDbl(Tot_ByOtrOS * prdes) / 100, "0.00"), ",", ".")
+                descs(5) = Replace(Format(CDbl(Tot_ByOtrOS * prdes) / 100, "0.00"), ",", ".")
 
                 ' DescuentoCF takes the amounts in this order: exempt, rate 1, rate 2, rate 3,
                 ' others.
@@ -1150,7 +1153,7 @@ Public Class FiscalPrinters_Vmax
             ' The printer gets a single payment for the whole Mipago1, with its label cut to 20
             ' characters. The per-method breakdown is printed afterwards as plain text by
             ' VX_MediosPagos.
-            Retorno = VmaxHere.PagoCF(Replace(Format(Mipago1, "0.00"), ",", ""), Left(det_Pago, 20), 1)
+            Retorno = VmaxHere.PagoCF(Replace(Format(Mipago1, "0.00"), ",", "."), Left(det_Pago, 20), 1)
             If Retorno > 0 Then
                 Vx_CancelDF()
                 Return False : Exit Function
@@ -1162,7 +1165,7 @@ Public Class FiscalPrinters_Vmax
             ' most two lines.
             If FisMsgDynamic.Length > 2 Then
                 Retorno = VmaxHere.TextoNoFiscal(Left(FisMsgDynamic.ToString, isizes))
-                If FisMsgDynamic.Length > isizes + 1 Then Retorno = VmaxHere.TextoNoFiscal(Mid(FisMsgDynamic.ToString, isizes + 1, isizes))
+                If FisMsgDynamic.Length > isizes Then Retorno = VmaxHere.TextoNoFiscal(Mid(FisMsgDynamic.ToString, isizes + 1, isizes))
             End If
 
             If mensajeNuevo.Length > 1 Then Retorno = VmaxHere.TextoNoFiscal(Left(mensajeNuevo, isizes))
@@ -1225,7 +1228,7 @@ Public Class FiscalPrinters_Vmax
 
         ' The affected invoice number, printer serial and date (slashes removed) go to AbrirCF,
         ' together with a fixed time of "12:00".
-        Dim Retorno As UInteger = VmaxHere.AbrirCF(Left(clinti, 120), Left(cii, 12), "2", nota1, serialprt1, Replace(nota2, "/", ""), "12:00", 40)
+        Dim Retorno As UInteger = VmaxHere.AbrirCF(Left(clinti, 120), Left(cii, 12), "2", nota1, serialprt1, Replace(nota2, "/", ""), "12:00", isizes)
 
 
         NCreditoGeneral = VmaxHere.RetornoAbrirFactura.uiNumeroFactura
@@ -1312,6 +1315,7 @@ Public Class FiscalPrinters_Vmax
                 Dim cantd As String = Format(CDbl(1), "0.000")
                 ' The service charge is returned as one exempt item, mirroring the invoice.
                 Retorno = VmaxHere.ItemDev(Left("SERVICIO " & "(" & def & " %)", 20), Replace(CStr(cantd), ",", "."), Replace(Format(CDbl(Tot_Recargo), "0.00"), ",", "."), "0", 1, isizes)
+                If Retorno > 0 Then PFNerror = True
             End If
             Retorno = 0
             If PFNerror Then Vx_CancelDF() : Exit Try
@@ -1320,12 +1324,12 @@ Public Class FiscalPrinters_Vmax
                 Dim varR002 As String = Format(CDbl(prdes), "00.00")
                 Dim descs(6) As String
 
-                descs(0) = Replace(Format(CDbl(Tot_iva1 * prdes) / 100, "0.00"), ",", "")
-                descs(1) = Replace(Format(CDbl(Tot_iva2 * prdes) / 100, "0.00"), ",", "")
-                descs(2) = Replace(Format(CDbl(Tot_iva3 * prdes) / 100, "0.00"), ",", "")
-                descs(3) = Replace(Format(CDbl(TeXE * prdes) / 100, "0.00"), ",", "")
-                descs(4) = Replace(Format(CDbl(Tot_ByOtrOS * prdes) / 100, "0.00"), ",", "")
-                descs(5) = Replace(Format(CDbl(Tot_ByOtrOS * prdes) / 100, "0.00"), ",", "")
+                descs(0) = Replace(Format(CDbl(Tot_iva1 * prdes) / 100, "0.00"), ",", ".")
+                descs(1) = Replace(Format(CDbl(Tot_iva2 * prdes) / 100, "0.00"), ",", ".")
+                descs(2) = Replace(Format(CDbl(Tot_iva3 * prdes) / 100, "0.00"), ",", ".")
+                descs(3) = Replace(Format(CDbl(TeXE * prdes) / 100, "0.00"), ",", ".")
+                descs(4) = Replace(Format(CDbl(Tot_ByOtrOS * prdes) / 100, "0.00"), ",", ".")
+                descs(5) = Replace(Format(CDbl(Tot_ByOtrOS * prdes) / 100, "0.00"), ",", ".")
 
                 Retorno = VmaxHere.DescuentoCF("Descuento " & varR002 & " %", descs(3), descs(0), descs(1), descs(2), descs(5))
                 If Retorno > 0 Then
@@ -1357,7 +1361,7 @@ Public Class FiscalPrinters_Vmax
             If PFNerror Then Vx_CancelDF() : Exit Try
             Retorno = 0
 
-            Retorno = VmaxHere.PagoCF(Replace(Format(Mipago1, "0.00"), ",", ""), Left(det_Pago, 20), 1)
+            Retorno = VmaxHere.PagoCF(Replace(Format(Mipago1, "0.00"), ",", "."), Left(det_Pago, 20), 1)
             If Retorno > 0 Then
                 Vx_CancelDF()
                 Return False : Exit Function
@@ -1367,7 +1371,7 @@ Public Class FiscalPrinters_Vmax
             Call VX_MediosPagos(MontosPagados, MontosPagadosDet, NmontoIGTF)
             If FisMsgDynamic.Length > 2 Then
                 Retorno = VmaxHere.TextoNoFiscal(Left(FisMsgDynamic.ToString, isizes))
-                If FisMsgDynamic.Length > isizes + 1 Then Retorno = VmaxHere.TextoNoFiscal(Mid(FisMsgDynamic.ToString, isizes + 1, isizes))
+                If FisMsgDynamic.Length > isizes Then Retorno = VmaxHere.TextoNoFiscal(Mid(FisMsgDynamic.ToString, isizes + 1, isizes))
             End If
 
             If mensajeNuevo.Length > 1 Then Retorno = VmaxHere.TextoNoFiscal(Left(mensajeNuevo, isizes))
@@ -1772,56 +1776,56 @@ Public Class FiscalPrinters_Vmax
             ' detalles needs at least four pipe fields: 0 receiver, 2 address, 3 dispatcher.
             Dim ntrf() As String = Split(detalles, "|")
 
-            If Rtn Then Rtn = VmaxHere.TextoNoFiscal(Left(":: DELIVERY - DESPACHO A DOMICILIO ::", isizes))
-            If Rtn Then Rtn = VmaxHere.TextoNoFiscal(StrDup(isizes, "-"))
-            If Rtn Then Rtn = VmaxHere.TextoNoFiscal(Left(" Fecha: " & fechaemite, isizes))
-            If Rtn Then Rtn = VmaxHere.TextoNoFiscal(Left("  Hora: " & Format(TimeOfDay, "hh:mm tt"), isizes))
-            If Rtn Then Rtn = VmaxHere.TextoNoFiscal(Left("Recibe: " & ntrf(0), isizes))
+            If Rtn = 0 Then Rtn = VmaxHere.TextoNoFiscal(Left(":: DELIVERY - DESPACHO A DOMICILIO ::", isizes))
+            If Rtn = 0 Then Rtn = VmaxHere.TextoNoFiscal(StrDup(isizes, "-"))
+            If Rtn = 0 Then Rtn = VmaxHere.TextoNoFiscal(Left(" Fecha: " & fechaemite, isizes))
+            If Rtn = 0 Then Rtn = VmaxHere.TextoNoFiscal(Left("  Hora: " & Format(TimeOfDay, "hh:mm tt"), isizes))
+            If Rtn = 0 Then Rtn = VmaxHere.TextoNoFiscal(Left("Recibe: " & ntrf(0), isizes))
             If ntrf(0).Length > isizes - 8 Then
-                If Rtn Then Rtn = VmaxHere.TextoNoFiscal(Mid(ntrf(0), isizes - 8, isizes))
+                If Rtn = 0 Then Rtn = VmaxHere.TextoNoFiscal(Mid(ntrf(0), isizes - 7, isizes))
             End If
 
-            If Rtn Then Rtn = VmaxHere.TextoNoFiscal(Left("Despachar en: " & ntrf(2), isizes))
+            If Rtn = 0 Then Rtn = VmaxHere.TextoNoFiscal(Left("Despachar en: " & ntrf(2), isizes))
             If ntrf(2).Length > isizes - 14 Then
-                If Rtn Then Rtn = VmaxHere.TextoNoFiscal(Mid(ntrf(2), isizes - 14, isizes))
+                If Rtn = 0 Then Rtn = VmaxHere.TextoNoFiscal(Mid(ntrf(2), isizes - 13, isizes))
             End If
             If ntrf(2).Length > (isizes - 14) + isizes Then
-                If Rtn Then Rtn = VmaxHere.TextoNoFiscal(Mid(ntrf(2), (isizes - 14) + isizes, isizes))
+                If Rtn = 0 Then Rtn = VmaxHere.TextoNoFiscal(Mid(ntrf(2), (isizes - 14) + isizes + 1, isizes))
             End If
-            If Rtn Then Rtn = VmaxHere.TextoNoFiscal(StrDup(isizes, "-"))
-            If Rtn Then Rtn = VmaxHere.TextoNoFiscal(Left("[- Productos Despachados en Pedido -]", isizes))
-            If Rtn Then Rtn = VmaxHere.TextoNoFiscal(StrDup(isizes, "-"))
+            If Rtn = 0 Then Rtn = VmaxHere.TextoNoFiscal(StrDup(isizes, "-"))
+            If Rtn = 0 Then Rtn = VmaxHere.TextoNoFiscal(Left("[- Productos Despachados en Pedido -]", isizes))
+            If Rtn = 0 Then Rtn = VmaxHere.TextoNoFiscal(StrDup(isizes, "-"))
 
 
 
             For c As Integer = 0 To objData.Rows.Count - 1
-                If Rtn Then Rtn = VmaxHere.TextoNoFiscal(Left(objData.Item(0, c).Value & "-" & objData.Item(2, c).Value & Space(isizes - 14), isizes))
+                If Rtn = 0 Then Rtn = VmaxHere.TextoNoFiscal(Left(objData.Item(0, c).Value & "-" & objData.Item(2, c).Value & Space(isizes - 14), isizes))
                 'parser de cromantismo
                 If Not objData.Item(12, c).Value = "" Then
                     ' Appending "|" guarantees an index 1. A value with no pipe, such as "X",
                     ' splits into "X" and "", and prints "*** " alone.
                     Dim tdatq() As String = Split(objData.Item(12, c).Value & "|", "|")
-                    If Rtn Then Rtn = VmaxHere.TextoNoFiscal("*** " & Left(tdatq(1), 40))
+                    If Rtn = 0 Then Rtn = VmaxHere.TextoNoFiscal("*** " & Left(tdatq(1), 40))
                 End If
 
                 'parser de grupo nota rapida
 
                 If Not objData.Item(13, c).Value = "" Then
                     Dim tdatq() As String = Split(objData.Item(13, c).Value & "|", "|")
-                    If Rtn Then Rtn = VmaxHere.TextoNoFiscal("*** " & Left(tdatq(1), 40))
+                    If Rtn = 0 Then Rtn = VmaxHere.TextoNoFiscal("*** " & Left(tdatq(1), 40))
                 End If
                 If Not objData.Item(14, c).Value = "" Then
                     Dim tdatq() As String = Split(objData.Item(14, c).Value & "|", "|")
-                    If Rtn Then Rtn = VmaxHere.TextoNoFiscal("*** " & Left(tdatq(1), 40))
+                    If Rtn = 0 Then Rtn = VmaxHere.TextoNoFiscal("*** " & Left(tdatq(1), 40))
                 End If
             Next
 
-            If Rtn Then Rtn = VmaxHere.TextoNoFiscal(StrDup(isizes, "-"))
-            If Rtn Then Rtn = VmaxHere.TextoNoFiscal(Left("Total Pedido " & Mone.ToString & " " & Totalapagar, isizes))
+            If Rtn = 0 Then Rtn = VmaxHere.TextoNoFiscal(StrDup(isizes, "-"))
+            If Rtn = 0 Then Rtn = VmaxHere.TextoNoFiscal(Left("Total Pedido " & Mone.ToString & " " & Totalapagar, isizes))
             ' The blank for the delivery cost is isizes − 24 underscores long.
-            If Rtn Then Rtn = VmaxHere.TextoNoFiscal(Left("Costo del Despacho " & Mone.ToString & StrDup(isizes - 24, "_"), isizes))
-            If Rtn Then Rtn = VmaxHere.TextoNoFiscal(Left("Despachado por: " & ntrf(3).ToUpper, isizes))
-            If Rtn Then Rtn = VmaxHere.TextoNoFiscal("  ")
+            If Rtn = 0 Then Rtn = VmaxHere.TextoNoFiscal(Left("Costo del Despacho " & Mone.ToString & StrDup(isizes - 24, "_"), isizes))
+            If Rtn = 0 Then Rtn = VmaxHere.TextoNoFiscal(Left("Despachado por: " & ntrf(3).ToUpper, isizes))
+            If Rtn = 0 Then Rtn = VmaxHere.TextoNoFiscal("  ")
             If VmaxHere.TextoNoFiscal("  ") = 0 Then Ctotal += 1
 
 
@@ -1845,17 +1849,17 @@ Public Class FiscalPrinters_Vmax
         If Rtn > 0 Then Return False
         Try
 
-            If Rtn Then Rtn = VmaxHere.TextoNoFiscal(Left(":: RECIBI PROPINA ::", isizes))
-            If Rtn Then Rtn = VmaxHere.TextoNoFiscal(StrDup(isizes, "-"))
-            If Rtn Then Rtn = VmaxHere.TextoNoFiscal(Left(" Fecha: " & fechaemite, isizes))
-            If Rtn Then Rtn = VmaxHere.TextoNoFiscal(Left("  Hora: " & Format(TimeOfDay, "hh:mm tt"), isizes))
-            If Rtn Then Rtn = VmaxHere.TextoNoFiscal(Left("Recibe: " & nmeson, isizes))
-            If Rtn Then Rtn = VmaxHere.TextoNoFiscal(StrDup(isizes, "-"))
+            If Rtn = 0 Then Rtn = VmaxHere.TextoNoFiscal(Left(":: RECIBI PROPINA ::", isizes))
+            If Rtn = 0 Then Rtn = VmaxHere.TextoNoFiscal(StrDup(isizes, "-"))
+            If Rtn = 0 Then Rtn = VmaxHere.TextoNoFiscal(Left(" Fecha: " & fechaemite, isizes))
+            If Rtn = 0 Then Rtn = VmaxHere.TextoNoFiscal(Left("  Hora: " & Format(TimeOfDay, "hh:mm tt"), isizes))
+            If Rtn = 0 Then Rtn = VmaxHere.TextoNoFiscal(Left("Recibe: " & nmeson, isizes))
+            If Rtn = 0 Then Rtn = VmaxHere.TextoNoFiscal(StrDup(isizes, "-"))
 
-            If Rtn Then Rtn = VmaxHere.TextoNoFiscal(Left("Total Propina " & Mone.ToString & " " & Totalpropina, isizes))
+            If Rtn = 0 Then Rtn = VmaxHere.TextoNoFiscal(Left("Total Propina " & Mone.ToString & " " & Totalpropina, isizes))
 
-            If Rtn Then Rtn = VmaxHere.TextoNoFiscal(Left("Por documento # " & ndoc, isizes))
-            If Rtn Then Rtn = VmaxHere.TextoNoFiscal("  ")
+            If Rtn = 0 Then Rtn = VmaxHere.TextoNoFiscal(Left("Por documento # " & ndoc, isizes))
+            If Rtn = 0 Then Rtn = VmaxHere.TextoNoFiscal("  ")
 
 
             Rtn = VmaxHere.CerrarDNF
