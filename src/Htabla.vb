@@ -154,8 +154,8 @@ Public Class Htabla
                 Dim leido(2) As String
                 leido = Split(LineInput(1), Chr(9))
                 If leido(0) = "g1" Then
-                    Dim a As Integer = InStr("|", leido(1))
-                    If a = 0 Then K = K + 1
+                    Dim a As Integer = InStr(leido(1), "|")
+                    If a = 0 And leido(1) <> "" Then K = K + 1
                     ' Once K is positive, every later entry has "-" replaced by "|".
                     If K > 0 Then
                         leido(1) = Replace(leido(1), "-", "|")
