@@ -97,7 +97,11 @@ Public Class HuellaReader
         End If
     End Function
     Private Sub MostrarImagen(Bmp As Object)
-        Me.PictureBox1.Image = Bmp
+        If Me.PictureBox1.InvokeRequired Then
+            Me.Invoke(New Action(Of Object)(AddressOf MostrarImagen), Bmp)
+        Else
+            Me.PictureBox1.Image = Bmp
+        End If
     End Sub
     Sub OnComplete(Capture As Object, ReaderSerialNumber As String, Sample As DPFP.Sample) Implements DPFP.Capture.EventHandler.OnComplete
         MostrarImagen(ConvertirMuestraaImagen(Sample))
@@ -129,7 +133,7 @@ Public Class HuellaReader
                 Ocampo(3) = "permisos"
             End If
             Try
-                Dim datareader As MySqlDataReader = mysqlT.ExecuteReader
+                Using datareader As MySqlDataReader = mysqlT.ExecuteReader
                 While datareader.Read
                     Dim stream As New MemoryStream(CType(datareader(Ocampo(0)), Byte()))
                     ' The same UTemplate is reused, and each row overwrites it before Verify.
@@ -151,12 +155,14 @@ Public Class HuellaReader
                         Exit While
                     End If
                 End While
-                datareader.Dispose()
+                End Using
                 ' The connection is opened for each sample and closed after the read, also when
-                ' MySQL throws.
+                ' the read throws.
                 CN_Close(CoN)
-            Catch ex As MySql.Data.MySqlClient.MySqlException
+            Catch ex As System.Exception
                 CN_Close(CoN)
+                MessageBox.Show("¡No se pudo consultar las huellas!", "Error de lectura", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                Exit Sub
             End Try
 
             Dim str As New System.Text.StringBuilder
@@ -170,15 +176,16 @@ Public Class HuellaReader
                 str.AppendFormat(Strings.Left("Hola: " & Nombre1, 40) & "...")
                 MostrarVeces(str.ToString)
 
-                Me.pict1.Image = My.Resources.accept
+                Me.Invoke(New MethodInvoker(Sub() Me.pict1.Image = My.Resources.accept))
                 ModificarLosControles()
             Else
                 ProcesadoOk = False
-                Me.pict1.Image = My.Resources.cross
+                Me.Invoke(New MethodInvoker(Sub() Me.pict1.Image = My.Resources.cross))
                 ContadordeFallas += 1
                 ' On the third miss the button turns into Salir. Earlier misses only report the
                 ' running count.
                 If ContadordeFallas = 3 Then
+                    DetenerCaptura()
                     str.AppendFormat("Intentos agotados, pulsa Salir")
                     MostrarVeces(str.ToString)
                     ModificarLosControles()
