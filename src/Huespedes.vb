@@ -765,7 +765,7 @@ Public Class Huespedes
     Private Sub CmbCountryDestino_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmbCountryDestino.SelectedIndexChanged
         If CmbCountryDestino.Focused = False Then Exit Sub
         If CmbCountryDestino.Text = "[Incluir País]" Then
-            CmbCountryDestino.Tag = "Huespedes"
+            CountryListFrm.Tag = "Huespedes"
             CountryListFrm.ShowDialog()
         Else
             ' A blank country has no states to list.
