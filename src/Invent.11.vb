@@ -240,8 +240,8 @@ Partial Public Class invent
                         datos(1) = "Venta Documento FCT"
                     ElseIf datos(1) = "1" Then
                         datos(1) = "Devolución NCD"
-                        tmpSal = tmpEnt
-                        tmpEnt = 0
+                        tmpEnt = tmpSal
+                        tmpSal = 0
                     End If
                     ' Val turns an empty or non-numeric order id into "0".
                     datos(2) = CStr(Val(MyData.Rows.Item(y).Item("Pedido").ToString))

@@ -224,6 +224,20 @@ Public Class InventarioTests
         Assert.Contains(inv.dbhistoric.Rows.Cast(Of DataGridViewRow)(), Function(r) CStr(r.Cells(1).Value) = "FC-300" AndAlso CStr(r.Cells(2).Value).StartsWith("Compra de"))
     End Sub
 
+    <Fact>
+    Public Sub EntradasYSalidasMuestraLaDevolucionComoEntrada()
+        Producto("ES-DEV", 5, 8)
+        bd.Valor("INSERT INTO docventas(dv_code,dv_dateseals,dv_freenow,dv_qty,dv_idpedido) VALUES('ES-DEV',CURDATE(),0,2,71),('ES-DEV',CURDATE(),1,1,72)")
+        Dim inv As invent = Abrir(Of invent)(Ventanas.Main.InventariosToolStripMenuItem)
+        Dim d As New Dialogos With {.OtraVentana = AddressOf Clave}
+        d.Ejecutar(Sub() Escribir(inv.txtsearch, "ES-DEV"))
+        inv.datePeriodoDesde.Value = Today : inv.datePeriodoHasta.Value = Today
+        Assert.True(inv.EntradasSalidasOnly("ES-DEV"))
+        Dim dev As DataGridViewRow = inv.dbhistoric.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(1).Value) = "Devolución NCD")
+        Assert.Equal(1.0, CDbl(dev.Cells(3).Value))
+        Assert.Equal(0.0, CDbl(dev.Cells(4).Value))
+    End Sub
+
     ''' <summary>
     ''' Picks the row of a document number in the list of orders and receptions, as a double
     ''' click does.
