@@ -174,12 +174,13 @@ Public Class Merchant_TheFactoryHka
                 End While
                 FileClose(1)
             Catch ex As Exception
+                Return PreparaErrAnswer(199, "No se encontraron los Datos")
                 '- Control de Error 
             Finally
                 FileClose(1)
             End Try
-            ' A read error inside the inner Try is swallowed, so this can still return 201 with
-            ' the text read up to that point.
+            ' A read error inside the inner Try returns 199, so 201 is only returned with the
+            ' whole text.
             Return PreparaErrAnswer(201, ttytys)
         Catch ex As Exception
             Return PreparaErrAnswer(199, "No se encontraron los Datos")
@@ -308,6 +309,7 @@ Public Class Merchant_TheFactoryHka
         '- Permite asignar los valores de un espacio de trabajo en el numero de retorno asignado 
         If ento = "" Then Return ""
         Dim nvtemporary As String = ""
+        Dim NumTomado As Boolean = False
 
         ' A receipt that starts with this header is not saved and gives "".
         If Left(ento, 16) = "COMPRA|Sin Datos" Then Return ""
@@ -322,6 +324,7 @@ Public Class Merchant_TheFactoryHka
             ' line. Any other value always overwrites temp1.txt.
             If Nnametemp = 0 Then
                 Dim Andum As Integer = AumentarNumbers("k"c) : nvcornt = Andum
+                NumTomado = True
                 ' The footer is cut to 30 characters.
                 Nentory = Nentory & Left("     NRO. DORDABEX:" & Andum, 30) & vbCrLf
             End If
@@ -334,7 +337,7 @@ Public Class Merchant_TheFactoryHka
             nvtemporary = Left(mnrtta, 1) & Mid(mnrtta, 3)
             Return nvtemporary
         Catch ex As Exception
-            FileClose(1) : DisminuirNumbers("k"c)
+            FileClose(1) : If NumTomado Then DisminuirNumbers("k"c)
             Return ""
         End Try
     End Function
