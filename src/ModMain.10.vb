@@ -46,7 +46,8 @@ Partial Module ModMain
         End If
 
 
-        Spedido = Spedido & " and ftipo =@eltipo"
+        If Spedido.Length > 0 Then Spedido = Spedido & " and "
+        Spedido = Spedido & "ftipo =@eltipo"
         MyCommand.Parameters.AddWithValue("@eltipo", eltipo)
 
         Dim SFechaAAA As String = ""
@@ -219,14 +220,14 @@ Partial Module ModMain
                 EmiteRecibos.LblMoneda.Text = MyData.Rows(0).Item("fmoneda").ToString
 
 
-                EmiteRecibos.LblTasaCambio.Text = CDbl(MyData.Rows(0).Item("fameri").ToString)
+                EmiteRecibos.LblTasaCambio.Text = MyData.Rows(0).Item("fameri").ToString
 
                 If EmiteRecibos.LblMoneda.Text = "" Then
                     EmiteRecibos.LblMoneda.Text = Mone.ToString
                 End If
 
 
-                EmiteRecibos.LblTasaCambio.Text = CDbl(MyData.Rows(0).Item("fameri").ToString)
+                EmiteRecibos.LblTasaCambio.Text = MyData.Rows(0).Item("fameri").ToString
 
                 If Not IsNumeric(EmiteRecibos.LblTasaCambio.Text) Then
                     EmiteRecibos.LblTasaCambio.Text = 0
@@ -369,7 +370,7 @@ Partial Module ModMain
             Dim MySwok As String = "0"
             If MyData.Rows.Count > 0 Then
                 MySwok = "1"
-                If senal = 1 Then
+                If senal = 4 Then
                     MonedaDif = Val(MyData.Rows(0).Item("smoneydif").ToString)
                     Dim tasaoficial As Double = DevMonedaValorcambioInternaDBL(DevMonedaSTR(MonedaDif))
 
@@ -403,6 +404,13 @@ Partial Module ModMain
 
                     If CDbl(MyData.Rows(0).Item("sventa2").ToString) > 0 Then
                         xprecio2 = Reemplazardecimales(MyData.Rows(0).Item("sventa2").ToString)
+                    End If
+
+                    If CDbl(MyData.Rows(0).Item("sventa3").ToString) > 0 Then
+                        xprecio3 = Reemplazardecimales(MyData.Rows(0).Item("sventa3").ToString)
+                    End If
+                    If CDbl(MyData.Rows(0).Item("sventa4").ToString) > 0 Then
+                        xprecio4 = Reemplazardecimales(MyData.Rows(0).Item("sventa4").ToString)
                     End If
                     xprecio1 = PriceInDifMoneyUPS(xprecio1, tasaoficial)
                     xprecio2 = PriceInDifMoneyUPS(xprecio2, tasaoficial)
