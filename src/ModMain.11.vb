@@ -207,13 +207,16 @@ Partial Module ModMain
 
                 fromStream = New System.IO.FileStream(rutaca & icode & eformat, IO.FileMode.Open, IO.FileAccess.Read)
 
-
-                ' The path is plain concatenation, so rutaca must end with a separator and eformat
-                ' must include its dot. A missing file or any error returns Nothing.
-                Returnimage = Image.FromStream(fromStream)
-
-                fromStream.Close()
-                fromStream.Dispose()
+                Try
+                    ' The path is plain concatenation, so rutaca must end with a separator and eformat
+                    ' must include its dot. A missing file or any error returns Nothing.
+                    Using tmpImage As System.Drawing.Image = System.Drawing.Image.FromStream(fromStream)
+                        Returnimage = New System.Drawing.Bitmap(tmpImage)
+                    End Using
+                Finally
+                    fromStream.Close()
+                    fromStream.Dispose()
+                End Try
             Else
                 Returnimage = Nothing
 
@@ -422,6 +425,8 @@ Partial Module ModMain
 
                 sPasa = CrearVarios("Update clientes Set " & defTotcampo & "=" & PrepararMontosDBLparaDB(Bes) & cadena, 0)
 
+            Else
+                CN_Close(CoN)
             End If
 
             Return sPasa
@@ -595,6 +600,8 @@ Partial Module ModMain
                 ' prabono takes the adjusted balance and protrmoneda takes SiAplicableparaIGTF,
                 ' converted when a currency was given.
                 sPasa = CrearVarios("Update prereserv Set prabono=" & PrepararMontosDBLparaDB(Bes) & ",protrmoneda=" & PrepararMontosDBLparaDB(SiAplicableparaIGTF) & " where prid=" & Bfind, 0)
+            Else
+                CN_Close(CoN)
             End If
 
             Return sPasa
