@@ -90,7 +90,11 @@ Partial Module ModMain
                 End Try
                 Return True
             End If
-            y = "30/12/2011"
+            Try
+                y = "30/12/2011"
+            Catch ex As Exception
+                Return False
+            End Try
             Return False
         Catch ex As Exception
             Dim tfor = Mid(chip, 4, 2) & "/" & Strings.Left(chip, 2) & "/" & Mid(chip, 7, 4)
@@ -224,7 +228,7 @@ Partial Module ModMain
                                 ' Only visible columns are exported, and every field, including
                                 ' the last, is followed by the separator. A cell that cannot be
                                 ' turned into text leaves an empty field.
-                                linea_columnas &= CStr(sSubReportGrid.Item(c, l).Value) & Separador
+                                linea_columnas &= CampoExportado(CStr(sSubReportGrid.Item(c, l).Value), Separador) & Separador
                             Catch ex As Exception
                                 linea_columnas &= Separador
 
@@ -358,7 +362,10 @@ Partial Module ModMain
         If IMGNAME = Nothing Or UBICACIONsAVED = Nothing Then Exit Function
 
         '' SI TODOS LOS PARAMETROS ESTAN CORRECTOS, HACEMOS LO SIGUIENTE
-        Dim imagenx As New System.Drawing.Bitmap(System.Drawing.Image.FromFile(IMGNAME))
+        Dim imagenx As System.Drawing.Bitmap
+        Using imagenOrigen As System.Drawing.Image = System.Drawing.Image.FromFile(IMGNAME)
+            imagenx = New System.Drawing.Bitmap(imagenOrigen)
+        End Using
         Dim ancho_imag As Integer = ancho
         Dim alto_imag As Integer = alto
         'Creamos la imágen nueva
@@ -370,9 +377,9 @@ Partial Module ModMain
             Dim new_height As Integer
             Dim y As Integer
             Dim x As Integer
-            ' Si la imagen tiene el ancho mas grande entonces...
+            ' Si la imagen es proporcionalmente mas ancha que el destino entonces...
             Dim x_y As Double
-            If imagenx.Width > imagenx.Height Then
+            If CLng(imagenx.Width) * alto > CLng(imagenx.Height) * ancho Then
                 '' First we calculate de ratio by the width of the image...
                 x_y = ancho * imagenx.Height / imagenx.Width
                 ' Then new height is equal to desired height (or lower) and the factor or the formula (new_height * imagen.height) / imagen.Width
@@ -393,15 +400,16 @@ Partial Module ModMain
             g.Clear(Color.White)
             g.DrawImage(imagenx, New Rectangle(x, y, new_width, new_height), New Rectangle(0, 0, imagenx.Width, imagenx.Height), GraphicsUnit.Pixel)
             imagen.Save(UBICACIONsAVED, System.Drawing.Imaging.ImageFormat.Jpeg)
-            imagenx.Dispose()
-            g.Dispose()
-            imagen.Dispose()
 
             Return True
 
         Catch ex As Exception
             MsgBox(ex.Message)
             Return False
+        Finally
+            imagenx.Dispose()
+            g.Dispose()
+            imagen.Dispose()
         End Try
 
     End Function
@@ -494,6 +502,14 @@ Partial Module ModMain
         Return Val(Replace(valor, ",", ".")).ToString(System.Globalization.CultureInfo.InvariantCulture)
     End Function
 
+    Private Function CampoExportado(ByVal valor As String, ByVal Separador As String) As String
+        ' Encierra entre comillas el valor que contiene el separador o un salto de línea.
+        If InStr(valor, Separador) > 0 Or InStr(valor, ControlChars.Cr) > 0 Or InStr(valor, ControlChars.Lf) > 0 Then
+            Return """" & Replace(valor, """", """""") & """"
+        End If
+        Return valor
+    End Function
+
     Public Function UpdatePriceCosto(ByVal bfind As String, ByVal deadonde As Integer) As Double
 
         If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Return 0
@@ -520,6 +536,7 @@ Partial Module ModMain
             CN_Close(CoN)
             Return tMyData
         Catch ex As Exception
+            CN_Close(CoN)
             Return 0
         End Try
     End Function
