@@ -292,21 +292,21 @@ Partial Module ModMain
                                         ByVal Sfrecvisit As Short, ByVal Sfrecdesp As Short, ByVal Slasdateped As String, Sfreemain As Integer) As Boolean
 
         Dim aData As String = "INSERT INTO proveedores(srif,snombre,sobserva,stelefono,sdireccion,scorreo,scorreo1,svendedor,spaginaweb,scuenta1,scuenta2,sbanco1,sbanco2,otros,svarios,ssaldo,ssaldoa,ssaldob,ssaldoc,scodeint,smontorettax,sdaycredit,sfrecvisit,sfrecdesp,slasdateped,sfreemain) values(" &
-               "'" & Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Replace(crif, "'", "´"), 22) & "','" &
-               Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Replace(cnombre, "'", "´"), 140) & "','" &
-               Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Replace(cobserva, "'", "´"), 200) & "','" &
-               Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Replace(ctelefono, "'", "´"), 120) & "','" &
-               Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Replace(cdireccion, "'", "´"), 200) & "','" &
-               Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Replace(ccorreo, "'", "´"), 100) & "','" &
-               Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Replace(ccorreo1, "'", "´"), 100) & "','" &
-               Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Replace(cvendedor, "'", "´"), 100) & "','" &
-               Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Replace(cpaginaweb, "'", "´"), 100) & "','" &
-               Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Replace(ctabank1, "'", "´"), 22) & "','" &
-               Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Replace(ctabank2, "'", "´"), 22) & "','" &
-               Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Replace(cnbank1, "'", "´"), 70) & "','" &
-               Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Replace(cnbank2, "'", "´"), 70) & "','" &
-               Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Replace(cotros, "'", "´"), 70) & "','" &
-               Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Replace(cvarios, "'", "´"), 100) & "',0,0,0,0," &
+               "'" & TextoSql(Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Replace(crif, "'", "´"), 22)) & "','" &
+               TextoSql(Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Replace(cnombre, "'", "´"), 140)) & "','" &
+               TextoSql(Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Replace(cobserva, "'", "´"), 200)) & "','" &
+               TextoSql(Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Replace(ctelefono, "'", "´"), 120)) & "','" &
+               TextoSql(Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Replace(cdireccion, "'", "´"), 200)) & "','" &
+               TextoSql(Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Replace(ccorreo, "'", "´"), 100)) & "','" &
+               TextoSql(Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Replace(ccorreo1, "'", "´"), 100)) & "','" &
+               TextoSql(Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Replace(cvendedor, "'", "´"), 100)) & "','" &
+               TextoSql(Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Replace(cpaginaweb, "'", "´"), 100)) & "','" &
+               TextoSql(Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Replace(ctabank1, "'", "´"), 22)) & "','" &
+               TextoSql(Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Replace(ctabank2, "'", "´"), 22)) & "','" &
+               TextoSql(Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Replace(cnbank1, "'", "´"), 70)) & "','" &
+               TextoSql(Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Replace(cnbank2, "'", "´"), 70)) & "','" &
+               TextoSql(Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Replace(cotros, "'", "´"), 70)) & "','" &
+               TextoSql(Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Replace(cvarios, "'", "´"), 100)) & "',0,0,0,0," &
                cinternalcode & "," & PrepararMontosDBLparaDB(cmontotaxret) & "," &
                (Sdaycredit) & "," & (Sfrecvisit) & "," & (Sfrecdesp) & ",'" & FechaFormatedYMD(Slasdateped) & "'," & Sfreemain & ")"
 
@@ -359,12 +359,12 @@ Partial Module ModMain
                             "cdeuda, " &
                             "cpagado, ccompras, cultimacompra, cfechainicio, cfechaulcompra, cfechapago, cidvende, cvende1, civendefijo, civacio1, civacio2, ciafavor,ciafavor1,ciafavor2, cigrupo, climitar, cfechamaxlim, " &
                             "cvendesimp, ccontribuy, cidentifica,cjuridic,cinterndtas,ckeyafavor) values('" &
-                Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Replace(crif, "'", "´"), 22) & "','" &
-                Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Replace(cnombre, "'", "´"), 150) & "','" &
-                Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Replace(cdireccion, "'", "´"), 200) & "','" &
-                Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Replace(ctelefono, "'", "´"), 120) & "','" &
-                Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Replace(ccorreo, "'", "´"), 100) & "','" &
-                Microsoft.VisualBasic.Replace(cobservaciones, "'", "´") & "'," & cestado & "," & caplicaiva & "," &
+                TextoSql(Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Replace(crif, "'", "´"), 22)) & "','" &
+                TextoSql(Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Replace(cnombre, "'", "´"), 150)) & "','" &
+                TextoSql(Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Replace(cdireccion, "'", "´"), 200)) & "','" &
+                TextoSql(Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Replace(ctelefono, "'", "´"), 120)) & "','" &
+                TextoSql(Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Replace(ccorreo, "'", "´"), 100)) & "','" &
+                TextoSql(Microsoft.VisualBasic.Replace(cobservaciones, "'", "´")) & "'," & cestado & "," & caplicaiva & "," &
                 Microsoft.VisualBasic.Replace(cdeuda, ",", ".") & "," &
                 Microsoft.VisualBasic.Replace(cpagado, ",", ".") & ", " &
                 Microsoft.VisualBasic.Replace(ccompras, ",", ".") & "," &
@@ -373,12 +373,12 @@ Partial Module ModMain
                 FechaFormatedYMD(cfechaulcompra) & "','" &
                 FechaFormatedYMD(cfechapago) & "'," &
                 Val(cidvende) & ",'" &
-                Microsoft.VisualBasic.Replace(cvende1, "'", "´") & "'," &
+                TextoSql(Microsoft.VisualBasic.Replace(cvende1, "'", "´")) & "'," &
                 civendefijo & ",'" &
-                Microsoft.VisualBasic.Replace(civacio1, "'", "") & "'," & civacio2 & "," & PrepararMontosDBLparaDB(ciafavor) & "," &
+                TextoSql(Microsoft.VisualBasic.Replace(civacio1, "'", "")) & "'," & civacio2 & "," & PrepararMontosDBLparaDB(ciafavor) & "," &
                 PrepararMontosDBLparaDB(ciafavor1) & "," &
                 PrepararMontosDBLparaDB(ciafavor2) & "," & cigrupo & "," & climitar & "," & cfechamaxlim & "," &
-                cvendesimp & "," & ccontribuy & "," & cidentifica & "," & cjuridic & ",'" & Microsoft.VisualBasic.Left(cinterndtas, 255) & "','" & Replace(ckeyafavor, "'", "") & "')"
+                cvendesimp & "," & ccontribuy & "," & cidentifica & "," & cjuridic & ",'" & TextoSql(Microsoft.VisualBasic.Left(cinterndtas, 255)) & "','" & TextoSql(Replace(ckeyafavor, "'", "")) & "')"
         AquiCopiasParam.Length = 0
         If ilugar = 0 Then
             Try
