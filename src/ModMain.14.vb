@@ -183,6 +183,11 @@ Partial Module ModMain
         PagoCtrlNew.lbllocalid.Text = idcustomer
         PagoCtrlNew.ShowDialog()
     End Sub
+    Private Function CargarImagenSinBloqueo(ruta As String) As Image
+        Using img As Image = Image.FromFile(ruta)
+            Return New Bitmap(img)
+        End Using
+    End Function
     'agrega imagen mediante un archivo
     Friend Sub MyFondoImagen(oli As Short)
         ' LdemoX 2 never loads a custom background.
@@ -221,13 +226,19 @@ Partial Module ModMain
                 ' oli 0 and 1 target the Restaurantset tabs and 2 targets Main; other values load
                 ' nothing.
                 If oli = 0 Then
-                    ' Image.FromFile keeps the file open while the image lives, so a later delete
-                    ' of main_full.png above can fail.
-                    Restaurantset.TabPage1.BackgroundImage = Image.FromFile(Nruta2)
+                    ' The image is copied into memory so the file is not kept open, and the
+                    ' previous background is released.
+                    Dim viejo As Image = Restaurantset.TabPage1.BackgroundImage
+                    Restaurantset.TabPage1.BackgroundImage = CargarImagenSinBloqueo(Nruta2)
+                    If viejo IsNot Nothing Then viejo.Dispose()
                 ElseIf oli = 1 Then
-                    Restaurantset.TabPage2.BackgroundImage = Image.FromFile(Nruta2)
+                    Dim viejo As Image = Restaurantset.TabPage2.BackgroundImage
+                    Restaurantset.TabPage2.BackgroundImage = CargarImagenSinBloqueo(Nruta2)
+                    If viejo IsNot Nothing Then viejo.Dispose()
                 ElseIf oli = 2 Then
-                    Main.BackgroundImage = Image.FromFile(Nruta2)
+                    Dim viejo As Image = Main.BackgroundImage
+                    Main.BackgroundImage = CargarImagenSinBloqueo(Nruta2)
+                    If viejo IsNot Nothing Then viejo.Dispose()
                 End If
 
             Catch ex As Exception
@@ -326,7 +337,7 @@ Partial Module ModMain
     End Sub
 
     Friend Sub TopText(ByVal msg As String, lugar As Object, duration As Integer)
-        Dim t As New ToolTip()
+        Static t As New ToolTip()
         ' 0 means the caller gave no duration, so the tip stays 20 seconds.
         If duration = 0 Then duration = 20000
         Try
