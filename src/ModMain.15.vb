@@ -312,8 +312,8 @@ Partial Module ModMain
                     montocobrado = MyData.Rows(0).Item("gbtotal").ToString
                     montopagado = MyData.Rows(0).Item("gpagado").ToString
                 End If
-                CN_Close(CoN)
             End If
+            CN_Close(CoN)
 
             If montopagado < 0 Then montopagado = 0
             Dim saldoactual As Double = 0
