@@ -24,9 +24,9 @@ Partial Module ModMain
         ' fixes the row order.
         MyCommand.CommandText = "select pcode, pventa1, pventa2, pmedida, pexiste, pdeposito1, pdeposito2, pdeposito3, pdeposito4, pdeposito5, pdeposito6, pdeposito7, pdeposito8, pdeposito9, pdeposito10, pcomprometido, pproduce, pcostoinventi, pentradasx, psalidasx, pajustadox, ptotalentradas, ptotalsalidas, ptotalajustado, pinventarioinicial, pcosto, pinproduce, ptotinproduce, pproducido, ptotalproducido, pmoneydif, piva FROM productos WHERE pden <> 1 order By pdescribe ASC;"
         MyAdapter.SelectCommand = MyCommand
-        MyAdapter.Fill(MyData)
-
         Try
+            MyAdapter.Fill(MyData)
+
             ' OpenMode.Output replaces any earlier report with the same name. File number 1 must
             ' not already be open elsewhere, or FileOpen throws and the Catch returns False.
             FileOpen(1, ts, OpenMode.Output)
@@ -77,7 +77,7 @@ Partial Module ModMain
                     TApa = 0
                     TComp = Reemplazardecimales(MyData.Rows(ix)("pcomprometido").ToString)
                     TProd = Reemplazardecimales(MyData.Rows(ix)("pproduce").ToString)
-                    TPar = TEx + TD1 + TD2 + TD3 + TApa + TComp + TProd
+                    TPar = TEx + TD1 + TD2 + TD3 + TD4 + TD5 + TD6 + TD7 + TD8 + TD9 + TD10 + TApa + TComp + TProd
                     TEN = Reemplazardecimales(MyData.Rows(ix)("pentradasx").ToString)
                     TEnpx = Reemplazardecimales(MyData.Rows(ix)("pinproduce").ToString)
                     TSals = Reemplazardecimales(MyData.Rows(ix)("psalidasx").ToString)
@@ -286,7 +286,7 @@ Partial Module ModMain
                             Mts(5) += TcomcX
                             Mts(6) += TprodCx
                             Mts(7) += TParcx
-                            ' Slots 8 to 16, 20 and 21 receive the unscaled values read from the
+                            ' Slots 8 to 13 receive the unscaled values read from the
                             ' row, not the converted ones.
                             Mts(8) += TEx2
                             Mts(9) += TEnp
@@ -294,11 +294,11 @@ Partial Module ModMain
                             Mts(11) += tPnp
                             Mts(12) += tEnts
                             Mts(13) += CCosIn
-                            Mts(14) += TEN
-                            Mts(15) += TEnpx
-                            Mts(16) += TSals
-                            Mts(20) += Tajus
-                            Mts(21) += tPro
+                            Mts(14) += TEnCx
+                            Mts(15) += TEnpCx
+                            Mts(16) += TCsalx
+                            Mts(20) += TCajus
+                            Mts(21) += Tcproduce
                             Mts(17) += CCosRe * TParcx
                             Mts(18) += PV1U * TParcx
                             Mts(19) += PV2U * TParcx
@@ -318,11 +318,11 @@ Partial Module ModMain
                             Lts(11) += tPnp
                             Lts(12) += tEnts
                             Lts(13) += CCosIn
-                            Lts(14) += TEN
-                            Lts(15) += TEnpx
-                            Lts(16) += TSals
-                            Lts(20) += Tajus
-                            Lts(21) += tPro
+                            Lts(14) += TEnCx
+                            Lts(15) += TEnpCx
+                            Lts(16) += TCsalx
+                            Lts(20) += TCajus
+                            Lts(21) += Tcproduce
                             Lts(17) += CCosRe * TParcx
                             Lts(18) += PV1U * TParcx
                             Lts(19) += PV2U * TParcx
@@ -562,8 +562,8 @@ Partial Module ModMain
                                "|" & My_Formati(PriceInDifMoneyDownS(GananciasCAmbio7, Vmonexa2), decTot, 1) & "|" & My_Formati(GananciasCAmbio8, decTot, 1) & "|" & My_Formati(PriceInDifMoneyDownS(GananciasCAmbio8, Vmonexa1), decTot, 1) &
                                "|" & My_Formati(PriceInDifMoneyDownS(GananciasCAmbio8, Vmonexa2), decTot, 1) & vbCrLf)
 
-                tXlt = GananciasCAmbio1 + GananciasCAmbio2 + GananciasCAmbio3 + GananciasCAmbio4
-                tXud = GananciasCAmbio5 + GananciasCAmbio6 + GananciasCAmbio7 + GananciasCAmbio8
+                tXlt = GananciasCAmbio1 + GananciasCAmbio3 + GananciasCAmbio5 + GananciasCAmbio7
+                tXud = GananciasCAmbio2 + GananciasCAmbio4 + GananciasCAmbio6 + GananciasCAmbio8
 
                 Linea.Append("TODOS|" & My_Formati(tXlt, decTot, 1) & "|" & My_Formati(PriceInDifMoneyDownS(tXlt, Vmonexa1), decTot, 1) &
                                 "|" & My_Formati(PriceInDifMoneyDownS(tXlt, Vmonexa2), decTot, 1) & "|" & My_Formati(tXud, decTot, 1) & "|" & My_Formati(PriceInDifMoneyDownS(tXud, Vmonexa1), decTot, 1) &

@@ -562,6 +562,18 @@ Public Class InventarioTests
     End Function
 
     <Fact>
+    Public Sub ElInformeGerencialSumaLasEntradasEnGramosComoKilogramos()
+        Dim entradasKg = Function() As Double
+                             Assert.True(ReporteGerencialInventarioAll("GR"))
+                             Dim lineas() As String = IO.File.ReadAllLines((Carpeta & EmpFolder & "Data\rgiAllGR.Res").Replace("\"c, IO.Path.DirectorySeparatorChar))
+                             Return CDbl(lineas.First(Function(l) l.StartsWith("KILOGRAMOS|")).Split("|"c)(2))
+                         End Function
+        Dim antes As Double = entradasKg()
+        bd.Valor("INSERT INTO productos(pcode,pdescribe,pmedida,pden,pentradasx) VALUES('GR-1','HARINA','GR',0,2000)")
+        Assert.Equal(antes + 2, entradasKg(), 3)
+    End Sub
+
+    <Fact>
     Public Sub EtiquetasDeCodigoDeBarraSeImprimenTresPorFila()
         Producto("ET-1", 1, 2)
         Dim et As Etiquet = Abrir(Of Etiquet)(Ventanas.Main.mnuetiquetas22)
