@@ -262,11 +262,11 @@ Partial Module ModMain
         Try
 
             ' Appending the separator makes sure mmonto(1) exists. Example with ",": "1500,000"
-            ' gives "1500", while "1500,25" stays "1500,25". Only exactly "000" is dropped; "00"
-            ' is kept.
+            ' gives "1500", while "1500,25" stays "1500,25". Only exactly "000" or an empty
+            ' decimal part is dropped; "00" is kept.
             Dim mmonto() As String = Split(Anmonto & Ndeci, Ndeci)
             Dim deci As String = mmonto(1)
-            If deci = "000" Then
+            If deci = "000" OrElse deci = "" Then
                 Dato_num = mmonto(0)
             Else
                 Dato_num = mmonto(0) & Ndeci & deci
@@ -331,7 +331,7 @@ Partial Module ModMain
 
     Friend Sub MensajeEmergenteTopText(ByVal Lmsg As String, ByVal Nobjet As Object, ByVal Ntime As Integer)
         Dim Nombjj As Object = Nobjet
-        Dim ToolTip1 As New ToolTip()
+        Static ToolTip1 As New ToolTip()
 
         Try
             ToolTip1.IsBalloon = True
@@ -425,7 +425,7 @@ Partial Module ModMain
     End Function
     ''' <summary>
     ''' Returns True when at least one lock on the room has the requested start or end date inside
-    ''' the span it holds. An empty room number, a failed connection, or any query or date parse
+    ''' the span it holds, or lies wholly inside the requested stay. An empty room number, a failed connection, or any query or date parse
     ''' error returns False, the same answer as a free room.
     ''' </summary>
     Friend Function FindReservaTimes(ByVal Nhabita As String, ByVal Nfechadesde As String, ByVal Nfechahasta As String) As Boolean
@@ -460,7 +460,7 @@ Partial Module ModMain
                     If Nfechadesdei >= nfechain And Nfechadesdei <= newnfechoout Then 'las llegadas q coinciden
                         fuera = True
                     Else 'las salidas que coinciden
-                        If Nfechahastai >= nfechain And Nfechahastai <= newnfechoout Then
+                        If (Nfechahastai >= nfechain And Nfechahastai <= newnfechoout) Or (Nfechadesdei < nfechain And Nfechahastai > newnfechoout) Then
                             fuera = True
                         Else
                             fuera = False

@@ -523,6 +523,12 @@ Public Class HoteleriaTests
     End Sub
 
     <Fact>
+    Public Sub UnaEstadiaQueAbarcaTodoElBloqueoTambienLoEncuentra()
+        bd.Valor("INSERT INTO habitalockin(hidreserva,hnrohab,hfechain,hfechaout,hstatcta) VALUES(9903,'EN-1','" & Sql(Today.AddDays(10).AddHours(13)) & "','" & Sql(Today.AddDays(13).AddHours(11)) & "',0)")
+        Assert.True(FindReservaTimes("EN-1", CStr(Today.AddDays(9)), CStr(Today.AddDays(15))))
+    End Sub
+
+    <Fact>
     Public Sub LasNochesYElTotalDeLaEstadiaSalenDelPrecioDelPlan()
         Dim plan As Integer = HabitacionConPlan("NP-1", 1, 1, 45, 15)
         Dim r As New ReservasNew
