@@ -446,7 +446,7 @@ Partial Module ModMain
 
         If wTraerFidCode <> "" Then Return 1
 
-        Dim winsertcode1 = "INSERT INTO mlinea(ltipolinea,lcodigo,llinea,lcodigosub) VALUES(" & itiopo & "," & lcodigo & ",'" & Replace(llinea, "'", "") & "'," & lcodvinculo & ");"
+        Dim winsertcode1 = "INSERT INTO mlinea(ltipolinea,lcodigo,llinea,lcodigosub) VALUES(" & itiopo & "," & lcodigo & ",'" & MySqlHelper.EscapeString(Replace(llinea, "'", "")) & "'," & lcodvinculo & ");"
         If CrearVarios(winsertcode1, 1) Then
             Return 1
         End If
@@ -681,7 +681,7 @@ Partial Module ModMain
             Pfiscal = False
         End If
 
-        If WhereIam Then
+        If WhereIam AndAlso LdemoX = 2 Then
             MsgBox("¡Conectado Satisfactoriamente con Servidor Remoto!", MsgBoxStyle.Information, "Servidor: " & Ser_localHost)
         End If
 
