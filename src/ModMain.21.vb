@@ -396,7 +396,7 @@ Partial Module ModMain
         Dim miwhere As String
         MyCommand.Parameters.Clear()
         If op = 1 Then
-            miwhere = "cnombre=@cnombre"
+            miwhere = "mpnombre=@cnombre"
             MyCommand.Parameters.AddWithValue("@cnombre", Bfind)
         ElseIf op = 2 Then
             miwhere = Bfind
