@@ -131,6 +131,7 @@ Partial Module ModMain
             End If
         Catch ex As Exception
             Module1.CN_Close(Module1.CoN)
+            Errores_locales("", ex.Message, "Verificando Libro de Ventas")
         End Try
 
         If Not Module1.ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then Exit Sub
@@ -158,6 +159,7 @@ Partial Module ModMain
             End If
         Catch ex As Exception
             Module1.CN_Close(Module1.CoN)
+            Errores_locales("", ex.Message, "Verificando Tabla Diario")
         End Try
     End Sub
 
@@ -201,7 +203,7 @@ Partial Module ModMain
         Dim fechaCaja As Date = CDate(My.Forms.Main.lblfecaja.Text)
         Dim fechaCaja2 As Date = CDate(My.Forms.Main.lblfecaja.Text)
         Try
-            Dim codigo As String = CStr(GenerarNumeroAleatorioEntre(1, 9000)) & CStr(fechaCaja.Day) & CStr(fechaCaja.Month) & CStr(TimeOfDay.Hour) & CStr(TimeOfDay.Minute) & CStr(TimeOfDay.Second) & Right(CStr(fechaCaja.Year), 2)
+            Dim codigo As String = CStr(GenerarNumeroAleatorioEntre(1, 9000)).PadLeft(4, "0"c) & CStr(fechaCaja.Day).PadLeft(2, "0"c) & CStr(fechaCaja.Month).PadLeft(2, "0"c) & CStr(TimeOfDay.Hour).PadLeft(2, "0"c) & CStr(TimeOfDay.Minute).PadLeft(2, "0"c) & CStr(TimeOfDay.Second).PadLeft(2, "0"c) & Right(CStr(fechaCaja.Year), 2)
             resultado = Left(codigo, 15)
         Catch ex As Exception
             resultado = CStr(GenerarNumeroAleatorioEntre(1, 10000))
@@ -234,7 +236,8 @@ Partial Module ModMain
             End Using
             resultado = existe
         Catch ex As Exception
-            resultado = False
+            Errores_locales("", ex.Message, "Verificando Nro de Control")
+            resultado = True
         End Try
         Return resultado
     End Function
@@ -290,6 +293,7 @@ Partial Module ModMain
                 End Using
             End Using
         Catch ex As Exception
+            Errores_locales("", ex.Message, "Listando Estaciones")
         End Try
     End Sub
 
