@@ -43,7 +43,7 @@ Partial Module ModMain
                     ' above.
                     If IsNumeric(MyData.Rows(g).Item("pcostoinventi").ToString) = True Then tstockinv_mont = CDbl(MyData.Rows(g).Item("pcostoinventi").ToString)
                     Dim tstockinv_unit As Double = 0
-                    If tstockinv_mont > 0 Then tstockinv_unit = tstockinv_mont / tstockinv_int
+                    If tstockinv_mont > 0 AndAlso tstockinv_int <> 0 Then tstockinv_unit = tstockinv_mont / tstockinv_int
                     ' Quantities use the decimal count of the product's unit, amounts use decTot,
                     ' and the unit cost is written unformatted.
                     dline.Append(My_Formati(tstockinv_int, CInt(DevFormatoUnidadINT(nunidad)), 1) & vbTab & My_Formati(tstockinv_mont, decTot, 1) & vbTab & tstockinv_unit & vbTab)
