@@ -215,12 +215,12 @@ Partial Module ModMain
             MyCommand.Connection = CoN
             MyCommand.CommandText = "select pcode, pdescribe, pdepaid, pdepartamento, pproid, pproveedor, pcosto, pexiste, pdeposito1, pdeposito2, pdeposito3, pcomprometido, pproduce, pehoy, piva, petotalhoy, pden FROM productos where pehoy > 0 order by pdescribe ASC"
 
-            ' Fill runs before the Try, so a query failure here is not caught by this
-            ' function's handler and reaches the caller.
-            MyAdapter.SelectCommand = MyCommand
-            MyAdapter.Fill(MyData)
-
+            ' Fill runs inside the Try, so a query failure here is caught by this
+            ' function's handler.
             Try
+
+                MyAdapter.SelectCommand = MyCommand
+                MyAdapter.Fill(MyData)
 
                 If MyData.Rows.Count > 0 Then
                     FileOpen(1, RutaSave, OpenMode.Output, OpenAccess.Write, OpenShare.Shared)
@@ -276,8 +276,8 @@ Partial Module ModMain
     End Function
 
     ''' <summary>
-    ''' The rows are filtered on sehoy, but the quantity and totals written are read from shoy
-    ''' and stotalhoy.
+    ''' The rows are filtered on sehoy, and the quantity and totals written are read from sehoy
+    ''' and setotalhoy.
     ''' </summary>
     Friend Function ReporteDevueltos_ServiciosVendidosDiario(ByVal nfile As String) As Boolean
         Dim RutaSave As String = RutaMain.ToString & EmpFolder & "Data\fSP-EN" & nfile & ".Res"
@@ -292,12 +292,11 @@ Partial Module ModMain
             MyData = New DataTable
 
             MyCommand.Connection = CoN
-            MyCommand.CommandText = "select scode, sdescribe, sdepartamento, scosto, stotalhoy, shoy, stotalsalidas, siva FROM servicios where sehoy > 0 order by sdescribe ASC"
-
-            MyAdapter.SelectCommand = MyCommand
-            MyAdapter.Fill(MyData)
-
+            MyCommand.CommandText = "select scode, sdescribe, sdepartamento, scosto, setotalhoy, sehoy, stotalsalidas, siva FROM servicios where sehoy > 0 order by sdescribe ASC"
             Try
+
+                MyAdapter.SelectCommand = MyCommand
+                MyAdapter.Fill(MyData)
 
                 If MyData.Rows.Count > 0 Then
                     FileOpen(1, RutaSave, OpenMode.Output, OpenAccess.Write, OpenShare.Shared)
@@ -314,11 +313,11 @@ Partial Module ModMain
                                      & DevTaxNameSTR(Val(MyData.Rows(NumArr).Item("siva").ToString)) & vbTab)
 
                         Dim Monto_iva As Double = DevTaxNowValorDbl(DevTaxNameSTR(Val(MyData.Rows(NumArr).Item("siva").ToString)))
-                        Dim Impuesto As Double = My_Formati(CDbl(My_Formati(Reemplazardecimales(MyData.Rows(NumArr).Item("stotalhoy").ToString), decTot, 0)) * Format(Monto_iva, "00.00") / 100, decTot, 0)
+                        Dim Impuesto As Double = My_Formati(CDbl(My_Formati(Reemplazardecimales(MyData.Rows(NumArr).Item("setotalhoy").ToString), decTot, 0)) * Format(Monto_iva, "00.00") / 100, decTot, 0)
 
-                        linea.Append(My_Formati(CDbl(Reemplazardecimales(MyData.Rows(NumArr).Item("shoy").ToString)), 3, 0) & vbTab _
-                                     & My_Formati(CDbl(Reemplazardecimales(MyData.Rows(NumArr).Item("stotalhoy").ToString)), decTot, 0) & vbTab _
-                                      & My_Formati(CDbl(Reemplazardecimales(MyData.Rows(NumArr).Item("shoy").ToString)) * CDbl(Reemplazardecimales(MyData.Rows(NumArr).Item("scosto").ToString)), decTot, 0) & vbTab _
+                        linea.Append(My_Formati(CDbl(Reemplazardecimales(MyData.Rows(NumArr).Item("sehoy").ToString)), 3, 0) & vbTab _
+                                     & My_Formati(CDbl(Reemplazardecimales(MyData.Rows(NumArr).Item("setotalhoy").ToString)), decTot, 0) & vbTab _
+                                      & My_Formati(CDbl(Reemplazardecimales(MyData.Rows(NumArr).Item("sehoy").ToString)) * CDbl(Reemplazardecimales(MyData.Rows(NumArr).Item("scosto").ToString)), decTot, 0) & vbTab _
                                      & "0" & vbTab _
                                      & "0" & vbTab _
                                      & vbTab _

@@ -89,6 +89,15 @@ Public Class DiaYReportesTests
     End Sub
 
     <Fact>
+    Public Sub ElReporteDeServiciosDevueltosHoyEscribeLoDevuelto()
+        bd.Valor("INSERT INTO servicios(scode,sdescribe,sdepartamento,scosto,shoy,stotalhoy,sehoy,setotalhoy) VALUES('DEV-S1','SERVICIO DEVUELTO','HOTEL',4,5,50,2,20)")
+        Assert.True(ReporteDevueltos_ServiciosVendidosDiario("T1"))
+        ' Returned quantity, total and cost, as in the returned products file.
+        Dim devuelto() As String = IO.File.ReadAllLines(Carpeta & EmpFolder & "Data\fSP-ENT1.Res").Single(Function(l) l.StartsWith("DEV-S1" & vbTab)).Split(CChar(vbTab))
+        Assert.Equal({My_Formati(2, 3, 0), My_Formati(20, decTot, 0), My_Formati(8, decTot, 0)}, devuelto.Skip(7).Take(3).ToArray())
+    End Sub
+
+    <Fact>
     Public Sub FinalizarDiaImprimeElCierreZElReporteDelDiaYLoMarcaFinalizado()
         Dim diario As String = DiarioFiscal(Carpeta)
         Dim hoy As Date = Today.AddDays(-2)
