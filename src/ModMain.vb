@@ -573,8 +573,8 @@ Module ModMain
     'Copiar Carpeta de DataBase a la Carpeta del Cliente
     Private Sub VerificarINtegrity()
         ' The move starts only when a "Ventas" folder still sits at the root of RutaLocal. Ventas
-        ' is moved too, so after it goes the migration does not start again. Folders after it in
-        ' this list are then not retried if a later move throws, because every error is swallowed.
+        ' is moved last, so after it goes the migration does not start again. If an earlier move
+        ' throws, Ventas stays and the rest is retried on the next run; the error is shown.
         If My.Computer.FileSystem.DirectoryExists(RutaLocal.ToString & "Ventas") Then
             Try
                 MsgBox("¡Se Migrará una gran cantidad de Archivos, durante este proceso puede" & vbNewLine _
@@ -592,10 +592,6 @@ Module ModMain
                                                          RutaLocal.ToString & EmpFolder & "Cuentas\", True)
                 End If
 
-                If My.Computer.FileSystem.DirectoryExists(RutaLocal.ToString & "Ventas\") Then
-                    My.Computer.FileSystem.MoveDirectory(RutaLocal.ToString & "Ventas",
-                                                         RutaLocal.ToString & EmpFolder & "Ventas\", True)
-                End If
                 If My.Computer.FileSystem.DirectoryExists(RutaLocal.ToString & "Servicios\") Then
                     My.Computer.FileSystem.MoveDirectory(RutaLocal.ToString & "Servicios",
                                                          RutaLocal.ToString & EmpFolder & "Servicios\", True)
@@ -614,8 +610,12 @@ Module ModMain
                     My.Computer.FileSystem.MoveDirectory(RutaLocal.ToString & "Presupuestos",
                                                          RutaLocal.ToString & EmpFolder & "Presupuestos\", True)
                 End If
+                If My.Computer.FileSystem.DirectoryExists(RutaLocal.ToString & "Ventas\") Then
+                    My.Computer.FileSystem.MoveDirectory(RutaLocal.ToString & "Ventas",
+                                                         RutaLocal.ToString & EmpFolder & "Ventas\", True)
+                End If
             Catch ex As Exception
-
+                MsgBox("¡No se pudo completar la migración de directorios!" & vbNewLine & ex.Message, MsgBoxStyle.Exclamation, "Moviendo directorio")
             End Try
         End If
     End Sub
