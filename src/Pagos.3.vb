@@ -223,7 +223,7 @@ Partial Public Class Pagos
                 lblfinal.Text = My_Formati(cuenta + (CDbl(lbltotigtf.Text)), decTot, 1)
                 'FIN AGREGADA 14082023*
             Else
-                lblcaligtf.Text = My_Formati(cuenta, decTot, 1)
+                lblcaligtf.Text = My_Formati(BaseTotal, decTot, 1)
                 lbltotigtf.Text = My_Formati(BaseTotal * alicuota / 100, decTot, 1)
                 lblfinal.Text = My_Formati(cuenta + (CDbl(lbltotigtf.Text)), decTot, 1)
             End If
