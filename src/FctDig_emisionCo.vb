@@ -280,8 +280,8 @@ Public Class FctDig_emisionCo
             Dim statusDescription As String = datanewDE.document.statusDescription
 
             ' PostComProcesar reports HTTP 200 as "201". A reply counts as approved only with that
-            ' prefix and status "success". A "201" reply with any other status returns False and
-            ' leaves LocalAnswer at its initial "199|Sin datos recibidos" value.
+            ' prefix and status "success". A "201" reply with any other status goes on to the
+            ' error handling below.
             If datasResp(0) = "201" Then
                 Dim aprobada As Boolean = False
                 If respessta = "success" Then
@@ -295,7 +295,7 @@ Public Class FctDig_emisionCo
                     ocultaError = False
                     aprobada = True
                 End If
-                Return aprobada
+                If aprobada Then Return aprobada
             End If
 
             If IsNothing(datanewDE.document.errors) <> True Then
@@ -315,7 +315,7 @@ Public Class FctDig_emisionCo
             ' "AB".
             villae = statusCode & " " & mensajeDeError & " " & erroresEncontrados
             ' ocultaError is cleared only in the approved branch, and that branch returns first.
-            ' Every reply without the "201" prefix therefore ends here: it is shown in a modal
+            ' Every reply that is not approved therefore ends here: it is shown in a modal
             ' box, logged through Errores_locales and returned as False.
             If ocultaError = True Then
                 LocalAnswer = "199|" & villae & "|"
@@ -580,7 +580,7 @@ Public Class FctDig_emisionCo
         Dim FVencimiento As String = FechaFormatedYMD(FechaVence).Replace("/", "-")
         If Fechaafect <> "" Then Fechaafect = FechaFormatedYMD(Fechaafect).Replace("/", "-")
 
-        Dim horaActual As String = Format(Microsoft.VisualBasic.DateAndTime.TimeOfDay, "hh:mm:ss")
+        Dim horaActual As String = Format(Microsoft.VisualBasic.DateAndTime.TimeOfDay, "HH:mm:ss")
         ' An empty customer e-mail falls back to field 0 of the config file.
         If Nemail = "" Then Nemail = NemailTrash
         Dim NrofctAfectadaR As String
@@ -978,7 +978,7 @@ Public Class FctDig_emisionCo
         Dim FVencimiento As String = FechaFormatedYMD(FechaVence).Replace("/", "-")
         If Fechaafect <> "" Then Fechaafect = FechaFormatedYMD(Fechaafect).Replace("/", "-")
 
-        Dim horaActual As String = Format(Microsoft.VisualBasic.DateAndTime.TimeOfDay, "hh:mm:ss")
+        Dim horaActual As String = Format(Microsoft.VisualBasic.DateAndTime.TimeOfDay, "HH:mm:ss")
         If Nemail = "" Then Nemail = NemailTrash
         Dim NrofctAfectadaR As String
         Dim MontoTotalPropioR As Double = 0
@@ -1287,18 +1287,18 @@ Public Class FctDig_emisionCo
                 JStringDetails.Append(",")
                 JStringDetails.Append("""tax_totals"": [{")
                 If valorTableGrdM.Item(5, i).Value = DevTaxNameSTR(1) Then
-                    ' In this builder the taxable amount and the tax are based on the unit price
-                    ' NuevoPrecio. 61750 at 19% gives 11732.5 before rounding.
-                    Dim valorItemImpuesto As Double = My_Formati(NuevoPrecio * Val("0." & Replace(Replace(Format(Iva1, "00.00"), ",", ""), ".", "")), decTot, 0)
-                    JStringDetails.Append("""tax_code"":""01"",""percent"":""" & PrepararMontosDBLparaDB(Iva1) & """,""tax_amount"":""" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, valorItemImpuesto, monedaherr), decTot, 0)).Replace(",", ".") & """,""taxable_amount"":""" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, NuevoPrecio, monedaherr), decTot, 0)).Replace(",", ".") & """")
+                    ' In this builder the taxable amount and the tax are based on the line net
+                    ' total valorTotalConDr. 247000 at 19% gives 46930.
+                    Dim valorItemImpuesto As Double = My_Formati(valorTotalConDr * Val("0." & Replace(Replace(Format(Iva1, "00.00"), ",", ""), ".", "")), decTot, 0)
+                    JStringDetails.Append("""tax_code"":""01"",""percent"":""" & PrepararMontosDBLparaDB(Iva1) & """,""tax_amount"":""" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, valorItemImpuesto, monedaherr), decTot, 0)).Replace(",", ".") & """,""taxable_amount"":""" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, valorTotalConDr, monedaherr), decTot, 0)).Replace(",", ".") & """")
 
                 ElseIf valorTableGrdM.Item(5, i).Value = DevTaxNameSTR(2) Then
-                    Dim valorItemImpuesto As Double = My_Formati(NuevoPrecio * Val("0." & Replace(Replace(Format(Iva2, "00.00"), ",", ""), ".", "")), decTot, 0)
-                    JStringDetails.Append("""tax_code"":""01"",""percent"":""" & PrepararMontosDBLparaDB(Iva2) & """,""tax_amount"":""" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, valorItemImpuesto, monedaherr), decTot, 0)).Replace(",", ".") & """,""taxable_amount"":""" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, NuevoPrecio, monedaherr), decTot, 0)).Replace(",", ".") & """")
+                    Dim valorItemImpuesto As Double = My_Formati(valorTotalConDr * Val("0." & Replace(Replace(Format(Iva2, "00.00"), ",", ""), ".", "")), decTot, 0)
+                    JStringDetails.Append("""tax_code"":""01"",""percent"":""" & PrepararMontosDBLparaDB(Iva2) & """,""tax_amount"":""" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, valorItemImpuesto, monedaherr), decTot, 0)).Replace(",", ".") & """,""taxable_amount"":""" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, valorTotalConDr, monedaherr), decTot, 0)).Replace(",", ".") & """")
 
                 ElseIf valorTableGrdM.Item(5, i).Value = DevTaxNameSTR(3) Then
-                    Dim valorItemImpuesto As Double = My_Formati(NuevoPrecio * Val("0." & Replace(Replace(Format(Iva3, "00.00"), ",", ""), ".", "")), decTot, 0)
-                    JStringDetails.Append("""tax_code"":""04"",""percent"":""" & PrepararMontosDBLparaDB(Iva3) & """,""tax_amount"":""" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, valorItemImpuesto, monedaherr), decTot, 0)).Replace(",", ".") & """,""taxable_amount"":""" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, NuevoPrecio, monedaherr), decTot, 0)).Replace(",", ".") & """")
+                    Dim valorItemImpuesto As Double = My_Formati(valorTotalConDr * Val("0." & Replace(Replace(Format(Iva3, "00.00"), ",", ""), ".", "")), decTot, 0)
+                    JStringDetails.Append("""tax_code"":""04"",""percent"":""" & PrepararMontosDBLparaDB(Iva3) & """,""tax_amount"":""" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, valorItemImpuesto, monedaherr), decTot, 0)).Replace(",", ".") & """,""taxable_amount"":""" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, valorTotalConDr, monedaherr), decTot, 0)).Replace(",", ".") & """")
 
                 End If
                 JStringDetails.Append("}]")
@@ -1310,7 +1310,7 @@ Public Class FctDig_emisionCo
 
         'Armando el JSON-AND
         datatojson.Append("{" & _
-                           JStringArm.ToString & JStringcust.ToString & JStringpay.ToString & JStringTaxes.ToString & JStringTotales.ToString & JStringDetails.ToString & "}")
+                           JStringArm.ToString & JStringcust.ToString & JStringpay.ToString & JStringDiscounts.ToString & JStringTaxes.ToString & JStringTotales.ToString & JStringDetails.ToString & "}")
 
         Dim ResultadoStr As String = PostComProcesar(Endpoin, datatojson.ToString, "Bearer " & TokenMainEmisionCO)
 
