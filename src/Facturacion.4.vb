@@ -192,6 +192,7 @@ Partial Public Class Facturacion
             If CDbl(objtt(0, ItemsImpresos).Value) > 0 Then
                 precio = objtt(3, ItemsImpresos).Value
                 Subtot = objtt(4, ItemsImpresos).Value
+                Font = New Font("Arial", Plt_Opciones(48), FontStyle.Regular)
                 If Plt_Opciones(30) = 1 Then ev.Graphics.DrawString(My_Formati(LTmonedaCH(LocalVmoneda1, precio, MonedaSe.ToString), decTot, 1), Font, Brushes.Black, Plt_Opciones(37), Cory, StrForm)
 
                 ' The extra currency columns appear only when the selected currency equals the
@@ -200,7 +201,6 @@ Partial Public Class Facturacion
                     If Plt_Opciones(12) = 1 Then ev.Graphics.DrawString(My_Formati(LTmonedaCH(DevMonedaValorcambioDeCobroDBL(Monex1.ToString), precio, Monex1.ToString), decTot, 1), Font, Brushes.Black, Plt_Opciones(14), Cory, StrForm)
                     If Plt_Opciones(13) = 1 Then ev.Graphics.DrawString(My_Formati(LTmonedaCH(DevMonedaValorcambioDeCobroDBL(Monex2.ToString), precio, Monex2.ToString), decTot, 1), Font, Brushes.Black, Plt_Opciones(15), Cory, StrForm)
                 End If
-                Font = New Font("Arial", Plt_Opciones(48), FontStyle.Regular)
                 If Plt_Opciones(31) = 1 Then ev.Graphics.DrawString(My_Formati(LTmonedaCH(LocalVmoneda1, Subtot, MonedaSe.ToString), decTot, 1), Font, Brushes.Black, Plt_Opciones(38), Cory, StrForm)
             End If
 
