@@ -633,6 +633,7 @@ Partial Public Class Facturacion
                     ' minus 50, so x is CorX plus 305.
                     Dim Cory3 As Integer = (ev.MarginBounds.Width + 60) / 2 - (X_ancho / 2)
                     ev.Graphics.DrawImage(ax.ReturnCodeBarCode128(PedNum1, False), (CorX) + Cory3, Cory, X_ancho, Y_alto)
+                    Cory += Y_alto
                 Catch ex As Exception
 
                 End Try
