@@ -469,6 +469,7 @@ Partial Public Class Facturacion
                 Cory += printFont.GetHeight(ev.Graphics)
                 printFont = New System.Drawing.Font("Arial", 8, FontStyle.Bold)
                 ev.Graphics.DrawString(FisMsgDynamic.ToString, printFont, Brushes.Black, 0, Cory)
+                Cory += printFont.GetHeight(ev.Graphics)
             End If
 
             Dim contE As Integer = 0
@@ -507,6 +508,7 @@ Partial Public Class Facturacion
                     Dim XinicioCodeBar As Integer = (XInicioMonedas / 2) - (AnchoCodeBar / 2)
 
                     ev.Graphics.DrawImage(ax.ReturnCodeBarCode128(PedNum1, False), CorX + XinicioCodeBar, Cory, AnchoCodeBar, AlturaCodeBar)
+                    Cory += AlturaCodeBar
                 Catch ex As Exception
                 End Try
 
