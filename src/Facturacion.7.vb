@@ -400,6 +400,7 @@ Partial Public Class Facturacion
                 Cory += printFont.GetHeight(ev.Graphics)
                 printFont = New Font("Arial", 8, FontStyle.Bold)
                 ev.Graphics.DrawString(FisMsgDynamic.ToString, printFont, Brushes.Black, 0, CFloat(Cory))
+                Cory += printFont.GetHeight(ev.Graphics)
             End If
 
             If MensajeEnFacturayNotas.ToString <> "" Then
@@ -431,6 +432,7 @@ Partial Public Class Facturacion
                     ' Any failure building or drawing the barcode is caught, and the ticket goes
                     ' on without it.
                     ev.Graphics.DrawImage(ax.ReturnCodeBarCode128(PedNum1, False), CorX + Wy, Cory, CInt(Wx), CInt(Hy))
+                    Cory += Hy
                 Catch ex As Exception
 
                 End Try
