@@ -304,12 +304,12 @@ Partial Public Class Facturacion
             Cory += saltoCar
 
             If Plt_Opciones(5) = 1 Then
-                fuente = New Font(prtFont, 6, FontStyle.Bold)
+                fuente = CambiarFuente(fuente, New Font(prtFont, 6, FontStyle.Bold))
                 ' This count is the number of rows only when printing started at index 0. For
                 ' example, rows 0–4 leave ItemsImpresos at 5.
                 ev.Graphics.DrawString("Total Items " & CStr(ItemsImpresos), fuente, Brushes.Black, CorX, Cory)
                 Cory += saltoCar
-                fuente = New Font(prtFont, 8, FontStyle.Regular)
+                fuente = CambiarFuente(fuente, New Font(prtFont, 8, FontStyle.Regular))
             End If
             'SUBTOTAL
             ev.Graphics.DrawString(Strings.Left("" & " SUB TOTAL " & Space(numeroCar - 15), numeroCar - 15) & Microsoft.VisualBasic.Strings.Right(Strings.Space(15) & My_Formati(montoSub, decTot, 1), 15), fuente, Brushes.Black, CorX, Cory)
@@ -387,7 +387,9 @@ Partial Public Class Facturacion
             If Plt_Opciones(1) = 1 Then
                 ' Payment methods are listed only when eTipoDoc is 0, even when option 1 is on.
                 If eTipoDoc = 0 Then
-                    ev.Graphics.DrawString(Strings.Left("Pagado en: " & MontosPagos1.ToString(), numeroCar), New Font(prtFont, 6, FontStyle.Bold), Brushes.Black, CorX, Cory)
+                    Using fuentePago As New Font(prtFont, 6, FontStyle.Bold)
+                        ev.Graphics.DrawString(Strings.Left("Pagado en: " & MontosPagos1.ToString(), numeroCar), fuentePago, Brushes.Black, CorX, Cory)
+                    End Using
                     Cory += saltoCar
                 End If
             End If
@@ -420,6 +422,7 @@ Partial Public Class Facturacion
                     Dim espacios As Integer = 20
                     Dim bitmaped As Image = ax.ReturnCodeBarCode128(PedNum1, False)
                     ev.Graphics.DrawImage(bitmaped, CorX + espacios, Cory, ancho, largo) 'This draw's the bar code.
+                    Cory += largo
                 Catch ex As Exception
                 End Try
             End If
@@ -454,6 +457,7 @@ Partial Public Class Facturacion
             ev.HasMorePages = False
 
         End If
+        fuente.Dispose()
 
     End Sub
 
