@@ -321,17 +321,18 @@ Partial Module ModMain
         retT = 0
         Dim nombredelacolumna As String = "corre" & secA
         ' There is no WHERE clause, so every row of correlos is incremented.
-        Dim PLUsSELECT = "UPDATE correlos SET " & nombredelacolumna & "=" & nombredelacolumna & "+1"
+        Dim PLUsSELECT = "UPDATE correlos SET " & nombredelacolumna & "=LAST_INSERT_ID(" & nombredelacolumna & "+1)"
         Try
             Using sqlConnectionBuscPro As New MySqlConnection(b.ToString)
                 sqlConnectionBuscPro.Open()
                 Dim scMasMas As MySqlCommand = New MySqlCommand(PLUsSELECT, sqlConnectionBuscPro)
                 scMasMas.ExecuteNonQuery()
+                ' The value is read back on the same connection, so it is the one this update
+                ' produced. Returns 0 when the update or the read fails.
+                scMasMas.CommandText = "SELECT LAST_INSERT_ID()"
+                retT = CInt(scMasMas.ExecuteScalar())
                 sqlConnectionBuscPro.Close()
             End Using
-            ' The value is read back on a new connection after the update, so it is whatever the
-            ' column holds at that moment. Returns 0 when the update or the read fails.
-            retT = LoadSecuencial_Numbers(iSec)
             Return retT
         Catch ex As Exception
             Return 0
@@ -514,7 +515,7 @@ Partial Module ModMain
                 Num2Text = "UN MILLON " & Num2Text(valueR Mod 1000000)
             Case Is < 1000000000000
                 ' Recursive calls receive whole numbers, so nested parts never add cents.
-                Num2Text = Num2Text(Int(CDbl(valueR) / 1000000)) & " MILLONES "
+                Num2Text = Num2Text(Int(CDbl(valueR) / 1000000)) & " MILLONES"
                 If CDbl(valueR) - Int(CDbl(valueR) / 1000000) * 1000000 <> 0 Then Num2Text = Num2Text & " " & Num2Text(CDbl(valueR) - Int(CDbl(valueR) / 1000000) * 1000000)
             Case 1000000000000
                 Num2Text = "UN BILLON"
