@@ -331,6 +331,7 @@ Public Class Lobby
                 db1.Rows.Clear()
 
                 Dim is2v As Boolean = False
+                lblinmuebles.Text = "Habitaciones Encontradas 0"
                 If MyData.Rows.Count > 0 Then
                     For i = 0 To MyData.Rows.Count - 1 'Inicia Listando reservas
                         Dim estaoc As Integer = Val(MyData.Rows(i).Item("hstatusbusy").ToString)
@@ -410,15 +411,15 @@ Public Class Lobby
     Private Sub Laccion1()
         If db1.Rows.Count = 0 Then Exit Sub
         If whoe = 1 Then 'con Habitaciones
-            ' In room mode, a column 11 value above 0 opens the reservation window with columns 2
-            ' and 11. Otherwise the room window opens for column 2.
+            ' In room mode, a column 11 value above 0 opens the reservation window with column 11.
+            ' Otherwise the room window opens for column 2.
             If Val(db1.Item(11, slrow).Value) > 0 Then 'Abre la cuenta de reservación
                 If FormIsOpenYet("ReservasNew") Then
                     MsgBox("¡Ya esta abierto el Módulo de Reservas!", vbExclamation, "Modulo en Uso")
                 Else
                     ' The labels are filled before Show, so the window already carries the ids
                     ' when it appears.
-                    ReservasNew.lblIdReservaMain.Text = Val(db1.Item(2, slrow).Value)
+                    ReservasNew.lblIdReservaMain.Text = Val(db1.Item(11, slrow).Value)
                     ReservasNew.lblCtaNroSelect.Text = Val(db1.Item(11, slrow).Value)
                     ReservasNew.MdiParent = Main
                     ReservasNew.Show()

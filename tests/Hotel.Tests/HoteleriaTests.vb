@@ -446,6 +446,22 @@ Public Class HoteleriaTests
     End Sub
 
     <Fact>
+    Public Sub LaHabitacionOcupadaAbreDesdeElLobbySuReserva()
+        Dim plan As Integer = HabitacionConPlan("LO-1", 1, 14, 10)
+        Dim idres As String = CStr(bd.Valor("select cidreserva from cuentavinc where cctaid=" & Reserva(1, 14, plan, Huesped("HUESPED OCUPADA", "LO900"), 1, 10, "LO-1")))
+        bd.Valor("UPDATE habitas SET hstatusbusy=1,hreserva=" & idres & " WHERE hcode='LO-1'")
+        Dim d As New Dialogos
+        d.Ejecutar(Sub()
+                       Ventanas.Main.btninicia.PerformClick()
+                       Ventanas.Lobby.HabitacionesToolStripMenuItem.PerformClick()
+                       Fila(Ventanas.Lobby.db1, 2, "LO-1")
+                       Clic(Ventanas.Lobby.db1)
+                       DobleClic(Ventanas.Lobby.db1)
+                   End Sub)
+        Assert.Equal(idres, Ventanas.ReservasNew.lblIdReservaMain.Text)
+    End Sub
+
+    <Fact>
     Public Sub PlanesGuardaElPlanEscritoEnLaFilaEnBlanco()
         Dim antes As Long = CLng(bd.Valor("select count(*) from planes"))
         Dim d As New Dialogos With {.OtraVentana = AddressOf Clave}
