@@ -92,9 +92,11 @@ Partial Public Class PagoNew
                         If My.Computer.FileSystem.FileExists(OFimage) = False Then
                             OFimage = DEfimage
                         End If
-                        ' Image.FromFile keeps the file open while the image is in use. If the
+                        ' The picture is copied so the file is closed at once. If the
                         ' image can't be read, the cell is left blank so the rest still loads.
-                        DbPagos.Rows(DbPagos.RowCount - 1).Cells(0).Value = Image.FromFile(OFimage)
+                        Using imgArchivo As Image = Image.FromFile(OFimage)
+                            DbPagos.Rows(DbPagos.RowCount - 1).Cells(0).Value = New Bitmap(imgArchivo)
+                        End Using
                     Catch ex As Exception
                         DbPagos.Rows(DbPagos.RowCount - 1).Cells(0).Value = Nothing
                     End Try
@@ -139,7 +141,9 @@ Partial Public Class PagoNew
             If My.Computer.FileSystem.FileExists(OFimage) = False Then
                 OFimage = DEfimage
             End If
-            DbPagos.Rows(DbPagos.RowCount - 1).Cells(0).Value = Image.FromFile(OFimage)
+            Using imgArchivo As Image = Image.FromFile(OFimage)
+                DbPagos.Rows(DbPagos.RowCount - 1).Cells(0).Value = New Bitmap(imgArchivo)
+            End Using
         Catch ex As Exception
             DbPagos.Rows(DbPagos.RowCount - 1).Cells(0).Value = Nothing
         End Try
