@@ -362,10 +362,7 @@ Partial Module ModMain
         If IMGNAME = Nothing Or UBICACIONsAVED = Nothing Then Exit Function
 
         '' SI TODOS LOS PARAMETROS ESTAN CORRECTOS, HACEMOS LO SIGUIENTE
-        Dim imagenx As System.Drawing.Bitmap
-        Using imagenOrigen As System.Drawing.Image = System.Drawing.Image.FromFile(IMGNAME)
-            imagenx = New System.Drawing.Bitmap(imagenOrigen)
-        End Using
+        Dim imagenx As System.Drawing.Bitmap = CargarImagenSinBloqueo(IMGNAME)
         Dim ancho_imag As Integer = ancho
         Dim alto_imag As Integer = alto
         'Creamos la imágen nueva

@@ -183,7 +183,10 @@ Partial Module ModMain
         PagoCtrlNew.lbllocalid.Text = idcustomer
         PagoCtrlNew.ShowDialog()
     End Sub
-    Private Function CargarImagenSinBloqueo(ruta As String) As Image
+    ''' <summary>
+    ''' A copy of the picture in a file, so that the file is closed at once and can be replaced.
+    ''' </summary>
+    Friend Function CargarImagenSinBloqueo(ruta As String) As Bitmap
         Using img As Image = Image.FromFile(ruta)
             Return New Bitmap(img)
         End Using

@@ -94,9 +94,7 @@ Partial Public Class PagoNew
                         End If
                         ' The picture is copied so the file is closed at once. If the
                         ' image can't be read, the cell is left blank so the rest still loads.
-                        Using imgArchivo As Image = Image.FromFile(OFimage)
-                            DbPagos.Rows(DbPagos.RowCount - 1).Cells(0).Value = New Bitmap(imgArchivo)
-                        End Using
+                        DbPagos.Rows(DbPagos.RowCount - 1).Cells(0).Value = CargarImagenSinBloqueo(OFimage)
                     Catch ex As Exception
                         DbPagos.Rows(DbPagos.RowCount - 1).Cells(0).Value = Nothing
                     End Try
@@ -141,9 +139,7 @@ Partial Public Class PagoNew
             If My.Computer.FileSystem.FileExists(OFimage) = False Then
                 OFimage = DEfimage
             End If
-            Using imgArchivo As Image = Image.FromFile(OFimage)
-                DbPagos.Rows(DbPagos.RowCount - 1).Cells(0).Value = New Bitmap(imgArchivo)
-            End Using
+            DbPagos.Rows(DbPagos.RowCount - 1).Cells(0).Value = CargarImagenSinBloqueo(OFimage)
         Catch ex As Exception
             DbPagos.Rows(DbPagos.RowCount - 1).Cells(0).Value = Nothing
         End Try
