@@ -2,6 +2,8 @@ Partial Public Class Pagos
     Inherits System.Windows.Forms.Form
 
 
+    Private FocoDireccion As Boolean = False
+
     Private Sub Pagos_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         lblpgo.BackColor = MyColorDordaBex
         Label24.BackColor = MyColorDordaBex
@@ -186,7 +188,7 @@ Partial Public Class Pagos
             If txtrifcaja.Text <> "" And txtnombrecaja.Text <> "" Then
                 TxtSearch.Text = txtrifcaja.Text
                 LockClientesAqui(False)
-                txtdircaja.Focus()
+                FocoDireccion = True
             Else
                 LockClientesAqui(True)
             End If
@@ -244,7 +246,12 @@ Partial Public Class Pagos
     Private Sub Pagos_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         ' Focus is set in Shown because controls are not yet visible during Load, and Focus has no
         ' effect on hidden controls.
-        btncash.Focus()
+        If FocoDireccion Then
+            FocoDireccion = False
+            txtdircaja.Focus()
+        Else
+            btncash.Focus()
+        End If
     End Sub
 
 
@@ -337,8 +344,8 @@ Partial Public Class Pagos
 
     Private Sub SeleccionarClienteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SeleccionarClienteToolStripMenuItem.Click
         listaClientes.chkopcion.Text = "Agregar Resultados a Pagos"
-        listaClientes.TextBox1.Focus()
         listaClientes.Show()
+        listaClientes.TextBox1.Focus()
     End Sub
 
     ''' <summary>
