@@ -536,11 +536,11 @@ Partial Public Class Pagos
     Private Sub Txtrifcaja_KeyPress(ByVal sender As Object,
     ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtrifcaja.KeyPress
         Select Case e.KeyChar
-            ' Allowed keys are digits, backspace, Enter, hyphen, A-Z and lowercase c-z. Lowercase
-            ' a and b fall to Case Else.
+            ' Allowed keys are digits, backspace, Enter, hyphen, A-Z and lowercase a-z. Anything
+            ' else falls to Case Else.
             Case "0" To "9", vbBack, vbCr, "-"
 
-            Case "c" To "z", "A" To "Z"
+            Case "a" To "z", "A" To "Z"
 
             Case Else
                 ' Replacing the character keeps the key from being typed.
