@@ -75,7 +75,7 @@ Public Class Prod_listados
             Case "231" : Return "ET|Etiopía|231|ETH"
             Case "246" : Return "FI|Finlandia|246|FIN"
             Case "242" : Return "FJ|Fiji|242|FJI"
-            Case "238" : Return "FK|Islas Malvinas|238|KLK"
+            Case "238" : Return "FK|Islas Malvinas|238|FLK"
             Case "583" : Return "FM|Micronesia|583|FSM"
             Case "234" : Return "FO|Islas Faroe|234|FRO"
             Case "250" : Return "FR|Francia|250|FRA"
@@ -209,7 +209,7 @@ Public Class Prod_listados
             Case "686" : Return "SN|Senegal|686|SEN"
             Case "706" : Return "SO|Somalia|706|SOM"
             Case "740" : Return "SR|Surinam|740|SUR"
-            Case "687" : Return "ST|Santo Tomé y Príncipe|678|STP"
+            Case "678" : Return "ST|Santo Tomé y Príncipe|678|STP"
             Case "222" : Return "SV|El Salvador|222|SLV"
             Case "760" : Return "SY|Siria|760|SYR"
             Case "748" : Return "SZ|Suazilandia|748|SWZ"
@@ -218,7 +218,7 @@ Public Class Prod_listados
             Case "260" : Return "TF|Territorios Australes Franceses|260|ATF"
             Case "768" : Return "TG|Togo|768|TGO"
             Case "764" : Return "TH|Tailandia|764|THA"
-            Case "834" : Return "TH|Tanzania|834|TZA"
+            Case "834" : Return "TZ|Tanzania|834|TZA"
             Case "762" : Return "TJ|Tayikistán|762|TJK"
             Case "772" : Return "TK|Tokelau|772|TKL"
             Case "626" : Return "TL|Timor-Leste|626|TLS"
@@ -414,10 +414,10 @@ Public Class Prod_listados
                 decimblme = "1500.15"
                 Premiumbase = True
             Case 226
-                locsimbol = "XAF"
+                locsimbol = "FCFA"
                 lbl_fiscalid1 = "NIF"
                 lbl_fiscalid2 = "IVA"
-                lncurrid = "FCFA"
+                lncurrid = "XAF"
                 LOCODCOUNTRYINT = "226"
                 andatey = "GUINEA ECUATORIAL"
                 locodcountry_ltr = "GQ"
@@ -567,13 +567,13 @@ Public Class Prod_listados
         cmbnmmp.Items.Add("COSTA RICA")
         cmbnmmp.Items.Add("ECUADOR")
         cmbnmmp.Items.Add("ESPAÑA")
-        cmbnmmp.Items.Add("ESTADOS UNIDOS")
+        cmbnmmp.Items.Add("ESTADOS UNIDOS DE AMERICA")
         cmbnmmp.Items.Add("GUINEA ECUATORIAL")
-        cmbnmmp.Items.Add("MÉXICO")
-        cmbnmmp.Items.Add("PANAMÁ")
-        cmbnmmp.Items.Add("PERÚ")
-        cmbnmmp.Items.Add("REPÚBLICA BOLIVARIANA DE VENEZUELA")
-        cmbnmmp.Items.Add("REPÚBLICA DOMINICANA")
+        cmbnmmp.Items.Add("MEXICO")
+        cmbnmmp.Items.Add("PANAMA")
+        cmbnmmp.Items.Add("PERU")
+        cmbnmmp.Items.Add("REPUBLICA BOLIVARIANA DE VENEZUELA")
+        cmbnmmp.Items.Add("REPUBLICA DOMINICANA")
     End Sub
     ''' <summary>
     ''' "No Definido" sits at index 0, ahead of the one listed reader.
