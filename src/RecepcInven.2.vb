@@ -127,7 +127,7 @@ Partial Public Class RecepcInven
     End Sub
 
     Private Sub db1_KeyPress(sender As Object, e As KeyPressEventArgs) Handles db1.KeyPress
-        If dbhistoric.Rows.Count = 0 Then Exit Sub
+        If db1.Rows.Count = 0 Then Exit Sub
         If e.KeyChar = Chr(13) Then Subhacer()
     End Sub
     Friend Sub SumaRecepción()
@@ -263,6 +263,8 @@ Partial Public Class RecepcInven
                 End If
                 If GuardaRecepcCompraAqui(0) Then
                     MsgBox("¡Recepción Guardada Satisfactoriamente!", MsgBoxStyle.Information, "Recepción en Proceso almacenada")
+                Else
+                    Exit Sub
                 End If
             End If
         End If
