@@ -220,9 +220,13 @@ Partial Public Class RecepcInven
                     CN_Close(CoN)
                 Catch ex As Exception
                     MyCommand.Parameters.Clear()
-                    ' An update error is caught here, and the receipt file below is still written.
+                    ' An update error is caught here, and the receipt file below is not written.
                     CN_Close(CoN)
+                    MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
+                    Return False
                 End Try
+            Else
+                Return False
             End If
         End If
         ' The field order here is the contract with AbrirRecepciones, which reads number, receipt
@@ -381,7 +385,7 @@ Partial Public Class RecepcInven
                 MsgBox("Archivo Exportado Satisfactoriamente", MsgBoxStyle.Information, "Proceso Satisfactorio")
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
         End Try
     End Sub
 
@@ -396,7 +400,7 @@ Partial Public Class RecepcInven
     End Sub
 
     Function ListadodeRecepciones(bfind As String, opcbuscas As String, nkey As Short) As Boolean
-        ' Rows are added in the order date, number, name, RIF, supplier ID, currency, status and
+        ' Rows are added in the order date, number, name, RIF, supplier ID, status, currency and
         ' document type.
         dbhistoric.Rows.Clear() : dbhistoric.Columns.Clear()
         dbhistoric.Columns.Add(0, "Fecha Recepción")
@@ -451,7 +455,7 @@ Partial Public Class RecepcInven
                 Dim I As Integer
                 For I = 0 To MyData.Rows.Count - 1
                     Dim nStatusOC As Short = Val(MyData.Rows(I).Item("ostatus").ToString)
-                    dbhistoric.Rows.Add(FechaFormatedCustomFromYMD(MyData.Rows(I).Item("odate").ToString), MyData.Rows(I).Item("oidlist").ToString.ToUpper, MyData.Rows(I).Item("onombreprov").ToString.ToUpper, Replace(MyData.Rows(I).Item("orifprov").ToString, "-", ""), MyData.Rows(I).Item("oidprov").ToString, MyData.Rows(I).Item("omoneda").ToString, nStatusOC, MyData.Rows(I).Item("oidea").ToString)
+                    dbhistoric.Rows.Add(FechaFormatedCustomFromYMD(MyData.Rows(I).Item("odate").ToString), MyData.Rows(I).Item("oidlist").ToString.ToUpper, MyData.Rows(I).Item("onombreprov").ToString.ToUpper, Replace(MyData.Rows(I).Item("orifprov").ToString, "-", ""), MyData.Rows(I).Item("oidprov").ToString, nStatusOC, MyData.Rows(I).Item("omoneda").ToString, MyData.Rows(I).Item("oidea").ToString)
                     ' Colours: 2 is light green, 3 light yellow and 4 light blue. Other statuses
                     ' keep the default.
                     If nStatusOC = 2 Then

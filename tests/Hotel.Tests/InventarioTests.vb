@@ -799,6 +799,25 @@ Public Class InventarioTests
         Assert.Contains(d.Mensajes, Function(m) m.Contains("encontrado en el Inventario mas no en la Orden de compra"))
     End Sub
     <Fact>
+    Public Sub ListaDeRecepcionesMuestraSuStatusYLaAbreEnSuMoneda()
+        bd.Valor("INSERT INTO ordencyr(otipo,oidlist,odate,onombreprov,omoneda,ostatus) VALUES(1,'9701','2024-01-02','PROVEEDOR LR','0',2)")
+        Dim rc As RecepcInven = Abrir(Of RecepcInven)(Ventanas.Main.RecepciónDeMercancíaToolStripMenuItem)
+        Dim fila As DataGridViewRow = rc.dbhistoric.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(1).Value) = "9701")
+        Dim status As DataGridViewColumn = rc.dbhistoric.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.HeaderText = "Status")
+        Assert.True(status.Visible)
+        Assert.Equal("2", CStr(fila.Cells(status.Index).Value))
+        ' Opened from the list, the reception takes its own currency (its file is not there).
+        rc.dbhistoric.CurrentCell = fila.Cells(1)
+        rc.LblMonedaOrden.Text = ""
+        Dim d As New Dialogos
+        d.Ejecutar(Sub()
+                       Clic(rc.dbhistoric)
+                       DobleClic(rc.dbhistoric)
+                   End Sub)
+        Assert.Equal(Mone.ToString, rc.LblMonedaOrden.Text)
+    End Sub
+
+    <Fact>
     Public Sub EnviarProductosALasBalanzasAbreSuListaConLosModelosQueAtiende()
         Dim antes As Boolean = hCodiBool
         Try
