@@ -192,7 +192,7 @@ Public Class Renovar
             Dim feee As Integer
             ' The reservation-list update runs only after the prereserv update succeeds, and the
             ' window stays open if that first update fails.
-            If ChangueStatusProcessRenoval(Val(lblidcta.Text), lblfsalida.Text, lblhsalida.Text) Then
+            If ChangueStatusProcessRenoval(Val(lblidcta.Text), lblfsalida.Text, lblhorarenovada.Text) Then
                 Dim lolo As String = "Update reservlstin set pdatefinish='" & FechaDateTimeYYYYMMDDHHmmSS(date2.Value) & "',pnoche=" & Val(lblnoches.Text) & " where pidpresereva=" & Val(lblidcta.Text) & ";"
                 If CrearVarios(lolo, 1) Then feee = feee + 1
                 Me.Close()
