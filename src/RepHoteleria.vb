@@ -172,8 +172,7 @@ Public Class RepHoteleria
             lblsumaReportes.Text = CStr(Db1.RowCount)
             Return hay
         Catch ex As Exception
-            CN_Close(CoN)
-            Return False
+            Return ReporteFallido(ex, "Habitaciones Encontradas")
         End Try
     End Function
     ''' <summary>
@@ -236,8 +235,8 @@ Public Class RepHoteleria
                 For pos = 0 To MyData.Rows.Count - 1
                     Dim columnas(8) As String
                     ' A NULL date comes back as empty text, so CDate throws and the Catch ends the
-                    ' whole report with False. Rows already added stay in the grid, and the
-                    ' counter labels keep their previous text.
+                    ' whole report with False, clearing the grid and the counter and showing the
+                    ' error.
                     Dim FechaInDate As Date = CDate(MyData.Rows(pos).Item("hfecharegistro").ToString)
                     Dim FechaOutDate As Date = CDate(MyData.Rows(pos).Item("hfechasalida").ToString)
                     columnas(0) = MyData.Rows(pos).Item("hnombre").ToString
@@ -261,8 +260,7 @@ Public Class RepHoteleria
             lblsumaReportes.Text = CStr(Db1.RowCount)
             Return hay
         Catch ex As Exception
-            CN_Close(CoN)
-            Return False
+            Return ReporteFallido(ex, "Huéspedes Encontrados")
         End Try
     End Function
     ''' <summary>
@@ -356,8 +354,7 @@ Public Class RepHoteleria
             lblsumaReportes.Text = CStr(Db1.RowCount)
             Return hay
         Catch ex As Exception
-            CN_Close(CoN)
-            Return False
+            Return ReporteFallido(ex, "Huéspedes Encontrados")
         End Try
     End Function
     ''' <summary>
@@ -481,9 +478,7 @@ Public Class RepHoteleria
             End If
             Return hay
         Catch ex As Exception
-
-            CN_Close(CoN)
-            Return False
+            Return ReporteFallido(ex, "Habitaciones y Cuentas Encontradas")
         End Try
     End Function
     Private Function ListarHuespedesPorSalir(ByVal leOrden As Byte, ByVal fechaInicio As String, ByVal fechaFin As String) As Boolean
@@ -597,9 +592,7 @@ Public Class RepHoteleria
             End If
             Return hay
         Catch ex As Exception
-
-            CN_Close(CoN)
-            Return False
+            Return ReporteFallido(ex, "Salidas Pendientes")
         End Try
     End Function
     Private Function ListarHuespedesPorLlegar(ByVal leOrden As Byte, ByVal fechaInicio As String, ByVal fechaFin As String) As Boolean
@@ -719,9 +712,7 @@ Public Class RepHoteleria
             End If
             Return hay
         Catch ex As Exception
-
-            CN_Close(CoN)
-            Return False
+            Return ReporteFallido(ex, If(leOrden = 1, "Salidas", "Entradas") & " Pendientes")
         End Try
     End Function
     ''' <summary>
@@ -826,8 +817,7 @@ Public Class RepHoteleria
             lblsumaReportes.Text = CStr(Db1.RowCount)
             Return Hay
         Catch ex As Exception
-            CN_Close(CoN)
-            Return False
+            Return ReporteFallido(ex, "Reservas Encontradas")
         End Try
     End Function
     Private Function ListarHuespedesOcupacion(ByVal leOrden As Byte, ByVal fechaInicio As String, ByVal fechaFin As String) As Boolean
@@ -938,9 +928,20 @@ Public Class RepHoteleria
             End If
             Return hay
         Catch ex As Exception
-            CN_Close(CoN)
-            Return False
+            Return ReporteFallido(ex, "Habitaciones y Cuentas Encontradas")
         End Try
+    End Function
+
+    ''' <summary>
+    ''' A failed report leaves no partial rows or stale counter behind and tells the user why.
+    ''' </summary>
+    Private Function ReporteFallido(ByVal ex As Exception, ByVal titulo As String) As Boolean
+        CN_Close(CoN)
+        Db1.Rows.Clear()
+        Label28.Text = titulo
+        lblsumaReportes.Text = CStr(Db1.RowCount)
+        MsgBox("Imposible generar el reporte: " & ex.Message, MsgBoxStyle.Exclamation, "Reporte")
+        Return False
     End Function
 
     Private Sub TlBuscar_Click(sender As Object, e As EventArgs) Handles TlBuscar.Click
