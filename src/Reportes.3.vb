@@ -1015,7 +1015,7 @@ Partial Public Class Reportes
                     ReporteGerencialInventarioAll(ngrr)
                 Else
                     MsgBox("Este reporte solo aplica al dia de hoy o mensual, no disponible para dias anteriores", MsgBoxStyle.Exclamation, "Reporte fuera de fecha")
-                    ngobs = False
+                    Return False
                 End If
                 If aloma.Rep_GerencialInventarioAll(ngrr) Then
                     web1.MdiParent = Main
@@ -1067,6 +1067,8 @@ Partial Public Class Reportes
                 If listasimple.PrepararListados(12) Then
                     listasimple.ShowDialog()
                     If yumanyitemp = "" Then esok = False
+                Else
+                    esok = False
                 End If
                 If esok Then
                     Dim dias = Format(fecha1.Day, "00") + "-" + Format(fecha1.Month, "00") + "-" + CStr(fecha1.Year)
@@ -1094,6 +1096,8 @@ Partial Public Class Reportes
                 If listasimple.PrepararListados(9) Then
                     listasimple.ShowDialog()
                     If yumanyitemp = "" Then esok = False
+                Else
+                    esok = False
                 End If
                 If esok Then
                     Dim dias = Format(fecha1.Day, "00") + "-" + Format(fecha1.Month, "00") + "-" + CStr(fecha1.Year)
@@ -1168,6 +1172,8 @@ Partial Public Class Reportes
                 If listasimple.PrepararListados(12) Then
                     listasimple.ShowDialog()
                     If yumanyitemp = "" Then esok = False
+                Else
+                    esok = False
                 End If
                 If esok Then
                     Dim prepespcial As New Espreports
@@ -1790,12 +1796,12 @@ Partial Public Class Reportes
                 Dim c9 As String = Format(fecha1.Day, "00") + "-" + Format(fecha1.Month, "00") + "-" + CStr(fecha1.Year)
                 Dim c7 As String = Format(fecha2.Day, "00") + "-" + Format(fecha2.Month, "00") + "-" + CStr(fecha2.Year)
                 yumanyitemp = ""
-                If FormIsOpenYet("Busqueda") Then ngobs = False
+                If FormIsOpenYet("Busqueda") Then Return False
                 Busqueda.lblllamada.Text = "hist1"
                 Busqueda.Tladd.Enabled = True
                 Busqueda.TextBox1.Focus()
                 Busqueda.ShowDialog()
-                If yumanyitemp = "" Then ngobs = False
+                If yumanyitemp = "" Then Return False
                 If aloma.Inf_ProductoVendidoenRango(CStr(fecha1), CStr(fecha2), yumanyitemp, Mone.ToString) Then
                     Lreports.lbltitulor.Text = lbltitulo.Text
                     Lreports.MdiParent = Main
