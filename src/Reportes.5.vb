@@ -97,12 +97,6 @@ Partial Public Class Reportes
             x = x + 1
 
             LvReportes.Items.Add("Servicios Cobrados para mesoneros en Mesas y Barras", Imglvl)
-            LvReportes.Items(x).SubItems.Add(118)
-            LvReportes.Items(x).SubItems.Add("Muestra el listado de operaciones de Servicios cobrados sobre mesas y barras")
-            LvReportes.Items(x).SubItems.Add("1")
-            x = x + 1
-
-            LvReportes.Items.Add("Servicios Cobrados para mesoneros en Mesas y Barras", Imglvl)
             LvReportes.Items(x).SubItems.Add(119)
             LvReportes.Items(x).SubItems.Add("Muestra el listado de operaciones de Servicios cobrados sobre mesas y barras")
             LvReportes.Items(x).SubItems.Add("1")
