@@ -316,11 +316,13 @@ Partial Public Class Reservaciones
             End If
             CN_Close(CoN)
             lblmonereserv.Text = LblmonedaProceso.Text
-            ' Totals are recomputed only after a successful load. On an error, the grid keeps
-            ' whatever rows were added before the failure.
+            ' Totals are recomputed after the load. On an error, the grid keeps whatever rows
+            ' were added before the failure, the totals are recomputed from them and the user is told.
             SumarCuentas()
         Catch ex As Exception
             CN_Close(CoN)
+            SumarCuentas()
+            MsgBox("¡Ha ocurrido un Error al cargar las Habitaciones de la Reservación!" & vbCrLf & ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
 
