@@ -21,21 +21,21 @@ Partial Public Class Reservaciones
             MsgBox("¡No puede incluir mas habitaciones de las requeridas!", MsgBoxStyle.Exclamation, "Las habitaciones incluidas superan las requeridas")
         Else
             If Toacc = 0 Then 'NUEVO
-                If CrearVarios("insert into prereserv(prdatersv,prchin,prchout,prhin,prhout,prnoches,prnrohabita,pradultos,prkids,prextras,prcicliente,pridcliente,prname,pridencliente,prdir,prtelecliente,premailcliente," & _
+                If CrearVarios(Replace("insert into prereserv(prdatersv,prchin,prchout,prhin,prhout,prnoches,prnrohabita,pradultos,prkids,prextras,prcicliente,pridcliente,prname,pridencliente,prdir,prtelecliente,premailcliente," & _
                    "prprcihuesped,pridhuesped,pridenhuesped,prnamehuesped,prtelehuesped,premailhuesped,prtotal,prmon1,prabono,protrmoneda,prfully,pcarro,pridreservaantes,prstatus,prcheck,prcampo,prfct,printerno,pruser,
             prlprocedencia,praerolinea,prflynumb,prambitofly,prhorafly,prtrasportahotel,prequipaje) values('" & FechaFormatedYMD(Main.lblfecaja.Text) & "','" & FechaFormatedYMD(date1.Value) & "','" & FechaFormatedYMD(date2.Value) & "','" & Replace(Replace(txthoraingreso.Text, "'", ""), ":", "") & "','" & Replace(Replace(txthorasalida.Text, "'", ""), ":", "") & "'," & Val(lbltnoches.Text) & "," & Val(nhabitaciones.Value) & "," & Val(nadultos.Value) & "," & Val(nkids.Value) & ",'" &
                    Replace(txtextras.Text.ToUpper, "'", "´") & "','" & Replace(txtci.Text.ToUpper, "'", "´") & "'," & Val(lblidclienteA.Text) & ",'" & Replace(txtnombre.Text, "'", "´") & "'," & Esther.DevIdentificaINT(cmbidentifica.Text) & ",'" & Replace(Strings.Left(txtdir.Text, 100), "'", "") & "','" & Replace(txttelcliente.Text, "'", "") & "','" & Replace(txtemailcliente.Text, "'", "") & "','" &
                    Replace(txtcihuesped.Text, "'", "") & "'," & Val(lblidclienteB.Text) & "," & Esther.DevIdentificaINT(cmbidentifichuesped.Text) & ",'" & Replace(txtnhuesped.Text, "'", "") & "','" & Replace(txttel.Text, "'", "") & "','" & Replace(txtemail.Text, "'", "") & "'," & PrepararMontosDBLparaDB(0) & "," & (DevMonedaID(LblmonedaProceso.Text)) & "," & PrepararMontosDBLparaDB(0) & "," & 0 & ",0," & 0 & "," & 0 & "," & 1 & "," & 0 & "," & Val(lblaquienfactura.Text) & "," & 0 & "," & 0 & ",'" & UsuarioEnMemoriaTemporal & "','" &
-                   Replace(txtprocedencia.Text, "'", "") & "','" & Replace(txtaerolinea.Text, "'", "") & "','" & Replace(txtfynumber.Text, "'", "") & "'," & Amor.AmbitoFlyINT(cmbambitofly.Text) & ",'" & Replace(txthoravuelo.Text, "'", "") & "','" & Replace(txttransportehotel.Text, "'", "") & "','" & Replace(txtequipaje.Text, "'", "") & "');", 0) = False Then Exit Sub
+                   Replace(txtprocedencia.Text, "'", "") & "','" & Replace(txtaerolinea.Text, "'", "") & "','" & Replace(txtfynumber.Text, "'", "") & "'," & Amor.AmbitoFlyINT(cmbambitofly.Text) & ",'" & Replace(txthoravuelo.Text, "'", "") & "','" & Replace(txttransportehotel.Text, "'", "") & "','" & Replace(txtequipaje.Text, "'", "") & "');", "\", "\\"), 0) = False Then Exit Sub
 
                 MsgBox("¡Reservación Creada Satisfactoriamente!", MsgBoxStyle.Information, "Reservación Preparada")
                 lblidreserva.Text = ObtenerUltimoIDdeloqueSEACreado("prid", "prereserv") 'PARA REFRESCAR LA VARIABLE LOCAL
             ElseIf Toacc = 1 Then
-                If CrearVarios("Update prereserv Set prchin='" & FechaFormatedYMD(date1.Value) & "',prchout='" & FechaFormatedYMD(date2.Value) & "',prhin='" & Replace(Replace(txthoraingreso.Text, "'", ""), ":", "") & "',prhout='" & Replace(Replace(txthorasalida.Text, "'", ""), ":", "") & "',prnoches=" & (Val(lbltnoches.Text)) & ",prnrohabita=" & (Val(nhabitaciones.Value)) & ",pradultos=" & (Val(nadultos.Value)) & ",prkids=" & (Val(nkids.Value)) & ",prextras='" &
+                If CrearVarios(Replace("Update prereserv Set prchin='" & FechaFormatedYMD(date1.Value) & "',prchout='" & FechaFormatedYMD(date2.Value) & "',prhin='" & Replace(Replace(txthoraingreso.Text, "'", ""), ":", "") & "',prhout='" & Replace(Replace(txthorasalida.Text, "'", ""), ":", "") & "',prnoches=" & (Val(lbltnoches.Text)) & ",prnrohabita=" & (Val(nhabitaciones.Value)) & ",pradultos=" & (Val(nadultos.Value)) & ",prkids=" & (Val(nkids.Value)) & ",prextras='" &
                    Replace(txtextras.Text.ToUpper, "'", "´") & "',prcicliente='" & Replace(txtci.Text.ToUpper, "'", "´") & "',pridcliente=" & (Val(lblidclienteA.Text)) & ",prname='" & Replace(txtnombre.Text, "'", "´") & "',pridencliente=" & Esther.DevIdentificaINT(cmbidentifica.Text) & ",prdir='" & Replace(txtdir.Text, "'", "") & "',prtelecliente='" & Replace(txttelcliente.Text, "'", "") & "',premailcliente='" & Replace(txtemailcliente.Text, "'", "") & "',prprcihuesped='" &
                    Replace(txtcihuesped.Text, "'", "") & "',pridhuesped=" & (Val(lblidclienteB.Text)) & ",pridenhuesped=" & Esther.DevIdentificaINT(cmbidentifichuesped.Text) & ",prnamehuesped='" & Replace(txtnhuesped.Text, "'", "") & "',prtelehuesped='" & Replace(txttel.Text, "'", "") & "',premailhuesped='" & Replace(txtemail.Text, "'", "") & "',prmon1=" & (DevMonedaID(LblmonedaProceso.Text)) & ",prfully=0" &
                    ",pcarro=" & 0 & ",pridreservaantes=" & 0 & ",prstatus=" & 1 & ",prcheck=" & 0 & ",prcampo=" & (Val(lblaquienfactura.Text)) & ",prfct=" & 0 & ",printerno=" & 0 & ",pruser='" & UsuarioEnMemoriaTemporal & "',prlprocedencia='" & Replace(txtprocedencia.Text, "'", "") & "',praerolinea='" & Replace(txtaerolinea.Text, "'", "") & "',prflynumb='" & Replace(txtfynumber.Text, "'", "") &
-                   "',prambitofly=" & (Amor.AmbitoFlyINT(cmbambitofly.Text)) & ",prhorafly='" & Replace(txthoravuelo.Text, "'", "") & "',prtrasportahotel='" & Replace(txttransportehotel.Text, "'", "") & "',prequipaje='" & Replace(txtequipaje.Text, "'", "") & "' where prid=" & lblidreserva.Text & ";", 0) Then
+                   "',prambitofly=" & (Amor.AmbitoFlyINT(cmbambitofly.Text)) & ",prhorafly='" & Replace(txthoravuelo.Text, "'", "") & "',prtrasportahotel='" & Replace(txttransportehotel.Text, "'", "") & "',prequipaje='" & Replace(txtequipaje.Text, "'", "") & "' where prid=" & lblidreserva.Text & ";", "\", "\\"), 0) Then
                     MsgBox("¡Reservación Modificada Satisfactoriamente!", MsgBoxStyle.Information, "Reservaciones modificadas")
                 Else
                     Exit Sub
@@ -134,6 +134,7 @@ Partial Public Class Reservaciones
             Return X
         Catch ex As Exception
             CN_Close(CoN)
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Reservaciones")
             Return False
         End Try
     End Function

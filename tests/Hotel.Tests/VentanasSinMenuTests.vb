@@ -147,6 +147,22 @@ Public Class VentanasSinMenuTests
         Assert.Equal(1, Ventanas.AdminProceso.ObtieneReservasFecha(CStr(d.AddDays(1)), CStr(d.AddDays(5)), 7, 17))
     End Sub
     <Fact>
+    Public Sub ReservacionesGuardaLaDireccionQueTerminaEnBarraInvertida()
+        Dim r As Reservaciones = Ventanas.Reservaciones
+        Dim d As New Dialogos
+        d.Ejecutar(Sub()
+                       r.Show()
+                       r.tlnew.PerformClick()
+                       r.date2.Value = r.date1.Value.AddDays(1)
+                       r.txtnombre.Text = "CLIENTE BARRA"
+                       r.txtdir.Text = "CALLE 5\"
+                       r.txtnhuesped.Text = "HUESPED BARRA"
+                       r.tlsave.PerformClick()
+                   End Sub)
+        Assert.Contains("¡Reservación Creada Satisfactoriamente!", d.Mensajes)
+        Assert.Equal("CALLE 5\|HUESPED BARRA", CStr(bd.Valor("select concat_ws('|',prdir,prnamehuesped) from prereserv where prid=" & r.lblidreserva.Text)))
+    End Sub
+    <Fact>
     Public Sub PagosCobraLaVentaQueLeDaVentasYLaEmiteFacturadaAMano()
         bd.Valor("INSERT INTO productos(pcode,pdescribe,pventa1,piva,pexiste,pcosto,pmedida,pdepartamento) VALUES('VS-PLATO','PLATO VS',115,1,10,40,'UND','COMIDAS')")
         ' This station may invoice (by hand, no printer needed).
