@@ -128,7 +128,7 @@ Partial Public Class Reservaciones
         ' second line is clipped.
         Dim rec1_ As New Rectangle(TX2 + 160, fila, ev.MarginBounds.Width - TX2, printFont1.GetHeight(ev.Graphics) * 2)
         ev.Graphics.DrawString(UCase(txtdir.Text), printFont1, Brushes.Black, rec1_)
-        fila = fila + printFont1.GetHeight(ev.Graphics) + 4
+        fila = fila + (printFont1.GetHeight(ev.Graphics) * 2) + 4
 
         filnea2 = fila
         ev.Graphics.DrawLine(Pens.Gray, TX2 + 155, fillinea, TX2 + 155, filnea2)
