@@ -33,7 +33,7 @@ Partial Public Class Reservaciones
             End If
 
 
-            MinTiempoEX_As_String = date1.Value & " " & Format(Microsoft.VisualBasic.TimeOfDay, "HH:mm:ss")
+            MinTiempoEX_As_String = date1.Value.ToShortDateString & " " & Format(Microsoft.VisualBasic.TimeOfDay, "HH:mm:ss")
 
             ' minutesum is added in hours, not minutes. If the current time is 22:00 and minutesum
             ' is 3, obj falls at 01:00 on the next day, and date2 moves to that day.
@@ -277,6 +277,8 @@ Partial Public Class Reservaciones
                 ' totals are summed.
                 If SiGroupMathProdutcs = True Then ReordenarRowsVentas(dbservicios)
                 Reg = True
+            Else
+                CN_Close(CoN)
             End If
             SumarCuentas()
             Return Reg
