@@ -139,12 +139,14 @@ Partial Public Class ReservasNew
 
             End If
             CN_Close(CoN)
-            ' Totals are recalculated only after a complete load. The catch path skips this call.
+            ' Totals are recalculated after a complete load, and again in the catch path.
             SumarCuentasDone()
 
 
         Catch ex As Exception
             CN_Close(CoN)
+            SumarCuentasDone()
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
 
@@ -221,6 +223,8 @@ Partial Public Class ReservasNew
 
         Catch ex As Exception
             CN_Close(CoN)
+            SumarHabitaciones()
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
 
@@ -479,6 +483,7 @@ Partial Public Class ReservasNew
         bfind = Replace(Trim(bfind), ".", "")
         bfind = Replace(bfind, "-", "")
 
+        LimpiarTitular()
         Dim MyData = ObtenerDatosHuespeden1Linea(bfind, op)
 
         Try
