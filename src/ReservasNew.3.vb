@@ -185,6 +185,10 @@ Partial Public Class ReservasNew
                 Return Si_esta
             Catch ex As Exception
                 CN_Close(CoN)
+                PnlReserva.Enabled = False
+                PnlCuentas.Enabled = False
+                TlEdit.Enabled = False
+                MsgBox(ex.Message, MsgBoxStyle.Critical)
                 Return Nothing
             End Try
         End If
@@ -243,15 +247,14 @@ Partial Public Class ReservasNew
             ' index 0 of each list.
             lblStatus.Text = Amor.StatusReservacSTR(Val(MyData.Rows(0)("prstatus").ToString))
             cmbestadia.Text = Amor.EstadiasSTR(Val(MyData.Rows(0)("printerno").ToString))
-            ' The date is turned into a string and parsed back under the current culture. The
-            ' "dd/MM/yyyy" text given to dateIn and dateOut therefore only round-trips when that
-            ' culture reads the day first.
-            Dim myFecha As Date = MyData.Rows(0)("prdatersv").ToString
+            ' The stored dates are taken as Date values, and dateIn and dateOut receive them
+            ' directly, so no text is parsed under the current culture.
+            Dim myFecha As Date = CDate(MyData.Rows(0)("prdatersv"))
             lblFechaReserva.Text = myFecha.ToString("dd/MM/yyyy HH:mm:ss")
-            myFecha = MyData.Rows(0)("prchin").ToString
-            dateIn.Value = myFecha.ToString("dd/MM/yyyy HH:mm:ss")
-            myFecha = MyData.Rows(0)("prchout").ToString
-            dateOut.Value = myFecha.ToString("dd/MM/yyyy HH:mm:ss")
+            myFecha = CDate(MyData.Rows(0)("prchin"))
+            dateIn.Value = myFecha
+            myFecha = CDate(MyData.Rows(0)("prchout"))
+            dateOut.Value = myFecha
             lbltnoches.Text = Val(MyData.Rows(0)("prfct").ToString)
             ' NumericUpDown.Value throws when a stored count is outside the control's
             ' Minimum/Maximum. The error ends in the Catch of FindReservaLocal, so the search
