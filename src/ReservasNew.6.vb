@@ -89,8 +89,8 @@ Partial Public Class ReservasNew
             ' fails.
             idCuenta = ObtenerCuentasVincReciclada()
             If Inst_AddEdit_CuentasVincNew(idCuenta, Val(lblIdReservaMain.Text), lblFechaReserva.Text, lblIngreso.Text, lblSalida.Text, TiposHabitacionesINT(cmbtipo.Text), CategoriasHabitacionesINT(cmbnrocamas.Text), Val(lblidplan.Text), Val(lbltnoches.Text), nroHab, 0, Val(lblidHuspedorCustomer.Text), DevMonedaID(Nmoneda), ctasacambio, Ntotal, 0, nPrecioUni, 0, EstadiasINT(cmbestadia.Text), niva, CustomerOrHuespedByte(cmbCustomerorHuesped.Text), Val(nadultos.Value), Val(nkids.Value), Val(ninfantes.Value), False) Then
-                ' The id read back here is the one the reservation room line is linked to.
-                Dim IdCta As Integer = ObtenerUltimoIDdeloqueSEACreado("cctaid", "cuentavinc")
+                ' The reused id, or else the id read back here, is the one the reservation room line is linked to.
+                Dim IdCta As Integer = If(idCuenta > 0, idCuenta, ObtenerUltimoIDdeloqueSEACreado("cctaid", "cuentavinc"))
                 AddOrEditHabitacInReservaNew(False, Val(lblIdReservaMain.Text), IdCta, nroHab, lblIngreso.Text, lblSalida.Text, TiposHabitacionesINT(cmbtipo.Text), CategoriasHabitacionesINT(cmbnrocamas.Text), EstadiasINT(cmbestadia.Text), 0)
             End If
         Next
@@ -264,7 +264,7 @@ Partial Public Class ReservasNew
                 Dim esInfo As Boolean = False
 
                 ' Only grid rows of the same type and category count, and only when the start or
-                ' end date falls within that row's occupied nights.
+                ' end date falls within that row's occupied nights, or the stay spans them.
                 If (TiposHabitacionesINT(dbreser.Item(1, i).Value) = ntipo And CategoriasHabitacionesINT(dbreser.Item(2, i).Value) = nplan) Then
                     ' Check-out day is not an occupied night. For example, in 10 and out 13
                     ' occupies nights 10, 11 and 12.
@@ -273,6 +273,8 @@ Partial Public Class ReservasNew
                     If (fechaInicio >= fechaCheckIN And fechaInicio <= fechaTemporal) Then
                         esInfo = True
                     ElseIf (fechaFin >= fechaCheckIN And fechaFin <= fechaTemporal) Then
+                        esInfo = True
+                    ElseIf (fechaInicio < fechaCheckIN And fechaFin > fechaTemporal) Then
                         esInfo = True
                     Else
                         esInfo = False

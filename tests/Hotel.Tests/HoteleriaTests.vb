@@ -161,6 +161,26 @@ Public Class HoteleriaTests
     End Sub
 
     <Fact>
+    Public Sub LaHabitacionIncluidaQuedaEnlazadaALaCuentaLiberadaQueSeReusa()
+        ' A freed account, then a newer one, so the last created id is not the reused one.
+        bd.Valor("INSERT INTO cuentavinc(cidreserva,ctotcuenta,ctipo,ccate) VALUES(0,0,0,0)")
+        bd.Valor("INSERT INTO cuentavinc(cidreserva,ctotcuenta,ctipo,ccate) VALUES(9906,5,1,1)")
+        Dim r As New ReservasNew
+        Dim d As New Dialogos
+        d.Ejecutar(Sub()
+                       r.Show()
+                       r.dateIn.Value = Today
+                       r.dateOut.Value = Today.AddDays(1)
+                       r.Calcularnoches()
+                       r.lblIdReservaMain.Text = "9905"
+                       r.lblSub.Text = "10"
+                       r.AddItem("", 1, 10, 10, r.lblMonedaFact.Text, 1, 0, 1)
+                   End Sub)
+        Assert.Equal(bd.Valor("select cctaid from cuentavinc where cidreserva=9905"), bd.Valor("select pidcuenta from reservlstin where pidpresereva=9905"))
+        r.Close()
+    End Sub
+
+    <Fact>
     Public Sub ElCheckInOcupaLaHabitacionYHospedaAlHuesped()
         Dim plan As Integer = HabitacionConPlan("CI-1", 1, 4, 30)
         Dim idh As Integer = Huesped("HUESPED CHECKIN", "CI300")
