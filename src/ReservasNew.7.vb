@@ -226,7 +226,7 @@ Partial Public Class ReservasNew
             End If
             DFactureAnswerSTR.Length = 0
             If AbonoGeneral <= 0 Then
-                MsgBox("¡El Monto del Adelanto:" & My_Formati(mtoMaximoAbono, decTot, 1) & " es inválido!", MsgBoxStyle.Exclamation, "Error en Monto de adelanto")
+                MsgBox("¡El Monto del Adelanto:" & My_Formati(AbonoGeneral, decTot, 1) & " es inválido!", MsgBoxStyle.Exclamation, "Error en Monto de adelanto")
                 Exit Sub
             ElseIf AbonoGeneral >= mtoMaximoAbono Then
                 MsgBox("¡El monto del adelanto debe ser menor al saldo total por Facturar!", MsgBoxStyle.Exclamation, "Saldo Actual: " & My_Formati(mtoMaximoAbono, decTot, 1) & ", Monto de Adelanto:" & My_Formati(AbonoGeneral, decTot, 1))
