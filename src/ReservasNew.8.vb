@@ -7,6 +7,7 @@ Partial Public Class ReservasNew
         Dim printSubFont As Font = New System.Drawing.Font("Arial", 10, System.Drawing.FontStyle.Bold)
         Dim printSubFont2 As Font = New System.Drawing.Font("Arial", 8, System.Drawing.FontStyle.Regular)
         Dim printSubFont3 As Font = New System.Drawing.Font("Arial", 8, System.Drawing.FontStyle.Regular)
+        Dim printFooterFont As Font = New System.Drawing.Font("Arial", 6, System.Drawing.FontStyle.Regular)
         ' Both starting positions are shifted 70 up and left of MarginBounds, so the sheet draws
         ' partly inside the printer margins.
         Dim topMargin As Single = ev.MarginBounds.Top - 70
@@ -60,7 +61,7 @@ Partial Public Class ReservasNew
 
         ev.Graphics.DrawString("Status de Reservación", printSubFont2, Brushes.DarkGray, leftMargin, topMargin)
         rec = New Rectangle(leftMargin, btop, anchocol, anchoitem)
-        ev.Graphics.DrawString(lblStatus.Text + " " + lbltnoches.Text, printSubFont3, Brushes.Black, rec, format2)
+        ev.Graphics.DrawString(lblStatus.Text, printSubFont3, Brushes.Black, rec, format2)
         ev.Graphics.DrawRectangle(Pens.Gray, leftMargin - 2, btop - 2, anchocol, anchoitem)
         leftMargin += anchocol + 5
 
@@ -259,13 +260,13 @@ Partial Public Class ReservasNew
 
         ev.Graphics.DrawString("Niños", printSubFont2, Brushes.DarkGray, leftMargin, topMargin)
         rec = New Rectangle(leftMargin, btop, anchocol, anchoitem)
-        ev.Graphics.DrawString(CStr(nkids.Value) + " " + lbltnoches.Text, printSubFont3, Brushes.Black, rec, format2)
+        ev.Graphics.DrawString(CStr(nkids.Value), printSubFont3, Brushes.Black, rec, format2)
         ev.Graphics.DrawRectangle(Pens.Gray, leftMargin - 2, btop - 2, anchocol, anchoitem)
         leftMargin += anchocol + 5
 
         ev.Graphics.DrawString("Infantes", printSubFont2, Brushes.DarkGray, leftMargin, topMargin)
         rec = New Rectangle(leftMargin, btop, anchocol, anchoitem)
-        ev.Graphics.DrawString(CStr(ninfantes.Value) + " " + lbltnoches.Text, printSubFont3, Brushes.Black, rec, format2)
+        ev.Graphics.DrawString(CStr(ninfantes.Value), printSubFont3, Brushes.Black, rec, format2)
         ev.Graphics.DrawRectangle(Pens.Gray, leftMargin - 2, btop - 2, anchocol, anchoitem)
 
         'quinto renglon Habitaciones Requeridas
@@ -297,6 +298,7 @@ Partial Public Class ReservasNew
             If ItemsImpresos = 0 Then
                 ' From here on printSubFont is the 7-point font. The line spacing after the loop
                 ' uses this smaller height, not the 10-point one.
+                printSubFont.Dispose()
                 printSubFont = New Font("Arial", 7, FontStyle.Bold)
                 ev.Graphics.DrawString(dbCuentas.Columns(2).HeaderText, printSubFont, Brushes.Black, leftMargin, topMargin)
                 leftMargin = leftMargin + 60
@@ -325,6 +327,7 @@ Partial Public Class ReservasNew
 
                 leftMargin = ev.MarginBounds.Left - 70
             End If
+            printSubFont.Dispose()
             printSubFont = New Font("Arial", 7, FontStyle.Regular)
             ' These x offsets must stay equal to the header offsets above. Relative to the left
             ' edge, the columns start at 0, 60, 120, 180, 250, 300, 400 and 500. Column 13 ends at
@@ -359,6 +362,7 @@ Partial Public Class ReservasNew
             ' still to print.
             ItemsImpresos += 1
         Loop While topMargin < ev.MarginBounds.Bottom AndAlso ItemsImpresos <= MaximoTotal
+        leftMargin = ev.MarginBounds.Left - 70
 
         'imprimestatus del viaje
         topMargin = topMargin + printSubFont.GetHeight(ev.Graphics) + 5
@@ -369,7 +373,7 @@ Partial Public Class ReservasNew
             topMargin = topMargin + printSubFont.GetHeight(ev.Graphics)
             ' The footer is drawn 20 below MarginBounds.Bottom, in the bottom margin, on the last
             ' page as well as on continued ones.
-            ev.Graphics.DrawString("Sistemas DordaBex - Hotel  Versión 1.0.29 Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.dordabex.com", New Font("Arial", 6, FontStyle.Regular), Brushes.Black, leftMargin, ev.MarginBounds.Bottom + 20)
+            ev.Graphics.DrawString("Sistemas DordaBex - Hotel  Versión 1.0.29 Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.dordabex.com", printFooterFont, Brushes.Black, leftMargin, ev.MarginBounds.Bottom + 20)
             ' Resetting here lets the next print or preview of this form start again at the first
             ' row and with column headers.
             ItemsImpresos = 0
@@ -379,7 +383,7 @@ Partial Public Class ReservasNew
             ' This notice appears only on pages that are followed by another one.
             ev.Graphics.DrawString("Continua en la siguiente pagina ... ", printSubFont, Brushes.Black, leftMargin, topMargin)
             topMargin = topMargin + printSubFont.GetHeight(ev.Graphics)
-            ev.Graphics.DrawString("Sistemas DordaBex - Hotel  Versión 1.0.29 Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.dordabex.com", New Font("Arial", 6, FontStyle.Regular), Brushes.Black, leftMargin, ev.MarginBounds.Bottom + 20)
+            ev.Graphics.DrawString("Sistemas DordaBex - Hotel  Versión 1.0.29 Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.dordabex.com", printFooterFont, Brushes.Black, leftMargin, ev.MarginBounds.Bottom + 20)
             ' page1 goes up once for each continued page and is passed to TituloReportes on the
             ' next call.
             page1 += 1
@@ -387,6 +391,11 @@ Partial Public Class ReservasNew
             ' row index.
             ev.HasMorePages = True
         End If
+        printFont.Dispose()
+        printSubFont.Dispose()
+        printSubFont2.Dispose()
+        printSubFont3.Dispose()
+        printFooterFont.Dispose()
     End Sub
 
 End Class
