@@ -385,7 +385,7 @@ Public Class Restaurantset
 
     Private Sub BtnMesasActivo_Move(sender As System.Object, e As System.EventArgs)
         If Isinfconf Then
-            Text = "Left= " & BtnMesasActivo.Left.ToString & ", Top= " & BtnMesasActivo.Top.ToString
+            Text = "Left= " & CType(sender, Button).Left.ToString & ", Top= " & CType(sender, Button).Top.ToString
         End If
     End Sub
 
@@ -414,7 +414,7 @@ Public Class Restaurantset
 
     Private Sub BtnBarrasActivo_Move(sender As System.Object, e As System.EventArgs)
         If Isinfconf Then
-            Text = "Left= " & BtnBarrasActivo.Left.ToString & ", Top= " & BtnBarrasActivo.Top.ToString
+            Text = "Left= " & CType(sender, Button).Left.ToString & ", Top= " & CType(sender, Button).Top.ToString
         End If
     End Sub
 
@@ -1307,6 +1307,7 @@ Public Class Restaurantset
     ''' before this runs. The result is left in HRespA and also returned.
     ''' </summary>
     Friend Function FinalIngresarPlace(Nkey As String, Nopcion As Int16) As Boolean
+        HRespA = False
         If Nkey = "" Then Return False
         If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Return False
         Dim PermiteE As Boolean = False
