@@ -152,8 +152,10 @@ Partial Public Class Setup
         Try
             If opl1.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 pbfondo.Image = Nothing
-                pbfondo.Image = System.Drawing.Image.FromFile(opl1.FileName)
-                bmpimagenm = New Bitmap(Image.FromFile(opl1.FileName))
+                Dim imgArchivo As Image = System.Drawing.Image.FromFile(opl1.FileName)
+                bmpimagenm = New Bitmap(imgArchivo)
+                imgArchivo.Dispose()
+                pbfondo.Image = bmpimagenm
                 ' The chosen background is stored as pctitemp.png. CargarImagenes shows
                 ' Main.BackgroundImage, not this file.
                 bmpimagenm.Save(RutaMain.ToString + EmpFolder + "Servicios\" & "pctitemp.png", System.Drawing.Imaging.ImageFormat.Png)
@@ -208,8 +210,8 @@ Partial Public Class Setup
         Dim MySopAc As New SoportePrivAction()
         ' The day reopened is the one shown on Main's date label, not a date the user picks.
         If MySopAc.RsetearFecha(Main.lblfecaja.Text) Then
-            ' The log entry uses the same wording as the database roll back.
-            GuardarCualquierDato_Append(RutaMain.ToString + EmpFolder + "Cuentas\" & "Log" & Replace(Mid(Main.lblfecaja.Text, 4), "/", "", 1) & ".log", Main.lblfecaja.Text & vbTab & TimeOfDay & vbTab & UsuarioEnMemoriaTemporal & vbTab & OperadorDiariodeTurno & vbTab & YoSoy & vbTab & "Reparación atrasada a la base de Datos" & vbTab & UsuarioWin & vbTab & "")
+            ' The log entry records the forced reopening of the day.
+            GuardarCualquierDato_Append(RutaMain.ToString + EmpFolder + "Cuentas\" & "Log" & Replace(Mid(Main.lblfecaja.Text, 4), "/", "", 1) & ".log", Main.lblfecaja.Text & vbTab & TimeOfDay & vbTab & UsuarioEnMemoriaTemporal & vbTab & OperadorDiariodeTurno & vbTab & YoSoy & vbTab & "Reapertura forzada del día" & vbTab & UsuarioWin & vbTab & "")
             MsgBox("Reaperura del día realizado Satisfactoriamente", MsgBoxStyle.Information, "Dia reiniciado")
             ' Main is refreshed again so its labels show the reopened day.
             Main.UpdateHeres()
