@@ -314,8 +314,9 @@ Partial Public Class Setup
 
                 ListarEstacionesAll(cmbEquipoDefault)
             Catch ex As Exception
-                ' Any error only closes the connection, with no message. Steps after the failing
+                ' Any error is reported and closes the connection. Steps after the failing
                 ' call are skipped.
+                Errores_locales(Err.Number, ex.Message, "Cargando configuración del sistema")
                 CN_Close(CoN)
             End Try
 
