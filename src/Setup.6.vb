@@ -32,7 +32,7 @@ Partial Public Class Setup
             MsgBox("Existe un valor numerico incorrecto" & vbCrLf & "¡Solo numeros enteros!", MsgBoxStyle.Exclamation, "Numero invalido")
             Exit Sub
         End If
-        If Not IsNumeric(txtnotafn.Text) Then
+        If Not IsNumeric(txtnumcompras.Text) Then
             MsgBox("Existe un valor numerico incorrecto" & vbCrLf & "¡Solo numeros enteros!", MsgBoxStyle.Exclamation, "Numero invalido")
             Exit Sub
         End If
@@ -40,7 +40,7 @@ Partial Public Class Setup
             MsgBox("Existe un valor numerico incorrecto" & vbCrLf & "¡Solo numeros enteros!", MsgBoxStyle.Exclamation, "Numero invalido")
             Exit Sub
         End If
-        If Not IsNumeric(txtpresfn.Text) Then
+        If Not IsNumeric(txtpresIfn.Text) Then
             MsgBox("Existe un valor numerico incorrecto" & vbCrLf & "¡Solo numeros enteros!", MsgBoxStyle.Exclamation, "Numero invalido")
             Exit Sub
         End If
@@ -222,10 +222,10 @@ Partial Public Class Setup
     ''' </summary>
     Private Sub mostrarImagen(ByVal rutaimagen As String)
         Try
-            Dim fs As New IO.FileStream(rutaimagen, IO.FileMode.Open, IO.FileAccess.Read)
-            pboxlogo.Image = Nothing
-            pboxlogo.Image = System.Drawing.Image.FromStream(fs)
-            fs.Close()
+            Using fs As New IO.FileStream(rutaimagen, IO.FileMode.Open, IO.FileAccess.Read)
+                pboxlogo.Image = Nothing
+                pboxlogo.Image = System.Drawing.Image.FromStream(fs)
+            End Using
         Catch ex As Exception
             pboxlogo.Image = Nothing
         End Try
