@@ -48,6 +48,7 @@ Partial Public Class Setup
                     MsgBox("¡No se pudo preparar el archivo solicitado!", MsgBoxStyle.Exclamation, "Datos incompletos")
                 End If
             Catch ex As Exception
+                MsgBox("¡No se pudo preparar el archivo solicitado!" & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, "Datos incompletos")
 
             End Try
 
@@ -430,7 +431,7 @@ Partial Public Class Setup
         If Not SopDeclneNot Then Exit Sub
         Dim makesoport As New SoportePrivAction
         If makesoport.RsetearFecha(Date.Today.Date) Then
-            GuardarCualquierDato_Append(RutaMain.ToString & EmpFolder & "Cuentas\" & "Log" & Replace(Microsoft.VisualBasic.Mid(Main.lblfecaja.Text, 4), "/", "") & ".log", Main.lblfecaja.Text & vbTab & TimeOfDay & vbTab & UsuarioEnMemoriaTemporal & vbTab & OperadorDiariodeTurno & vbTab & YoSoy & vbTab & "Reparación atrasada a la base de Datos" & vbTab & UsuarioWin & vbTab & "")
+            GuardarCualquierDato_Append(RutaMain.ToString & EmpFolder & "Cuentas\" & "Log" & Replace(Microsoft.VisualBasic.Mid(Main.lblfecaja.Text, 4), "/", "") & ".log", Main.lblfecaja.Text & vbTab & TimeOfDay & vbTab & UsuarioEnMemoriaTemporal & vbTab & OperadorDiariodeTurno & vbTab & YoSoy & vbTab & "Reparación de fecha del programa(" & Date.Today.Date & ")" & vbTab & UsuarioWin & vbTab & "")
             MsgBox("Reparación realizada Satisfactoriamente", MsgBoxStyle.Information, "Corregido")
         Else
             MsgBox("¡Cambio No Realizado!", MsgBoxStyle.Exclamation, "Cambio No Realizado")
