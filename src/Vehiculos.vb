@@ -103,9 +103,9 @@ Public Class Vehiculos
             mi_carga(False)
             MyAdapter.Fill(MyData)
             Dim HayReserva As Boolean = False
+            CN_Close(CoN)
             If MyData.Rows.Count > 0 Then
                 mi_carga(True)
-                CN_Close(CoN)
 
 
                 cmdedit.Enabled = True
@@ -331,7 +331,7 @@ Public Class Vehiculos
         FindCars(lblnroplaca.Text)
         ListarCars(lblnroplaca.Text)
         Ctrls_block(True)
-        tlnew.Enabled = True
+        tlnew.Enabled = False
         tlsalvar.Enabled = False
         tlcancel.Enabled = False
         toacc = 0

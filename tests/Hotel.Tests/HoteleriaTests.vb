@@ -399,6 +399,22 @@ Public Class HoteleriaTests
     End Sub
 
     <Fact>
+    Public Sub VehiculosNoOfreceCrearOtraVezLaPlacaRecienGuardada()
+        Dim d As New Dialogos With {.OtraVentana = AddressOf Clave}
+        d.Ejecutar(Sub()
+                       Ventanas.Main.VehiculosToolStripMenuItem1.PerformClick()
+                       Dim v As Vehiculos = Ventanas.Vehiculos
+                       v.txtsearch.Text = "ve456cd"
+                       Tecla(v.txtsearch.TextBox, Keys.Enter)
+                       v.tlnew.PerformClick()
+                       v.cmbmarca.Text = "Ford" : v.cmbmodelo.Text = "Fiesta" : v.cmbyear.Text = "2019" : v.cmbcolor.Text = "Azul"
+                       v.tlsalvar.PerformClick()
+                   End Sub)
+        Assert.Equal("ve456cd", Ventanas.Vehiculos.txtsearch.Text)
+        Assert.False(Ventanas.Vehiculos.tlnew.Enabled)
+    End Sub
+
+    <Fact>
     Public Sub HabitacionesCreaUnaHabitacionDesdeLaBarraDeHerramientas()
         Dim d As New Dialogos With {.OtraVentana = AddressOf Clave}
         d.Ejecutar(Sub()
