@@ -211,7 +211,7 @@ Partial Public Class ventas
             Return f
         Catch ex As Exception
             CN_Close(CoN)
-
+            MsgBox("¡Error al buscar el cliente!" & vbNewLine & ex.Message, MsgBoxStyle.Critical, "Clientes")
             Return False
         End Try
     End Function
@@ -375,6 +375,7 @@ Partial Public Class ventas
                 If pInfo.ShowDialog() = DialogResult.OK Then
                     impresora = pInfo.PrinterSettings.PrinterName
                     pInfo.Reset()
+                    pInfo.Dispose()
                 Else
                     pInfo.Dispose()
                     Exit Sub
