@@ -4,7 +4,9 @@ Public Class efectVisuales
             ' nrutatal needs a trailing separator because the two parts are joined as they are.
             Dim fs As New System.IO.FileStream(nrutatal + nfile1, IO.FileMode.Open, IO.FileAccess.Read)
             Try
-                pbpic.Image = Image.FromStream(fs)
+                Using img As Image = Image.FromStream(fs)
+                    pbpic.Image = New Bitmap(img)
+                End Using
                 fs.Close()         'cerramos fichero
                 fs.Dispose()       'liberamos recursos
             Catch ex As Exception
@@ -21,19 +23,21 @@ Public Class efectVisuales
     Friend Function Lighter(ByVal imgLight As Image, ByVal level As Integer, ByVal nRed As Integer, ByVal nGreen As Integer, ByVal nBlue As Integer) As System.Drawing.Image
         Try
             ' The Graphics class allows us to draw on the image
-            Dim g As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(imgLight)
-            Dim intFactor As Integer
-            ' We have to adjust the Alpha value of the color using the level passed in (50 = no change)
-            intFactor = 5 * (level - 50)
+            Using g As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(imgLight)
+                Dim intFactor As Integer
+                ' We have to adjust the Alpha value of the color using the level passed in (50 = no change)
+                intFactor = 5 * (level - 50)
 
-            ' A pen twice the image width, drawn corner to corner, covers every pixel.
-            Dim p As Pen = New Pen(Color.FromArgb(intFactor, nRed, nGreen, nBlue), imgLight.Width * 2)
+                ' A pen twice the image width, drawn corner to corner, covers every pixel.
+                Using p As Pen = New Pen(Color.FromArgb(intFactor, nRed, nGreen, nBlue), imgLight.Width * 2)
 
-            g.DrawLine(p, -1, -1, imgLight.Width, imgLight.Height)
+                    g.DrawLine(p, -1, -1, imgLight.Width, imgLight.Height)
+                End Using
 
-            g.Save()
-            g.Dispose()
-            Return imgLight
+                g.Save()
+                g.Dispose()
+                Return imgLight
+            End Using
         Catch ex As Exception
             Return Nothing
         End Try
