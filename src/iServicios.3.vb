@@ -68,6 +68,11 @@ Partial Public Class iServicios
             End If
         Catch ex As Exception
             CN_Close(CoN)
+            mi_carga(False)
+            Inv_bloqCotroles(True)
+            Button1.Enabled = True
+            txtsearch.Enabled = True
+            MsgBox("¡No se pudo cargar el Servicio (" & Bfind.ToUpper & ")!" & vbNewLine & ex.Message, vbExclamation, "Error general - verificar datos")
         End Try
     End Sub
     ''' <summary>
@@ -357,6 +362,13 @@ Partial Public Class iServicios
             txtprecio1.Focus()
             Return
         End If
+        For Each caja As Control In {txtprecio2, txtcostfact, txtprcosto1, txtprcosto2, txtpr1, txtpr2}
+            If IsNumeric(caja.Text) = False Then
+                MsgBox("¡Debe especificar un valor numérico válido!", vbExclamation, "Error en campo")
+                caja.Focus()
+                Return
+            End If
+        Next
         ' An empty department is saved as SERVICIO and an empty print station as no printing.
         If txtdepartamento.Text = "" Then txtdepartamento.Text = "SERVICIO"
         If cmbimpresion.Text = "" Then cmbimpresion.Text = DevComandaSTR(0)

@@ -544,6 +544,26 @@ Public Class InventarioTests
         Assert.Equal(18.0, CDbl(bd.Valor("select sventa1 from servicios where scode='SRV-T1'")))
     End Sub
 
+    <Fact>
+    Public Sub ServicioConElSegundoPrecioVacioNoSeGuardaYPideElNumero()
+        Dim s As iServicios = Abrir(Of iServicios)(Ventanas.Main.InventariosDeServiciosToolStripMenuItem)
+        Dim d As New Dialogos With {.OtraVentana = AddressOf Clave}
+        d.Ejecutar(Sub()
+                       Escribir(s.txtsearch, "SRV-T2")
+                       s.txtdescribe.Text = "planchado"
+                       s.TabControl1.SelectTab(0)
+                       Teclear(s.txtprecio1, "15")
+                       s.txtprecio2.Text = ""
+                       Try
+                           s.GuardarToolStripMenuItem.PerformClick()
+                       Finally
+                           s.CancelarToolStripMenuItem.PerformClick()
+                       End Try
+                   End Sub)
+        Assert.Contains("¡Debe especificar un valor numérico válido!", d.Mensajes)
+        Assert.Equal(0L, CLng(bd.Valor("select count(*) from servicios where scode='SRV-T2'")))
+    End Sub
+
     ''' <summary>
     ''' Draws the pages of a document on a bitmap, as the print preview does, and counts them.
     ''' </summary>
