@@ -121,7 +121,7 @@ Partial Public Class iServicios
             End If
             ' Uppercased, with quotes and slashes removed and dots turned into commas, because the
             ' code also names files. For example "ab.1" becomes "AB,1".
-            codigoNuevo = Replace(Replace(Replace(Replace(codigoNuevo.ToUpper(), "'", ""), "/", ""), "\", ""), ".", ",")
+            codigoNuevo = Trim(Microsoft.VisualBasic.Left(Replace(Replace(Replace(Replace(codigoNuevo.ToUpper(), "'", ""), "/", ""), "\", ""), ".", ","), 15))
             ' The old code is kept in Tag because txtcode.Text changes once FindServicio runs, and
             ' the branch replication below still needs the old value.
             txtcode.Tag = txtcode.Text
@@ -410,8 +410,11 @@ Partial Public Class iServicios
             ' are left as they were.
             If txtcostfact.Text = 0 And lblCostoOtrMoney.Text = 0 Then Exit Sub
             tootal1 = CDbl(txtcostfact.Text) + CDbl(lblprcosto1.Text) + CDbl(lblprcosto2.Text)
-            If lblCostoOtrMoney.Text > 0 And tootal1 = 0 Then txtcostfact.Text = lblCostoOtrMoney.Text
-            lblCostoOtrMoney.Text = My_Formati(tootal1, decTot, 1)
+            If lblCostoOtrMoney.Text > 0 And tootal1 = 0 Then
+                txtcostfact.Text = lblCostoOtrMoney.Text
+            Else
+                lblCostoOtrMoney.Text = My_Formati(tootal1, decTot, 1)
+            End If
         Else
             tootal1 = CDbl(txtcostfact.Text) + CDbl(lblprcosto1.Text) + CDbl(lblprcosto2.Text)
             ' With evalor False the stored full cost is kept, and lblprcosto2 takes that cost

@@ -564,6 +564,22 @@ Public Class InventarioTests
         Assert.Equal(0L, CLng(bd.Valor("select count(*) from servicios where scode='SRV-T2'")))
     End Sub
 
+    <Fact>
+    Public Sub ServicioAlBorrarElCostoDeFacturaConservaSuCostoFull()
+        bd.Valor("INSERT INTO servicios(scode,sdescribe,scosto,scostoreal,sventa1,siva) VALUES('SRV-T3','PLANCHADO',10,10,15,1)")
+        Dim s As iServicios = Abrir(Of iServicios)(Ventanas.Main.InventariosDeServiciosToolStripMenuItem)
+        Dim d As New Dialogos With {.OtraVentana = AddressOf Clave}
+        d.Ejecutar(Sub()
+                       Escribir(s.txtsearch, "SRV-T3")
+                       s.ModificarYAgregarToolStripMenuItem.PerformClick()
+                       s.TabControl1.SelectTab(0)
+                       Teclear(s.txtcostfact, "0")
+                       s.GuardarToolStripMenuItem.PerformClick()
+                   End Sub)
+        Assert.Contains(d.Mensajes, Function(m) m.Contains("Servicio (SRV-T3) Modificado"))
+        Assert.Equal(10.0, CDbl(bd.Valor("select scosto from servicios where scode='SRV-T3'")))
+    End Sub
+
     ''' <summary>
     ''' Draws the pages of a document on a bitmap, as the print preview does, and counts them.
     ''' </summary>
