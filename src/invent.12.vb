@@ -232,6 +232,7 @@ Partial Public Class invent
 
         Catch ex As Exception
             Call CN_Close(CoN)
+            MsgBox("¡No se pudo completar el proceso!" & vbCrLf & ex.Message, MsgBoxStyle.Critical, "Descomprometer productos masivamente")
         End Try
     End Sub
 
