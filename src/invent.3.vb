@@ -274,7 +274,7 @@ Partial Public Class invent
             Prohibido(8) = "|"
             Prohibido(9) = ":"
             Prohibido(10) = ";"
-            Prohibido(11) = "?"
+            Prohibido(11) = "!"
             Prohibido(12) = "#"
             Prohibido(13) = "$"
             Prohibido(14) = "&"
@@ -326,20 +326,20 @@ Partial Public Class invent
                 Dim EsPsudoCode As Boolean = GetPseudoCod(Bfind)
                 ' A code already used as an associated code cannot become a product's own code.
                 If EsPsudoCode = True Then
-                    MsgBox("¡El Código " & txtsearch.Text & ",ya existe como código asociado, No puede usar este código!", 48, "Código asociado encontrado")
+                    MsgBox("¡El Código " & Bfind & ",ya existe como código asociado, No puede usar este código!", 48, "Código asociado encontrado")
                     txtsearch.Text = ""
                     txtcode.Text = ""
                     Exit Sub
                 End If
-                MsgBox("¡El Código " & txtsearch.Text & ",solicitado no existe!", 48, "Producto No existente")
+                MsgBox("¡El Código " & Bfind & ",solicitado no existe!", 48, "Producto No existente")
                 ' Creation is offered only when KeepLock is False. Otherwise the user sees the
                 ' not-found message and nothing more.
                 If KeepLock = False Then
                     ' 32 + 4 is a question icon with Yes/No buttons, and 6 is the Yes answer.
                     Dim Resplus As Short = CInt(MsgBox("¿Desea crear este producto?", 32 + 4, "Crear Producto Nuevo"))
                     If Resplus = 6 Then
-                        ' This check runs on the search box text rather than on Bfind.
-                        Dim CARATERES_INVALIDOS As Integer = FindInvalidCharacters(txtsearch.Text)
+                        ' This check runs on Bfind, the code that is actually created.
+                        Dim CARATERES_INVALIDOS As Integer = FindInvalidCharacters(Bfind)
                         If CARATERES_INVALIDOS > 0 Then
                             MsgBox("No estan Permitidos los Siguientes Caracteres especiales /\*""¿?:<>|", 48, "Código Incorrecto")
                             txtsearch.Focus()
