@@ -165,7 +165,7 @@ Partial Public Class invent
         End If
         ' Single quotes are stripped from the code itself, not only escaped, so the stored code
         ' and the file names never contain them.
-        Newcodigo = Replace(Newcodigo, "'", "")
+        Newcodigo = Trim(Strings.Left(Replace(Newcodigo, "'", ""), 15))
         ' The old code is kept in Tag because FindProduct(Newcodigo) below reloads the form, and
         ' the branch update still needs the old code after that.
         txtcode.Tag = txtcode.Text
@@ -179,16 +179,16 @@ Partial Public Class invent
             ' failed rename leaves that file under the old code without any message.
             Try
                 ' RenameFile takes only the new file name, so the file stays in the same folder.
-                If My.Computer.FileSystem.FileExists(RutaMain.ToString & EmpFolder & "Data\inh\" & txtcode.Text & ".d3x") Then My.Computer.FileSystem.RenameFile(RutaMain.ToString & EmpFolder & "Data\inh\" & txtcode.Text & ".d3x", Newcodigo & ".d3x")
+                RenombrarArchivo(RutaMain.ToString & EmpFolder & "Data\inh\" & txtcode.Text & ".d3x", Newcodigo & ".d3x")
                 ' This covers the yearly files for the cash date's year Y, from Y-9 to Y+1. The
                 ' loop runs 11 times and adds one to the year before each check.
                 Dim anomini As Integer = CInt(Val(CDate(Main.lblfecaja.Text).Year) - 10)
                 Dim kcont As Integer = 0
                 For kcont = 0 To 10
                     anomini = anomini + 1
-                    If My.Computer.FileSystem.FileExists(RutaMain.ToString & EmpFolder & "Data\inh\" & txtcode.Text & anomini.ToString & ".d3x") Then My.Computer.FileSystem.RenameFile(RutaMain.ToString & EmpFolder & "Data\inh\" & txtcode.Text & anomini.ToString & ".d3x", Newcodigo & anomini.ToString & ".d3x")
+                    RenombrarArchivo(RutaMain.ToString & EmpFolder & "Data\inh\" & txtcode.Text & anomini.ToString & ".d3x", Newcodigo & anomini.ToString & ".d3x")
                 Next
-                If My.Computer.FileSystem.FileExists(RutaMain.ToString & EmpFolder & "Data\" & txtcode.Text & ".jpg") Then My.Computer.FileSystem.RenameFile(RutaMain.ToString & EmpFolder & "Data\" & txtcode.Text & ".jpg", Newcodigo & ".jpg")
+                RenombrarArchivo(RutaMain.ToString & EmpFolder & "Data\" & txtcode.Text & ".jpg", Newcodigo & ".jpg")
             Catch ex As Exception
             End Try
             ' A composite product is the ccode1 of its combo rows. A plain product appears as
@@ -260,7 +260,7 @@ Partial Public Class invent
             If RespV = 7 Then Exit Sub
             Dim elistado As String = EListadoProductsInPedidos(txtcode.Text, DevTipoProdINT(cmbtipoA.Text))
             MsgBox("Producto comprometido en " & existeprod & " Pedidos" & vbCrLf & elistado, MsgBoxStyle.Exclamation, "Listado Copiado en el portapapeles")
-            My.Computer.Clipboard.SetText(elistado)
+            If elistado <> "" Then My.Computer.Clipboard.SetText(elistado)
         End If
     End Sub
 
@@ -381,6 +381,13 @@ Partial Public Class invent
             If Respuesta = 7 Then Exit Sub
             If EliminarImagen() Then MsgBox("¡Imagen Eliminada satisfactoriamente!", MsgBoxStyle.Information, "Eliminar Imagen Asociada")
         End If
+    End Sub
+
+    Private Sub RenombrarArchivo(ByVal ruta As String, ByVal nuevoNombre As String)
+        Try
+            If My.Computer.FileSystem.FileExists(ruta) Then My.Computer.FileSystem.RenameFile(ruta, nuevoNombre)
+        Catch ex As Exception
+        End Try
     End Sub
 
 End Class

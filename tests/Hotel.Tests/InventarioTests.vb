@@ -171,6 +171,22 @@ Public Class InventarioTests
     End Sub
 
     <Fact>
+    Public Sub CambiarElCodigoEscritoConEspaciosLlevaSusCodigosAsociados()
+        Producto("CC-1", 0, 2)
+        bd.Valor("INSERT INTO pseudoprod(pcodeasoc,pcodemain) VALUES('CC-ASOC','CC-1')")
+        Dim inv As invent = Abrir(Of invent)(Ventanas.Main.InventariosToolStripMenuItem)
+        Dim d As New Dialogos With {.OtraVentana = Responder(" CC-2")}
+        d.Ejecutar(Sub()
+                       Escribir(inv.txtsearch, "CC-1")
+                       inv.ModificarCódigoDeProductoToolStripMenuItem.PerformClick()
+                   End Sub)
+        ' A code left with its spaces is offered as a new product; that edit is dropped.
+        If inv.cmdsalvar.Enabled Then d.Ejecutar(Sub() inv.CancelarToolStripMenuItem.PerformClick())
+        Assert.Equal("CC-2", CStr(bd.Valor("select pcode from productos where pdescribe='PRODUCTO CC-1'")))
+        Assert.Equal("CC-2", CStr(bd.Valor("select pcodemain from pseudoprod where pcodeasoc='CC-ASOC'")))
+    End Sub
+
+    <Fact>
     Public Sub CompraAplicadaSumaExistenciaCostoDeudaYLibro()
         Producto("CMP-G", 5, 8)
         Producto("CMP-E", 0, 4, 0)
