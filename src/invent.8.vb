@@ -46,7 +46,7 @@ Partial Public Class invent
             txtprecio1.Text = i(13)
             txtpr1.Text = i(14)
             txtprecio2.Text = i(15)
-            txtpr2.Text = i(15)
+            txtpr2.Text = i(16)
 
             'for 3-4-5
             txtprecio3.Text = i(17)
