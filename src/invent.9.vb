@@ -464,7 +464,9 @@ Partial Public Class invent
         DFactureAnswerSTR.Clear()
         If rspPaths.Length > 2 Then 'hya datos que mostrar
             txtTarget.Text = rspPaths(0) 'el codigo de la imagen
+            Dim oldImage As Image = pbTarget.Image
             pbTarget.Image = Nothing
+            If oldImage IsNot Nothing Then oldImage.Dispose()
             pbTarget.BackColor = Color.Gray
 
             If rspPaths.Length > 1 Then 'hay path de imagen
