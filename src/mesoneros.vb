@@ -253,10 +253,10 @@ Public Class mesoneros
                     Else
                         verrorCont = verrorCont + 1
                     End If
-                    ' The grid commission is vonce times vporcent / 100 and stays 0 unless vonce
-                    ' is positive, e.g. vonce 1500 at 10 % gives 150.
-                    If vemitido > 0 Then
-                        vcalculo = My_Formati(vemitido * vporcent / 100, decTot, 0)
+                    ' The grid commission is vdoce times vporcent / 100 and stays 0 unless vdoce
+                    ' is positive, e.g. vdoce 1500 at 10 % gives 150.
+                    If vtotal > 0 Then
+                        vcalculo = My_Formati(vtotal * vporcent / 100, decTot, 0)
                     End If
                     db1.Rows.Add(MyData.Rows(Currow).Item("vid").ToString, MyData.Rows(Currow).Item("vnombre").ToString, MyData.Rows(Currow).Item("vrif").ToString, My_Formati(vporcent, decTot, 1), My_Formati(vcalculo, decTot, 1), My_Formati(vemitido, decTot, 1), My_Formati(vtotal, decTot, 1))
                     totspeed = totspeed + vcalculo
@@ -348,7 +348,8 @@ Public Class mesoneros
     Private Sub db1_KeyPress(sender As Object, e As KeyPressEventArgs) Handles db1.KeyPress
         If e.KeyChar = ChrW(13) Then
             If db1.Rows.Count = 0 Then Return
-            Laccion1(db1.Item(0, slrow).Value)
+            If db1.CurrentRow Is Nothing Then Return
+            Laccion1(db1.Item(0, db1.CurrentRow.Index).Value)
         End If
     End Sub
     ''' <summary>
@@ -409,7 +410,9 @@ Public Class mesoneros
         cory = 20
         ev.Graphics.DrawString(NombreEmpresa.ToString, New Font("Arial", 12, FontStyle.Bold), Brushes.Blue, 20, cory)
         If My.Computer.FileSystem.FileExists(RutaMain.ToString & EmpFolder & "Servicios\logo.png") = True Then
-            ev.Graphics.DrawImage(Image.FromFile(RutaMain.ToString & EmpFolder & "Servicios\logo.png"), 700, cory, 100, 100)
+            Using logo As Image = Image.FromFile(RutaMain.ToString & EmpFolder & "Servicios\logo.png")
+                ev.Graphics.DrawImage(logo, 700, cory, 100, 100)
+            End Using
         End If
         cory += 20
         ev.Graphics.DrawString(IDpais.ToString & " " & RifEmpresa.ToString, New Font("Arial", 8), Brushes.Black, 20, cory)
@@ -425,8 +428,10 @@ Public Class mesoneros
         ev.Graphics.DrawString("ID", New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 20, cory)
         ev.Graphics.DrawString("NOMBRE", New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 50, cory)
         ev.Graphics.DrawString(IDpais.ToString, New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 280, cory)
-        ev.Graphics.DrawString("ACUMULADO ACTUAL", New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 600, cory, formato)
-        ev.Graphics.DrawString("HISTORICO ", New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 800, cory, formato)
+        ev.Graphics.DrawString("PORCENTAJE", New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 500, cory, formato)
+        ev.Graphics.DrawString("COMISION", New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 600, cory, formato)
+        ev.Graphics.DrawString("SERVICIO", New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 700, cory, formato)
+        ev.Graphics.DrawString("TOTAL VENDIDO", New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 800, cory, formato)
 
         cory += 20
 
@@ -438,8 +443,10 @@ Public Class mesoneros
             ev.Graphics.DrawString(Strings.Left(db1.Item(1, ItemsImpresos).Value, 80), New Font("Arial", 6, FontStyle.Regular), Brushes.Black, 50, cory)
             ev.Graphics.DrawString(Strings.Left(db1.Item(2, ItemsImpresos).Value, 18), New Font("Arial", 6, FontStyle.Regular), Brushes.Black, 280, cory)
 
-            ev.Graphics.DrawString(db1.Item(3, ItemsImpresos).Value, New Font("Arial", 6, FontStyle.Regular), Brushes.Black, 600, cory, formato)
-            ev.Graphics.DrawString(db1.Item(4, ItemsImpresos).Value, New Font("Arial", 6, FontStyle.Regular), Brushes.Black, 800, cory, formato)
+            ev.Graphics.DrawString(db1.Item(3, ItemsImpresos).Value, New Font("Arial", 6, FontStyle.Regular), Brushes.Black, 500, cory, formato)
+            ev.Graphics.DrawString(db1.Item(4, ItemsImpresos).Value, New Font("Arial", 6, FontStyle.Regular), Brushes.Black, 600, cory, formato)
+            ev.Graphics.DrawString(db1.Item(5, ItemsImpresos).Value, New Font("Arial", 6, FontStyle.Regular), Brushes.Black, 700, cory, formato)
+            ev.Graphics.DrawString(db1.Item(6, ItemsImpresos).Value, New Font("Arial", 6, FontStyle.Regular), Brushes.Black, 800, cory, formato)
             ItemsImpresos += 1
             itemsActuales += 1
             cory += 15
@@ -482,7 +489,9 @@ Public Class mesoneros
         cory += 10
         ev.Graphics.DrawString(IDpais.ToString & " " & RifEmpresa.ToString, New Font("Arial", 6, FontStyle.Regular), Brushes.Black, 20, cory)
         If My.Computer.FileSystem.FileExists(RutaMain.ToString & EmpFolder & "Servicios\logo.png") = True Then
-            ev.Graphics.DrawImage(Image.FromFile(RutaMain.ToString & EmpFolder & "Servicios\logo.png"), 50, cory + 20, 100, 100)
+            Using logo As Image = Image.FromFile(RutaMain.ToString & EmpFolder & "Servicios\logo.png")
+                ev.Graphics.DrawImage(logo, 50, cory + 20, 100, 100)
+            End Using
         End If
         cory += 140
         ev.Graphics.DrawString("ID", New Font("Arial", 10, FontStyle.Regular), Brushes.Black, 20, cory)
@@ -784,7 +793,7 @@ Public Class mesoneros
             ' date in Main.lblfecaja.
             If CrearVarios("INSERT INTO MESONEROS(vnombre,vrif,varea,vcom1,vcom2,
             vregistro,vporcent,vcode,mb1,mb2,mb3,mb4,vonce,vdoce) VALUES ('" & MySqlHelper.EscapeString(Strings.Left(txtvendedor.Text.ToUpper, 70)) & "','" & MySqlHelper.EscapeString(txtrif.Text) & "','" & MySqlHelper.EscapeString(txtarea.Text.ToUpper) & "'," & chklider.CheckState & ",0,
-            '" & FechaFormatedYMD(Main.lblfecaja.Text) & "'," & CDbl(txtpr.Text) & ",'" & MySqlHelper.EscapeString(Trim(txtacces.Text)) & "'," & nu1.Value & "," & nu2.Value & "," & nu3.Value & "," & nu4.Value & ",0,0);", 0) Then
+            '" & FechaFormatedYMD(Main.lblfecaja.Text) & "'," & CDbl(txtpr.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & MySqlHelper.EscapeString(Trim(txtacces.Text)) & "'," & nu1.Value & "," & nu2.Value & "," & nu3.Value & "," & nu4.Value & ",0,0);", 0) Then
                 MsgBox("Mesonero creado satisfactoriamente", MsgBoxStyle.Information, "Mesoneros")
             Else
                 ' On failure it returns while still in edit mode, so the entry can be corrected
@@ -797,7 +806,7 @@ Public Class mesoneros
             ' The update leaves vonce, vdoce, vcom2 and vregistro alone, so editing keeps the
             ' accumulated totals. Quotes are stripped from the name, and dots and quotes from the
             ' id number, before saving.
-            If CrearVarios("UPDATE mesoneros SET vnombre ='" & MySqlHelper.EscapeString(Strings.Left(Replace(txtvendedor.Text.ToUpper, "'", ""), 70)) & "',vrif ='" & MySqlHelper.EscapeString(Replace(Replace(txtrif.Text, ".", ""), "'", "")) & "',varea ='" & MySqlHelper.EscapeString(txtarea.Text.ToUpper) & "',vcom1=" & chklider.CheckState & ",vporcent =" & CDbl(txtpr.Text) & ",vcode ='" & MySqlHelper.EscapeString(Trim(txtacces.Text)) & "',mb1 = " & nu1.Value & ",mb2 =" & nu2.Value & ",mb3 =" & nu3.Value & ",mb4 =" & nu4.Value & " where vid=" & Val(TxtID.Text), 0) Then
+            If CrearVarios("UPDATE mesoneros SET vnombre ='" & MySqlHelper.EscapeString(Strings.Left(Replace(txtvendedor.Text.ToUpper, "'", ""), 70)) & "',vrif ='" & MySqlHelper.EscapeString(Replace(Replace(txtrif.Text, ".", ""), "'", "")) & "',varea ='" & MySqlHelper.EscapeString(txtarea.Text.ToUpper) & "',vcom1=" & chklider.CheckState & ",vporcent =" & CDbl(txtpr.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",vcode ='" & MySqlHelper.EscapeString(Trim(txtacces.Text)) & "',mb1 = " & nu1.Value & ",mb2 =" & nu2.Value & ",mb3 =" & nu3.Value & ",mb4 =" & nu4.Value & " where vid=" & Val(TxtID.Text), 0) Then
                 MsgBox("Mesonero Modificado satisfactoriamente", MsgBoxStyle.Information, "Mesoneros")
                 FindVende(TxtID.Text)
             Else
