@@ -159,7 +159,10 @@ Partial Public Class scanpalm
             lblfilesgetis.Text = list1.Items.Count
             lblfuncion.Text = "Encontrados " & lblfilesgetis.Text & " Archivos de Recolección para procesar..... "
         Catch ex As Exception
-
+            list1.Items.Clear()
+            lblfilesgetis.Text = list1.Items.Count
+            lblfuncion.Text = "No se pudieron listar los Archivos de Recolección"
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Error al recuperar archivos")
         End Try
 
     End Sub
@@ -284,6 +287,7 @@ Partial Public Class scanpalm
 
         Dim i As Integer
         Dim filTurn As Boolean
+        Dim mainCargado As Boolean = False
         For i = 0 To list1.Items.Count - 1
             Dim iloops As Boolean = CargarDattaFiles(TempRuta & list1.Items(i))
             If iloops = True Then
@@ -302,13 +306,14 @@ Partial Public Class scanpalm
                 End If
 
                 Dim stopea As Boolean = False
-                ' General inventory is queried once, on the first file.
-                If i = 0 Then
+                ' General inventory is queried once, on the first file that loads.
+                If Not mainCargado Then
                     If CargarDataMainAll() = False Then
                         MsgBox("¡No se pudo Consultar el inventario general!", MsgBoxStyle.Exclamation, "Error al consultar la fuente de Datos")
                         stopea = True
                         Exit For
                     End If
+                    mainCargado = True
                 End If
 
                 If filTurn = True Then
