@@ -197,6 +197,7 @@ Partial Public Class scanpalm
             End If
 
         Catch ex As Exception
+            MsgBox("Imposible Exportar archivo", 48, "Exportar")
         End Try
 
     End Sub
@@ -301,9 +302,10 @@ Partial Public Class scanpalm
         For a As Integer = 0 To db1.Rows.Count - 1
             Dim color2 As String = ""
 
-            ' Group 3 lists only rows whose code evaluates to 0, while the li3 count in
-            ' RellenarYMarcarErrores takes every code other than 200, 300 and 100.
-            If Val(db1.Item(22, a).Value) = ss Then
+            ' Group 3 lists every row whose code is other than 200, 300 and 100, as the li3
+            ' count in RellenarYMarcarErrores does.
+            Dim codigo As Double = Val(db1.Item(22, a).Value)
+            If codigo = ss OrElse (ilo = 3 AndAlso codigo <> 200 AndAlso codigo <> 300 AndAlso codigo <> 100) Then
                 Dim srow(db1.ColumnCount) As String
                 For b As Integer = 0 To db1.ColumnCount - 1
                     srow(b) = db1.Item(b, a).Value
@@ -454,7 +456,7 @@ Partial Public Class scanpalm
             ianchos = New Integer() {100, 200, 100, 100, 100, 100, 100, 100, 100, 100}
             iposic = New Integer() {0, 100, 200, 100, 100, 100, 100, 100, 100, 100}
             ialinea = New Integer() {0, 0, 1, 1, 1, 1, 1, 1, 1, 1}
-            stotales = New String() {"", "Totales de (" + lblrescnt.Text + ") Items", "", "", "", "", "", "", lbltexisrest.Text, lbltotalres1.Text}
+            stotales = New String() {"", "Totales de (" + lblrescnt.Text + ") Items", lbltexisrest.Text, lbltotalres1.Text, "", "", "", "", "", ""}
             iancTot = New Integer() {100, 100, 200, 100, 100, 100, 100, 100, 100, 100}
             rep.MadeReportPrinted(iNorma, dbresult, dbresult.RowCount - 1, lblresultar.Text, "", 6, 7, False, icols, ianchos, iposic, ialinea, stotales, iancTot, 0, True)
         ElseIf i = 3 Then
@@ -464,7 +466,7 @@ Partial Public Class scanpalm
             ialinea = New Integer() {0, 0, 1, 0}
             stotales = New String() {"", "", "", ""}
             iancTot = New Integer() {0, 100, 200, 100}
-            rep.MadeReportPrinted(iNorma, dbhistorico, dbhistorico.RowCount - 1, lblresultar.Text, "", 7, 8, False, icols, ianchos, iposic, ialinea, stotales, iancTot, 0, False)
+            rep.MadeReportPrinted(iNorma, dbhistorico, dbhistorico.RowCount - 1, "Listado de Histórico de Procesos Aplicados", "", 7, 8, False, icols, ianchos, iposic, ialinea, stotales, iancTot, 0, False)
         End If
     End Sub
 
