@@ -115,9 +115,9 @@ Partial Public Class ventas
             ' ticket is printed, no log is written and no state is changed.
             If LaA = False And LaB = False And LaC = False And LaD = False And LaE = False And LaF = False And LaG = False And LaH = False And LaI = False And LaJ = False Then Exit Sub  'fue una orden de todo menos los adicional s y ya fueron enviadas a cocina.
 
-            ' Despite the name, this counts stations whose final result differs from the "0|Empty"
-            ' default, and a count above zero is what leads to marking the order as sent. It
-            ' starts at 0 because False converts to 0 in a Short.
+            ' Despite the name, this counts stations whose own ticket printed or showed ("1|"); a
+            ' failed ticket ("0|Error") is not counted. A count above zero is what leads to marking
+            ' the order as sent. It starts at 0 because False converts to 0 in a Short.
             Dim NroErroImpresora As Short = False
             ' Pause in milliseconds after every PrintComandas call, and Thread.Sleep blocks the
             ' calling thread. A station with both audit copies waits 3 × 500 = 1500 ms, so ten
@@ -156,10 +156,9 @@ Partial Public Class ventas
                         ' whatever copy 1 got, so both audit copies of a station carry the same
                         ' sequence.
                         If Secuencial = 0 Then Secuencial = LoadSecuencial_Numbers("o")
-                        ' This overwrites texto. When an audit copy is printed, the check after
-                        ' the block sees the last audit copy's result, not the station's own
-                        ' ticket.
-                        texto = fx1600.PrintComandas(Secuencial, TipoImpMOnitoreo1.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, SiPrimero, NombreImp, LblTelCL.Text)
+                        ' The audit result is not kept in texto, so the check after the block
+                        ' sees the station's own ticket.
+                        fx1600.PrintComandas(Secuencial, TipoImpMOnitoreo1.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, SiPrimero, NombreImp, LblTelCL.Text)
                         Thread.Sleep(WaitT)
                     End If
                     ' This is checked independently of the first audit printer, so copy 2 can
@@ -167,7 +166,7 @@ Partial Public Class ventas
                     If PrinterMOnitor2(IndP) = 1 Then
                         Dim NombreImp As String = "Auditoría 2 - (" & NombreImpresora & ")"
                         If Secuencial = 0 Then Secuencial = LoadSecuencial_Numbers("o")
-                        texto = fx1600.PrintComandas(Secuencial, TipoImpMOnitoreo2.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, SiPrimero, NombreImp, LblTelCL.Text)
+                        fx1600.PrintComandas(Secuencial, TipoImpMOnitoreo2.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, SiPrimero, NombreImp, LblTelCL.Text)
                         Thread.Sleep(WaitT)
                     End If
 
@@ -180,7 +179,7 @@ Partial Public Class ventas
                 ' the station's own printer and never the audit printers.
                 Reportar_InformedeComandas(LaImpA.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, True)
 
-                If texto <> "0|Empty" Then NroErroImpresora += 1
+                If Strings.Left(texto, 2) = "1|" Then NroErroImpresora += 1
 
 
             End If
@@ -203,13 +202,13 @@ Partial Public Class ventas
                     If PrinterMOnitor1(IndP) = 1 Then
                         Dim NombreImp As String = "Auditoría 1 - (" & NombreImpresora & ")"
                         If Secuencial = 0 Then Secuencial = LoadSecuencial_Numbers("o")
-                        texto = fx1600.PrintComandas(Secuencial, TipoImpMOnitoreo1.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, SiPrimero, NombreImp, LblTelCL.Text)
+                        fx1600.PrintComandas(Secuencial, TipoImpMOnitoreo1.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, SiPrimero, NombreImp, LblTelCL.Text)
                         Thread.Sleep(WaitT)
                     End If
                     If PrinterMOnitor2(IndP) = 1 Then
                         Dim NombreImp As String = "Auditoría 2 - (" & NombreImpresora & ")"
                         If Secuencial = 0 Then Secuencial = LoadSecuencial_Numbers("o")
-                        texto = fx1600.PrintComandas(Secuencial, TipoImpMOnitoreo2.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, SiPrimero, NombreImp, LblTelCL.Text)
+                        fx1600.PrintComandas(Secuencial, TipoImpMOnitoreo2.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, SiPrimero, NombreImp, LblTelCL.Text)
                         Thread.Sleep(WaitT)
                     End If
 
@@ -217,7 +216,7 @@ Partial Public Class ventas
                     texto = PreparComandas_OnScreen(0, Nroimpresora)
                 End If
                 Reportar_InformedeComandas(LaImpB.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, True)
-                If texto <> "0|Empty" Then NroErroImpresora += 1
+                If Strings.Left(texto, 2) = "1|" Then NroErroImpresora += 1
 
             End If
 
@@ -239,13 +238,13 @@ Partial Public Class ventas
                     If PrinterMOnitor1(IndP) = 1 Then
                         Dim NombreImp As String = "Auditoría 1 - (" & NombreImpresora & ")"
                         If Secuencial = 0 Then Secuencial = LoadSecuencial_Numbers("o")
-                        texto = fx1600.PrintComandas(Secuencial, TipoImpMOnitoreo1.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, SiPrimero, NombreImp, LblTelCL.Text)
+                        fx1600.PrintComandas(Secuencial, TipoImpMOnitoreo1.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, SiPrimero, NombreImp, LblTelCL.Text)
                         Thread.Sleep(WaitT)
                     End If
                     If PrinterMOnitor2(IndP) = 1 Then
                         Dim NombreImp As String = "Auditoría 2 - (" & NombreImpresora & ")"
                         If Secuencial = 0 Then Secuencial = LoadSecuencial_Numbers("o")
-                        texto = fx1600.PrintComandas(Secuencial, TipoImpMOnitoreo2.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, SiPrimero, NombreImp, LblTelCL.Text)
+                        fx1600.PrintComandas(Secuencial, TipoImpMOnitoreo2.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, SiPrimero, NombreImp, LblTelCL.Text)
                         Thread.Sleep(WaitT)
                     End If
 
@@ -253,7 +252,7 @@ Partial Public Class ventas
                     texto = PreparComandas_OnScreen(0, Nroimpresora)
                 End If
                 Reportar_InformedeComandas(LaImpC.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, True)
-                If texto <> "0|Empty" Then NroErroImpresora += 1
+                If Strings.Left(texto, 2) = "1|" Then NroErroImpresora += 1
 
             End If
 
@@ -273,13 +272,13 @@ Partial Public Class ventas
                     If PrinterMOnitor1(IndP) = 1 Then
                         Dim NombreImp As String = "Auditoría 1 - (" & NombreImpresora & ")"
                         If Secuencial = 0 Then Secuencial = LoadSecuencial_Numbers("o")
-                        texto = fx1600.PrintComandas(Secuencial, TipoImpMOnitoreo1.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, SiPrimero, NombreImp, LblTelCL.Text)
+                        fx1600.PrintComandas(Secuencial, TipoImpMOnitoreo1.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, SiPrimero, NombreImp, LblTelCL.Text)
                         Thread.Sleep(WaitT)
                     End If
                     If PrinterMOnitor2(IndP) = 1 Then
                         Dim NombreImp As String = "Auditoría 2 - (" & NombreImpresora & ")"
                         If Secuencial = 0 Then Secuencial = LoadSecuencial_Numbers("o")
-                        texto = fx1600.PrintComandas(Secuencial, TipoImpMOnitoreo2.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, SiPrimero, NombreImp, LblTelCL.Text)
+                        fx1600.PrintComandas(Secuencial, TipoImpMOnitoreo2.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, SiPrimero, NombreImp, LblTelCL.Text)
                         Thread.Sleep(WaitT)
                     End If
 
@@ -288,7 +287,7 @@ Partial Public Class ventas
                     texto = PreparComandas_OnScreen(0, Nroimpresora)
                 End If
                 Reportar_InformedeComandas(LaImpD.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, True)
-                If texto <> "0|Empty" Then NroErroImpresora += 1
+                If Strings.Left(texto, 2) = "1|" Then NroErroImpresora += 1
 
             End If
 
@@ -309,13 +308,13 @@ Partial Public Class ventas
                     If PrinterMOnitor1(IndP) = 1 Then
                         Dim NombreImp As String = "Auditoría 1 - (" & NombreImpresora & ")"
                         If Secuencial = 0 Then Secuencial = LoadSecuencial_Numbers("o")
-                        texto = fx1600.PrintComandas(Secuencial, TipoImpMOnitoreo1.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, SiPrimero, NombreImp, LblTelCL.Text)
+                        fx1600.PrintComandas(Secuencial, TipoImpMOnitoreo1.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, SiPrimero, NombreImp, LblTelCL.Text)
                         Thread.Sleep(WaitT)
                     End If
                     If PrinterMOnitor2(IndP) = 1 Then
                         Dim NombreImp As String = "Auditoría 2 - (" & NombreImpresora & ")"
                         If Secuencial = 0 Then Secuencial = LoadSecuencial_Numbers("o")
-                        texto = fx1600.PrintComandas(Secuencial, TipoImpMOnitoreo2.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, SiPrimero, NombreImp, LblTelCL.Text)
+                        fx1600.PrintComandas(Secuencial, TipoImpMOnitoreo2.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, SiPrimero, NombreImp, LblTelCL.Text)
                         Thread.Sleep(WaitT)
                     End If
 
@@ -323,7 +322,7 @@ Partial Public Class ventas
                     texto = PreparComandas_OnScreen(0, Nroimpresora)
                 End If
                 Reportar_InformedeComandas(LaImpE.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, True)
-                If texto <> "0|Empty" Then NroErroImpresora += 1
+                If Strings.Left(texto, 2) = "1|" Then NroErroImpresora += 1
 
             End If
 
@@ -343,13 +342,13 @@ Partial Public Class ventas
                     If PrinterMOnitor1(IndP) = 1 Then
                         Dim NombreImp As String = "Auditoría 1 - (" & NombreImpresora & ")"
                         If Secuencial = 0 Then Secuencial = LoadSecuencial_Numbers("o")
-                        texto = fx1600.PrintComandas(Secuencial, TipoImpMOnitoreo1.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, SiPrimero, NombreImp, LblTelCL.Text)
+                        fx1600.PrintComandas(Secuencial, TipoImpMOnitoreo1.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, SiPrimero, NombreImp, LblTelCL.Text)
                         Thread.Sleep(WaitT)
                     End If
                     If PrinterMOnitor2(IndP) = 1 Then
                         Dim NombreImp As String = "Auditoría 2 - (" & NombreImpresora & ")"
                         If Secuencial = 0 Then Secuencial = LoadSecuencial_Numbers("o")
-                        texto = fx1600.PrintComandas(Secuencial, TipoImpMOnitoreo2.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, SiPrimero, NombreImp, LblTelCL.Text)
+                        fx1600.PrintComandas(Secuencial, TipoImpMOnitoreo2.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, SiPrimero, NombreImp, LblTelCL.Text)
                         Thread.Sleep(WaitT)
                     End If
 
@@ -358,7 +357,7 @@ Partial Public Class ventas
                     texto = PreparComandas_OnScreen(0, Nroimpresora)
                 End If
                 Reportar_InformedeComandas(LaImpF.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, True)
-                If texto <> "0|Empty" Then NroErroImpresora += 1
+                If Strings.Left(texto, 2) = "1|" Then NroErroImpresora += 1
 
             End If
 
@@ -378,13 +377,13 @@ Partial Public Class ventas
                     If PrinterMOnitor1(IndP) = 1 Then
                         Dim NombreImp As String = "Auditoría 1 - (" & NombreImpresora & ")"
                         If Secuencial = 0 Then Secuencial = LoadSecuencial_Numbers("o")
-                        texto = fx1600.PrintComandas(Secuencial, TipoImpMOnitoreo1.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, SiPrimero, NombreImp, LblTelCL.Text)
+                        fx1600.PrintComandas(Secuencial, TipoImpMOnitoreo1.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, SiPrimero, NombreImp, LblTelCL.Text)
                         Thread.Sleep(WaitT)
                     End If
                     If PrinterMOnitor2(IndP) = 1 Then
                         Dim NombreImp As String = "Auditoría 2 - (" & NombreImpresora & ")"
                         If Secuencial = 0 Then Secuencial = LoadSecuencial_Numbers("o")
-                        texto = fx1600.PrintComandas(Secuencial, TipoImpMOnitoreo2.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, SiPrimero, NombreImp, LblTelCL.Text)
+                        fx1600.PrintComandas(Secuencial, TipoImpMOnitoreo2.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, SiPrimero, NombreImp, LblTelCL.Text)
                         Thread.Sleep(WaitT)
                     End If
 
@@ -393,7 +392,7 @@ Partial Public Class ventas
                     texto = PreparComandas_OnScreen(0, Nroimpresora)
                 End If
                 Reportar_InformedeComandas(LaImpG.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, True)
-                If texto <> "0|Empty" Then NroErroImpresora += 1
+                If Strings.Left(texto, 2) = "1|" Then NroErroImpresora += 1
 
             End If
             If LaH Then 'ImpComandaLexmarkH
@@ -412,13 +411,13 @@ Partial Public Class ventas
                     If PrinterMOnitor1(IndP) = 1 Then
                         Dim NombreImp As String = "Auditoría 1 - (" & NombreImpresora & ")"
                         If Secuencial = 0 Then Secuencial = LoadSecuencial_Numbers("o")
-                        texto = fx1600.PrintComandas(Secuencial, TipoImpMOnitoreo1.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, SiPrimero, NombreImp, LblTelCL.Text)
+                        fx1600.PrintComandas(Secuencial, TipoImpMOnitoreo1.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, SiPrimero, NombreImp, LblTelCL.Text)
                         Thread.Sleep(WaitT)
                     End If
                     If PrinterMOnitor2(IndP) = 1 Then
                         Dim NombreImp As String = "Auditoría 2 - (" & NombreImpresora & ")"
                         If Secuencial = 0 Then Secuencial = LoadSecuencial_Numbers("o")
-                        texto = fx1600.PrintComandas(Secuencial, TipoImpMOnitoreo2.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, SiPrimero, NombreImp, LblTelCL.Text)
+                        fx1600.PrintComandas(Secuencial, TipoImpMOnitoreo2.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, SiPrimero, NombreImp, LblTelCL.Text)
                         Thread.Sleep(WaitT)
                     End If
 
@@ -426,7 +425,7 @@ Partial Public Class ventas
                     texto = PreparComandas_OnScreen(0, Nroimpresora)
                 End If
                 Reportar_InformedeComandas(LaImpH.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, True)
-                If texto <> "0|Empty" Then NroErroImpresora += 1
+                If Strings.Left(texto, 2) = "1|" Then NroErroImpresora += 1
 
             End If
             If LaI Then 'ImpComandaLexmarkI
@@ -445,13 +444,13 @@ Partial Public Class ventas
                     If PrinterMOnitor1(IndP) = 1 Then
                         Dim NombreImp As String = "Auditoría 1 - (" & NombreImpresora & ")"
                         If Secuencial = 0 Then Secuencial = LoadSecuencial_Numbers("o")
-                        texto = fx1600.PrintComandas(Secuencial, TipoImpMOnitoreo1.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, SiPrimero, NombreImp, LblTelCL.Text)
+                        fx1600.PrintComandas(Secuencial, TipoImpMOnitoreo1.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, SiPrimero, NombreImp, LblTelCL.Text)
                         Thread.Sleep(WaitT)
                     End If
                     If PrinterMOnitor2(IndP) = 1 Then
                         Dim NombreImp As String = "Auditoría 2 - (" & NombreImpresora & ")"
                         If Secuencial = 0 Then Secuencial = LoadSecuencial_Numbers("o")
-                        texto = fx1600.PrintComandas(Secuencial, TipoImpMOnitoreo2.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, SiPrimero, NombreImp, LblTelCL.Text)
+                        fx1600.PrintComandas(Secuencial, TipoImpMOnitoreo2.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, SiPrimero, NombreImp, LblTelCL.Text)
                         Thread.Sleep(WaitT)
                     End If
 
@@ -459,7 +458,7 @@ Partial Public Class ventas
                     texto = PreparComandas_OnScreen(0, Nroimpresora)
                 End If
                 Reportar_InformedeComandas(LaImpI.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, True)
-                If texto <> "0|Empty" Then NroErroImpresora += 1
+                If Strings.Left(texto, 2) = "1|" Then NroErroImpresora += 1
 
             End If
             If LaJ Then 'ImpComandaLexmarkJ
@@ -478,13 +477,13 @@ Partial Public Class ventas
                     If PrinterMOnitor1(IndP) = 1 Then
                         Dim NombreImp As String = "Auditoría 1 - (" & NombreImpresora & ")"
                         If Secuencial = 0 Then Secuencial = LoadSecuencial_Numbers("o")
-                        texto = fx1600.PrintComandas(Secuencial, TipoImpMOnitoreo1.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, SiPrimero, NombreImp, LblTelCL.Text)
+                        fx1600.PrintComandas(Secuencial, TipoImpMOnitoreo1.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, SiPrimero, NombreImp, LblTelCL.Text)
                         Thread.Sleep(WaitT)
                     End If
                     If PrinterMOnitor2(IndP) = 1 Then
                         Dim NombreImp As String = "Auditoría 2 - (" & NombreImpresora & ")"
                         If Secuencial = 0 Then Secuencial = LoadSecuencial_Numbers("o")
-                        texto = fx1600.PrintComandas(Secuencial, TipoImpMOnitoreo2.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, SiPrimero, NombreImp, LblTelCL.Text)
+                        fx1600.PrintComandas(Secuencial, TipoImpMOnitoreo2.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, SiPrimero, NombreImp, LblTelCL.Text)
                         Thread.Sleep(WaitT)
                     End If
 
@@ -492,11 +491,11 @@ Partial Public Class ventas
                     texto = PreparComandas_OnScreen(0, Nroimpresora)
                 End If
                 Reportar_InformedeComandas(LaImpJ.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, True)
-                If texto <> "0|Empty" Then NroErroImpresora += 1
+                If Strings.Left(texto, 2) = "1|" Then NroErroImpresora += 1
 
             End If
 
-            ' A single station with a non-default result is enough to reach this branch, even if
+            ' A single station whose ticket printed is enough to reach this branch, even if
             ' other stations did not print. The state change uses the same place and NroCuenta
             ' values used to load the commands.
             If NroErroImpresora > 0 Then
