@@ -95,11 +95,11 @@ Partial Public Class ventas
         Dim NnTipoP As Integer = DevTiposPuestosINT(Strings.Left(lblTipoPlace.Text, 1))
         Dim agregar2 As String = ""
 
-        If NnTipoP = 2 Then agregar2 = " and lempty='" & YoSoy & "'" Else If NnTipoP = 0 Or NnTipoP = 1 Then If Incta > 0 Then agregar2 = " and lcuenta=" & Incta - 1
+        If NnTipoP = 2 Then agregar2 = " and lempty=@yosoy" Else If NnTipoP = 0 Or NnTipoP = 1 Then If Incta > 0 Then agregar2 = " and lcuenta=" & Incta - 1
         ' This WHERE clause must match the one GetAllCmdsOrders uses to load the lines, so that
         ' only the lines just shown are marked 'i' (sent) and none are missed.
         Dim UPsenT As String = "UPDATE npedido SET lcmdr='i' where lmesa=" & nmesa & " and ltipoi=" & NnTipoP & " and lcmd > 0 and lcmdr <>'i'" & agregar2
-        If CrearVarios(UPsenT, 0) Then Return -1 Else Return 0
+        If EjecutaParam(UPsenT, "@yosoy", YoSoy) Then Return -1 Else Return 0
     End Function
 
 #End Region
