@@ -272,20 +272,25 @@ Partial Public Class ventas
         End If
 
         ' txtcant is overwritten with the scaled value, so the checks, the rounding and AddItem
-        ' all use it. Each call scales whatever txtcant holds at that moment.
+        ' all use it. When a later check fails, the typed value is put back, so the next call
+        ' scales the typed value again and not the scaled one.
+        Dim CantTecleada As String = txtcant.Text
         txtcant.Text = CDbl(txtcant.Text) * CantPseudo
 
         If IsNumeric(txtcant.Text) = False Then
             MsgBox("¡Cantidad Unidades Incorrecta!", MsgBoxStyle.Exclamation, "Cantidad Incorrecto")
+            txtcant.Text = CantTecleada
             Return False
         End If
         If CDbl(txtcant.Text) <= 0 Then
             MsgBox("¡Cantidad Incorrecta!", MsgBoxStyle.Exclamation, "Cantidad Igual a Cero")
+            txtcant.Text = CantTecleada
             Return False
         End If
 
         If Valorin < CDbl(lblfindcosto.Text) Then
             MsgBox("¡No hay margen de ganancia con este Precio!", MsgBoxStyle.Exclamation, "Precio Incorrecto")
+            txtcant.Text = CantTecleada
             txtsearch.Focus()
             Return False
         End If
@@ -315,11 +320,14 @@ Partial Public Class ventas
             gdc = pro.Set_Combos_Compromete(LblCode.Text, CDbl(txtcant.Text), 0, CBool(Val(LblVendeSinex.Text)))
             If gdc = 1 Then
                 AddItem(CDbl(txtcant.Text))
+                Return True
             ElseIf gdc = 2 Then
                 MsgBox("¡No hay existencia suficiente para cubrir esta cantidad!", MsgBoxStyle.Exclamation, "Existencia insuficiente")
+                txtcant.Text = CantTecleada
                 Return False
             ElseIf gdc = 3 Then
                 MsgBox("¡Imposible realizar esta operación!", MsgBoxStyle.Exclamation, "Error de Datos")
+                txtcant.Text = CantTecleada
             End If
 
             Exit Function
@@ -328,13 +336,14 @@ Partial Public Class ventas
         ' Den 2 marks raw material, which cannot be sold.
         If Val(lblfindDen.Text) = 2 Then '' Materia Prima
             MsgBox("¡Este producto no se puede Vender por ser Materia Prima!", MsgBoxStyle.Exclamation, "Materia Prima")
+            txtcant.Text = CantTecleada
             txtsearch.Focus()
             Return False
         End If
 
         If Val(lblfindDen.Text) = 4 Then
             AddItem(CDbl(txtcant.Text))
-            Exit Function
+            Return True
         End If
 
         ' Den 5 adds nothing.
@@ -349,9 +358,11 @@ Partial Public Class ventas
             Return True
         ElseIf gdc = 2 Then
             MsgBox("¡No hay existencia suficiente para cubrir esta cantidad!", MsgBoxStyle.Exclamation, "Existencia insuficiente")
+            txtcant.Text = CantTecleada
             Return False
         ElseIf gdc = 3 Then
             MsgBox("¡Imposible realizar esta operación!", MsgBoxStyle.Exclamation, "Error de Datos")
+            txtcant.Text = CantTecleada
             Return False
         End If
 
