@@ -424,6 +424,7 @@ Partial Public Class invent
 
             ppd.Document = pd
             ppd.ShowDialog()
+            ppd.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
@@ -433,6 +434,7 @@ Partial Public Class invent
 
         Dim MiPixeleria As New Font("Arial", 12, FontStyle.Bold)
         Dim MiPixeleria8 As New Font("Arial", 8, FontStyle.Bold)
+        Dim MiPie As New Font("Arial", 6, FontStyle.Regular)
         Dim YS As Single = ev.MarginBounds.Top - 70
         Dim XS As Single = 20
         Dim Format As New StringFormat()
@@ -454,24 +456,24 @@ Partial Public Class invent
         cuadro = New Rectangle(XS, YS, ev.MarginBounds.Width + 160, MiPixeleria.GetHeight(ev.Graphics))
         ev.Graphics.DrawString("HISTORICO DE MOVIMIENTO DE PRODUCTO", MiPixeleria, Brushes.Blue, cuadro, Formato1)
         YS += MiPixeleria.GetHeight(ev.Graphics) + 2
-        MiPixeleria = New Font("Arial", 10, FontStyle.Bold)
+        MiPixeleria = CambiarFuente(MiPixeleria, New Font("Arial", 10, FontStyle.Bold))
         cuadro = New Rectangle(XS, YS, ev.MarginBounds.Width + 160, MiPixeleria.GetHeight(ev.Graphics))
         ' Code and description are cut to 120 characters so that they fit on one centered line.
         ev.Graphics.DrawString(Strings.Left(txtcode.Text.ToUpper + " - " + txtdescribe.Text.ToUpper, 120), MiPixeleria, Brushes.DarkGray, cuadro, Formato1)
         YS += MiPixeleria.GetHeight(ev.Graphics) + 5
-        MiPixeleria8 = New Font("Arial", 8, FontStyle.Regular)
+        MiPixeleria8 = CambiarFuente(MiPixeleria8, New Font("Arial", 8, FontStyle.Regular))
         ev.Graphics.DrawLine(Pens.Gray, 20, YS, 800, YS)
         ev.Graphics.DrawString("Existencias Local = " + txtexistencia.Text + "  ***  Deposito 1 = " + txtdeposito1.Text + "  ***  Deposito 2 = " + txtdeposito2.Text + "  ***  Deposito 3 = " + txtdeposito3.Text + "  ***  Deposito 4 = " + txtdeposito4.Text + "  ***  Deposito 5 = " + txtdeposito5.Text + "  ***  Deposito 6 = " + txtdeposito6.Text + "  ***  Deposito 7 = " + txtdeposito7.Text + "  ***  Deposito 8 = " + txtdeposito8.Text + "  ***  Deposito 9 = " + txtdeposito9.Text + "  ***  Deposito 10 = " + txtdeposito10.Text, MiPixeleria8, Brushes.Black, 20.0F, YS)
         YS += MiPixeleria8.GetHeight(ev.Graphics) + 1
-        ev.Graphics.DrawString("Productos Comprometidos = " + txtcomprometido.Text + "  ***  En Producción = " + txtenproduce.Text + "  ***  Total Existencias Generales = " + CStr(CDbl(txtdeposito2.Text) + CDbl(txtdeposito1.Text) + CDbl(txtdeposito3.Text) + CDbl(txtexistencia.Text) + CDbl(txtcomprometido.Text) + CDbl(txtenproduce.Text)), MiPixeleria8, Brushes.Black, 20.0F, YS)
+        ev.Graphics.DrawString("Productos Comprometidos = " + txtcomprometido.Text + "  ***  En Producción = " + txtenproduce.Text + "  ***  Total Existencias Generales = " + CStr(CDbl(txtdeposito2.Text) + CDbl(txtdeposito1.Text) + CDbl(txtdeposito3.Text) + CDbl(txtdeposito4.Text) + CDbl(txtdeposito5.Text) + CDbl(txtdeposito6.Text) + CDbl(txtdeposito7.Text) + CDbl(txtdeposito8.Text) + CDbl(txtdeposito9.Text) + CDbl(txtdeposito10.Text) + CDbl(txtexistencia.Text) + CDbl(txtcomprometido.Text) + CDbl(txtenproduce.Text)), MiPixeleria8, Brushes.Black, 20.0F, YS)
         YS += MiPixeleria8.GetHeight(ev.Graphics) + 2
         ev.Graphics.DrawLine(Pens.Gray, 20, YS, 800, YS)
         YS += MiPixeleria8.GetHeight(ev.Graphics) + 1
-        MiPixeleria8 = New Font("Arial", 10, FontStyle.Bold)
+        MiPixeleria8 = CambiarFuente(MiPixeleria8, New Font("Arial", 10, FontStyle.Bold))
         ev.Graphics.DrawString("Entradas", MiPixeleria8, Brushes.Gray, 400, YS)
         ev.Graphics.DrawString("Salidas", MiPixeleria8, Brushes.Gray, 580, YS)
         YS += MiPixeleria8.GetHeight(ev.Graphics) + 2
-        MiPixeleria8 = New Font("Arial", 7, FontStyle.Bold)
+        MiPixeleria8 = CambiarFuente(MiPixeleria8, New Font("Arial", 7, FontStyle.Bold))
         ev.Graphics.DrawLine(Pens.Gray, 400, YS, 560, YS)
         ev.Graphics.DrawLine(Pens.Gray, 580, YS, 800, YS)
         YS += MiPixeleria8.GetHeight(ev.Graphics)
@@ -486,9 +488,11 @@ Partial Public Class invent
         ev.Graphics.DrawString("PVP Uni. " & Mone.ToString, MiPixeleria8, Brushes.Black, 720, YS, Format)
         ev.Graphics.DrawString("Exist. Actual", MiPixeleria8, Brushes.Black, 800, YS, Format)
         YS += MiPixeleria8.GetHeight(ev.Graphics) + 1
-        MiPixeleria8 = New Font("Arial", 7, FontStyle.Regular)
+        MiPixeleria8 = CambiarFuente(MiPixeleria8, New Font("Arial", 7, FontStyle.Regular))
         ' Do...Loop While draws at least one row per page before checking the space left. The loop
-        ' stops 20 units above the bottom margin or after the row at index maximoTotal.
+        ' stops 20 units above the bottom margin or after the row at index maximoTotal. An empty
+        ' history (maximoTotal -1) draws no row.
+        If maximoTotal >= 0 Then
         Do
             ev.Graphics.DrawString(Strings.Left(dbtemp(0, ItemsImpresos).Value, 10), MiPixeleria8, Brushes.Black, 20, YS)
             ev.Graphics.DrawString(dbtemp(1, ItemsImpresos).Value, MiPixeleria8, Brushes.Black, 150, YS, Format)
@@ -502,10 +506,11 @@ Partial Public Class invent
             YS += MiPixeleria8.GetHeight(ev.Graphics) + 1
 
         Loop While (YS < (ev.MarginBounds.Bottom - 20)) And ItemsImpresos <= maximoTotal
+        End If
         If ItemsImpresos > maximoTotal Then
             YS += MiPixeleria8.GetHeight(ev.Graphics)
             ' The footer is drawn 20 units below the bottom margin, outside the area the rows use.
-            ev.Graphics.DrawString("Sistemas DordaBex - Hotel  Versión 1.0.29 Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.dordabex.example", New Font("Arial", 6, FontStyle.Regular), Brushes.Black, XS, ev.MarginBounds.Bottom + 20)
+            ev.Graphics.DrawString("Sistemas DordaBex - Hotel  Versión 1.0.29 Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.dordabex.example", MiPie, Brushes.Black, XS, ev.MarginBounds.Bottom + 20)
             ' These counters are reset when the last page is drawn. Printing from the preview
             ' dialog runs PrintPage again, and it has to start at the first row and page 1.
             ItemsImpresos = 0
@@ -516,11 +521,14 @@ Partial Public Class invent
             YS += MiPixeleria8.GetHeight(ev.Graphics)
             ev.Graphics.DrawString("Continua en la siguiente pagina ... ", MiPixeleria8, Brushes.Black, XS, YS)
             YS += MiPixeleria8.GetHeight(ev.Graphics)
-            ev.Graphics.DrawString("Sistemas DordaBex - Hotel  Versión 1.0.29 Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.dordabex.example", New Font("Arial", 6, FontStyle.Regular), Brushes.Black, XS, ev.MarginBounds.Bottom + 20)
+            ev.Graphics.DrawString("Sistemas DordaBex - Hotel  Versión 1.0.29 Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.dordabex.example", MiPie, Brushes.Black, XS, ev.MarginBounds.Bottom + 20)
             ' page1 goes up for the title call on the next page.
             page1 += 1
             ev.HasMorePages = True
         End If
+        MiPixeleria.Dispose()
+        MiPixeleria8.Dispose()
+        MiPie.Dispose()
 
     End Sub
 
@@ -544,6 +552,7 @@ Partial Public Class invent
                 End If
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 End Class
