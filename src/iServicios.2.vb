@@ -64,7 +64,7 @@ Partial Public Class iServicios
         If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = True Then
             MyData = New DataTable
             MyCommand.Connection = CoN
-            MyCommand.CommandText = "select scode, sdescribe, sdepartamento, scosto, sventa1, sventa2, sventa3, sventa4, smedida, siva, scmd, ssalidasx, stotalsalidas, shoy, stotalhoy FROM servicios Order By sdescribe ASC"
+            MyCommand.CommandText = "select scode, sdescribe, sdepartamento, scosto, sventa1, sventa2, sventa3, sventa4, smedida, siva, scmd, ssalidasx, stotalsalidas, shoy, stotalhoy, sgarantia FROM servicios Order By sdescribe ASC"
             MyAdapter.SelectCommand = MyCommand
             Try
 
@@ -112,6 +112,7 @@ Partial Public Class iServicios
 
                 End If
             Catch ex As Exception
+                MsgBox("No se puede generar el listado, Error: " & ex.Message, MsgBoxStyle.Critical, "Error")
                 CN_Close(CoN)
             Finally
                 CN_Close(CoN)
@@ -132,7 +133,9 @@ Partial Public Class iServicios
         ' The logo is drawn only when logo.png exists in the company's Servicios folder. It is
         ' placed at the top right, scaled to 100 by 100.
         If My.Computer.FileSystem.FileExists(RutaMain.ToString & EmpFolder & "Servicios\" & "logo.png") Then
-            ev.Graphics.DrawImage(Image.FromFile(RutaMain.ToString & EmpFolder & "Servicios\" & "logo.png"), 700, cory, 100, 100) 'Dibujamos una imagen
+            Using logo As Image = Image.FromFile(RutaMain.ToString & EmpFolder & "Servicios\" & "logo.png")
+                ev.Graphics.DrawImage(logo, 700, cory, 100, 100) 'Dibujamos una imagen
+            End Using
         End If
 
 
@@ -163,28 +166,32 @@ Partial Public Class iServicios
 
         ' The page stops at maxItems rows or when the rows run out. The inner check keeps the
         ' index inside MyData.
+        Dim fuente6 As New Font("Arial", 6, FontStyle.Regular)
+        Dim fuente7 As New Font("Arial", 7, FontStyle.Regular)
         While itemsActuales <> maxItems
             If ItemsImpresos > maximoTotal Then Exit While
 
             ' Strings.Left caps each column so text does not run into the next one. For example,
             ' codes are cut to 15 characters and descriptions to 60.
-            ev.Graphics.DrawString(Strings.Left(MyData.Rows(ItemsImpresos).Item("scode").ToString, 15), New Font("Arial", 6, FontStyle.Regular), Brushes.Black, 10, cory)
-            ev.Graphics.DrawString(Strings.Left(MyData.Rows(ItemsImpresos).Item("sdescribe").ToString, 60), New Font("Arial", 7, FontStyle.Regular), Brushes.Black, 100, cory)
+            ev.Graphics.DrawString(Strings.Left(MyData.Rows(ItemsImpresos).Item("scode").ToString, 15), fuente6, Brushes.Black, 10, cory)
+            ev.Graphics.DrawString(Strings.Left(MyData.Rows(ItemsImpresos).Item("sdescribe").ToString, 60), fuente7, Brushes.Black, 100, cory)
 
-            ev.Graphics.DrawString(Strings.Left("SERVICIOS", 10), New Font("Arial", 6, FontStyle.Regular), Brushes.Black, 350, cory)
+            ev.Graphics.DrawString(Strings.Left("SERVICIOS", 10), fuente6, Brushes.Black, 350, cory)
 
-            ev.Graphics.DrawString(Strings.Left(MyData.Rows(ItemsImpresos).Item("sgarantia").ToString, 12), New Font("Arial", 7, FontStyle.Regular), Brushes.Black, 450, cory)
+            ev.Graphics.DrawString(Strings.Left(MyData.Rows(ItemsImpresos).Item("sgarantia").ToString, 12), fuente7, Brushes.Black, 450, cory)
             ' sf right-aligns the prices, so x = 600 and x = 700 are their right edges.
-            ev.Graphics.DrawString(Reemplazardecimales(MyData.Rows(ItemsImpresos).Item("sventa1").ToString), New Font("Arial", 7, FontStyle.Regular), Brushes.Black, 600, cory, sf)
-            ev.Graphics.DrawString(Reemplazardecimales(MyData.Rows(ItemsImpresos).Item("sventa2").ToString), New Font("Arial", 7, FontStyle.Regular), Brushes.Black, 700, cory, sf)
-            ev.Graphics.DrawString(Reemplazardecimales(MyData.Rows(ItemsImpresos).Item("smedida").ToString), New Font("Arial", 7, FontStyle.Regular), Brushes.Black, 720, cory)
+            ev.Graphics.DrawString(Reemplazardecimales(MyData.Rows(ItemsImpresos).Item("sventa1").ToString), fuente7, Brushes.Black, 600, cory, sf)
+            ev.Graphics.DrawString(Reemplazardecimales(MyData.Rows(ItemsImpresos).Item("sventa2").ToString), fuente7, Brushes.Black, 700, cory, sf)
+            ev.Graphics.DrawString(Reemplazardecimales(MyData.Rows(ItemsImpresos).Item("smedida").ToString), fuente7, Brushes.Black, 720, cory)
             ' Val gives 0 for non-numeric text, so CInt gets a number even when siva holds text.
-            ev.Graphics.DrawString(Strings.Left(DevTaxNameSTR(CInt(Val(MyData.Rows(ItemsImpresos).Item("siva").ToString))), 10), New Font("Arial", 6, FontStyle.Regular), Brushes.Black, 750, cory)
+            ev.Graphics.DrawString(Strings.Left(DevTaxNameSTR(CInt(Val(MyData.Rows(ItemsImpresos).Item("siva").ToString))), 10), fuente6, Brushes.Black, 750, cory)
 
             ItemsImpresos = ItemsImpresos + 1
             itemsActuales = itemsActuales + 1
             cory = cory + 15 'espaciado
         End While
+        fuente6.Dispose()
+        fuente7.Dispose()
 
         ' On the last page both counters go back to 0, so the next print starts again from the
         ' first row.
@@ -217,7 +224,7 @@ Partial Public Class iServicios
 
     Private Sub SalirToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SalirToolStripMenuItem.Click
         Me.Close()
-        Me.Dispose()
+        If cmdsalvar.Enabled = False Then Me.Dispose()
     End Sub
     ''' <summary>
     ''' Returns True when the code is rejected, after showing the reason. An empty string returns

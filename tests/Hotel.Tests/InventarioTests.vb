@@ -596,6 +596,23 @@ Public Class InventarioTests
         Assert.Equal(10.0, CDbl(bd.Valor("select scosto from servicios where scode='SRV-T3'")))
     End Sub
 
+    <Fact>
+    Public Sub ListadoDeServiciosSeImprimeConSuGarantia()
+        bd.Valor("INSERT INTO servicios(scode,sdescribe,sventa1) VALUES('SRV-L1','PLANCHADO',4)")
+        Dim s As iServicios = Abrir(Of iServicios)(Ventanas.Main.InventariosDeServiciosToolStripMenuItem)
+        ' The print dialog is accepted, so the list goes to the printer page by page.
+        Dim aceptado As Boolean = False
+        Dim d As New Dialogos With {.OtraVentana = Function(f)
+                                                        If Not f.GetType().FullName.StartsWith("System.Windows.Forms.CommonDialog") Then Return False
+                                                        aceptado = True
+                                                        f.BeginInvoke(Sub() f.AcceptButton.PerformClick())
+                                                        Return True
+                                                    End Function}
+        d.Ejecutar(Sub() s.ToolStripMenuItem2.PerformClick())
+        Assert.True(aceptado)
+        Assert.Empty(d.Mensajes)
+    End Sub
+
     ''' <summary>
     ''' Draws the pages of a document on a bitmap, as the print preview does, and counts them.
     ''' </summary>
