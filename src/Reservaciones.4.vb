@@ -36,6 +36,8 @@ Partial Public Class Reservaciones
                 lbltreserva.Text = My_Formati(PriceInDifMoneyUPS(Reemplazardecimales(MyData.Rows(0).Item("prtotal").ToString), DevMonedaValorcambioInternaDBL(LblmonedaProceso.Text)), decTot, 1)
                 lblabonado.Text = My_Formati(PriceInDifMoneyUPS(Reemplazardecimales(MyData.Rows(0).Item("prabono").ToString), DevMonedaValorcambioInternaDBL(LblmonedaProceso.Text)), decTot, 1)
                 Iscambiado = True
+            Else
+                Iscambiado = False
             End If
             ' The hours are stored as HHmmss, so "130000" shows as "13:00:00".
             Dim bus As String = MyData.Rows(0).Item("prhin").ToString
@@ -54,8 +56,10 @@ Partial Public Class Reservaciones
             ' prcampo 0 bills the guest and any other value bills the client.
             If Val(lblaquienfactura.Text) = 0 Then
                 rdbut1.Checked = True
+                Label23.Text = "ID Huesped"
             Else
                 rdbut2.Checked = True
+                Label23.Text = "ID Cliente"
             End If
         Else
             ' A new reservation starts on the cashier date shown on the main form, with one room,
@@ -99,6 +103,7 @@ Partial Public Class Reservaciones
             lbloperador.Text = ""
             lblaquienfactura.Text = 0
             rdbut1.Checked = True
+            Label23.Text = "ID Huesped"
         End If
     End Sub
     Private Sub RadioButton1_CheckedChanged(sender As Object, e As EventArgs) Handles rdbut1.CheckedChanged
@@ -508,6 +513,7 @@ Partial Public Class Reservaciones
         Catch ex As Exception
             ' Any failure, including a lost connection, is reported as zero free rooms rather than
             ' as an error.
+            CN_Close(CoN)
             Return 0
         End Try
     End Function
