@@ -31,12 +31,12 @@ Partial Public Class Reservaciones
                     Dim mvalor As Boolean = False
                     fechaconsecutiva = DateAdd(DateInterval.Day, -1, fecha2)
                     ' The check-out day is excluded, so a stay from the 10th to the 12th occupies
-                    ' the 10th and 11th. A booking is counted when the requested check-in or
-                    ' check-out day falls inside that span, or when the request spans it whole.
+                    ' the 10th and 11th. A booking is counted when the requested stay shares at
+                    ' least one night with that span.
                     If (fecha3 >= fecha1 And fecha3 <= fechaconsecutiva) Then
                         mvalor = True
                     Else
-                        If (fecha4 >= fecha1 And fecha4 <= fechaconsecutiva) Or (fecha3 < fecha1 And fecha4 > fechaconsecutiva) Then
+                        If (fecha3 < fecha1 And fecha4 > fecha1) Then
                             mvalor = True
                         Else
                             mvalor = False
@@ -48,13 +48,14 @@ Partial Public Class Reservaciones
             CN_Close(CoN)
             Return mtemp
         Catch ex As Exception
+            CN_Close(CoN)
             Return 0
         End Try
     End Function
     ''' <summary>
     ''' Runs the same overlap test as ObtieneReservasFecha, but over the rows already in dbreser
-    ''' instead of the database. It reads columns 2 and 3 as dates and columns 4 and 5 as type and
-    ''' category names.
+    ''' instead of the database. It reads columns 12 and 13 as dates and columns 1 and 2 as type
+    ''' and category names.
     ''' </summary>
     Public Function ObtieneReservasFechaMontada(ndate1 As String, ndate2 As String, ntipo As Integer, nplan As Integer) As Integer
         Try
@@ -63,16 +64,16 @@ Partial Public Class Reservaciones
             For i = 0 To dbreser.Rows.Count - 1
                 Dim fecha1 As Date = FechaFormatedYMD(ndate1)
                 Dim fecha2 As Date = FechaFormatedYMD(ndate2)
-                Dim fecha3 As Date = FechaFormatedYMD(dbreser.Item(2, i).Value)
-                Dim fecha4 As Date = FechaFormatedYMD(dbreser.Item(3, i).Value)
+                Dim fecha3 As Date = FechaFormatedYMD(dbreser.Item(12, i).Value)
+                Dim fecha4 As Date = FechaFormatedYMD(dbreser.Item(13, i).Value)
                 Dim fechaconsecutiva As Date = fecha4
                 Dim mvalor As Boolean = False
-                If TiposHabitacionesINT(dbreser.Item(4, i).Value) = ntipo And CategoriasHabitacionesINT(dbreser.Item(5, i).Value) = nplan Then
+                If TiposHabitacionesINT(dbreser.Item(1, i).Value) = ntipo And CategoriasHabitacionesINT(dbreser.Item(2, i).Value) = nplan Then
                     fechaconsecutiva = DateAdd(DateInterval.Day, -1, fecha4)
                     If (fecha1 >= fecha3 And fecha1 <= fechaconsecutiva) Then
                         mvalor = True
                     Else
-                        If (fecha2 >= fecha3 And fecha2 <= fechaconsecutiva) Or (fecha1 < fecha3 And fecha2 > fechaconsecutiva) Then
+                        If (fecha1 < fecha3 And fecha2 > fecha3) Then
                             mvalor = True
                         Else
                             mvalor = False

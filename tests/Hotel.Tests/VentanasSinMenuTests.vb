@@ -147,6 +147,26 @@ Public Class VentanasSinMenuTests
         Assert.Equal(1, Ventanas.AdminProceso.ObtieneReservasFecha(CStr(d.AddDays(1)), CStr(d.AddDays(5)), 7, 17))
     End Sub
     <Fact>
+    Public Sub ReservacionesCuentaLaHabitacionYaIncluidaPeroNoLaQueEmpiezaElDiaDeSalida()
+        ' A Salon Septuple taken from day 200 to day 202, in the database and in the room list.
+        Dim d As Date = Today.AddDays(200)
+        Dim ymd = Function(x As Date) x.ToString("yyyy-MM-dd")
+        bd.Valor("INSERT INTO prereserv(prdatersv,prchin,prchout,prnoches,prnrohabita,pradultos,prname,prstatus,prcheck) VALUES(CURDATE(),'" & ymd(d) & "','" & ymd(d.AddDays(2)) & "',2,1,1,'TITULAR VS',2,0)")
+        Dim id As Integer = CInt(bd.Valor("select max(prid) from prereserv"))
+        bd.Valor("INSERT INTO reservlst(pidpresereva,pdatestart,pdatefinish,ptipo,pcate,ptnrohab) VALUES(" & id & ",'" & ymd(d) & "','" & ymd(d.AddDays(2)) & "',4,9,'VS-401')")
+        Dim r As Reservaciones = Ventanas.Reservaciones
+        Dim dl As New Dialogos
+        dl.Ejecutar(Sub()
+                        r.Show()
+                        r.FindReservaX(id)
+                    End Sub)
+        Assert.Equal(1, r.dbreser.RowCount)
+        ' A stay spanning it is counted; a stay leaving on the day it starts is not.
+        Assert.Equal(1, r.ObtieneReservasFechaMontada(CStr(d.AddDays(-1)), CStr(d.AddDays(3)), 4, 9))
+        Assert.Equal(0, r.ObtieneReservasFechaMontada(CStr(d.AddDays(-2)), CStr(d), 4, 9))
+        Assert.Equal(0, r.ObtieneReservasFecha(CStr(d.AddDays(-2)), CStr(d), 4, 9))
+    End Sub
+    <Fact>
     Public Sub ReservacionesGuardaLaDireccionQueTerminaEnBarraInvertida()
         Dim r As Reservaciones = Ventanas.Reservaciones
         Dim d As New Dialogos
