@@ -323,6 +323,7 @@ Partial Public Class ReservasNew
             ' request is satisfied by any mix of them.
             If Val(lblHabitaciones.Text) <= ncount Then
                 PbResult.BackgroundImage = My.Resources.flag_green
+                bProccess = True
                 Tlconsultar.Text = "Continuar y Seleccionar Habitaciones"
                 lblWay.Text = "Pulse el botón - Continuar y Seleccionar Habitaciones"
                 Tlconsultar.Image = My.Resources.accept
