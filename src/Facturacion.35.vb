@@ -272,7 +272,7 @@ Partial Public Class Facturacion
 
                     ' The quantity is right-aligned in 5 characters: "2" becomes "    2". A longer
                     ' value keeps only its last 5 characters, so "123456" becomes "23456".
-                    CadeticComanda = Strings.Right(Space(5) + objtt.Item(0, i2).Value, 5) & "  (" & objtt.Item(1, i2).Value & ") -" & objtt.Item(2, i2).Value
+                    CadeticComanda = Strings.Right(Space(5) & objtt.Item(0, i2).Value, 5) & "  (" & objtt.Item(1, i2).Value & ") -" & objtt.Item(2, i2).Value
 
                     Dim i As Object
                     Dim s As String
