@@ -104,8 +104,8 @@ Public Class ComandasAllRead
             Dim displaynum As Boolean = True
             Dim TaskResult As String
             If AImp Then
-                ' "0|Empty" is the sentinel the itms test compares against. It survives when
-                ' neither print branch runs.
+                ' "0|Empty" is the sentinel left when neither print branch runs. Like a failed
+                ' ticket ("0|Error"), it does not count toward itms.
                 TaskResult = "0|Empty"
                 Dim NumeroImpresora As Integer = 1
                 Dim NombreImpresora As String = "Impresora A"
@@ -133,7 +133,7 @@ Public Class ComandasAllRead
                         If nmov = 0 Then
                             nmov = LoadSecuencial_Numbers("o")
                         End If
-                        TaskResult = ft.PrintComandas(nmov, TipoImpMOnitoreo1.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, displaynum, NombreImpresoraMonitor, TelefCliente)
+                        ft.PrintComandas(nmov, TipoImpMOnitoreo1.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, displaynum, NombreImpresoraMonitor, TelefCliente)
                         Threading.Thread.Sleep(MsgStopTime)
                     End If
                     If PrinterMOnitor2(nIndex) = 1 Then
@@ -143,7 +143,7 @@ Public Class ComandasAllRead
                         If nmov = 0 Then
                             nmov = LoadSecuencial_Numbers("o")
                         End If
-                        TaskResult = ft.PrintComandas(nmov, TipoImpMOnitoreo2.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, displaynum, NombreImpresoraMonitor, TelefCliente)
+                        ft.PrintComandas(nmov, TipoImpMOnitoreo2.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, displaynum, NombreImpresoraMonitor, TelefCliente)
                         Threading.Thread.Sleep(MsgStopTime)
                     End If
                 ElseIf SiComandas = 2 Then
@@ -153,10 +153,10 @@ Public Class ComandasAllRead
                 ' The log block is written and the lines marked even when the print call returned
                 ' the sentinel.
                 Reportar_InformedeComandas(LaImpA.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, True)
-                ' TaskResult holds the result of the last call made for this printer, which may be
-                ' an audit copy. The printer counts toward itms whenever that last result is not
-                ' the "0|Empty" sentinel.
-                If TaskResult <> "0|Empty" Then itms += 1
+                ' The audit results are not kept in TaskResult, so it holds this printer's own
+                ' ticket. The printer counts toward itms only when that ticket printed or showed
+                ' ("1|").
+                If Strings.Left(TaskResult, 2) = "1|" Then itms += 1
             End If
             If BImp Then
                 TaskResult = "0|Empty"
@@ -173,7 +173,7 @@ Public Class ComandasAllRead
                         If nmov = 0 Then
                             nmov = LoadSecuencial_Numbers("o")
                         End If
-                        TaskResult = ft.PrintComandas(nmov, TipoImpMOnitoreo1.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, displaynum, NombreImpresoraMonitor, TelefCliente)
+                        ft.PrintComandas(nmov, TipoImpMOnitoreo1.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, displaynum, NombreImpresoraMonitor, TelefCliente)
                         Threading.Thread.Sleep(MsgStopTime)
                     End If
                     If PrinterMOnitor2(nIndex) = 1 Then
@@ -181,14 +181,14 @@ Public Class ComandasAllRead
                         If nmov = 0 Then
                             nmov = LoadSecuencial_Numbers("o")
                         End If
-                        TaskResult = ft.PrintComandas(nmov, TipoImpMOnitoreo2.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, displaynum, NombreImpresoraMonitor, TelefCliente)
+                        ft.PrintComandas(nmov, TipoImpMOnitoreo2.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, displaynum, NombreImpresoraMonitor, TelefCliente)
                         Threading.Thread.Sleep(MsgStopTime)
                     End If
                 ElseIf SiComandas = 2 Then
                     TaskResult = PreparComandas_OnScreen(0, NumeroImpresora)
                 End If
                 Reportar_InformedeComandas(LaImpB.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, True)
-                If TaskResult <> "0|Empty" Then itms += 1
+                If Strings.Left(TaskResult, 2) = "1|" Then itms += 1
             End If
             If CImp Then
                 TaskResult = "0|Empty"
@@ -205,7 +205,7 @@ Public Class ComandasAllRead
                         If nmov = 0 Then
                             nmov = LoadSecuencial_Numbers("o")
                         End If
-                        TaskResult = ft.PrintComandas(nmov, TipoImpMOnitoreo1.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, displaynum, NombreImpresoraMonitor, TelefCliente)
+                        ft.PrintComandas(nmov, TipoImpMOnitoreo1.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, displaynum, NombreImpresoraMonitor, TelefCliente)
                         Threading.Thread.Sleep(MsgStopTime)
                     End If
                     If PrinterMOnitor2(nIndex) = 1 Then
@@ -213,14 +213,14 @@ Public Class ComandasAllRead
                         If nmov = 0 Then
                             nmov = LoadSecuencial_Numbers("o")
                         End If
-                        TaskResult = ft.PrintComandas(nmov, TipoImpMOnitoreo2.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, displaynum, NombreImpresoraMonitor, TelefCliente)
+                        ft.PrintComandas(nmov, TipoImpMOnitoreo2.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, displaynum, NombreImpresoraMonitor, TelefCliente)
                         Threading.Thread.Sleep(MsgStopTime)
                     End If
                 ElseIf SiComandas = 2 Then
                     TaskResult = PreparComandas_OnScreen(0, NumeroImpresora)
                 End If
                 Reportar_InformedeComandas(LaImpC.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, True)
-                If TaskResult <> "0|Empty" Then itms += 1
+                If Strings.Left(TaskResult, 2) = "1|" Then itms += 1
             End If
             If DImp Then
                 TaskResult = "0|Empty"
@@ -237,7 +237,7 @@ Public Class ComandasAllRead
                         If nmov = 0 Then
                             nmov = LoadSecuencial_Numbers("o")
                         End If
-                        TaskResult = ft.PrintComandas(nmov, TipoImpMOnitoreo1.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, displaynum, NombreImpresoraMonitor, TelefCliente)
+                        ft.PrintComandas(nmov, TipoImpMOnitoreo1.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, displaynum, NombreImpresoraMonitor, TelefCliente)
                         Threading.Thread.Sleep(MsgStopTime)
                     End If
                     If PrinterMOnitor2(nIndex) = 1 Then
@@ -245,14 +245,14 @@ Public Class ComandasAllRead
                         If nmov = 0 Then
                             nmov = LoadSecuencial_Numbers("o")
                         End If
-                        TaskResult = ft.PrintComandas(nmov, TipoImpMOnitoreo2.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, displaynum, NombreImpresoraMonitor, TelefCliente)
+                        ft.PrintComandas(nmov, TipoImpMOnitoreo2.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, displaynum, NombreImpresoraMonitor, TelefCliente)
                         Threading.Thread.Sleep(MsgStopTime)
                     End If
                 ElseIf SiComandas = 2 Then
                     TaskResult = PreparComandas_OnScreen(0, NumeroImpresora)
                 End If
                 Reportar_InformedeComandas(LaImpD.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, True)
-                If TaskResult <> "0|Empty" Then itms += 1
+                If Strings.Left(TaskResult, 2) = "1|" Then itms += 1
             End If
             If EImp Then
                 TaskResult = "0|Empty"
@@ -269,7 +269,7 @@ Public Class ComandasAllRead
                         If nmov = 0 Then
                             nmov = LoadSecuencial_Numbers("o")
                         End If
-                        TaskResult = ft.PrintComandas(nmov, TipoImpMOnitoreo1.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, displaynum, NombreImpresoraMonitor, TelefCliente)
+                        ft.PrintComandas(nmov, TipoImpMOnitoreo1.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, displaynum, NombreImpresoraMonitor, TelefCliente)
                         Threading.Thread.Sleep(MsgStopTime)
                     End If
                     If PrinterMOnitor2(nIndex) = 1 Then
@@ -277,14 +277,14 @@ Public Class ComandasAllRead
                         If nmov = 0 Then
                             nmov = LoadSecuencial_Numbers("o")
                         End If
-                        TaskResult = ft.PrintComandas(nmov, TipoImpMOnitoreo2.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, displaynum, NombreImpresoraMonitor, TelefCliente)
+                        ft.PrintComandas(nmov, TipoImpMOnitoreo2.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, displaynum, NombreImpresoraMonitor, TelefCliente)
                         Threading.Thread.Sleep(MsgStopTime)
                     End If
                 ElseIf SiComandas = 2 Then
                     TaskResult = PreparComandas_OnScreen(0, NumeroImpresora)
                 End If
                 Reportar_InformedeComandas(LaImpE.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, True)
-                If TaskResult <> "0|Empty" Then itms += 1
+                If Strings.Left(TaskResult, 2) = "1|" Then itms += 1
             End If
             If FImp Then
                 TaskResult = "0|Empty"
@@ -301,7 +301,7 @@ Public Class ComandasAllRead
                         If nmov = 0 Then
                             nmov = LoadSecuencial_Numbers("o")
                         End If
-                        TaskResult = ft.PrintComandas(nmov, TipoImpMOnitoreo1.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, displaynum, NombreImpresoraMonitor, TelefCliente)
+                        ft.PrintComandas(nmov, TipoImpMOnitoreo1.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, displaynum, NombreImpresoraMonitor, TelefCliente)
                         Threading.Thread.Sleep(MsgStopTime)
                     End If
                     If PrinterMOnitor2(nIndex) = 1 Then
@@ -309,14 +309,14 @@ Public Class ComandasAllRead
                         If nmov = 0 Then
                             nmov = LoadSecuencial_Numbers("o")
                         End If
-                        TaskResult = ft.PrintComandas(nmov, TipoImpMOnitoreo2.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, displaynum, NombreImpresoraMonitor, TelefCliente)
+                        ft.PrintComandas(nmov, TipoImpMOnitoreo2.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, displaynum, NombreImpresoraMonitor, TelefCliente)
                         Threading.Thread.Sleep(MsgStopTime)
                     End If
                 ElseIf SiComandas = 2 Then
                     TaskResult = PreparComandas_OnScreen(0, NumeroImpresora)
                 End If
                 Reportar_InformedeComandas(LaImpF.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, True)
-                If TaskResult <> "0|Empty" Then itms += 1
+                If Strings.Left(TaskResult, 2) = "1|" Then itms += 1
             End If
             If GImp Then
                 TaskResult = "0|Empty"
@@ -333,7 +333,7 @@ Public Class ComandasAllRead
                         If nmov = 0 Then
                             nmov = LoadSecuencial_Numbers("o")
                         End If
-                        TaskResult = ft.PrintComandas(nmov, TipoImpMOnitoreo1.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, displaynum, NombreImpresoraMonitor, TelefCliente)
+                        ft.PrintComandas(nmov, TipoImpMOnitoreo1.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, displaynum, NombreImpresoraMonitor, TelefCliente)
                         Threading.Thread.Sleep(MsgStopTime)
                     End If
                     If PrinterMOnitor2(nIndex) = 1 Then
@@ -341,14 +341,14 @@ Public Class ComandasAllRead
                         If nmov = 0 Then
                             nmov = LoadSecuencial_Numbers("o")
                         End If
-                        TaskResult = ft.PrintComandas(nmov, TipoImpMOnitoreo2.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, displaynum, NombreImpresoraMonitor, TelefCliente)
+                        ft.PrintComandas(nmov, TipoImpMOnitoreo2.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, displaynum, NombreImpresoraMonitor, TelefCliente)
                         Threading.Thread.Sleep(MsgStopTime)
                     End If
                 ElseIf SiComandas = 2 Then
                     TaskResult = PreparComandas_OnScreen(0, NumeroImpresora)
                 End If
                 Reportar_InformedeComandas(LaImpG.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, True)
-                If TaskResult <> "0|Empty" Then itms += 1
+                If Strings.Left(TaskResult, 2) = "1|" Then itms += 1
             End If
             If HImp Then
                 TaskResult = "0|Empty"
@@ -365,7 +365,7 @@ Public Class ComandasAllRead
                         If nmov = 0 Then
                             nmov = LoadSecuencial_Numbers("o")
                         End If
-                        TaskResult = ft.PrintComandas(nmov, TipoImpMOnitoreo1.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, displaynum, NombreImpresoraMonitor, TelefCliente)
+                        ft.PrintComandas(nmov, TipoImpMOnitoreo1.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, displaynum, NombreImpresoraMonitor, TelefCliente)
                         Threading.Thread.Sleep(MsgStopTime)
                     End If
                     If PrinterMOnitor2(nIndex) = 1 Then
@@ -373,14 +373,14 @@ Public Class ComandasAllRead
                         If nmov = 0 Then
                             nmov = LoadSecuencial_Numbers("o")
                         End If
-                        TaskResult = ft.PrintComandas(nmov, TipoImpMOnitoreo2.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, displaynum, NombreImpresoraMonitor, TelefCliente)
+                        ft.PrintComandas(nmov, TipoImpMOnitoreo2.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, displaynum, NombreImpresoraMonitor, TelefCliente)
                         Threading.Thread.Sleep(MsgStopTime)
                     End If
                 ElseIf SiComandas = 2 Then
                     TaskResult = PreparComandas_OnScreen(0, NumeroImpresora)
                 End If
                 Reportar_InformedeComandas(LaImpH.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, True)
-                If TaskResult <> "0|Empty" Then itms += 1
+                If Strings.Left(TaskResult, 2) = "1|" Then itms += 1
             End If
             If IImp Then
                 TaskResult = "0|Empty"
@@ -397,7 +397,7 @@ Public Class ComandasAllRead
                         If nmov = 0 Then
                             nmov = LoadSecuencial_Numbers("o")
                         End If
-                        TaskResult = ft.PrintComandas(nmov, TipoImpMOnitoreo1.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, displaynum, NombreImpresoraMonitor, TelefCliente)
+                        ft.PrintComandas(nmov, TipoImpMOnitoreo1.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, displaynum, NombreImpresoraMonitor, TelefCliente)
                         Threading.Thread.Sleep(MsgStopTime)
                     End If
                     If PrinterMOnitor2(nIndex) = 1 Then
@@ -405,14 +405,14 @@ Public Class ComandasAllRead
                         If nmov = 0 Then
                             nmov = LoadSecuencial_Numbers("o")
                         End If
-                        TaskResult = ft.PrintComandas(nmov, TipoImpMOnitoreo2.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, displaynum, NombreImpresoraMonitor, TelefCliente)
+                        ft.PrintComandas(nmov, TipoImpMOnitoreo2.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, displaynum, NombreImpresoraMonitor, TelefCliente)
                         Threading.Thread.Sleep(MsgStopTime)
                     End If
                 ElseIf SiComandas = 2 Then
                     TaskResult = PreparComandas_OnScreen(0, NumeroImpresora)
                 End If
                 Reportar_InformedeComandas(LaImpI.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, True)
-                If TaskResult <> "0|Empty" Then itms += 1
+                If Strings.Left(TaskResult, 2) = "1|" Then itms += 1
             End If
             If JImp Then
                 TaskResult = "0|Empty"
@@ -429,7 +429,7 @@ Public Class ComandasAllRead
                         If nmov = 0 Then
                             nmov = LoadSecuencial_Numbers("o")
                         End If
-                        TaskResult = ft.PrintComandas(nmov, TipoImpMOnitoreo1.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, displaynum, NombreImpresoraMonitor, TelefCliente)
+                        ft.PrintComandas(nmov, TipoImpMOnitoreo1.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, displaynum, NombreImpresoraMonitor, TelefCliente)
                         Threading.Thread.Sleep(MsgStopTime)
                     End If
                     If PrinterMOnitor2(nIndex) = 1 Then
@@ -437,18 +437,18 @@ Public Class ComandasAllRead
                         If nmov = 0 Then
                             nmov = LoadSecuencial_Numbers("o")
                         End If
-                        TaskResult = ft.PrintComandas(nmov, TipoImpMOnitoreo2.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, displaynum, NombreImpresoraMonitor, TelefCliente)
+                        ft.PrintComandas(nmov, TipoImpMOnitoreo2.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, displaynum, NombreImpresoraMonitor, TelefCliente)
                         Threading.Thread.Sleep(MsgStopTime)
                     End If
                 ElseIf SiComandas = 2 Then
                     TaskResult = PreparComandas_OnScreen(0, NumeroImpresora)
                 End If
                 Reportar_InformedeComandas(LaImpJ.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, True)
-                If TaskResult <> "0|Empty" Then itms += 1
+                If Strings.Left(TaskResult, 2) = "1|" Then itms += 1
             End If
-            ' The orders are marked as printed only when at least one printer returned something
-            ' other than the sentinel. If none did, lcmdr is left as it was, so the same rows are
-            ' picked up again on the next run.
+            ' The orders are marked as printed only when at least one printer's own ticket printed
+            ' or showed. If none did, lcmdr is left as it was, so the same rows are picked up again
+            ' on the next run.
             If itms > 0 Then
                 ' With TipoGenera 0 every pending row of the table is marked, whatever its
                 ' account. Otherwise only the account in nroCuenta is marked. The return value is
@@ -462,7 +462,7 @@ Public Class ComandasAllRead
             Else
                 ValidandoComanda.Preparar(2)
                 ValidandoComanda.ShowDialog()
-                ' Reached when every flagged printer returned the sentinel. The lines stay
+                ' Reached when no flagged printer's own ticket printed or showed. The lines stay
                 ' pending.
                 MsgBox("¡No se imprimieron las comandas enviadas!", MsgBoxStyle.Critical, "Error al imprimir comandas")
             End If
