@@ -282,19 +282,24 @@ Partial Public Class AutoPagoPedido
         If txtcant.Text = "0" And Blanza = False Then txtcant.Text = 1
         If CantPseudo = 0 Then CantPseudo = 1
         ' Quantity is scaled by the pseudo-code pack size, with zero treated as 1. For example, 2
-        ' scanned packs of 6 give 12.
+        ' scanned packs of 6 give 12. When a later check fails, the typed value is put back, so
+        ' the next call scales the typed value again and not the scaled one.
+        Dim CantTecleada As String = txtcant.Text
         txtcant.Text = CDbl(txtcant.Text) * CantPseudo
         If Not IsNumeric(txtcant.Text) Then
             MsgBox("¡Cantidad Unidades Incorrecta!", MsgBoxStyle.Exclamation, "Cantidad Incorrecto")
+            txtcant.Text = CantTecleada
             Return False
         End If
         If CDbl(txtcant.Text) <= 0 Then
             MsgBox("¡Cantidad Incorrecta!", MsgBoxStyle.Exclamation, "Cantidad Igual a Cero")
+            txtcant.Text = CantTecleada
             Return False
         End If
         ' Selling below cost is refused, using the price after currency conversion.
         If MiPrecio1 < CDbl(lblcostos.Text) Then
             MsgBox("¡No hay margen de ganancia con este Precio!", MsgBoxStyle.Exclamation, "Precio Incorrecto")
+            txtcant.Text = CantTecleada
             TxtSearch.Focus()
             Return False
         End If
@@ -326,13 +331,16 @@ Partial Public Class AutoPagoPedido
                 Return True
             ElseIf qd = 2 Then
                 MsgBox("¡No hay existencia suficiente para cubrir esta cantidad!", MsgBoxStyle.Exclamation, "Existencia insuficiente")
+                txtcant.Text = CantTecleada
                 Return False
             ElseIf qd = 3 Then
                 MsgBox("¡Imposible realizar esta operación!", MsgBoxStyle.Exclamation, "Error de Datos")
+                txtcant.Text = CantTecleada
             End If
 
         ElseIf Val(lblden.Text) = 2 Then
             MsgBox("¡Este producto no se puede Vender por ser Materia Prima!", MsgBoxStyle.Exclamation, "Materia Prima")
+            txtcant.Text = CantTecleada
             TxtSearch.Focus()
             Return False
         ElseIf Val(lblden.Text) = 4 Then    ' TIPO PEDIDO
@@ -349,9 +357,11 @@ Partial Public Class AutoPagoPedido
                 Return True
             ElseIf qd = 2 Then
                 MsgBox("¡No hay existencia suficiente para cubrir esta cantidad!", MsgBoxStyle.Exclamation, "Existencia insuficiente")
+                txtcant.Text = CantTecleada
                 Return False
             ElseIf qd = 3 Then
                 MsgBox("¡Imposible realizar esta operación!", MsgBoxStyle.Exclamation, "Error de Datos")
+                txtcant.Text = CantTecleada
                 Return False
             End If
         End If
