@@ -242,7 +242,7 @@ Partial Public Class iServicios
             End If
             ' Any of these characters anywhere in the code rejects it. The search stops at the
             ' first match found.
-            Dim chars As String() = New String() {"\", "/", "*", "?", "'", """", "<", ">", "|", ":", ";", "?", "#", "$", "&"}
+            Dim chars As String() = New String() {"\", "/", "*", "?", "'", """", "<", ">", "|", ":", ";", "!", "#", "$", "&"}
             Dim myVariable1 As Boolean = False
             For mycar As Integer = 0 To chars.Length - 1
                 Dim myVariable2 As Integer = Bfind.IndexOf(chars(mycar))
