@@ -320,15 +320,14 @@ Partial Public Class AdminProceso
                     Dim isent As Boolean
                     isent = False
                     Datefinishintag = DateAdd(DateInterval.Day, -1, datefinisht)
-                    ' A stored booking counts as overlapping when either requested date falls
-                    ' between its start and the day before its finish, or when the request spans
-                    ' that whole range, so the check-out day stays
-                    ' free. For example, a booking from day 10 to 13 covers days 10 to 12, and a
-                    ' request starting on day 13 is not counted.
+                    ' A stored booking counts as overlapping when the requested stay shares at
+                    ' least one night with it, so the check-out days stay free. For example, a
+                    ' booking from day 10 to 13 covers days 10 to 12; a request starting on day 13
+                    ' or leaving on day 10 is not counted.
                     If ndate1 >= datestart And ndate1 <= Datefinishintag Then
                         isent = True
                     Else
-                        If (ndate2 >= datestart And ndate2 <= Datefinishintag) Or (ndate1 < datestart And ndate2 > Datefinishintag) Then
+                        If (ndate1 < datestart And ndate2 > datestart) Then
                             isent = True
                         Else
                             isent = False
@@ -379,7 +378,7 @@ Partial Public Class AdminProceso
                     If datestart1 >= datestart2 And datestart1 <= Datefinishintag Then
                         isent = True
                     Else
-                        If (datefinish1 >= datestart2 And datefinish1 <= Datefinishintag) Or (datestart1 < datestart2 And datefinish1 > Datefinishintag) Then
+                        If (datestart1 < datestart2 And datefinish1 > datestart2) Then
                             isent = True
                         Else
                             isent = False

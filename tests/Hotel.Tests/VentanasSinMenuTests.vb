@@ -147,6 +147,13 @@ Public Class VentanasSinMenuTests
         Assert.Equal(1, Ventanas.AdminProceso.ObtieneReservasFecha(CStr(d.AddDays(1)), CStr(d.AddDays(5)), 7, 17))
     End Sub
     <Fact>
+    Public Sub AdminProcesoNoCuentaLaReservaQueEmpiezaElDiaDeSalida()
+        ' A room booked from day 302 to day 304 is free for a stay that leaves on day 302.
+        Dim d As Date = Today.AddDays(300)
+        bd.Valor("INSERT INTO reservlst(pidpresereva,pdatestart,pdatefinish,ptipo,pcate,ptnrohab) VALUES(9902,'" & d.AddDays(2).ToString("yyyy-MM-dd") & "','" & d.AddDays(4).ToString("yyyy-MM-dd") & "',7,17,'AP-302')")
+        Assert.Equal(0, Ventanas.AdminProceso.ObtieneReservasFecha(CStr(d), CStr(d.AddDays(2)), 7, 17))
+    End Sub
+    <Fact>
     Public Sub ReservacionesCuentaLaHabitacionYaIncluidaPeroNoLaQueEmpiezaElDiaDeSalida()
         ' A Salon Septuple taken from day 200 to day 202, in the database and in the room list.
         Dim d As Date = Today.AddDays(200)
