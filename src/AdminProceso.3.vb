@@ -227,7 +227,7 @@ Partial Public Class AdminProceso
             Else
                 addhour = 0
             End If
-            Mhis = CStr(date1.Value) & " " & Format(TimeOfDay, "HH:mm:ss")
+            Mhis = date1.Value.ToShortDateString & " " & Format(TimeOfDay, "HH:mm:ss")
             ' The departure is date1 at the current time of day plus the hours for the stay type,
             ' e.g. 10:00:00 with addhour 3 gives 13:00:00; a sum past midnight moves date2 to the
             ' next day.
