@@ -154,8 +154,7 @@ Partial Public Class AdminProceso
         ev.Graphics.DrawString("01x", prfontb, Brushes.Blue, r, formatCentrado)
         ev.Graphics.DrawRectangle(Pens.Gray, xx2 - 2, yy5, widthcolumn, 12)
         ' Labels on the ID row use 5-point type; 6 points is restored after that row.
-        prfont5.Dispose()
-        prfont5 = New Font("Arial", 5, FontStyle.Regular)
+        prfont5 = CambiarFuente(prfont5, New Font("Arial", 5, FontStyle.Regular))
 
 
         Dim vRIForCi As String = lblcihuesp.Text
@@ -251,15 +250,13 @@ Partial Public Class AdminProceso
         ev.Graphics.DrawString(lbltelhuesp.Text, prfont7, Brushes.Black, r, formatCentrado)
         ev.Graphics.DrawRectangle(Pens.Gray, xx - 2, yy2, widthcolumn, 15)
 
-        prfont5.Dispose()
-        prfont5 = New Font("Arial", 6, FontStyle.Regular)
+        prfont5 = CambiarFuente(prfont5, New Font("Arial", 6, FontStyle.Regular))
 
         yy += 25
         widthcolumn = 400
 
         ' Address-row values are drawn at 6 points instead of 7.
-        prfont7.Dispose()
-        prfont7 = New Font("Arial", 6, FontStyle.Regular)
+        prfont7 = CambiarFuente(prfont7, New Font("Arial", 6, FontStyle.Regular))
         xx = ev.MarginBounds.Left - 70
         ev.Graphics.DrawString("Dirección/Address", prfont5, Brushes.DarkGray, xx, yy)
         yy2 = yy + prfont5.GetHeight(ev.Graphics)
@@ -283,8 +280,7 @@ Partial Public Class AdminProceso
         ev.Graphics.DrawString(vSeccion2 & " - " & vSeccion, prfont7, Brushes.Black, r, formatCentrado)
         ev.Graphics.DrawRectangle(Pens.Gray, xx - 2, yy2, widthcolumn, 15)
 
-        prfont5.Dispose()
-        prfont5 = New Font("Arial", 8, FontStyle.Bold)
+        prfont5 = CambiarFuente(prfont5, New Font("Arial", 8, FontStyle.Bold))
         yy += 30
         widthcolumn = 400
 
@@ -296,8 +292,7 @@ Partial Public Class AdminProceso
         ' Steps past the heading by the 8-point bold height, which matches the heading font just
         ' used.
         yy += prfontb.GetHeight(ev.Graphics)
-        prfont5.Dispose()
-        prfont5 = New Font("Arial", 6, FontStyle.Bold)
+        prfont5 = CambiarFuente(prfont5, New Font("Arial", 6, FontStyle.Bold))
         xx = ev.MarginBounds.Left - 70
         ev.Graphics.DrawString(dbhuespedes.Columns(1).HeaderText, prfont5, Brushes.Black, xx, yy)
         xx += 240
@@ -307,8 +302,7 @@ Partial Public Class AdminProceso
         xx += 50
         ev.Graphics.DrawString(Microsoft.VisualBasic.Left(dbhuespedes.Columns(3).HeaderText, 20), prfont5, Brushes.Black, xx, yy)
         yy += prfont5.GetHeight(ev.Graphics)
-        prfont7.Dispose()
-        prfont7 = New Font("Arial", 6, FontStyle.Regular)
+        prfont7 = CambiarFuente(prfont7, New Font("Arial", 6, FontStyle.Regular))
 
         For x As Integer = 0 To dbhuespedes.RowCount - 1
             xx = ev.MarginBounds.Left - 70
@@ -358,8 +352,7 @@ Partial Public Class AdminProceso
         ev.Graphics.DrawString("REGLAMENTO PARA EL USO DE LAS INSTALACIONES DEL HOTEL / REGULATION OF USE THE FACILITIES AT HOTEL", prfont5, Brushes.DarkGray, xx, yy)
         yy += prfont5.GetHeight(ev.Graphics) + 3
 
-        prfont7.Dispose()
-        prfont7 = New Font("Arial", 5, FontStyle.Regular)
+        prfont7 = CambiarFuente(prfont7, New Font("Arial", 5, FontStyle.Regular))
         Dim TextoR As String = LeerContrato("Reglamento.txt")
         ' Notice printed in the regulations box when the file is missing, empty or unreadable.
         If TextoR = "" Then TextoR = "Reglamento o Clausulas No Disponible (Poner reglamento en archivo don Nombre 'Reglamento.txt' en la ruta: '...DordaBex Hotel\Sede\Servicios')"
@@ -374,8 +367,7 @@ Partial Public Class AdminProceso
         ' 500 for the regulations box plus a 25-unit gap before the signature line.
         yy += 525
 
-        prfontb.Dispose()
-        prfontb = New Font("Arial", 8, FontStyle.Regular)
+        prfontb = CambiarFuente(prfontb, New Font("Arial", 8, FontStyle.Regular))
         r = New Rectangle(xx, yy, xw, prfontb.GetHeight(ev.Graphics) + 3)
         ' Far alignment puts the text at the right edge of the box; the trailing spaces pull it in
         ' from that edge.

@@ -130,8 +130,7 @@ Partial Public Class CheckInOutDone
         ev.Graphics.DrawString(ninfantes.Value, arialFont8B, Brushes.Blue, textRect, sFormat)
         ev.Graphics.DrawRectangle(Pens.Gray, TamCant - 2, topRef, ancho, 12)
 
-        arialFont6.Dispose()
-        arialFont6 = New Font("Arial", 5, FontStyle.Regular)
+        arialFont6 = CambiarFuente(arialFont6, New Font("Arial", 5, FontStyle.Regular))
 
         '''' Buscando datos del titular ---------
         Dim lblaya As String = Me.lblcihuesp.Text
@@ -237,16 +236,14 @@ Partial Public Class CheckInOutDone
         ev.Graphics.DrawString(lbltelhuesp.Text, arialFont7, Brushes.Black, textRect, sFormat)
         ev.Graphics.DrawRectangle(Pens.Gray, leftMargin - 2, top, ancho, 15)
 
-        arialFont6.Dispose()
-        arialFont6 = New Font("Arial", 6, FontStyle.Regular)
+        arialFont6 = CambiarFuente(arialFont6, New Font("Arial", 6, FontStyle.Regular))
         ''''PARA EL  THIRD BLOQUESITO DE DATOS
 
         yPos += 25
         ancho = 400
         ' Values in the address block drop to 6 pt. The same variable is reused at 5 pt for the
         ' regulations text.
-        arialFont7.Dispose()
-        arialFont7 = New Font("Arial", 6, FontStyle.Regular)
+        arialFont7 = CambiarFuente(arialFont7, New Font("Arial", 6, FontStyle.Regular))
         leftMargin = ev.MarginBounds.Left - 70
 
         ev.Graphics.DrawString("Dirección/Address", arialFont6, Brushes.DarkGray, leftMargin, yPos)
@@ -273,8 +270,7 @@ Partial Public Class CheckInOutDone
         ev.Graphics.DrawString(dctudd + " - " + dstad, arialFont7, Brushes.Black, textRect, sFormat)
         ev.Graphics.DrawRectangle(Pens.Gray, leftMargin - 2, top, ancho, 15)
 
-        arialFont6.Dispose()
-        arialFont6 = New Font("Arial", 8, FontStyle.Bold)
+        arialFont6 = CambiarFuente(arialFont6, New Font("Arial", 8, FontStyle.Bold))
         yPos += 30
         ancho = 400
 
@@ -288,8 +284,7 @@ Partial Public Class CheckInOutDone
         top = CInt(yPos + arialFont6.GetHeight(ev.Graphics) + 1)
         yPos += arialFont8B.GetHeight(ev.Graphics)
 
-        arialFont6.Dispose()
-        arialFont6 = New Font("Arial", 6, FontStyle.Bold)
+        arialFont6 = CambiarFuente(arialFont6, New Font("Arial", 6, FontStyle.Bold))
         leftMargin = ev.MarginBounds.Left - 70
 
         ev.Graphics.DrawString(dbhuespedes.Columns(1).HeaderText, arialFont6, Brushes.Black, leftMargin, yPos)
@@ -302,8 +297,7 @@ Partial Public Class CheckInOutDone
         ev.Graphics.DrawString(Strings.Left(dbhuespedes.Columns(3).HeaderText, 20), arialFont6, Brushes.Black, leftMargin, yPos)
 
         yPos += arialFont6.GetHeight(ev.Graphics)
-        arialFont7.Dispose()
-        arialFont7 = New Font("Arial", 6, FontStyle.Regular)
+        arialFont7 = CambiarFuente(arialFont7, New Font("Arial", 6, FontStyle.Regular))
         For i As Integer = 0 To Me.dbhuespedes.RowCount - 1
             leftMargin = ev.MarginBounds.Left - 70
             ' The row frame is ancho + 1 = 401 wide and spans all three columns.
@@ -357,8 +351,7 @@ Partial Public Class CheckInOutDone
         ev.Graphics.DrawString("REGLAMENTO PARA EL USO DE LAS INSTALACIONES DEL HOTEL / REGULATION OF USE THE FACILITIES AT HOTEL", arialFont6, Brushes.DarkGray, leftMargin, yPos)
         yPos += arialFont6.GetHeight(ev.Graphics) + 3
 
-        arialFont7.Dispose()
-        arialFont7 = New Font("Arial", 5, FontStyle.Regular)
+        arialFont7 = CambiarFuente(arialFont7, New Font("Arial", 5, FontStyle.Regular))
 
         ' LeerContrato returns an empty string for a missing file or a read error. Either case
         ' prints this fallback notice.

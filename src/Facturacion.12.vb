@@ -35,8 +35,7 @@ Partial Public Class Facturacion
             ev.Graphics.DrawString(Microsoft.VisualBasic.Left(NombreEmpresa.ToString(), LineasPorPagina), fuente, Brushes.Blue, 0, Cory)
             Cory += incremento
 
-            fuente.Dispose()
-            fuente = New Font("Arial", 7, FontStyle.Regular)
+            fuente = CambiarFuente(fuente, New Font("Arial", 7, FontStyle.Regular))
             ev.Graphics.DrawString(Microsoft.VisualBasic.Left(IDpais.ToString() & ": " & RifEmpresa.ToString(), LineasPorPagina), fuente, Brushes.Black, 0, Cory)
             Cory += incremento
             ev.Graphics.DrawString(Microsoft.VisualBasic.Left(DirEmpresa.ToString(), LineasPorPagina), fuente, Brushes.Black, 0, Cory)
@@ -45,16 +44,14 @@ Partial Public Class Facturacion
             Cory += incremento
         End If
 
-        fuente.Dispose()
-        fuente = New Font(FontVariable, 10, FontStyle.Bold)
+        fuente = CambiarFuente(fuente, New Font(FontVariable, 10, FontStyle.Bold))
         If Plt_Opciones(8) = 1 Then
             ev.Graphics.DrawString("Orden de Entrega # " & NNotadeEntrega, fuente, Brushes.Black, 0, Cory)
             Cory += incremento
         End If
 
 
-        fuente.Dispose()
-        fuente = New Font(FontVariable, 8, FontStyle.Regular)
+        fuente = CambiarFuente(fuente, New Font(FontVariable, 8, FontStyle.Regular))
 
         ev.Graphics.DrawString("Fecha Emisión: " + FechaEmite1.ToString(), fuente, Brushes.Black, 0, Cory)
         Cory += incremento
@@ -70,13 +67,11 @@ Partial Public Class Facturacion
         ev.Graphics.DrawString(ClienteSTR.ToString, fuente, Brushes.Black, 0, Cory)
         Cory += incremento
 
-        fuente.Dispose()
-        fuente = New Font(FontVariable, 8, FontStyle.Bold)
+        fuente = CambiarFuente(fuente, New Font(FontVariable, 8, FontStyle.Bold))
         ev.Graphics.DrawString(Microsoft.VisualBasic.Left(clinti1.ToString(), LineasPorPagina), fuente, Brushes.Black, 0, Cory)
         Cory += incremento
 
-        fuente.Dispose()
-        fuente = New Font(FontVariable, 8, FontStyle.Regular)
+        fuente = CambiarFuente(fuente, New Font(FontVariable, 8, FontStyle.Regular))
         ev.Graphics.DrawString(IDpais.ToString() & ": " + cii1.ToString, fuente, Brushes.Black, 0, Cory)
         Cory += incremento
 
@@ -106,13 +101,11 @@ Partial Public Class Facturacion
             Cory += incremento
         End If
 
-        fuente.Dispose()
-        fuente = New Font(FontVariable, 7, FontStyle.Bold)
+        fuente = CambiarFuente(fuente, New Font(FontVariable, 7, FontStyle.Bold))
         ev.Graphics.DrawString("Hora: " + Lahora1.ToString(), fuente, Brushes.Black, 0, Cory)
         Cory += incremento
 
-        fuente.Dispose()
-        fuente = New Font(FontVariable, 7, FontStyle.Bold)
+        fuente = CambiarFuente(fuente, New Font(FontVariable, 7, FontStyle.Bold))
 
         If Plt_Opciones(61) = 1 Then
             ' Document type 0 prints as "Pedido"; any other value prints as "Interno".
@@ -125,13 +118,11 @@ Partial Public Class Facturacion
         End If
 
         If diri1.ToString() <> vbNullString Then
-            fuente.Dispose()
-            fuente = New Font(FontVariable, 7, FontStyle.Bold)
+            fuente = CambiarFuente(fuente, New Font(FontVariable, 7, FontStyle.Bold))
             ev.Graphics.DrawString(Microsoft.VisualBasic.Left("Dirección:", LineasPorPagina), fuente, Brushes.Black, 0, Cory)
             Cory += incremento
 
-            fuente.Dispose()
-            fuente = New Font(FontVariable, 8, FontStyle.Regular)
+            fuente = CambiarFuente(fuente, New Font(FontVariable, 8, FontStyle.Regular))
             ev.Graphics.DrawString(Microsoft.VisualBasic.Left(diri1.ToString(), LineasPorPagina), fuente, Brushes.Black, 0, Cory)
             Cory += incremento
             ' A second address line is drawn only when the address is longer than width. It
@@ -235,15 +226,13 @@ Partial Public Class Facturacion
         ' After the loop, ItemsImpresos is maximoTotal + 1, which is the row count. For example,
         ' rows 0 to 4 print "Total Items 5".
         If ItemsImpresos >= maximoTotal Then
-            fuente.Dispose()
-            fuente = New Font(FontVariable, 7, FontStyle.Bold)
+            fuente = CambiarFuente(fuente, New Font(FontVariable, 7, FontStyle.Bold))
             If Plt_Opciones(4) = 1 Then
                 ev.Graphics.DrawString("Total Items " & ItemsImpresos, fuente, Brushes.Black, CorX, Cory)
                 Cory += incremento
             End If
 
-            fuente.Dispose()
-            fuente = New Font(FontVariable, 8, FontStyle.Regular)
+            fuente = CambiarFuente(fuente, New Font(FontVariable, 8, FontStyle.Regular))
             ev.Graphics.DrawString(StrDup(LineasPorPagina, "-"), fuente, Brushes.Black, 0, Cory)
             Cory += incremento
 
@@ -282,14 +271,12 @@ Partial Public Class Facturacion
 
             Cory += incremento
             ' The X position of the notice comes from Plt_Opciones(24).
-            fuente.Dispose()
-            fuente = New Font("Arial", 10, FontStyle.Regular)
+            fuente = CambiarFuente(fuente, New Font("Arial", 10, FontStyle.Regular))
             ev.Graphics.DrawString("¡Sin Derecho a Credito Fiscal!", fuente, Brushes.Black, Plt_Opciones(24), Cory)
             ' Blank feed after the notice, in steps of 20 pixels. For example, Plt_Opciones(21) =
             ' 3 adds 60 pixels.
             Cory += CInt(Val(Plt_Opciones(21)) * 20)
-            fuente.Dispose()
-            fuente = New Font(FontVariable, 8, FontStyle.Regular)
+            fuente = CambiarFuente(fuente, New Font(FontVariable, 8, FontStyle.Regular))
             ev.Graphics.DrawString("-", fuente, Brushes.Black, 0, Cory)
             ' Resetting these fields lets the next print of this form start again at row 0 and the
             ' top of the page.

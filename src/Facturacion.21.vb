@@ -29,20 +29,17 @@ Partial Public Class Facturacion
         ' Boxes and rules start 70 left of the margin and run 140 wider than it, which makes them
         ' overhang 70 on each side.
         ancho = ev.MarginBounds.Width + 140
-        font.Dispose()
-        font = New Font("Arial", 12, FontStyle.Bold)
+        font = CambiarFuente(font, New Font("Arial", 12, FontStyle.Bold))
 
         If Plt_Opciones(8) = 1 Then
             ev.Graphics.DrawString("Orden de Compra # " & PedNum1, font, Brushes.Black, Plt_Opciones(23), CorY, format)
             CorY += font.GetHeight(ev.Graphics) + 2
         End If
-        font.Dispose()
-        font = New Font("Arial", 9, FontStyle.Regular)
+        font = CambiarFuente(font, New Font("Arial", 9, FontStyle.Regular))
         ev.Graphics.DrawString("Fecha: " & FechaEmite1.ToString, font, Brushes.Black, Plt_Opciones(23), CorY, format)
         CorY += font.GetHeight(ev.Graphics) + 1
 
-        font.Dispose()
-        font = New Font("Arial", 7, FontStyle.Bold)
+        font = CambiarFuente(font, New Font("Arial", 7, FontStyle.Bold))
         ev.Graphics.DrawString("Página: " & page1, font, Brushes.Black, Plt_Opciones(23), CorY, format)
         CorY += (font.GetHeight(ev.Graphics) + 2)
         CorY += 2
@@ -50,23 +47,19 @@ Partial Public Class Facturacion
         'DATOS DEL PROVEEDOR
         CorX = Plt_Opciones(22)
 
-        font.Dispose()
-        font = New Font("Arial", 7, FontStyle.Regular)
+        font = CambiarFuente(font, New Font("Arial", 7, FontStyle.Regular))
         ev.Graphics.DrawString("Proveedor", font, Brushes.Black, CorX, CorY)
         CorY += font.GetHeight(ev.Graphics)
 
-        font.Dispose()
-        font = New Font("Arial", 10, FontStyle.Bold)
+        font = CambiarFuente(font, New Font("Arial", 10, FontStyle.Bold))
         ev.Graphics.DrawString(IDpais.ToString & ": " & cii1.ToString & " - " & clinti1.ToString, font, Brushes.Black, CorX, CorY)
         CorY += font.GetHeight(ev.Graphics) + 2
 
         CorX = Plt_Opciones(71)
-        font.Dispose()
-        font = New Font("Arial", 7, FontStyle.Regular)
+        font = CambiarFuente(font, New Font("Arial", 7, FontStyle.Regular))
         ev.Graphics.DrawString("Dirección", font, Brushes.Black, CorX, CorY)
         CorY += font.GetHeight(ev.Graphics)
-        font.Dispose()
-        font = New Font("Arial", 8, FontStyle.Bold)
+        font = CambiarFuente(font, New Font("Arial", 8, FontStyle.Bold))
         Dim rectCli As Rectangle
         Dim alt_c As Single
 
@@ -78,26 +71,22 @@ Partial Public Class Facturacion
         CorY += alt_c + 2
 
         CorX = Plt_Opciones(72)
-        font.Dispose()
-        font = New Font("Arial", 7, FontStyle.Regular)
+        font = CambiarFuente(font, New Font("Arial", 7, FontStyle.Regular))
         ev.Graphics.DrawString("Teléfonos y Correos", font, Brushes.Black, CorX, CorY)
         CorY += font.GetHeight(ev.Graphics)
-        font.Dispose()
-        font = New Font("Arial", 9, FontStyle.Bold)
+        font = CambiarFuente(font, New Font("Arial", 9, FontStyle.Bold))
         ev.Graphics.DrawString(tili1.ToString & "    " & Vendedor1.ToString, font, Brushes.Black, CorX, CorY)
         CorY += font.GetHeight(ev.Graphics) + 3
 
         If Plt_Opciones(1) = 1 Then
             'ACUERDOS Y METODOS DE PAGO
             CorX = Plt_Opciones(22)
-            font.Dispose()
-            font = New Font("Arial", 8, FontStyle.Regular)
+            font = CambiarFuente(font, New Font("Arial", 8, FontStyle.Regular))
             ev.Graphics.DrawString("Acuerdos y/o Metodos de Pago", font, Brushes.Black, CorX, CorY)
             CorY += font.GetHeight(ev.Graphics)
 
 
-            font.Dispose()
-            font = New Font("Arial", 10, FontStyle.Bold)
+            font = CambiarFuente(font, New Font("Arial", 10, FontStyle.Bold))
             ev.Graphics.DrawString(Transportes1.ToString & "    " & cajasbulticos1.ToString & "    " & NdetallesExtras.ToString, font, Brushes.Black, CorX, CorY)
             CorY += font.GetHeight(ev.Graphics) + 8
 
@@ -117,12 +106,10 @@ Partial Public Class Facturacion
 
         End If
 
-        font.Dispose()
-        font = New Font("Arial", Plt_Opciones(48), FontStyle.Bold)
+        font = CambiarFuente(font, New Font("Arial", Plt_Opciones(48), FontStyle.Bold))
         If Plt_Opciones(69) = 0 Then
             CorY += 2
-            font.Dispose()
-            font = New Font("Arial", 7, FontStyle.Bold)
+            font = CambiarFuente(font, New Font("Arial", 7, FontStyle.Bold))
 
             ev.Graphics.DrawString("Cantidad", font, Brushes.Black, Plt_Opciones(33), CorY, format)
 
@@ -156,13 +143,11 @@ Partial Public Class Facturacion
         ' ItemsImpresos. At least one row must remain.
         Do
 
-            font.Dispose()
-            font = New Font("Arial", 7, FontStyle.Regular)
+            font = CambiarFuente(font, New Font("Arial", 7, FontStyle.Regular))
 
             Cory += 2
 
-            font.Dispose()
-            font = New Font("Arial", 7, FontStyle.Bold)
+            font = CambiarFuente(font, New Font("Arial", 7, FontStyle.Bold))
             ev.Graphics.DrawString(objtt.Item(0, ItemsImpresos).Value, font, Brushes.Black, Plt_Opciones(33), CorY, format)
 
             If Plt_Opciones(27) = 1 Then
@@ -228,8 +213,7 @@ Partial Public Class Facturacion
                 ev.Graphics.DrawLine(Pens.Black, CorX, CorY, CorX + ancho, CorY)
             End If
             CorY += font.GetHeight(ev.Graphics)
-            font.Dispose()
-            font = New Font("Arial", 8, FontStyle.Bold)
+            font = CambiarFuente(font, New Font("Arial", 8, FontStyle.Bold))
 
             CorX = Plt_Opciones(24)
             Dim cotY As Integer
@@ -256,81 +240,65 @@ Partial Public Class Facturacion
             CorX = CorX + mediaII
             Cory = cotY
 
-            font.Dispose()
-            font = New Font("Arial", Plt_Opciones(53), FontStyle.Regular)
+            font = CambiarFuente(font, New Font("Arial", Plt_Opciones(53), FontStyle.Regular))
             ev.Graphics.DrawString("Sub Total " & MonedaSe.ToString, font, Brushes.Black, Plt_Opciones(82), CorY)
-            font.Dispose()
-            font = New Font("Arial", Plt_Opciones(53), FontStyle.Bold)
+            font = CambiarFuente(font, New Font("Arial", Plt_Opciones(53), FontStyle.Bold))
             ev.Graphics.DrawString(My_Formati(montoSub, decTot, 1), font, Brushes.Black, Plt_Opciones(25), CorY, format)
             CorY += font.GetHeight(ev.Graphics) + 2
             'total
             If be > 0 Then
-                font.Dispose()
-                font = New Font("Arial", Plt_Opciones(53), FontStyle.Regular)
+                font = CambiarFuente(font, New Font("Arial", Plt_Opciones(53), FontStyle.Regular))
                 ev.Graphics.DrawString("Total Exento " & MonedaSe.ToString, font, Brushes.Black, Plt_Opciones(82), CorY)
-                font.Dispose()
-                font = New Font("Arial", Plt_Opciones(53), FontStyle.Bold)
+                font = CambiarFuente(font, New Font("Arial", Plt_Opciones(53), FontStyle.Bold))
                 ev.Graphics.DrawString(My_Formati(be, decTot, 1), font, Brushes.Black, Plt_Opciones(84), CorY, format)
                 CorY += font.GetHeight(ev.Graphics) + 2
             End If
 
             If b1 > 0 Then
-                font.Dispose()
-                font = New Font("Arial", Plt_Opciones(53), FontStyle.Regular)
+                font = CambiarFuente(font, New Font("Arial", Plt_Opciones(53), FontStyle.Regular))
                 ev.Graphics.DrawString(IVApais.ToString & " " & Iva1 & " % Sobre B.I. " & My_Formati(b1, decTot, 1), font, Brushes.Black, Plt_Opciones(82), CorY)
-                font.Dispose()
-                font = New Font("Arial", Plt_Opciones(53), FontStyle.Bold)
+                font = CambiarFuente(font, New Font("Arial", Plt_Opciones(53), FontStyle.Bold))
                 ev.Graphics.DrawString(My_Formati(i1, decTot, 1), font, Brushes.Black, Plt_Opciones(84), CorY, format)
                 CorY += font.GetHeight(ev.Graphics) + 2
             End If
 
             If b2 > 0 Then
-                font.Dispose()
-                font = New Font("Arial", Plt_Opciones(53), FontStyle.Regular)
+                font = CambiarFuente(font, New Font("Arial", Plt_Opciones(53), FontStyle.Regular))
                 ev.Graphics.DrawString(IVApais.ToString & " " & Iva2 & " % Sobre B.I. " & My_Formati(b2, decTot, 1), font, Brushes.Black, Plt_Opciones(82), CorY)
-                font.Dispose()
-                font = New Font("Arial", Plt_Opciones(53), FontStyle.Bold)
+                font = CambiarFuente(font, New Font("Arial", Plt_Opciones(53), FontStyle.Bold))
                 ev.Graphics.DrawString(My_Formati(i2, decTot, 1), font, Brushes.Black, Plt_Opciones(84), CorY, format)
                 CorY += font.GetHeight(ev.Graphics) + 2
             End If
 
             If b3 > 0 Then
-                font.Dispose()
-                font = New Font("Arial", Plt_Opciones(53), FontStyle.Regular)
+                font = CambiarFuente(font, New Font("Arial", Plt_Opciones(53), FontStyle.Regular))
                 ev.Graphics.DrawString(IVApais.ToString & " " & Iva3 & " % Sobre B.I. " & My_Formati(b3, decTot, 1), font, Brushes.Black, Plt_Opciones(82), CorY)
-                font.Dispose()
-                font = New Font("Arial", Plt_Opciones(53), FontStyle.Bold)
+                font = CambiarFuente(font, New Font("Arial", Plt_Opciones(53), FontStyle.Bold))
                 ev.Graphics.DrawString(My_Formati(i3, decTot, 1), font, Brushes.Black, Plt_Opciones(84), CorY, format)
                 CorY += font.GetHeight(ev.Graphics) + 2
             End If
 
             If b4 > 0 Then
-                font.Dispose()
-                font = New Font("Arial", Plt_Opciones(53), FontStyle.Regular)
+                font = CambiarFuente(font, New Font("Arial", Plt_Opciones(53), FontStyle.Regular))
                 ev.Graphics.DrawString("TOTAL " & DevTaxNameSTR(4) & " " & My_Formati(b4, decTot, 1), font, Brushes.Black, Plt_Opciones(84), CorY)
-                font.Dispose()
-                font = New Font("Arial", Plt_Opciones(53), FontStyle.Bold)
+                font = CambiarFuente(font, New Font("Arial", Plt_Opciones(53), FontStyle.Bold))
             End If
 
-            font.Dispose()
-            font = New Font("Arial", Plt_Opciones(53), FontStyle.Regular)
+            font = CambiarFuente(font, New Font("Arial", Plt_Opciones(53), FontStyle.Regular))
 
             ev.Graphics.DrawString("RETENIDO " & MonedaSe.ToString, font, Brushes.Black, Plt_Opciones(82), CorY)
-            font.Dispose()
-            font = New Font("Arial", Plt_Opciones(53), FontStyle.Bold)
+            font = CambiarFuente(font, New Font("Arial", Plt_Opciones(53), FontStyle.Bold))
             ev.Graphics.DrawString(My_Formati(retIva + retIslr, decTot, 1), font, Brushes.Black, Plt_Opciones(84), CorY, format)
             CorY += font.GetHeight(ev.Graphics) + 2
 
-            font.Dispose()
-            font = New Font("Arial", Plt_Opciones(53) + 2, FontStyle.Bold)
+            font = CambiarFuente(font, New Font("Arial", Plt_Opciones(53) + 2, FontStyle.Bold))
             If Plt_Opciones(58) = 1 Then
                 ev.Graphics.DrawLine(Pens.Black, CorX, CorY, ev.MarginBounds.Left - 70 + ancho, CorY)
             End If
             ' Half a line of space between the rule and the grand total.
             CorY += font.GetHeight(ev.Graphics) / 2
             ev.Graphics.DrawString("TOTAL ORDEN " & MonedaSe.ToString, font, Brushes.Black, Plt_Opciones(83), CorY)
-            font.Dispose()
-            font = New Font("Arial", Plt_Opciones(53) + 2, FontStyle.Bold)
+            font = CambiarFuente(font, New Font("Arial", Plt_Opciones(53) + 2, FontStyle.Bold))
             ev.Graphics.DrawString(My_Formati(montoApagar1, decTot, 1), font, Brushes.Black, Plt_Opciones(85), CorY, format)
             ' Plt_Opciones(60) sets how many line heights follow the grand total.
             CorY += font.GetHeight(ev.Graphics) * Plt_Opciones(60)
@@ -340,8 +308,7 @@ Partial Public Class Facturacion
 
             CorY += font.GetHeight(ev.Graphics)
             CorX = ev.MarginBounds.Left - 70
-            font.Dispose()
-            font = New Font("Arial", 8, FontStyle.Regular)
+            font = CambiarFuente(font, New Font("Arial", 8, FontStyle.Regular))
 
             If Plt_Opciones(56) = 1 Then
                 ' The conversion note appears only when the selected currency differs from Mone.
@@ -358,8 +325,7 @@ Partial Public Class Facturacion
 
             If Plt_Opciones(2) = 1 Then
 
-                font.Dispose()
-                font = New Font("Arial", 9, FontStyle.Bold)
+                font = CambiarFuente(font, New Font("Arial", 9, FontStyle.Bold))
                 ev.Graphics.DrawString("Son " & MonedaSe.ToString & " " & Num2Text(montoApagar1), font, Brushes.Black, CorX, CorY)
                 CorY += font.GetHeight(ev.Graphics) + 1
 
@@ -398,8 +364,7 @@ Partial Public Class Facturacion
             ev.HasMorePages = False
         Else
 
-            font.Dispose()
-            font = New Font("Arial", 8, FontStyle.Bold)
+            font = CambiarFuente(font, New Font("Arial", 8, FontStyle.Bold))
             ev.Graphics.DrawString("Items Impresos " & ItemsImpresos & ",  Continua en la siguiente página ",
                                              font,
                                              System.Drawing.Brushes.Black, CorX, CorY)

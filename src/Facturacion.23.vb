@@ -276,8 +276,7 @@ Partial Public Class Facturacion
         ' The body runs before the exit test, so each page prints at least one row.
         Do
 
-            fntx.Dispose()
-            fntx = New Font("Arial", 7, FontStyle.Regular)
+            fntx = CambiarFuente(fntx, New Font("Arial", 7, FontStyle.Regular))
             CorX = 90
 
             ev.Graphics.DrawString(objtt.Item(0, ItemsImpresos).Value, fntx, Brushes.Black, CorX, Cory, ali)

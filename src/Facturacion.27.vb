@@ -53,8 +53,7 @@ Partial Public Class Facturacion
             ' into two printed lines.
             Dim Linrs() As String = Split(casos.ToString + "|", "|")
 
-            _Font.Dispose()
-            _Font = New Font(_FontRegular, 8, FontStyle.Regular)
+            _Font = CambiarFuente(_Font, New Font(_FontRegular, 8, FontStyle.Regular))
 
             For g4 As Integer = 0 To UBound(Linrs) - 1
 

@@ -86,24 +86,21 @@ Partial Public Class Facturacion
                             ' Higher priorities get bigger headings: 14, 12 and 10 points. Cory
                             ' moves an extra 6, 4 or 2 so the taller text does not overlap the
                             ' next line.
-                            MiFont.Dispose()
-                            MiFont = New Font(TextoCrear, fuente + 6, FontStyle.Bold)
+                            MiFont = CambiarFuente(MiFont, New Font(TextoCrear, fuente + 6, FontStyle.Bold))
                             ev.Graphics.DrawString("DESPACHAR PRIMERO", MiFont, Brushes.Black, 0, Cory)
                             pl1 = pl1 + 1
                             Cory += NextLinea + 6
                         End If
                     ElseIf Val(objtt.Item(16, n1).Value) = 2 Then
                         If pl2 = 0 Then
-                            MiFont.Dispose()
-                            MiFont = New Font(TextoCrear, fuente + 4, FontStyle.Bold)
+                            MiFont = CambiarFuente(MiFont, New Font(TextoCrear, fuente + 4, FontStyle.Bold))
                             ev.Graphics.DrawString("DESPACHAR DE SEGUNDO", MiFont, Brushes.Black, 0, Cory)
                             Cory += NextLinea + 4
                             pl2 = pl2 + 1
                         End If
                     ElseIf Val(objtt.Item(16, n1).Value) = 1 Then
                         If pl3 = 0 Then
-                            MiFont.Dispose()
-                            MiFont = New Font(TextoCrear, fuente + 2, FontStyle.Bold)
+                            MiFont = CambiarFuente(MiFont, New Font(TextoCrear, fuente + 2, FontStyle.Bold))
                             ev.Graphics.DrawString("DESPACHAR DE ULTIMO", MiFont, Brushes.Black, 0, Cory)
                             Cory += NextLinea + 2
                             pl3 = pl3 + 1
@@ -112,8 +109,7 @@ Partial Public Class Facturacion
 
                     ' The heading branches replace MiFont, so item text goes back to regular 8 pt
                     ' here.
-                    MiFont.Dispose()
-                    MiFont = New Font(TextoCrear, 8, FontStyle.Regular)
+                    MiFont = CambiarFuente(MiFont, New Font(TextoCrear, 8, FontStyle.Regular))
 
                     ' The quantity from column 0 is right-aligned in 5 characters, then the name
                     ' from column 2 follows. For example, 3 becomes "    3  " plus the name. A

@@ -298,8 +298,7 @@ Partial Public Class ReservasNew
             If ItemsImpresos = 0 Then
                 ' From here on printSubFont is the 7-point font. The line spacing after the loop
                 ' uses this smaller height, not the 10-point one.
-                printSubFont.Dispose()
-                printSubFont = New Font("Arial", 7, FontStyle.Bold)
+                printSubFont = CambiarFuente(printSubFont, New Font("Arial", 7, FontStyle.Bold))
                 ev.Graphics.DrawString(dbCuentas.Columns(2).HeaderText, printSubFont, Brushes.Black, leftMargin, topMargin)
                 leftMargin = leftMargin + 60
                 ev.Graphics.DrawString(dbCuentas.Columns(3).HeaderText, printSubFont, Brushes.Black, leftMargin, topMargin)
@@ -327,8 +326,7 @@ Partial Public Class ReservasNew
 
                 leftMargin = ev.MarginBounds.Left - 70
             End If
-            printSubFont.Dispose()
-            printSubFont = New Font("Arial", 7, FontStyle.Regular)
+            printSubFont = CambiarFuente(printSubFont, New Font("Arial", 7, FontStyle.Regular))
             ' These x offsets must stay equal to the header offsets above. Relative to the left
             ' edge, the columns start at 0, 60, 120, 180, 250, 300, 400 and 500. Column 13 ends at
             ' 630 and column 15 starts at 640.
