@@ -35,7 +35,6 @@ Public Class efectVisuales
                 End Using
 
                 g.Save()
-                g.Dispose()
                 Return imgLight
             End Using
         Catch ex As Exception
