@@ -149,14 +149,6 @@ Public Class FctDig_emisionCo
         Return cufedirchek
     End Function
 
-    Private Shared Function JsonTexto(ByVal valor As String) As String
-        ' Serializing produces a quoted JSON string. Dropping the first and last character leaves
-        ' only the escaped content, for the quotes the caller writes itself. For example, a"b
-        ' serializes to "a\"b" and returns a\"b. Nothing is treated as "" and returns "".
-        Dim serializado As String = New JavaScriptSerializer().Serialize(If(valor, ""))
-        Return serializado.Substring(1, serializado.Length - 2)
-    End Function
-
     ''' <summary>
     ''' Asks the service to e-mail an issued document again; Nrodoc is the number sent.
     ''' </summary>
