@@ -152,9 +152,7 @@ Partial Public Class Setup
         Try
             If opl1.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 pbfondo.Image = Nothing
-                Dim imgArchivo As Image = System.Drawing.Image.FromFile(opl1.FileName)
-                bmpimagenm = New Bitmap(imgArchivo)
-                imgArchivo.Dispose()
+                bmpimagenm = CargarImagenSinBloqueo(opl1.FileName)
                 pbfondo.Image = bmpimagenm
                 ' The chosen background is stored as pctitemp.png. CargarImagenes shows
                 ' Main.BackgroundImage, not this file.

@@ -2,18 +2,7 @@ Public Class efectVisuales
     Friend Sub MostrarImagenRuta(ByVal pbpic As PictureBox, ByVal nrutatal As String, ByVal nfile1 As String)
         Try
             ' nrutatal needs a trailing separator because the two parts are joined as they are.
-            Dim fs As New System.IO.FileStream(nrutatal + nfile1, IO.FileMode.Open, IO.FileAccess.Read)
-            Try
-                Using img As Image = Image.FromStream(fs)
-                    pbpic.Image = New Bitmap(img)
-                End Using
-                fs.Close()         'cerramos fichero
-                fs.Dispose()       'liberamos recursos
-            Catch ex As Exception
-                fs.Close()         'cerramos fichero
-                fs.Dispose()       'liberamos recursos
-                pbpic.Image = Nothing
-            End Try
+            pbpic.Image = CargarImagenSinBloqueo(nrutatal + nfile1)
         Catch ex As Exception
             pbpic.Image = Nothing
         End Try
