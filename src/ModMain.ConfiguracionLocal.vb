@@ -7,7 +7,7 @@ Partial Module ModMain
     ''' <summary>
     ''' The values of this workstation's file, Data\{YoSoy}_con.ini of the company folder, which
     ''' Setup writes one value a line, each after a one-character prefix, in a fixed order (see
-    ''' Conf_Local_Close in Setup.4.vb): the lines without their prefix, at least 100 of them, as a
+    ''' Conf_Local_Close in Setup.ConfLocalYListas): the lines without their prefix, at least 100 of them, as a
     ''' file written by an older version is shorter and its missing lines read as "". Nothing when
     ''' the file is missing or cannot be read (the error is logged).
     ''' </summary>

@@ -185,7 +185,7 @@ Partial Public Class Setup
     End Sub
 
     ''' <summary>
-    ''' Stores in the fijos row the values this screen shows from it (see Mi_carga in Setup.5.vb).
+    ''' Stores in the fijos row the values this screen shows from it (see Mi_carga in Setup.CargaPantalla).
     ''' The company name and fiscal registration stay as registered: they identify the company
     ''' the program is activated for.
     ''' </summary>
