@@ -153,7 +153,7 @@ Public Class Balanzas_all
     ''' Connects to "ip" or "ip:port"; Nothing when the scale does not answer in time.
     ''' </summary>
     Private Function Conectar(ByVal nip As String) As TcpClient
-        Dim host As String = Trim(CStr(nip))
+        Dim host As String = Trim(nip)
         Dim puerto As Integer = PuertoEtiquetadora
         Dim dospuntos As Integer = host.LastIndexOf(":"c)
         If dospuntos > 0 AndAlso IsNumeric(host.Substring(dospuntos + 1)) Then

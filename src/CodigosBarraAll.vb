@@ -16,7 +16,7 @@ Public Class CodigosBarraAll
             .Format = BarcodeFormat.CODE_128,
             .Options = New EncodingOptions With {.Width = 300, .Height = 80, .Margin = 2, .PureBarcode = Not nconTexto}
         }
-        Return escritor.Write(CStr(ntexto))
+        Return escritor.Write(ntexto)
     End Function
 
     ''' <summary>
@@ -28,6 +28,6 @@ Public Class CodigosBarraAll
             .Options = New EncodingOptions With {.Width = 200, .Height = 200, .Margin = 1}
         }
         escritor.Options.Hints(EncodeHintType.CHARACTER_SET) = "UTF-8"
-        Return escritor.Write(CStr(ntexto))
+        Return escritor.Write(ntexto)
     End Function
 End Class
