@@ -39,11 +39,11 @@ Public Class Balanzas_all
     ''' Fills the combo (a ComboBox) with the weighing-scale types.
     ''' </summary>
     Friend Sub PesoOnly_ListAll(ByVal oblo As Object)
-        Dim nuwe As ComboBox = oblo
-        nuwe.Items.Clear()
-        nuwe.Items.Add("No Definida")
+        Dim combo As ComboBox = oblo
+        combo.Items.Clear()
+        combo.Items.Add("No Definida")
         For Each tipo As String In TiposPeso
-            nuwe.Items.Add(tipo)
+            combo.Items.Add(tipo)
         Next
     End Sub
 

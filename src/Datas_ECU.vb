@@ -8,14 +8,14 @@ Public Class Datas_ECU
     ''' selects "Cédula".
     ''' </summary>
     Friend Sub Listar_Identificacion(ByVal oblo As Object)
-        Dim nuwe As ComboBox = oblo
+        Dim combo As ComboBox = oblo
 
-        nuwe.Items.Clear()
-        nuwe.Items.Add("RUC")
-        nuwe.Items.Add("Cédula")
-        nuwe.Items.Add("Pasaporte")
-        nuwe.Items.Add("Consumidor Final")
-        nuwe.Items.Add("Identificación del Exterior")
-        nuwe.Text = "Cédula"
+        combo.Items.Clear()
+        combo.Items.Add("RUC")
+        combo.Items.Add("Cédula")
+        combo.Items.Add("Pasaporte")
+        combo.Items.Add("Consumidor Final")
+        combo.Items.Add("Identificación del Exterior")
+        combo.Text = "Cédula"
     End Sub
 End Class
