@@ -189,10 +189,10 @@ Partial Module ModMain
     ''' Folder of the line files: 0 purchase orders, 1 receptions, 2 purchases.
     ''' </summary>
     Friend Function CarpetaDocCompra(ByVal tipo As Integer) As String
-        Dim sub1 As String = "OrdCom\"
-        If tipo = 1 Then sub1 = "RecpMer\"
-        If tipo = 2 Then sub1 = "Compras\"
-        Dim carpeta As String = RutaMain.ToString & EmpFolder & sub1
+        Dim subcarpeta As String = "OrdCom\"
+        If tipo = 1 Then subcarpeta = "RecpMer\"
+        If tipo = 2 Then subcarpeta = "Compras\"
+        Dim carpeta As String = RutaMain.ToString & EmpFolder & subcarpeta
         If Not My.Computer.FileSystem.DirectoryExists(carpeta) Then My.Computer.FileSystem.CreateDirectory(carpeta)
         Return carpeta
     End Function
