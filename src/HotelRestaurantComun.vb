@@ -131,8 +131,8 @@ Partial Module ModMain
     ''' Fills the grid with the room schedule: one row per room of habitas (only the type ntipo
     ''' when above 0, only the room nhabita when given), one column per day from desde for dias
     ''' days. A day a stay holds (from its check-in day up to the day before its check-out, as
-    ''' FindReservaTimes counts it) shows "R" with the account number on a reserved colour, or "O"
-    ''' on an occupied colour. Returns False when no stay falls in those days.
+    ''' FindReservaTimes counts it) shows "R" on a reserved colour or "O" on an occupied colour, with
+    ''' the account number in its tooltip and tag. Returns False when no stay falls in those days.
     ''' </summary>
     Friend Function MostrarCronogramaHab(ByVal grid As DataGridView, ByVal desde As Date, ByVal dias As Integer, ByVal ntipo As Integer, ByVal nhabita As String) As Boolean
         desde = desde.Date
