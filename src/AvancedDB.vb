@@ -13,8 +13,7 @@ Public Class AvancedDB
     End Sub
 
     Private Sub Listar()
-        Dim t As DataTable = ConsultaTabla("select table_name as Tabla, engine as Motor, table_rows as Registros, round((data_length+index_length)/1024) as KB from information_schema.tables where table_schema=@db order by table_name", "@db", DBGlobal)
-        dbtablas.DataSource = t
+        dbtablas.DataSource = ConsultaTabla("select table_name as Tabla, engine as Motor, table_rows as Registros, round((data_length+index_length)/1024) as KB from information_schema.tables where table_schema=@db order by table_name", "@db", DBGlobal)
     End Sub
 
     ''' <summary>

@@ -42,9 +42,8 @@ Public Class PedidosRemotos
     End Function
 
     Private Shared Function Numero(ByVal d As Dictionary(Of String, Object), ByVal nombre As String) As Double
-        Dim s As String = Campo(d, nombre)
         Dim v As Double
-        If Double.TryParse(s, Globalization.NumberStyles.Any, Globalization.CultureInfo.InvariantCulture, v) Then Return v
+        If Double.TryParse(Campo(d, nombre), Globalization.NumberStyles.Any, Globalization.CultureInfo.InvariantCulture, v) Then Return v
         Return 0
     End Function
 
