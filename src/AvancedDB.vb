@@ -1,5 +1,3 @@
-Imports MySql.Data.MySqlClient
-
 ''' <summary>
 ''' Advanced database functions: lists the tables of the program's database with their rows and
 ''' size, and checks, repairs, optimizes or analyzes the selected ones, showing the server's answer

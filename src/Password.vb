@@ -1,6 +1,4 @@
-﻿Imports MySql.Data.MySqlClient
-
-''' <summary>
+﻿''' <summary>
 ''' Permission prompt behind Seguro: the caller puts the function code in Tag and its description
 ''' in lblpasw.Tag. A user of the usuarios table types the password; when it matches, the user
 ''' becomes the one in session (Quien_es, UsuarioEnMemoriaTemporal) and Seguridad decides on the
