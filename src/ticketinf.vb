@@ -38,17 +38,17 @@ Public Class ticketinf
     ''' deleted from the ticket data once every line went in.
     ''' </summary>
     Private Sub DesglosarEnAutoPago(ByVal auto As AutoPagoPedido)
-        Dim ncodher As String = CStr(Val(Mid(auto.TxtSearch.Text, 2, 5)))
+        Dim nroTicket As String = CStr(Val(Mid(auto.TxtSearch.Text, 2, 5)))
         If DesgloseMainSer_bal.ToString = "" Then
             auto.TxtSearch.Text = ""
             MsgBox("¡No se ha establecido un Servidor de Datos de Tickets Externos!", MsgBoxStyle.Exclamation, "No esta definida en configuración")
             Exit Sub
         End If
-        Dim nitcombi As New TicketCasMy
+        Dim datosTickets As New TicketCasMy
         Dim lineas As String() = Nothing
         Dim intentos As Integer = 0
         Do
-            lineas = nitcombi.FindTicketDEs(ncodher)
+            lineas = datosTickets.FindTicketDEs(nroTicket)
             intentos += 1
             If lineas Is Nothing OrElse UBound(lineas) < 1 Then
                 lblmensaje.Text = "¡Reintentando busqueda " & intentos & " de 3 en Ticket en Datos!"
@@ -58,7 +58,7 @@ Public Class ticketinf
         Loop Until (lineas IsNot Nothing AndAlso UBound(lineas) > 0) Or intentos = 3
         If lineas Is Nothing OrElse UBound(lineas) < 1 Then
             auto.TxtSearch.Text = ""
-            MsgBox("¡No existe el Ticket " & ncodher & "!", MsgBoxStyle.Information, "Ticket Inválido")
+            MsgBox("¡No existe el Ticket " & nroTicket & "!", MsgBoxStyle.Information, "Ticket Inválido")
             Exit Sub
         End If
         Dim agregados As Integer = 0, fallas As Integer = 0
@@ -88,7 +88,7 @@ Public Class ticketinf
             Me.Refresh()
         Next
         If fallas = 0 Then
-            nitcombi.PNDBAccess_DELETE_SOME(ncodher)
+            datosTickets.PNDBAccess_DELETE_SOME(nroTicket)
         Else
             MsgBox("¡Error al Agregar Productos, " & fallas & " Sin Agregar!", MsgBoxStyle.Exclamation, "No se Agregaron Todos los productos")
         End If
