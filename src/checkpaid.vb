@@ -3,21 +3,19 @@
 ''' (ilo 0) or a tax withholding (ilo 9, whose voucher number goes to the amount label's Tag).
 ''' </summary>
 Public Class checkpaid
-    Private Ilo As Short
-    Private Destinorf As Label
+    Private DestinoRef As Label
 
     Friend Sub GetInfoPaid(ByVal nilo As Short, ByVal nmoneda As Byte, ByVal nexacto As Boolean, ByVal nref As String,
                            ByVal nmonto As Double, ByVal nmedio As String, ByVal ntasa As Double)
-        Ilo = nilo
         Dim lblMonto As Label = Pagos.lblcash
-        Destinorf = Nothing
-        If nilo = 9 Then lblMonto = Pagos.lblreteniva : Destinorf = Pagos.lblreteniva
+        DestinoRef = Nothing
+        If nilo = 9 Then lblMonto = Pagos.lblreteniva : DestinoRef = Pagos.lblreteniva
         Preparar(nmedio, lblMonto, Nothing, nexacto, NumeroDe(Pagos.lblfinal.Text), NumeroDe(Pagos.lblpagado.Text), nmonto, "|" & nref & "|", Mone.ToString, 1, False, nilo = 9, False)
         LblRef.Text = "Nro. Comprobante"
     End Sub
 
     Protected Overrides Function Confirmar(ByVal montoLocal As Double) As Boolean
-        If Destinorf IsNot Nothing Then Destinorf.Tag = TxtRef.Text.Trim
+        If DestinoRef IsNot Nothing Then DestinoRef.Tag = TxtRef.Text.Trim
         Return True
     End Function
 End Class
