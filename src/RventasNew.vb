@@ -195,8 +195,8 @@ Public Class RventasNew
             For i As Integer = 1 To 23
                 CType(PnlTotales.Controls("LblCampo" & i), Label).Text = My_Formati(acum(i), decTot, 1)
             Next
-            CType(PnlTotales.Controls("LblCampo19"), Label).Text = acum(19)
-            CType(PnlTotales.Controls("LblCampo20"), Label).Text = anulados
+            LblCampo19.Text = acum(19)
+            LblCampo20.Text = anulados
             LblCampo24.Text = My_Formati(acum(23), decTot, 1)
             LblCampo23.Text = My_Formati(acum(6), decTot, 1)
             fis(7) = fis(0) + fis(2) + fis(4)
@@ -282,18 +282,18 @@ Public Class RventasNew
         For Each c As String In {"Tipo", "Documento", "Cliente", "Venta sin impuesto", "Costo", "Utilidad", "% Utilidad"}
             t.Columns.Add(c)
         Next
-        Dim sv, sc As Double
+        Dim totalVenta, totalCosto As Double
         For i As Integer = 0 To Db1.Rows.Count - 1
             Dim tipo As String = Db1.Item(1, i).Value
             If tipo = "COB" Or tipo = "ADM" Or Db1.Item(5, i).Value.ToString.ToUpper = "ANULADO" Then Continue For
             Dim signo As Double = If(tipo = "NCD", -1, 1)
             Dim venta As Double = (NumeroDe(Db1.Item(8, i).Value) - NumeroDe(Db1.Item(10, i).Value)) * signo
             Dim costo As Double = NumeroDe(Db1.Item(13, i).Value) * signo
-            sv += venta : sc += costo
+            totalVenta += venta : totalCosto += costo
             t.Rows.Add(tipo, Db1.Item(3, i).Value, Db1.Item(5, i).Value, My_Formati(venta, decTot, 1), My_Formati(costo, decTot, 1),
                        My_Formati(venta - costo, decTot, 1), If(venta <> 0, My_Formati((venta - costo) * 100 / venta, 2, 1), "0"))
         Next
-        t.Rows.Add("", "TOTAL", "", My_Formati(sv, decTot, 1), My_Formati(sc, decTot, 1), My_Formati(sv - sc, decTot, 1), If(sv <> 0, My_Formati((sv - sc) * 100 / sv, 2, 1), "0"))
+        t.Rows.Add("", "TOTAL", "", My_Formati(totalVenta, decTot, 1), My_Formati(totalCosto, decTot, 1), My_Formati(totalVenta - totalCosto, decTot, 1), If(totalVenta <> 0, My_Formati((totalVenta - totalCosto) * 100 / totalVenta, 2, 1), "0"))
         ImprimirListado(lblOpcione.Text & " - Utilidad o Ganancia", t)
     End Sub
 
