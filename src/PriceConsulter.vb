@@ -4,7 +4,7 @@
 ''' </summary>
 Public Class PriceConsulter
     Private Sub TxtBuscar_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtBuscar.KeyPress
-        If e.KeyChar <> Chr(13) Then Exit Sub
+        If e.KeyChar <> ChrW(Keys.Enter) Then Exit Sub
         e.Handled = True
         Dim buscar As String = TxtBuscar.Text.Trim
         If buscar = "" Then Exit Sub

@@ -47,7 +47,7 @@ Public Class ServicioCtrls
     End Sub
 
     Private Sub Numeros_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtCant.KeyPress, TxtPrecio.KeyPress
-        If e.KeyChar = ChrW(13) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             e.Handled = True
             Me.SelectNextControl(CType(sender, Control), True, True, True, True)
         End If

@@ -33,7 +33,7 @@ Public Class pricegeneric
     End Sub
 
     Private Sub TxtPrecio_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtPrecio.KeyPress
-        If e.KeyChar = ChrW(13) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             e.Handled = True
             btnaceptar.PerformClick()
         End If
