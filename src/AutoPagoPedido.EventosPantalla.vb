@@ -304,7 +304,7 @@ Partial Public Class AutoPagoPedido
     ''' Enter takes the product chosen in the list.
     ''' </summary>
     Private Sub txtSearchProducts_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtSearchProducts.KeyPress
-        If e.KeyChar <> ChrW(13) Then Exit Sub
+        If e.KeyChar <> ChrW(Keys.Enter) Then Exit Sub
         e.Handled = True
         If DbBuscar.CurrentRow IsNot Nothing Then SlRowSEarch = DbBuscar.CurrentRow.Index
         ElegirProductoBusqueda()

@@ -186,7 +186,7 @@ Partial Public Class RecepcInven
     ''' The search runs on Enter, with the filter chosen.
     ''' </summary>
     Private Sub txtbuscar_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtbuscar.KeyPress
-        If e.KeyChar = ChrW(13) Then Nbuscar()
+        If e.KeyChar = ChrW(Keys.Enter) Then Nbuscar()
     End Sub
 
     Private Sub dbhistoric_Click(sender As Object, e As EventArgs) Handles dbhistoric.Click
@@ -204,7 +204,7 @@ Partial Public Class RecepcInven
     End Sub
 
     Private Sub dbhistoric_KeyPress(sender As Object, e As KeyPressEventArgs) Handles dbhistoric.KeyPress
-        If e.KeyChar = ChrW(13) Then AbrirRecepcionListada()
+        If e.KeyChar = ChrW(Keys.Enter) Then AbrirRecepcionListada()
     End Sub
 
     ''' <summary>
@@ -237,7 +237,7 @@ Partial Public Class RecepcInven
     ''' </summary>
     Private Sub DatosDocumento_KeyPress(sender As Object, e As KeyPressEventArgs) Handles cmbtipodoc.KeyPress, txtnumfac.KeyPress, txtcontrolnro.KeyPress,
             txtemite.KeyPress, txtobservadoc.KeyPress, txtdaterecibe.KeyPress, txthora.KeyPress, txttransporte.KeyPress
-        If e.KeyChar <> ChrW(13) Then Exit Sub
+        If e.KeyChar <> ChrW(Keys.Enter) Then Exit Sub
         If sender Is cmbtipodoc Then
             txtnumfac.Focus()
         ElseIf sender Is txtnumfac Then
