@@ -42,7 +42,7 @@ Partial Public Class Reservaciones
         svf.Filter = "Archivo de Excel (*.csv) |*.csv|" & " Archivo de texto delimitado por tabulaciones (*.txt) |*.txt"
         Try
             If svf.ShowDialog() = DialogResult.OK Then
-                If ModMain.ExportarReporteS(db1, "Listado de Reservaciones", svf.FileName, "", Chr(9), True) = True Then
+                If ModMain.ExportarReporteS(db1, "Listado de Reservaciones", svf.FileName, "", vbTab, True) = True Then
                     MsgBox("¡Exportado satisfactoriamente!", vbInformation, "Exportar")
                 Else
                     MsgBox("¡Imposible exportar información!", vbExclamation, "Exportar")

@@ -1060,7 +1060,7 @@ Partial Public Class ventas
         Try
             If My.Computer.FileSystem.FileExists(ArchivoTablaAcceso(letra)) Then
                 For Each linea As String In IO.File.ReadAllLines(ArchivoTablaAcceso(letra))
-                    Dim partes() As String = Split(linea, Chr(9))
+                    Dim partes() As String = Split(linea, vbTab)
                     If partes(0) = "g1" And partes.Length > 1 Then lineas.Add(partes(1)) Else lineas.Add("")
                 Next
             End If
@@ -1096,7 +1096,7 @@ Partial Public Class ventas
             For n As Integer = 1 To botones.Length - 1
                 Dim dato As String = ""
                 If botones(n) IsNot Nothing Then dato = CStr(botones(n).Tag)
-                lineas.Add("g1" & Chr(9) & dato)
+                lineas.Add("g1" & vbTab & dato)
             Next
             IO.File.WriteAllLines(ArchivoTablaAcceso(letra), lineas)
         Catch ex As Exception
