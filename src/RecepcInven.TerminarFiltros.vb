@@ -135,11 +135,11 @@ Partial Public Class RecepcInven
     ''' Chooses what the list of receptions is filtered by. The filters that need a text wait
     ''' for it in txtbuscar; the others list at once.
     ''' </summary>
-    Private Sub ElegirFiltro(ByVal nfiltro As String, ByVal contexto As Boolean)
-        txtbuscar.Enabled = contexto
+    Private Sub ElegirFiltro(ByVal nfiltro As String, ByVal pideTexto As Boolean)
+        txtbuscar.Enabled = pideTexto
         txtbuscar.Text = ""
         lblque.Text = nfiltro
-        If contexto Then
+        If pideTexto Then
             txtbuscar.Focus()
         Else
             Nbuscar()
