@@ -771,8 +771,7 @@ Partial Public Class ventas
     ''' </summary>
     Private Function PedirPuestoDestino(titulo As String) As Integer
         If Not PuedeMoverPuesto(titulo) Then Return 0
-        Dim resp As String = InputBox("Número de " & lblTipoPlace.Text & " destino", titulo)
-        Dim destino As Integer = CInt(Val(resp))
+        Dim destino As Integer = CInt(Val(InputBox("Número de " & lblTipoPlace.Text & " destino", titulo)))
         If destino <= 0 Or destino = Val(lblNroPlace.Text) Then Return 0
         Dim tipo As Integer = DevTiposPuestosINT(lblTipoPlace.Text)
         If (tipo = 0 And destino > MaxMesas) Or (tipo = 1 And destino > MaxBarras) Then
