@@ -16,9 +16,9 @@ Partial Public Class FiscalPrinters_TheFactory
         ' Each rate is formatted to five characters and the decimal separator is removed. Where the decimal
         ' separator is a comma, 16 becomes "16,00" and then "1600". A rate of 100 or more gives an
         ' extra digit and shifts the fields after it.
-        Dim ti1 As String = Replace(Replace(Format(CDbl(t1), "00.00"), ",", ""), ".", "")
-        Dim ti2 As String = Replace(Replace(Format(CDbl(t2), "00.00"), ",", ""), ".", "")
-        Dim ti3 As String = Replace(Replace(Format(CDbl(t3), "00.00"), ",", ""), ".", "")
+        Dim ti1 As String = Replace(Replace(Format(t1, "00.00"), ",", ""), ".", "")
+        Dim ti2 As String = Replace(Replace(Format(t2, "00.00"), ",", ""), ".", "")
+        Dim ti3 As String = Replace(Replace(Format(t3, "00.00"), ",", ""), ".", "")
         Dim bol As Boolean
         BIO_Iniciopts()
         ' Each rate gets a leading 0. Rates 16, 8 and 0 (comma culture) give "PT016000080000000".
