@@ -1111,12 +1111,12 @@ Public Class FiscalPrinters_Vmax
 
                 ' The global discount is split by tax bucket, each being the bucket total times
                 ' prdes over 100. For example, a general-rate total of 200 at 10 gives "20.00".
-                descs(0) = Replace(Format(CDbl(Tot_iva1 * prdes) / 100, "0.00"), ",", ".")
-                descs(1) = Replace(Format(CDbl(Tot_iva2 * prdes) / 100, "0.00"), ",", ".")
-                descs(2) = Replace(Format(CDbl(Tot_iva3 * prdes) / 100, "0.00"), ",", ".")
-                descs(3) = Replace(Format(CDbl(TeXE * prdes) / 100, "0.00"), ",", ".")
-                descs(4) = Replace(Format(CDbl(Tot_ByOtrOS * prdes) / 100, "0.00"), ",", ".")
-                descs(5) = Replace(Format(CDbl(Tot_ByOtrOS * prdes) / 100, "0.00"), ",", ".")
+                descs(0) = Replace(Format(Tot_iva1 * prdes / 100, "0.00"), ",", ".")
+                descs(1) = Replace(Format(Tot_iva2 * prdes / 100, "0.00"), ",", ".")
+                descs(2) = Replace(Format(Tot_iva3 * prdes / 100, "0.00"), ",", ".")
+                descs(3) = Replace(Format(TeXE * prdes / 100, "0.00"), ",", ".")
+                descs(4) = Replace(Format(Tot_ByOtrOS * prdes / 100, "0.00"), ",", ".")
+                descs(5) = Replace(Format(Tot_ByOtrOS * prdes / 100, "0.00"), ",", ".")
 
                 ' DescuentoCF takes the amounts in this order: exempt, rate 1, rate 2, rate 3,
                 ' others.
@@ -1324,12 +1324,12 @@ Public Class FiscalPrinters_Vmax
                 Dim varR002 As String = Format(CDbl(prdes), "00.00")
                 Dim descs(6) As String
 
-                descs(0) = Replace(Format(CDbl(Tot_iva1 * prdes) / 100, "0.00"), ",", ".")
-                descs(1) = Replace(Format(CDbl(Tot_iva2 * prdes) / 100, "0.00"), ",", ".")
-                descs(2) = Replace(Format(CDbl(Tot_iva3 * prdes) / 100, "0.00"), ",", ".")
-                descs(3) = Replace(Format(CDbl(TeXE * prdes) / 100, "0.00"), ",", ".")
-                descs(4) = Replace(Format(CDbl(Tot_ByOtrOS * prdes) / 100, "0.00"), ",", ".")
-                descs(5) = Replace(Format(CDbl(Tot_ByOtrOS * prdes) / 100, "0.00"), ",", ".")
+                descs(0) = Replace(Format(Tot_iva1 * prdes / 100, "0.00"), ",", ".")
+                descs(1) = Replace(Format(Tot_iva2 * prdes / 100, "0.00"), ",", ".")
+                descs(2) = Replace(Format(Tot_iva3 * prdes / 100, "0.00"), ",", ".")
+                descs(3) = Replace(Format(TeXE * prdes / 100, "0.00"), ",", ".")
+                descs(4) = Replace(Format(Tot_ByOtrOS * prdes / 100, "0.00"), ",", ".")
+                descs(5) = Replace(Format(Tot_ByOtrOS * prdes / 100, "0.00"), ",", ".")
 
                 Retorno = VmaxHere.DescuentoCF("Descuento " & varR002 & " %", descs(3), descs(0), descs(1), descs(2), descs(5))
                 If Retorno > 0 Then
