@@ -271,7 +271,7 @@ Partial Public Class FiscalPrinters_Bematech
                 MiuniMedi = "I"
                 canRecar = 1
                 DecValoDes2 = 2
-                BMstrMonto = Replace(Format(CDbl(Tot_Recargo), "0.00"), ".", ",")
+                BMstrMonto = Replace(Format(Tot_Recargo, "0.00"), ".", ",")
                 BMtipRecar = "%"
                 BMstrDes2 = "0000"
                 ifuncReturn = Bematech_FI_VendeArticulo(BMartRecar, descrecar, TipoIVAr, MiuniMedi, canRecar, DecValoDes2, BMstrMonto, BMtipRecar, BMstrDes2)
