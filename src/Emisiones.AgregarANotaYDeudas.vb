@@ -45,9 +45,9 @@ Partial Public Class Emisiones
                     Dim SenderCash As Double = 0
                     If CreditsFavorAmount > 0 Then SenderCash = CreditsFavorAmount
 
-                    ' What comes off this document's open balance comes off what the customer owes
-                    ' (cdeuda, in the main currency as a payment in Cuentas por cobrar converts it):
-                    ' the open balance goes off here, and what the adjusted row still leaves goes back.
+                    ' The customer's total debt (cdeuda) is kept in the main currency, converted as a payment
+                    ' in Cuentas por cobrar converts it. This document's open balance is taken off it here,
+                    ' and whatever the adjusted debt row still leaves is added back below.
                     Dim SaldoEnPrincipal As String = "(SELECT (ltotaldeuda-ltotalpagado)*IF(lmonedeuda>0 AND ltasacambio>0,ltasacambio,1) FROM deudacustomerlist WHERE lyo=@lyo)"
                     EjecutaParam("UPDATE clientes SET cdeuda=cdeuda-" & SaldoEnPrincipal & " WHERE cid=@id", "@lyo", lyoDoc, "@id", CInt(Val(lblidcliente.Text)))
                     If MontodeudaAjustar_PrecalculO = 0 Then
