@@ -33,7 +33,6 @@ Public Class FctDig_emisionCo
     Dim RangoHasta2 As String
     Dim NemailTrash As String
     Dim PrefijoNAjuste As String
-    Dim nxprofilCountry As New COL_Datas
     Dim nxListados As New Prod_listados
 
 
