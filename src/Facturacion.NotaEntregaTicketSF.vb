@@ -125,8 +125,8 @@ Partial Public Class Facturacion
             fuente = CambiarFuente(fuente, New Font(FontVariable, 8, FontStyle.Regular))
             ev.Graphics.DrawString(Microsoft.VisualBasic.Left(diri1.ToString(), LineasPorPagina), fuente, Brushes.Black, 0, Cory)
             Cory += incremento
-            ' A second address line is drawn only when the address is longer than LineasPorPagina, the line width. It
-            ' holds up to 40 characters starting at position width + 1.
+            ' A second address line is drawn only when the address is longer than the line width,
+            ' LineasPorPagina. It holds up to 40 characters starting at position LineasPorPagina + 1.
             If Len(diri1.ToString()) > LineasPorPagina Then
                 ev.Graphics.DrawString(Mid(diri1.ToString(), LineasPorPagina + 1, 40), fuente, Brushes.Black, 0, Cory)
                 Cory += incremento
