@@ -19,12 +19,12 @@ Partial Public Class Facturacion
         Dim incremento As Integer = 15
         ' This is a line width in characters, not a line count. Left and StrDup use it to cut
         ' every text line to that many characters.
-        Dim LineasPorPagina As Short = 40
+        Dim CaracteresPorLinea As Short = 40
 
         If tipoTicket = 0 Then
-            LineasPorPagina = 40
+            CaracteresPorLinea = 40
         Else
-            LineasPorPagina = 30
+            CaracteresPorLinea = 30
         End If
 
         ' The top margin is counted in 15-pixel lines. For example, Plt_Opciones(17) = 3 starts
@@ -32,15 +32,15 @@ Partial Public Class Facturacion
         Cory = Plt_Opciones(17) * incremento
 
         If Plt_Opciones(3) = 1 Then
-            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(NombreEmpresa.ToString(), LineasPorPagina), fuente, Brushes.Blue, 0, Cory)
+            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(NombreEmpresa.ToString(), CaracteresPorLinea), fuente, Brushes.Blue, 0, Cory)
             Cory += incremento
 
             fuente = CambiarFuente(fuente, New Font("Arial", 7, FontStyle.Regular))
-            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(IDpais.ToString() & ": " & RifEmpresa.ToString(), LineasPorPagina), fuente, Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(IDpais.ToString() & ": " & RifEmpresa.ToString(), CaracteresPorLinea), fuente, Brushes.Black, 0, Cory)
             Cory += incremento
-            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(DirEmpresa.ToString(), LineasPorPagina), fuente, Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(DirEmpresa.ToString(), CaracteresPorLinea), fuente, Brushes.Black, 0, Cory)
             Cory += incremento
-            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(TelEmpresa.ToString(), LineasPorPagina), fuente, Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(TelEmpresa.ToString(), CaracteresPorLinea), fuente, Brushes.Black, 0, Cory)
             Cory += incremento
         End If
 
@@ -57,18 +57,18 @@ Partial Public Class Facturacion
         Cory += incremento
 
         If Cond_pago1 = True Then
-            ev.Graphics.DrawString(Microsoft.VisualBasic.Left("CREDITO - Vence: " + FechaVence1.ToString(), LineasPorPagina), fuente, Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString(Microsoft.VisualBasic.Left("CREDITO - Vence: " + FechaVence1.ToString(), CaracteresPorLinea), fuente, Brushes.Black, 0, Cory)
         Else
-            ev.Graphics.DrawString(Microsoft.VisualBasic.Left("CONTADO", LineasPorPagina), fuente, Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString(Microsoft.VisualBasic.Left("CONTADO", CaracteresPorLinea), fuente, Brushes.Black, 0, Cory)
         End If
         Cory += incremento * 2
-        ev.Graphics.DrawString(Microsoft.VisualBasic.Left(NdetallesExtras.ToString() & ", " & mensajeNuevo1.ToString(), LineasPorPagina), fuente, Brushes.Black, 0, Cory)
+        ev.Graphics.DrawString(Microsoft.VisualBasic.Left(NdetallesExtras.ToString() & ", " & mensajeNuevo1.ToString(), CaracteresPorLinea), fuente, Brushes.Black, 0, Cory)
         Cory += incremento
         ev.Graphics.DrawString(ClienteSTR.ToString, fuente, Brushes.Black, 0, Cory)
         Cory += incremento
 
         fuente = CambiarFuente(fuente, New Font(FontVariable, 8, FontStyle.Bold))
-        ev.Graphics.DrawString(Microsoft.VisualBasic.Left(clinti1.ToString(), LineasPorPagina), fuente, Brushes.Black, 0, Cory)
+        ev.Graphics.DrawString(Microsoft.VisualBasic.Left(clinti1.ToString(), CaracteresPorLinea), fuente, Brushes.Black, 0, Cory)
         Cory += incremento
 
         fuente = CambiarFuente(fuente, New Font(FontVariable, 8, FontStyle.Regular))
@@ -86,18 +86,18 @@ Partial Public Class Facturacion
         ' shown only when Plt_Opciones(5) = 1.
         If Vendedor1.ToString <> vbNullString Then
             If Cond_pago1 = True Then
-                ev.Graphics.DrawString(Microsoft.VisualBasic.Left("Atención: " + Vendedor1.ToString(), LineasPorPagina), fuente, Brushes.Black, 0, Cory)
+                ev.Graphics.DrawString(Microsoft.VisualBasic.Left("Atención: " + Vendedor1.ToString(), CaracteresPorLinea), fuente, Brushes.Black, 0, Cory)
                 Cory += incremento
             Else
                 If Vendedor1.ToString <> vbNullString And Plt_Opciones(5) = 1 Then
-                    ev.Graphics.DrawString(Microsoft.VisualBasic.Left("Vendedor: " + Vendedor1.ToString(), LineasPorPagina), fuente, Brushes.Black, 0, Cory)
+                    ev.Graphics.DrawString(Microsoft.VisualBasic.Left("Vendedor: " + Vendedor1.ToString(), CaracteresPorLinea), fuente, Brushes.Black, 0, Cory)
                     Cory += incremento
                 End If
             End If
 
         End If
         If OperadorDiariodeTurno <> vbNullString Then
-            ev.Graphics.DrawString(Microsoft.VisualBasic.Left("Operador: " + OperadorDiariodeTurno, LineasPorPagina), fuente, Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString(Microsoft.VisualBasic.Left("Operador: " + OperadorDiariodeTurno, CaracteresPorLinea), fuente, Brushes.Black, 0, Cory)
             Cory += incremento
         End If
 
@@ -119,16 +119,16 @@ Partial Public Class Facturacion
 
         If diri1.ToString() <> vbNullString Then
             fuente = CambiarFuente(fuente, New Font(FontVariable, 7, FontStyle.Bold))
-            ev.Graphics.DrawString(Microsoft.VisualBasic.Left("Dirección:", LineasPorPagina), fuente, Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString(Microsoft.VisualBasic.Left("Dirección:", CaracteresPorLinea), fuente, Brushes.Black, 0, Cory)
             Cory += incremento
 
             fuente = CambiarFuente(fuente, New Font(FontVariable, 8, FontStyle.Regular))
-            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(diri1.ToString(), LineasPorPagina), fuente, Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(diri1.ToString(), CaracteresPorLinea), fuente, Brushes.Black, 0, Cory)
             Cory += incremento
-            ' A second address line is drawn only when the address is longer than the line width,
-            ' LineasPorPagina. It holds up to 40 characters starting at position LineasPorPagina + 1.
-            If Len(diri1.ToString()) > LineasPorPagina Then
-                ev.Graphics.DrawString(Mid(diri1.ToString(), LineasPorPagina + 1, 40), fuente, Brushes.Black, 0, Cory)
+            ' A second address line is drawn only when the address is longer than CaracteresPorLinea.
+            ' It holds up to 40 characters starting at position CaracteresPorLinea + 1.
+            If Len(diri1.ToString()) > CaracteresPorLinea Then
+                ev.Graphics.DrawString(Mid(diri1.ToString(), CaracteresPorLinea + 1, 40), fuente, Brushes.Black, 0, Cory)
                 Cory += incremento
             End If
 
@@ -136,19 +136,19 @@ Partial Public Class Facturacion
 
         If Plt_Opciones(7) = 1 Then
             If Transportes1.ToString <> vbNullString Then
-                ev.Graphics.DrawString(Microsoft.VisualBasic.Left("Transporte: " & Transportes1.ToString, LineasPorPagina), fuente, Brushes.Black, 0, Cory)
+                ev.Graphics.DrawString(Microsoft.VisualBasic.Left("Transporte: " & Transportes1.ToString, CaracteresPorLinea), fuente, Brushes.Black, 0, Cory)
                 Cory += incremento
             End If
         End If
 
 
-        ev.Graphics.DrawString(StrDup(LineasPorPagina, "-"), fuente, Brushes.Black, 0, Cory)
+        ev.Graphics.DrawString(StrDup(CaracteresPorLinea, "-"), fuente, Brushes.Black, 0, Cory)
         ' This step uses the font height plus 2 pixels, not the fixed 15-pixel step, so the
         ' heading sits close under the rule.
         Cory += fuente.GetHeight(ev.Graphics) + 2
-        ev.Graphics.DrawString(Microsoft.VisualBasic.Left("DETALLE DE PRODUCTOS", LineasPorPagina), fuente, Brushes.Black, 0, Cory)
+        ev.Graphics.DrawString(Microsoft.VisualBasic.Left("DETALLE DE PRODUCTOS", CaracteresPorLinea), fuente, Brushes.Black, 0, Cory)
         Cory += incremento
-        ev.Graphics.DrawString(StrDup(LineasPorPagina, "-"), fuente, Brushes.Black, 0, Cory)
+        ev.Graphics.DrawString(StrDup(CaracteresPorLinea, "-"), fuente, Brushes.Black, 0, Cory)
         Cory += incremento
 
         ' The bound is inclusive, so maximoTotal must be the index of the last grid row. A larger
@@ -181,7 +181,7 @@ Partial Public Class Facturacion
                 Cory += incremento
             End If
 
-            Dim Mitam As Short = LineasPorPagina
+            Dim Mitam As Short = CaracteresPorLinea
             Dim StrIndicadorImp As String = ""
             Dim strIndicadorImp2 As String = ""
             If Plt_Opciones(32) = 1 Then
@@ -203,8 +203,8 @@ Partial Public Class Facturacion
                 End If
             Else
                 If strb.Length > Mitam Then
-                    strb1 = Microsoft.VisualBasic.Left(strb, LineasPorPagina)
-                    strb2 = Mid(strb & Space(LineasPorPagina), LineasPorPagina + 1, Mitam) & StrIndicadorImp
+                    strb1 = Microsoft.VisualBasic.Left(strb, CaracteresPorLinea)
+                    strb2 = Mid(strb & Space(CaracteresPorLinea), CaracteresPorLinea + 1, Mitam) & StrIndicadorImp
                 Else
                     strb1 = Microsoft.VisualBasic.Left((strb + Space(Mitam)), Mitam) & StrIndicadorImp
                 End If
@@ -233,7 +233,7 @@ Partial Public Class Facturacion
             End If
 
             fuente = CambiarFuente(fuente, New Font(FontVariable, 8, FontStyle.Regular))
-            ev.Graphics.DrawString(StrDup(LineasPorPagina, "-"), fuente, Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString(StrDup(CaracteresPorLinea, "-"), fuente, Brushes.Black, 0, Cory)
             Cory += incremento
 
             ' This writes to the shared option array, so the change stays in place for later
