@@ -338,6 +338,10 @@ Partial Public Class Main
     End Sub
 
     Private Sub AuditoriaSeniatToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AuditoriaSeniatToolStripMenuItem.Click
+        Seguro(38, "Auditoría por Deberes Formales")
+        If HRespA = False Then
+            Exit Sub
+        End If
         Dim pass1 As String = InputBox("¡Introduzca su clave de Auditoria!", "Función de Soporte")
         Dim fechafilter As Date = lblfecaja.Text
         Dim pais As String = "fiscal"
