@@ -61,15 +61,22 @@ Module Module1
         Return Ejecutar(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal, sql)
     End Function
 
-    Friend Function CrearVariosSuc(ByVal servidor As String, ByVal usuario As String, ByVal clave As String, ByVal baseDatos As String, ByVal sql As String, Optional ByVal modo As Integer = 0) As Boolean
-        Return Ejecutar(servidor, usuario, clave, baseDatos, sql)
+    ''' <summary>
+    ''' As CrearVarios, on the database given; the statement's values follow as parameter pairs
+    ''' (name, value, name, value...).
+    ''' </summary>
+    Friend Function CrearVariosSuc(ByVal servidor As String, ByVal usuario As String, ByVal clave As String, ByVal baseDatos As String, ByVal sql As String, ByVal modo As Integer, ByVal ParamArray pares() As Object) As Boolean
+        Return Ejecutar(servidor, usuario, clave, baseDatos, sql, pares)
     End Function
 
-    Private Function Ejecutar(ByVal servidor As String, ByVal usuario As String, ByVal clave As String, ByVal baseDatos As String, ByVal sql As String) As Boolean
+    Private Function Ejecutar(ByVal servidor As String, ByVal usuario As String, ByVal clave As String, ByVal baseDatos As String, ByVal sql As String, ByVal ParamArray pares() As Object) As Boolean
         Try
             Using cn As New MySqlConnection(CadenaConexion(servidor, usuario, clave, baseDatos))
                 cn.Open()
                 Using cmd As New MySqlCommand(sql, cn)
+                    For i As Integer = 0 To pares.Length - 2 Step 2
+                        cmd.Parameters.AddWithValue(CStr(pares(i)), pares(i + 1))
+                    Next
                     cmd.ExecuteNonQuery()
                 End Using
             End Using

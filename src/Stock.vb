@@ -15,7 +15,9 @@ Public Class Stock
             Dim useproduzindoind As Boolean = False
             MyCommand.CommandText = "select pmedida,pexiste,pdeposito1,pdeposito2," _
             & "pdeposito3,pdeposito4,pdeposito5,pdeposito6," _
-            & "pdeposito7,pdeposito8,pdeposito9,pdeposito10,pcomprometido" & chkproduce & ",pproduce,pmoneydif FROM productos where pcode='" & laidenti & "'"
+            & "pdeposito7,pdeposito8,pdeposito9,pdeposito10,pcomprometido" & chkproduce & ",pproduce,pmoneydif FROM productos where pcode=@pcode"
+            MyCommand.Parameters.Clear()
+            MyCommand.Parameters.AddWithValue("@pcode", laidenti)
             MyAdapter.SelectCommand = MyCommand
             Lexist = 0
             Ldep1 = 0
@@ -35,6 +37,7 @@ Public Class Stock
             rv = False
             Try
                 MyAdapter.Fill(MyData)
+                MyCommand.Parameters.Clear()
                 If MyData.Rows.Count > 0 Then
                     Dim lamedida As String = MyData.Rows(0)("pmedida").ToString()
                     Lexist = My_Formati(CDbl(MyData.Rows(0)("pexiste").ToString()), DevFormatoUnidadINT(lamedida), 0)
@@ -74,10 +77,13 @@ Public Class Stock
             If nubica > 0 Then
                 campo_a_revisar = "pdeposito" & nubica
             End If
-            MyCommand.CommandText = "select " & campo_a_revisar & ",pmedida FROM productos where pcode='" & laidenti & "'"
+            MyCommand.CommandText = "select " & campo_a_revisar & ",pmedida FROM productos where pcode=@pcode"
+            MyCommand.Parameters.Clear()
+            MyCommand.Parameters.AddWithValue("@pcode", laidenti)
             MyAdapter.SelectCommand = MyCommand
             Try
                 MyAdapter.Fill(MyData)
+                MyCommand.Parameters.Clear()
                 Dim mExist As Double = 0
                 If MyData.Rows.Count > 0 Then
                     Dim lamedida As String = MyData.Rows(0)("pmedida").ToString()
@@ -137,11 +143,14 @@ Public Class Stock
             rtz.Columns.Add(4, "Tipo")
             MyData = New DataTable()
             MyCommand.Connection = CoN
-            MyCommand.CommandText = "select ccode2,ccosto,cventa1,cporc1,pdepaid FROM combosS where ccode1='" & laIdenti & "' " _
+            MyCommand.CommandText = "select ccode2,ccosto,cventa1,cporc1,pdepaid FROM combosS where ccode1=@ccode1 " _
                 & "order by ccode2 asc"
+            MyCommand.Parameters.Clear()
+            MyCommand.Parameters.AddWithValue("@ccode1", laIdenti)
             Try
                 MyAdapter.SelectCommand = MyCommand
                 MyAdapter.Fill(MyData)
+                MyCommand.Parameters.Clear()
                 rtz.Rows.Clear()
                 Dim cargoitems As Boolean = True
                 If MyData.Rows.Count > 0 Then
@@ -216,10 +225,13 @@ Public Class Stock
         End If
         MyData = New DataTable()
         MyCommand.Connection = CoN
-        MyCommand.CommandText = "select scode FROM servicios where scode='" & laIdenti & "'"
+        MyCommand.CommandText = "select scode FROM servicios where scode=@scode"
+        MyCommand.Parameters.Clear()
+        MyCommand.Parameters.AddWithValue("@scode", laIdenti)
         MyAdapter.SelectCommand = MyCommand
         Try
             MyAdapter.Fill(MyData)
+            MyCommand.Parameters.Clear()
             If MyData.Rows.Count > 0 Then
                 CN_Close(CoN)
                 Return 1
@@ -239,13 +251,17 @@ Public Class Stock
         MyCommand.Connection = CoN
         Dim MtoLla As String = ""
         If other <> "" Then
-            MtoLla = " and lpcombo='" & other & "'"
+            MtoLla = " and lpcombo=@lpcombo"
         End If
-        Dim sqlstr As String = "select lexiste from Lotes where lpcode='" & bfind & "'" & MtoLla & ""
+        Dim sqlstr As String = "select lexiste from Lotes where lpcode=@lpcode" & MtoLla & ""
         MyCommand.CommandText = sqlstr
+        MyCommand.Parameters.Clear()
+        MyCommand.Parameters.AddWithValue("@lpcode", bfind)
+        MyCommand.Parameters.AddWithValue("@lpcombo", other)
         Try
             MyAdapter.SelectCommand = MyCommand
             MyAdapter.Fill(MyData)
+            MyCommand.Parameters.Clear()
             Dim responder As Boolean = False
             If MyData.Rows.Count > 0 Then
                 responder = True
@@ -265,7 +281,7 @@ Public Class Stock
         MyCommand.Connection = CoN
         Dim MtoLla As String = ""
         If other <> "" Then
-            MtoLla = " and lpcombo='" & other & "'"
+            MtoLla = " and lpcombo=@lpcombo"
         End If
         Dim campoconsult As String = "lexiste"
         If nubica = 1 Then
@@ -289,11 +305,15 @@ Public Class Stock
         ElseIf nubica = 10 Then
             campoconsult = "lexiste10"
         End If
-        Dim sqlstr As String = "select " & campoconsult & " from Lotes where lpcode='" & bfind & "'" & MtoLla & ""
+        Dim sqlstr As String = "select " & campoconsult & " from Lotes where lpcode=@lpcode" & MtoLla & ""
         MyCommand.CommandText = sqlstr
+        MyCommand.Parameters.Clear()
+        MyCommand.Parameters.AddWithValue("@lpcode", bfind)
+        MyCommand.Parameters.AddWithValue("@lpcombo", other)
         Try
             MyAdapter.SelectCommand = MyCommand
             MyAdapter.Fill(MyData)
+            MyCommand.Parameters.Clear()
             Dim responder As Double = 0
             If MyData.Rows.Count > 0 Then
                 For k As Integer = 0 To MyData.Rows.Count - 1
@@ -357,7 +377,7 @@ Public Class Stock
                 valdifcambpr = "," & PrepararMontosDBLparaDB(PrecioLote)
             End If
             'lpcode,lpcombo char(20), lpvence date,lexiste double,lpprecio double
-            If CrearVarios("INSERT INTO lotes (lpcode,lpcombo,lpvence,lexiste,lexiste1,lexiste2,lexiste3,lexiste4,lexiste5,lexiste6,lexiste7,lexiste8,lexiste9,lexiste10" & txtdifere & ") VALUES('" & bfind & "','" & Left(other.ToUpper, 20) & "','" & Left(FechaFormatedYMD(fechvence), 10) & "'," & PrepararMontosDBLparaDB(eSamet) & "," & PrepararMontosDBLparaDB(elamet) & "," & PrepararMontosDBLparaDB(deposito1) & "," & PrepararMontosDBLparaDB(deposito2) & "," & PrepararMontosDBLparaDB(deposito3) & "," & PrepararMontosDBLparaDB(deposito4) & "," & PrepararMontosDBLparaDB(deposito5) & "," & PrepararMontosDBLparaDB(deposito6) & "," & PrepararMontosDBLparaDB(deposito7) & "," & PrepararMontosDBLparaDB(deposito8) & "," & PrepararMontosDBLparaDB(deposito9) & valdifcambpr & ")", 0) Then
+            If EjecutaParam("INSERT INTO lotes (lpcode,lpcombo,lpvence,lexiste,lexiste1,lexiste2,lexiste3,lexiste4,lexiste5,lexiste6,lexiste7,lexiste8,lexiste9,lexiste10" & txtdifere & ") VALUES(@lpcode,@lpcombo,'" & Left(FechaFormatedYMD(fechvence), 10) & "'," & PrepararMontosDBLparaDB(eSamet) & "," & PrepararMontosDBLparaDB(elamet) & "," & PrepararMontosDBLparaDB(deposito1) & "," & PrepararMontosDBLparaDB(deposito2) & "," & PrepararMontosDBLparaDB(deposito3) & "," & PrepararMontosDBLparaDB(deposito4) & "," & PrepararMontosDBLparaDB(deposito5) & "," & PrepararMontosDBLparaDB(deposito6) & "," & PrepararMontosDBLparaDB(deposito7) & "," & PrepararMontosDBLparaDB(deposito8) & "," & PrepararMontosDBLparaDB(deposito9) & valdifcambpr & ")", "@lpcode", bfind, "@lpcombo", Left(other.ToUpper, 20)) Then
                 SET_Add_lotes = True
             Else
                 SET_Add_lotes = False
@@ -367,9 +387,9 @@ Public Class Stock
             If Cambiaprecio Then
                 valdifestab = ",lpprecio=" & PrepararMontosDBLparaDB(PrecioLote)
             End If
-            If CrearVarios("UPDATE lotes SET " & campoconsult & "=" & campoconsult & "+" & Replace(quanty, ",", ".") _
+            If EjecutaParam("UPDATE lotes SET " & campoconsult & "=" & campoconsult & "+" & Replace(quanty, ",", ".") _
                            & valdifestab _
-                           & " WHERE lpcode='" & bfind & "' and lpcombo='" & other & "'", 0) Then
+                           & " WHERE lpcode=@lpcode and lpcombo=@lpcombo", "@lpcode", bfind, "@lpcombo", other) Then
                 SET_Add_lotes = True
             Else
                 SET_Add_lotes = False
@@ -403,7 +423,7 @@ Public Class Stock
             Else
                 campoconsult = "lexiste"
             End If
-            If CrearVarios("UPDATE lotes SET " & campoconsult & "=" & campoconsult & "-" & PrepararMontosDBLparaDB(quanty) & " WHERE lpcode='" & bfind & "' and lpcombo='" & other & "'", 0) Then
+            If EjecutaParam("UPDATE lotes SET " & campoconsult & "=" & campoconsult & "-" & PrepararMontosDBLparaDB(quanty) & " WHERE lpcode=@lpcode and lpcombo=@lpcombo", "@lpcode", bfind, "@lpcombo", other) Then
                 SET_Remover_lote = True
             Else
                 SET_Remover_lote = False
@@ -546,11 +566,14 @@ Public Class Stock
         If elcolor = 0 And latalla = 0 Then
             MtoLla = ""
         End If
-        Dim sqlstr As String = "select tfexiste from tycolorfull where tcfcod='" & bfind & "'" & MtoLla & ""
+        Dim sqlstr As String = "select tfexiste from tycolorfull where tcfcod=@tcfcod" & MtoLla & ""
         MyCommand.CommandText = sqlstr
+        MyCommand.Parameters.Clear()
+        MyCommand.Parameters.AddWithValue("@tcfcod", bfind)
         Try
             MyAdapter.SelectCommand = MyCommand
             MyAdapter.Fill(MyData)
+            MyCommand.Parameters.Clear()
             Dim responder As Boolean = False
             If MyData.Rows.Count > 0 Then
                 responder = True
@@ -594,11 +617,14 @@ Public Class Stock
         ElseIf nubica = 10 Then
             campoconsult = "tfexiste10"
         End If
-        Dim sqlstr As String = "select " & campoconsult & " from tycolorfull where tcfcod='" & bfind & "'" & MtoLla & ""
+        Dim sqlstr As String = "select " & campoconsult & " from tycolorfull where tcfcod=@tcfcod" & MtoLla & ""
         MyCommand.CommandText = sqlstr
+        MyCommand.Parameters.Clear()
+        MyCommand.Parameters.AddWithValue("@tcfcod", bfind)
         Try
             MyAdapter.SelectCommand = MyCommand
             MyAdapter.Fill(MyData)
+            MyCommand.Parameters.Clear()
             Dim sumin As Double = 0
             If MyData.Rows.Count > 0 Then
                 For vjd As Integer = 0 To MyData.Rows.Count - 1
@@ -657,21 +683,21 @@ Public Class Stock
             eSamet = quanty
         End If
         If Not Get_SearchTallaColor(bfind, latalla, elcolor) Then
-            If CrearVarios("INSERT INTO tycolorfull (tcfcod,tcftalla,tfccolor" _
-                           & ",tfexiste,tfexiste1,tfexiste2,tfexiste3,tfexiste4,tfexiste5,tfexiste6,tfexiste7,tfexiste8,tfexiste9,tfexiste10,tfprecio) values('" & bfind & "'," & latalla & "," & elcolor _
+            If EjecutaParam("INSERT INTO tycolorfull (tcfcod,tcftalla,tfccolor" _
+                           & ",tfexiste,tfexiste1,tfexiste2,tfexiste3,tfexiste4,tfexiste5,tfexiste6,tfexiste7,tfexiste8,tfexiste9,tfexiste10,tfprecio) values(@tcfcod," & latalla & "," & elcolor _
                            & "," & PrepararMontosDBLparaDB(eSamet) & "," & PrepararMontosDBLparaDB(elamet) & "," & PrepararMontosDBLparaDB(deposito1) & _
                            "," & PrepararMontosDBLparaDB(deposito2) & "," & PrepararMontosDBLparaDB(deposito3) & "," & PrepararMontosDBLparaDB(deposito4) & _
                            "," & PrepararMontosDBLparaDB(deposito5) & "," & PrepararMontosDBLparaDB(deposito6) & "," & PrepararMontosDBLparaDB(deposito7) & _
                            "," & PrepararMontosDBLparaDB(deposito8) & "," & PrepararMontosDBLparaDB(deposito9) & _
-                           "," & Replace(laprice, ",", ".") & ")", 0) Then
+                           "," & Replace(laprice, ",", ".") & ")", "@tcfcod", bfind) Then
                 SET_Add_TallaColor = True
             Else
                 SET_Add_TallaColor = False
             End If
         Else
-            If CrearVarios("UPDATE tycolorfull SET " & campoconsult & "=" & campoconsult & "+" & Replace(quanty, ",", ".") _
-                           & " where tcfcod='" & bfind & "' and tcftalla=" & latalla & _
-                           " and tfccolor=" & elcolor & "", 0) Then
+            If EjecutaParam("UPDATE tycolorfull SET " & campoconsult & "=" & campoconsult & "+" & Replace(quanty, ",", ".") _
+                           & " where tcfcod=@tcfcod and tcftalla=" & latalla & _
+                           " and tfccolor=" & elcolor & "", "@tcfcod", bfind) Then
                 SET_Add_TallaColor = True
             Else
                 SET_Add_TallaColor = False
@@ -703,9 +729,9 @@ Public Class Stock
             ElseIf nubica = 10 Then
                 campoconsult = "tfexiste10"
             End If
-            If CrearVarios("UPDATE tycolorfull SET " & campoconsult & "=" & campoconsult & "-" & Replace(quanty, ",", ".") _
-                           & " where tcfcod='" & bfind & "' and tcftalla=" & latalla & _
-                           " and tfccolor=" & elcolor & "", 0) Then
+            If EjecutaParam("UPDATE tycolorfull SET " & campoconsult & "=" & campoconsult & "-" & Replace(quanty, ",", ".") _
+                           & " where tcfcod=@tcfcod and tcftalla=" & latalla & _
+                           " and tfccolor=" & elcolor & "", "@tcfcod", bfind) Then
                 SET_Remove_TallaColor = True
             Else
                 SET_Remove_TallaColor = False
@@ -856,7 +882,7 @@ Public Class Stock
 
 
 
-            If CrearVarios("UPDATE productos SET " & campotexstr & "-" & PrepararMontosDBLparaDB(CDbl(My_Formati(Lacantidad, 3, 0))) & ",pproduce=pproduce+" & PrepararMontosDBLparaDB(CDbl(My_Formati(Lacantidad, 3, 0))) & " WHERE pcode='" & laIdenti & "'", 0) Then
+            If EjecutaParam("UPDATE productos SET " & campotexstr & "-" & PrepararMontosDBLparaDB(CDbl(My_Formati(Lacantidad, 3, 0))) & ",pproduce=pproduce+" & PrepararMontosDBLparaDB(CDbl(My_Formati(Lacantidad, 3, 0))) & " WHERE pcode=@pcode", "@pcode", laIdenti) Then
                 Set_ProducirINI = 1
             Else
                 Set_ProducirINI = 3
@@ -873,7 +899,7 @@ Public Class Stock
             campotexstr = "pdeposito" & FromWhere & "=pdeposito" & FromWhere
         End If
 
-        If CrearVarios("UPDATE productos SET " & campotexstr & "+" & PrepararMontosDBLparaDB(CDbl(My_Formati(Lacantidad, 3, 0))) & ",pproduce=pproduce-" & PrepararMontosDBLparaDB(CDbl(My_Formati(Lacantidad, 3, 0))) & " WHERE pcode='" & laIdenti & "'", 0) Then
+        If EjecutaParam("UPDATE productos SET " & campotexstr & "+" & PrepararMontosDBLparaDB(CDbl(My_Formati(Lacantidad, 3, 0))) & ",pproduce=pproduce-" & PrepararMontosDBLparaDB(CDbl(My_Formati(Lacantidad, 3, 0))) & " WHERE pcode=@pcode", "@pcode", laIdenti) Then
             Des_ProducirINI = 1
         Else
             Des_ProducirINI = 3
@@ -896,11 +922,14 @@ Public Class Stock
             rtz.Columns.Add(4, "Tipo")
             MyData = New DataTable()
             MyCommand.Connection = CoN
-            MyCommand.CommandText = "select ccode2,ccosto,cventa1,cporc1,pdepaid FROM combosS where ccode1='" & laIdenti & "' " _
+            MyCommand.CommandText = "select ccode2,ccosto,cventa1,cporc1,pdepaid FROM combosS where ccode1=@ccode1 " _
                 & "order by ccode2 asc"
+            MyCommand.Parameters.Clear()
+            MyCommand.Parameters.AddWithValue("@ccode1", laIdenti)
             Try
                 MyAdapter.SelectCommand = MyCommand
                 MyAdapter.Fill(MyData)
+                MyCommand.Parameters.Clear()
                 rtz.Rows.Clear()
                 Dim cargoitems As Boolean = False
                 If MyData.Rows.Count > 0 Then
@@ -961,9 +990,9 @@ Public Class Stock
                         campotexstr = "pdeposito" & FromWhere & "=pdeposito" & FromWhere
                     End If
                     Dim suma1 As Double = CDbl(rtz.Item(0, k).Value)
-                    If CrearVarios("UPDATE productos SET " & campotexstr & "-" _
+                    If EjecutaParam("UPDATE productos SET " & campotexstr & "-" _
                       & PrepararMontosDBLparaDB(CDbl(My_Formati(suma1 * Lacantidad, 3, 0))) _
-                      & ",pproduce=pproduce+" & PrepararMontosDBLparaDB(CDbl(My_Formati(suma1 * Lacantidad, 3, 0))) & " WHERE pcode='" & rtz.Item(1, k).Value & "'", 0) Then
+                      & ",pproduce=pproduce+" & PrepararMontosDBLparaDB(CDbl(My_Formati(suma1 * Lacantidad, 3, 0))) & " WHERE pcode=@pcode", "@pcode", rtz.Item(1, k).Value) Then
                         elConteo += 1
                     End If
                 Next
@@ -994,11 +1023,14 @@ Public Class Stock
             rtz.Columns.Add(4, "Tipo")
             MyData = New DataTable()
             MyCommand.Connection = CoN
-            MyCommand.CommandText = "select ccode2,ccosto,cventa1,cporc1,pdepaid FROM combosS where ccode1='" & laIdenti & "' " _
+            MyCommand.CommandText = "select ccode2,ccosto,cventa1,cporc1,pdepaid FROM combosS where ccode1=@ccode1 " _
                 & "order by ccode2 asc"
+            MyCommand.Parameters.Clear()
+            MyCommand.Parameters.AddWithValue("@ccode1", laIdenti)
             Try
                 MyAdapter.SelectCommand = MyCommand
                 MyAdapter.Fill(MyData)
+                MyCommand.Parameters.Clear()
                 rtz.Rows.Clear()
                 If MyData.Rows.Count > 0 Then
                     For i As Integer = 0 To MyData.Rows.Count - 1
@@ -1030,9 +1062,9 @@ Public Class Stock
                 If FromWhere > 0 Then
                     campotexstr = "pdeposito" & FromWhere & "=pdeposito" & FromWhere
                 End If
-                If CrearVarios("UPDATE productos SET " & campotexstr & "+" _
+                If EjecutaParam("UPDATE productos SET " & campotexstr & "+" _
                    & Replace(My_Formati(CDbl(rtz.Item(0, k).Value) * Lacantidad, 3, 0), ",", ".") _
-                   & ",pproduce=pproduce-" & Replace(My_Formati(CDbl(rtz.Item(0, k).Value) * Lacantidad, 3, 0), ",", ".") & " WHERE pcode='" & rtz.Item(1, k).Value & "'", 0) Then
+                   & ",pproduce=pproduce-" & Replace(My_Formati(CDbl(rtz.Item(0, k).Value) * Lacantidad, 3, 0), ",", ".") & " WHERE pcode=@pcode", "@pcode", rtz.Item(1, k).Value) Then
                     elConteo += 1
                 End If
             Next
@@ -1048,9 +1080,9 @@ Public Class Stock
     Friend Function Set_ProducirFIN(ByVal laIdenti As String, ByVal Lacantidad As Double _
                                     , ByVal lacostouni As Double, ByVal ldetproduce As String) As Integer
         If Set_RellenarExistenciasLocales(laIdenti) Then
-            If CrearVarios("UPDATE productos SET pproduce=pproduce-" & PrepararMontosDBLparaDB(Lacantidad) & ",pproducido=pproducido+" & PrepararMontosDBLparaDB(Lacantidad) _
+            If EjecutaParam("UPDATE productos SET pproduce=pproduce-" & PrepararMontosDBLparaDB(Lacantidad) & ",pproducido=pproducido+" & PrepararMontosDBLparaDB(Lacantidad) _
                            & ",ptotalproducido=ptotalproducido+" _
-                           & Replace(My_Formati(CDbl(lacostouni * Lacantidad), decTot, 0), ",", ".") & " WHERE pcode='" & laIdenti & "'", 0) Then
+                           & Replace(My_Formati(CDbl(lacostouni * Lacantidad), decTot, 0), ",", ".") & " WHERE pcode=@pcode", "@pcode", laIdenti) Then
                 HistoricoMovimientosProductosDiarioLocaL(Main.lblfecaja.Text, laIdenti, "Uso en producción " & ldetproduce,
                                                          "",
                                                          CDbl(My_Formati(Lacantidad, 3, 0)),
@@ -1077,11 +1109,14 @@ Public Class Stock
             rtz.Columns.Add(4, "Tipo")
             MyData = New DataTable()
             MyCommand.Connection = CoN
-            MyCommand.CommandText = "select ccode2,ccosto,cventa1,cporc1,pdepaid FROM combosS where ccode1='" & laIdenti & "' " _
+            MyCommand.CommandText = "select ccode2,ccosto,cventa1,cporc1,pdepaid FROM combosS where ccode1=@ccode1 " _
                 & "order by ccode2 asc"
+            MyCommand.Parameters.Clear()
+            MyCommand.Parameters.AddWithValue("@ccode1", laIdenti)
             Try
                 MyAdapter.SelectCommand = MyCommand
                 MyAdapter.Fill(MyData)
+                MyCommand.Parameters.Clear()
                 rtz.Rows.Clear()
                 If MyData.Rows.Count > 0 Then
                     For i As Integer = 0 To MyData.Rows.Count - 1
@@ -1109,10 +1144,10 @@ Public Class Stock
                     Continue For
                 End If
                 Dim lacantcortada As Double = CDbl(My_Formati(CDbl(rtz.Item(0, k).Value) * Lacantidad, 3, 0))
-                If CrearVarios("UPDATE productos SET pproduce=pproduce-" & Replace(lacantcortada, ",", ".") _
+                If EjecutaParam("UPDATE productos SET pproduce=pproduce-" & Replace(lacantcortada, ",", ".") _
                                & ",pproducido=pproducido+" & Replace(lacantcortada, ",", ".") _
                                & ",ptotalproducido=ptotalproducido+" _
-                               & Replace(My_Formati(CDbl(rtz.Item(2, k).Value) * lacantcortada, decTot, 0), ",", ".") & " WHERE pcode='" & rtz.Item(1, k).Value & "'", 0) Then
+                               & Replace(My_Formati(CDbl(rtz.Item(2, k).Value) * lacantcortada, decTot, 0), ",", ".") & " WHERE pcode=@pcode", "@pcode", rtz.Item(1, k).Value) Then
                     'insert not prove if is a servicio o producto
                     HistoricoMovimientosProductosDiarioLocaL(Main.lblfecaja.Text, laIdenti, "Uso en producción " & ldetproduce,
                                                          "",
@@ -1156,7 +1191,7 @@ Public Class Stock
         If FromWhere > 0 Then
             campotexstr = "pdeposito" & FromWhere & "=pdeposito" & FromWhere
         End If
-        If CrearVarios("UPDATE productos SET " & campotexstr & "-" & PrepararMontosDBLparaDB(Lacantidad) & ",pcomprometido=pcomprometido+" & PrepararMontosDBLparaDB(Lacantidad) & " WHERE pcode='" & LaIdenti.ToUpper & "'", 0) Then
+        If EjecutaParam("UPDATE productos SET " & campotexstr & "-" & PrepararMontosDBLparaDB(Lacantidad) & ",pcomprometido=pcomprometido+" & PrepararMontosDBLparaDB(Lacantidad) & " WHERE pcode=@pcode", "@pcode", LaIdenti.ToUpper) Then
             'Suceso
             Return 1
         Else
@@ -1169,7 +1204,7 @@ Public Class Stock
         If FromWhere > 0 Then
             campotexstr = "pdeposito" & FromWhere & "=pdeposito" & FromWhere
         End If
-        If CrearVarios("UPDATE productos SET " & campotexstr & "+" & PrepararMontosDBLparaDB(Lacantidad) & ",pcomprometido=pcomprometido-" & PrepararMontosDBLparaDB(Lacantidad) & " WHERE pcode='" & LaIdenti.ToUpper & "'", 0) Then
+        If EjecutaParam("UPDATE productos SET " & campotexstr & "+" & PrepararMontosDBLparaDB(Lacantidad) & ",pcomprometido=pcomprometido-" & PrepararMontosDBLparaDB(Lacantidad) & " WHERE pcode=@pcode", "@pcode", LaIdenti.ToUpper) Then
             'Suceso
             Return 1
         Else
@@ -1260,7 +1295,7 @@ Public Class Stock
                     'comprometio cuenta pero el combo nolo vipen
                     Return 3
                 End If
-                CrearVarios("UPDATE productos SET pcomprometido=pcomprometido+" & PrepararMontosDBLparaDB(Lacantidad) & " WHERE pcode='" & LaIdenti.ToUpper & "'", 0)
+                EjecutaParam("UPDATE productos SET pcomprometido=pcomprometido+" & PrepararMontosDBLparaDB(Lacantidad) & " WHERE pcode=@pcode", "@pcode", LaIdenti.ToUpper)
                 Return 1
             Catch ex As Exception
                 Return 3
@@ -1307,7 +1342,7 @@ Public Class Stock
                     'comprometio cuenta pero el combo nolo vipen
                     Return 3
                 End If
-                CrearVarios("UPDATE productos SET pcomprometido=pcomprometido-" & PrepararMontosDBLparaDB(Lacantidad) & " WHERE pcode='" & LaIdenti.ToUpper & "'", 0)
+                EjecutaParam("UPDATE productos SET pcomprometido=pcomprometido-" & PrepararMontosDBLparaDB(Lacantidad) & " WHERE pcode=@pcode", "@pcode", LaIdenti.ToUpper)
                 Return 1
             Catch ex As Exception
                 Return 3
@@ -1323,7 +1358,7 @@ Public Class Stock
             'registra servicios
             Return 1
         End If
-        If CrearVarios("UPDATE productos SET pcomprometido=pcomprometido-" & PrepararMontosDBLparaDB(Lacantidad) & ",psalidasx=psalidasx+" & PrepararMontosDBLparaDB(Lacantidad) & ",ptotalsalidas=ptotalsalidas+" & PrepararMontosDBLparaDB(CDbl(My_Formati(VendidoEnBs, decTot, 0))) & ",pfechav='" & FechaFormatedYMD(Main.lblfecaja.Text) & "',phoy=phoy+" & PrepararMontosDBLparaDB(Lacantidad) & ",ptotalhoy=ptotalhoy+" & Replace((My_Formati(VendidoEnBs, 2, 0)), ",", ".") & " WHERE pcode='" & laIdenti.ToUpper & "'", 0) Then
+        If EjecutaParam("UPDATE productos SET pcomprometido=pcomprometido-" & PrepararMontosDBLparaDB(Lacantidad) & ",psalidasx=psalidasx+" & PrepararMontosDBLparaDB(Lacantidad) & ",ptotalsalidas=ptotalsalidas+" & PrepararMontosDBLparaDB(CDbl(My_Formati(VendidoEnBs, decTot, 0))) & ",pfechav='" & FechaFormatedYMD(Main.lblfecaja.Text) & "',phoy=phoy+" & PrepararMontosDBLparaDB(Lacantidad) & ",ptotalhoy=ptotalhoy+" & Replace((My_Formati(VendidoEnBs, 2, 0)), ",", ".") & " WHERE pcode=@pcode", "@pcode", laIdenti.ToUpper) Then
             HistoricoMovimientosProductosDiarioLocaL(Main.lblfecaja.Text, laIdenti, "Venta en Documento", ndoc1, CDbl(My_Formati(Lacantidad, 3, 0)),
                                                      CDbl(My_Formati(VendidoEnBs, decTot, 0)), 1, Npedido)
             Set_Vender = 1
@@ -1348,12 +1383,12 @@ Public Class Stock
         If FromWhere > 0 Then
             campotexstr = "pdeposito" & FromWhere & "=pdeposito" & FromWhere
         End If
-        If CrearVarios("UPDATE productos SET " & campotexstr & "+" & PrepararMontosDBLparaDB(Lacantidad) _
+        If EjecutaParam("UPDATE productos SET " & campotexstr & "+" & PrepararMontosDBLparaDB(Lacantidad) _
         & ",psalidasx=psalidasx-" & Replace(Lacantidad, ",", ".") _
         & ",ptotalsalidas=ptotalsalidas-" & PrepararMontosDBLparaDB(CDbl(My_Formati(VendidoEnBs, decTot, 0))) _
         & ",pfechav='" & FechaFormatedYMD(Main.lblfecaja.Text) & "',pehoy=pehoy +" & PrepararMontosDBLparaDB(Lacantidad) _
         & ",petotalhoy=petotalhoy+" & PrepararMontosDBLparaDB(CDbl(My_Formati(VendidoEnBs, decTot, 0))) _
-        & " WHERE pcode='" & LaIdenti.ToUpper & "'", 0) Then
+        & " WHERE pcode=@pcode", "@pcode", LaIdenti.ToUpper) Then
             HistoricoMovimientosProductosDiarioLocaL(Main.lblfecaja.Text, LaIdenti, tipo1, ndoc1, CDbl(My_Formati(Lacantidad, 3, 0)),
                                                      CDbl(My_Formati(VendidoEnBs, decTot, 0)), 0, Npedido)
             Des_Vender = 1
@@ -1391,8 +1426,8 @@ Public Class Stock
                             If t_depaid = 4 Then
                                 'servicios
 
-                                If CrearVarios("UPDATE servicios SET ssalidasx=ssalidasx+" & PrepararMontosDBLparaDB(t_ImpotQTy) _
-                                      & ",sfechav='" & FechaFormatedYMD(Main.lblfecaja.Text) & "',shoy=shoy+" & PrepararMontosDBLparaDB(t_ImpotQTy) & " WHERE scode='" & t_code & "'", 0) Then
+                                If EjecutaParam("UPDATE servicios SET ssalidasx=ssalidasx+" & PrepararMontosDBLparaDB(t_ImpotQTy) _
+                                      & ",sfechav='" & FechaFormatedYMD(Main.lblfecaja.Text) & "',shoy=shoy+" & PrepararMontosDBLparaDB(t_ImpotQTy) & " WHERE scode=@scode", "@scode", t_code) Then
                                     'insert not prove if is a servicio o producto
                                     HistoricoMovimientosServicioDiarioLocaL(Main.lblfecaja.Text, t_code, "Venta en Documento (Compuesto)",
                                                                             ndoc1,
@@ -1403,8 +1438,8 @@ Public Class Stock
                             Else
                                 'Otros
 
-                                If CrearVarios("UPDATE productos SET pcomprometido=pcomprometido-" & PrepararMontosDBLparaDB(t_ImpotQTy) & ",psalidasx=psalidasx+" & PrepararMontosDBLparaDB(t_ImpotQTy) _
-                                & ",pfechav='" & FechaFormatedYMD(Main.lblfecaja.Text) & "',phoy=phoy+" & PrepararMontosDBLparaDB(t_ImpotQTy) & " WHERE pcode='" & t_code & "'", 0) Then
+                                If EjecutaParam("UPDATE productos SET pcomprometido=pcomprometido-" & PrepararMontosDBLparaDB(t_ImpotQTy) & ",psalidasx=psalidasx+" & PrepararMontosDBLparaDB(t_ImpotQTy) _
+                                & ",pfechav='" & FechaFormatedYMD(Main.lblfecaja.Text) & "',phoy=phoy+" & PrepararMontosDBLparaDB(t_ImpotQTy) & " WHERE pcode=@pcode", "@pcode", t_code) Then
                                     'insert not prove if is a servicio o producto
 
                                     HistoricoMovimientosProductosDiarioLocaL(Main.lblfecaja.Text, t_code, "Venta en Documento (Compuesto)",
@@ -1427,10 +1462,10 @@ Public Class Stock
                 End If
 
 
-                CrearVarios("UPDATE productos SET pcomprometido=pcomprometido-" & PrepararMontosDBLparaDB(Lacantidad) _
+                EjecutaParam("UPDATE productos SET pcomprometido=pcomprometido-" & PrepararMontosDBLparaDB(Lacantidad) _
                     & ",psalidasx=psalidasx+" & PrepararMontosDBLparaDB(Lacantidad) & ",ptotalsalidas=ptotalsalidas+" & PrepararMontosDBLparaDB(VendidoEnBs) _
                     & ",pfechav='" & FechaFormatedYMD(Main.lblfecaja.Text) & "',phoy=phoy+" & PrepararMontosDBLparaDB(Lacantidad) & ",ptotalhoy=ptotalhoy+" & PrepararMontosDBLparaDB(VendidoEnBs) _
-                    & " WHERE pcode='" & laIdenti & "'", 0)
+                    & " WHERE pcode=@pcode", "@pcode", laIdenti)
 
                 HistoricoMovimientosProductosDiarioLocaL(Main.lblfecaja.Text, laIdenti, "Venta en Documento",
                                                          ndoc1,
@@ -1470,7 +1505,7 @@ Public Class Stock
                             Dim huboenvender As Boolean = False
                             If t_depaid = 4 Then
                                 'servicios
-                                If CrearVarios("UPDATE servicios SET ssalidasx=ssalidasx-" & PrepararMontosDBLparaDB(t_ImpotQTy) & ",sfechav='" & FechaFormatedYMD(Main.lblfecaja.Text) & "',sehoy=sehoy+" & PrepararMontosDBLparaDB(t_ImpotQTy) & " WHERE scode='" & t_code & "'", 0) Then
+                                If EjecutaParam("UPDATE servicios SET ssalidasx=ssalidasx-" & PrepararMontosDBLparaDB(t_ImpotQTy) & ",sfechav='" & FechaFormatedYMD(Main.lblfecaja.Text) & "',sehoy=sehoy+" & PrepararMontosDBLparaDB(t_ImpotQTy) & " WHERE scode=@scode", "@scode", t_code) Then
                                     'insert not prove if is a servicio o producto
                                     HistoricoMovimientosServicioDiarioLocaL(Main.lblfecaja.Text, t_code, tipo1,
                                                                              ndoc1,
@@ -1482,7 +1517,7 @@ Public Class Stock
                                 'Otros
 
 
-                                If CrearVarios("UPDATE productos SET pexiste=pexiste+" & PrepararMontosDBLparaDB(t_ImpotQTy) & ",psalidasx=psalidasx-" & PrepararMontosDBLparaDB(t_ImpotQTy) & ",pfechav='" & FechaFormatedYMD(Main.lblfecaja.Text) & "',pehoy=pehoy+" & PrepararMontosDBLparaDB(t_ImpotQTy) & " WHERE pcode='" & t_code & "'", 0) Then
+                                If EjecutaParam("UPDATE productos SET pexiste=pexiste+" & PrepararMontosDBLparaDB(t_ImpotQTy) & ",psalidasx=psalidasx-" & PrepararMontosDBLparaDB(t_ImpotQTy) & ",pfechav='" & FechaFormatedYMD(Main.lblfecaja.Text) & "',pehoy=pehoy+" & PrepararMontosDBLparaDB(t_ImpotQTy) & " WHERE pcode=@pcode", "@pcode", t_code) Then
                                     'insert not prove if is a servicio o producto
 
                                     HistoricoMovimientosProductosDiarioLocaL(Main.lblfecaja.Text, t_code, tipo1,
@@ -1507,7 +1542,7 @@ Public Class Stock
                 End If
 
 
-                CrearVarios("UPDATE productos SET psalidasx=psalidasx-" & PrepararMontosDBLparaDB(Lacantidad) & ",ptotalsalidas=ptotalsalidas-" & PrepararMontosDBLparaDB(CDbl(My_Formati(VendidoEnBs, decTot, 0))) & ",pfechav='" & FechaFormatedYMD(Main.lblfecaja.Text) & "',pehoy=pehoy+" & PrepararMontosDBLparaDB(Lacantidad) & ",petotalhoy=petotalhoy+" & PrepararMontosDBLparaDB(CDbl(My_Formati(VendidoEnBs, decTot, 0))) & " WHERE pcode='" & laIdenti & "'", 0)
+                EjecutaParam("UPDATE productos SET psalidasx=psalidasx-" & PrepararMontosDBLparaDB(Lacantidad) & ",ptotalsalidas=ptotalsalidas-" & PrepararMontosDBLparaDB(CDbl(My_Formati(VendidoEnBs, decTot, 0))) & ",pfechav='" & FechaFormatedYMD(Main.lblfecaja.Text) & "',pehoy=pehoy+" & PrepararMontosDBLparaDB(Lacantidad) & ",petotalhoy=petotalhoy+" & PrepararMontosDBLparaDB(CDbl(My_Formati(VendidoEnBs, decTot, 0))) & " WHERE pcode=@pcode", "@pcode", laIdenti)
                 HistoricoMovimientosProductosDiarioLocaL(Main.lblfecaja.Text, laIdenti, tipo1,
                        ndoc1,
                        CDbl(My_Formati(Lacantidad, 3, 0)),
@@ -1520,7 +1555,7 @@ Public Class Stock
     End Function
     Friend Function Set_VenderIServicios(ByVal laIdenti As String, ByVal Lacantidad As Double _
     , ByVal ndoc1 As String, ByVal VendidoEnBs As Double, ByVal Npedido As Integer) As Integer
-        If CrearVarios("UPDATE servicios SET ssalidasx=ssalidasx +" & PrepararMontosDBLparaDB(Lacantidad) & ",stotalsalidas=stotalsalidas+" & PrepararMontosDBLparaDB(CDbl(My_Formati(VendidoEnBs, decTot, 0))) & ",shoy=shoy+" & PrepararMontosDBLparaDB(Lacantidad) & ",stotalhoy=stotalhoy+" & PrepararMontosDBLparaDB(CDbl(My_Formati(VendidoEnBs, decTot, 0))) & " WHERE scode='" & laIdenti & "'", 0) Then
+        If EjecutaParam("UPDATE servicios SET ssalidasx=ssalidasx +" & PrepararMontosDBLparaDB(Lacantidad) & ",stotalsalidas=stotalsalidas+" & PrepararMontosDBLparaDB(CDbl(My_Formati(VendidoEnBs, decTot, 0))) & ",shoy=shoy+" & PrepararMontosDBLparaDB(Lacantidad) & ",stotalhoy=stotalhoy+" & PrepararMontosDBLparaDB(CDbl(My_Formati(VendidoEnBs, decTot, 0))) & " WHERE scode=@scode", "@scode", laIdenti) Then
             HistoricoMovimientosServicioDiarioLocaL(Main.lblfecaja.Text, laIdenti, "Venta en Documento",
                                            ndoc1,
                                            CDbl(My_Formati(Lacantidad, 3, 0)),
@@ -1532,7 +1567,7 @@ Public Class Stock
     End Function
     Friend Function Des_VenderIServicios(ByVal laIdenti As String, ByVal Lacantidad As Double, ByVal VendidoEnBs As Double _
     , ByVal CostoEnBs As Double, ByVal tipo1 As String, ByVal ndoc1 As String, ByVal Npedido As Integer) As Integer
-        If CrearVarios("UPDATE servicios SET ssalidasx=ssalidasx-" & PrepararMontosDBLparaDB(Lacantidad) & ",stotalsalidas=stotalsalidas-" & PrepararMontosDBLparaDB(CDbl(My_Formati(VendidoEnBs, decTot, 0))) & ",sehoy=sehoy+" & PrepararMontosDBLparaDB(Lacantidad) & ",setotalhoy=setotalhoy+" & PrepararMontosDBLparaDB(CDbl(My_Formati(VendidoEnBs, decTot, 0))) & " WHERE scode='" & laIdenti & "'", 0) Then
+        If EjecutaParam("UPDATE servicios SET ssalidasx=ssalidasx-" & PrepararMontosDBLparaDB(Lacantidad) & ",stotalsalidas=stotalsalidas-" & PrepararMontosDBLparaDB(CDbl(My_Formati(VendidoEnBs, decTot, 0))) & ",sehoy=sehoy+" & PrepararMontosDBLparaDB(Lacantidad) & ",setotalhoy=setotalhoy+" & PrepararMontosDBLparaDB(CDbl(My_Formati(VendidoEnBs, decTot, 0))) & " WHERE scode=@scode", "@scode", laIdenti) Then
             HistoricoMovimientosServicioDiarioLocaL(Main.lblfecaja.Text, laIdenti, tipo1,
                                                     ndoc1,
                                                     CDbl(My_Formati(Lacantidad, 3, 0)),
@@ -1569,7 +1604,7 @@ Public Class Stock
             campotexstr = "pdeposito10=pdeposito10"
         End If
         Dim vartxt As String = campotexstr & Segmentovariable
-        If CrearVarios("UPDATE productos SET " & vartxt & " WHERE pcode='" & laIdenti & "'", 0) Then
+        If EjecutaParam("UPDATE productos SET " & vartxt & " WHERE pcode=@pcode", "@pcode", laIdenti) Then
             HistoricoMovimientosProductosDiarioLocaL(Main.lblfecaja.Text, laIdenti, "Autoconsumo o Ajuste", dnumero,
                                                      CDbl(My_Formati(Lacantidad, 3, 0)),
                                                      CDbl(My_Formati(lAtotal, decTot, 0)), 1, 0)
@@ -1613,7 +1648,7 @@ Public Class Stock
                                 campotexstr = campoxx & "=" & campoxx
                             End If
                             Dim strcomplete As String = campotexstr & Segmentovariable
-                            If CrearVarios("UPDATE productos SET " & strcomplete & " WHERE pcode='" & t_code & "'", 0) Then
+                            If EjecutaParam("UPDATE productos SET " & strcomplete & " WHERE pcode=@pcode", "@pcode", t_code) Then
                                 HistoricoMovimientosProductosDiarioLocaL(Main.lblfecaja.Text, t_code, "Autoconsumo o Ajuste por Combos", dnumero,
                                                                          CDbl(My_Formati(t_ImpotQTy, 3, 0)),
                                                                          CDbl(My_Formati(t_costSellQTY, decTot, 0)), 1, 0)
@@ -1665,7 +1700,7 @@ Public Class Stock
                 End Using
                 If Costoponderado > 0 Then
                     'Crear costo ponderado
-                    CrearVarios("UPDATE productos SET pcostosalen=" & PrepararMontosDBLparaDB(Costoponderado) & " WHERE pcode='" & ncodel & "'", 0)
+                    EjecutaParam("UPDATE productos SET pcostosalen=" & PrepararMontosDBLparaDB(Costoponderado) & " WHERE pcode=@pcode", "@pcode", ncodel)
                 End If
             Catch ex As Exception
 
@@ -1683,7 +1718,7 @@ Public Class Stock
             campotexstr = campoxx & "=" & campoxx
         End If
         Dim strcomplete As String = campotexstr & Segmentovariable
-        If CrearVarios("UPDATE productos SET " & strcomplete & " WHERE pcode='" & laIdenti & "'", 0) Then
+        If EjecutaParam("UPDATE productos SET " & strcomplete & " WHERE pcode=@pcode", "@pcode", laIdenti) Then
             HistoricoMovimientosProductosDiarioLocaL(Main.lblfecaja.Text, laIdenti, "Ingreso por Ajuste", dnumero,
                                                      CDbl(My_Formati(Lacantidad, 3, 0)),
                                                      CDbl(My_Formati(lAtotal, decTot, 0)), 0, 0)
@@ -1841,8 +1876,8 @@ Public Class Stock
         End If
         Dim calculocantidad As Double = qtyTotalCant * qtyEmpaque
         Dim precioxtotalsubtotalm As Double = CostoXUni * calculocantidad
-        texronetxt += "pentradasx=pentradasx" & operacioninterna & PrepararMontosDBLparaDB(calculocantidad) & ",ptotalentradas=ptotalentradas" & operacioninterna & PrepararMontosDBLparaDB(precioxtotalsubtotalm) & " WHERE pcode='" & laIdenti & "'"
-        If CrearVarios(texronetxt, 0) Then
+        texronetxt += "pentradasx=pentradasx" & operacioninterna & PrepararMontosDBLparaDB(calculocantidad) & ",ptotalentradas=ptotalentradas" & operacioninterna & PrepararMontosDBLparaDB(precioxtotalsubtotalm) & " WHERE pcode=@pcode"
+        If EjecutaParam(texronetxt, "@pcode", laIdenti) Then
             SetCostoSalidaPonderado(laIdenti)
             HistoricoMovimientosProductosDiarioLocaL(Main.lblfecaja.Text, laIdenti, Ndetalle,
                                                      nrdoc,
@@ -1885,7 +1920,7 @@ Public Class Stock
             campotexstr = "pdeposito10=pdeposito10"
         End If
         Dim vartxt As String = campotexstr & Segmentovariable
-        If CrearVarios("UPDATE productos SET " & vartxt & " WHERE pcode='" & laIdenti & "'", 0) Then
+        If EjecutaParam("UPDATE productos SET " & vartxt & " WHERE pcode=@pcode", "@pcode", laIdenti) Then
             Return 1
         Else
             Return 3
@@ -1906,11 +1941,14 @@ Public Class Stock
             rtz.Columns.Add(4, "Tipo")
             MyData = New DataTable()
             MyCommand.Connection = CoN
-            MyCommand.CommandText = "select ccode2,ccosto,cventa1,cporc1,pdepaid FROM combosS where ccode1='" & laIdenti & "' " _
+            MyCommand.CommandText = "select ccode2,ccosto,cventa1,cporc1,pdepaid FROM combosS where ccode1=@ccode1 " _
                 & "order by ccode2 asc"
+            MyCommand.Parameters.Clear()
+            MyCommand.Parameters.AddWithValue("@ccode1", laIdenti)
             Try
                 MyAdapter.SelectCommand = MyCommand
                 MyAdapter.Fill(MyData)
+                MyCommand.Parameters.Clear()
                 rtz.Rows.Clear()
                 If MyData.Rows.Count > 0 Then
                     For i As Integer = 0 To MyData.Rows.Count - 1
@@ -1960,7 +1998,7 @@ Public Class Stock
                     campotexstr = "pdeposito10=pdeposito10"
                 End If
                 Dim vartxt As String = campotexstr & Segmentovariable
-                If CrearVarios("UPDATE productos SET " & vartxt & " WHERE pcode='" & rtz.Item(1, k).Value & "'", 0) Then
+                If EjecutaParam("UPDATE productos SET " & vartxt & " WHERE pcode=@pcode", "@pcode", rtz.Item(1, k).Value) Then
                     contador += 1
                 End If
             Next
@@ -2000,7 +2038,7 @@ Public Class Stock
             campotexstr = "pdeposito10=pdeposito10"
         End If
         Dim vartxt As String = campotexstr & Segmentovariable
-        If CrearVarios("UPDATE productos SET " & vartxt & " WHERE pcode='" & laIdenti & "'", 0) Then
+        If EjecutaParam("UPDATE productos SET " & vartxt & " WHERE pcode=@pcode", "@pcode", laIdenti) Then
             Return 1
         Else
             Return 3
@@ -2054,7 +2092,7 @@ Public Class Stock
                                 campotexstr = "pdeposito10=pdeposito10"
                             End If
                             Dim vartxt As String = campotexstr & Segmentovariable
-                            If Not CrearVarios("UPDATE productos SET " & vartxt & " WHERE pcode='" & t_code & "'", 0) Then
+                            If Not EjecutaParam("UPDATE productos SET " & vartxt & " WHERE pcode=@pcode", "@pcode", t_code) Then
                                 contador += 1
                             End If
 
@@ -2084,7 +2122,9 @@ Public Class Stock
         Dim rv As Boolean
         Dim useproduzindoind As Boolean = False
         MyData = New DataTable()
-        MyCommandsUS.CommandText = "select pexiste,pdeposito1,pdeposito2,pdeposito3,pdeposito4,pdeposito5,pdeposito6,pdeposito7,pdeposito8,pdeposito9,pdeposito10,pcomprometido" & chkproduce & ",pproduce,pmoneydif FROM productos where pcode='" & laidenti & "'"
+        MyCommandsUS.CommandText = "select pexiste,pdeposito1,pdeposito2,pdeposito3,pdeposito4,pdeposito5,pdeposito6,pdeposito7,pdeposito8,pdeposito9,pdeposito10,pcomprometido" & chkproduce & ",pproduce,pmoneydif FROM productos where pcode=@pcode"
+        MyCommandsUS.Parameters.Clear()
+        MyCommandsUS.Parameters.AddWithValue("@pcode", laidenti)
         Lexist = 0
         Ldep1 = 0
         Ldep2 = 0
@@ -2104,6 +2144,7 @@ Public Class Stock
         Try
             MyAdapter.SelectCommand = MyCommandsUS
             MyAdapter.Fill(MyData)
+            MyCommandsUS.Parameters.Clear()
             If MyData.Rows.Count > 0 Then
                 Lexist = My_Formati(CDbl(MyData.Rows(0)("pexiste").ToString()), 3, 0)
                 Ldep1 = My_Formati(CDbl(MyData.Rows(0)("pdeposito1").ToString()), 3, 0)
@@ -2142,10 +2183,12 @@ Public Class Stock
         If ts_fechalote = "" Then
             ts_fechalote = "1999-01-01"
         End If
-        Dim insertcontrolcreated As String = "INSERT INTO trasladomain(ts_idorder,ts_dateorder,ts_tipotras,ts_code,ts_describe,ts_quanty,ts_costofct,ts_costodirecto,ts_costoindirecto,ts_costofull,ts_ubicfrom,ts_ubiclocal,ts_lotes,ts_fechalote,ts_talla,ts_color,ts_tipodoc,ts_userfrom,ts_pcfrom,ts_userlocal,ts_pclocal,ts_dateprocess,ts_pv1,ts_pr1,ts_pv2,ts_pr2,ts_pv3,ts_pr3,ts_pv4,ts_pr4,ts_pv5,ts_pr5,ts_moneda,ts_d0,ts_d1,ts_d2,ts_d3,ts_d4,ts_d5,ts_d6,ts_d7,ts_d8,ts_d9,ts_d10,ts_fail) VALUES(" & ts_idorder & ",'" & FechaFormatedYMD(ts_dateorder) & "'," & ts_tipotras & ",'" & ts_code & "','" & Left(ts_describe, 100) & "'," & PrepararMontosDBLparaDB(ts_quanty) & "," & PrepararMontosDBLparaDB(ts_costoFCT) & "," & PrepararMontosDBLparaDB(ts_costodirecto) & "," & PrepararMontosDBLparaDB(ts_costoIndirecto) & "," & PrepararMontosDBLparaDB(ts_costofull) & "," & ts_ubicfrom & "," & ts_ubiclocal & ",'" & ts_lotes & "','" & FechaFormatedYMD(ts_fechalote) & "'," & ts_talla & "," & ts_color & "," & ts_tipodoc & ",'" & Left(ts_userfrom, 50) & "','" & Left(ts_pcfrom, 50) & "','" & Left(ts_userlocal, 50) & "','" & Left(ts_pclocal, 50) & "','" & FechaFormatedYMD(ts_dateprocess) & "'," & PrepararMontosDBLparaDB(ts_pv1) & "," & PrepararMontosDBLparaDB(ts_pr1) & "," & PrepararMontosDBLparaDB(ts_pv2) & "," & PrepararMontosDBLparaDB(ts_pr2) & "," & PrepararMontosDBLparaDB(ts_pv3) & "," & PrepararMontosDBLparaDB(ts_pr3) & "," & PrepararMontosDBLparaDB(ts_pv4) & "," & PrepararMontosDBLparaDB(ts_pr4) & "," & PrepararMontosDBLparaDB(ts_pv5) & "," & PrepararMontosDBLparaDB(ts_pr5) & "," & ts_moneda & "," & PrepararMontosDBLparaDB(ts_d0) & "," & PrepararMontosDBLparaDB(ts_d1) & "," & PrepararMontosDBLparaDB(ts_d2) & "," & PrepararMontosDBLparaDB(ts_d3) & "," & PrepararMontosDBLparaDB(ts_d4) & "," & PrepararMontosDBLparaDB(ts_d5) & "," & PrepararMontosDBLparaDB(ts_d6) & "," & PrepararMontosDBLparaDB(ts_d7) & "," & PrepararMontosDBLparaDB(ts_d8) & "," & PrepararMontosDBLparaDB(ts_d9) & "," & PrepararMontosDBLparaDB(ts_d10) & "," & PrepararMontosDBLparaDB(ts_fail) & ")"
-        If CrearVariosSuc(Suc_localHost.ToString(), UserDordaBexRoot, PassDordaBexRoot, Suc_Global.ToString(), insertcontrolcreated, 1) Then
+        Dim insertcontrolcreated As String = "INSERT INTO trasladomain(ts_idorder,ts_dateorder,ts_tipotras,ts_code,ts_describe,ts_quanty,ts_costofct,ts_costodirecto,ts_costoindirecto,ts_costofull,ts_ubicfrom,ts_ubiclocal,ts_lotes,ts_fechalote,ts_talla,ts_color,ts_tipodoc,ts_userfrom,ts_pcfrom,ts_userlocal,ts_pclocal,ts_dateprocess,ts_pv1,ts_pr1,ts_pv2,ts_pr2,ts_pv3,ts_pr3,ts_pv4,ts_pr4,ts_pv5,ts_pr5,ts_moneda,ts_d0,ts_d1,ts_d2,ts_d3,ts_d4,ts_d5,ts_d6,ts_d7,ts_d8,ts_d9,ts_d10,ts_fail) VALUES(" & ts_idorder & ",'" & FechaFormatedYMD(ts_dateorder) & "'," & ts_tipotras & ",@ts_code,@ts_describe," & PrepararMontosDBLparaDB(ts_quanty) & "," & PrepararMontosDBLparaDB(ts_costoFCT) & "," & PrepararMontosDBLparaDB(ts_costodirecto) & "," & PrepararMontosDBLparaDB(ts_costoIndirecto) & "," & PrepararMontosDBLparaDB(ts_costofull) & "," & ts_ubicfrom & "," & ts_ubiclocal & ",@ts_lotes,'" & FechaFormatedYMD(ts_fechalote) & "'," & ts_talla & "," & ts_color & "," & ts_tipodoc & ",@ts_userfrom,@ts_pcfrom,@ts_userlocal,@ts_pclocal,'" & FechaFormatedYMD(ts_dateprocess) & "'," & PrepararMontosDBLparaDB(ts_pv1) & "," & PrepararMontosDBLparaDB(ts_pr1) & "," & PrepararMontosDBLparaDB(ts_pv2) & "," & PrepararMontosDBLparaDB(ts_pr2) & "," & PrepararMontosDBLparaDB(ts_pv3) & "," & PrepararMontosDBLparaDB(ts_pr3) & "," & PrepararMontosDBLparaDB(ts_pv4) & "," & PrepararMontosDBLparaDB(ts_pr4) & "," & PrepararMontosDBLparaDB(ts_pv5) & "," & PrepararMontosDBLparaDB(ts_pr5) & "," & ts_moneda & "," & PrepararMontosDBLparaDB(ts_d0) & "," & PrepararMontosDBLparaDB(ts_d1) & "," & PrepararMontosDBLparaDB(ts_d2) & "," & PrepararMontosDBLparaDB(ts_d3) & "," & PrepararMontosDBLparaDB(ts_d4) & "," & PrepararMontosDBLparaDB(ts_d5) & "," & PrepararMontosDBLparaDB(ts_d6) & "," & PrepararMontosDBLparaDB(ts_d7) & "," & PrepararMontosDBLparaDB(ts_d8) & "," & PrepararMontosDBLparaDB(ts_d9) & "," & PrepararMontosDBLparaDB(ts_d10) & "," & PrepararMontosDBLparaDB(ts_fail) & ")"
+        If CrearVariosSuc(Suc_localHost.ToString(), UserDordaBexRoot, PassDordaBexRoot, Suc_Global.ToString(), insertcontrolcreated, 1,
+                          "@ts_code", ts_code, "@ts_describe", Left(ts_describe, 100), "@ts_lotes", ts_lotes, "@ts_userfrom", Left(ts_userfrom, 50),
+                          "@ts_pcfrom", Left(ts_pcfrom, 50), "@ts_userlocal", Left(ts_userlocal, 50), "@ts_pclocal", Left(ts_pclocal, 50)) Then
 
-            CrearVarios("UPDATE productos SET ptrasladoenviado=ptrasladoenviado+" & PrepararMontosDBLparaDB(ts_quanty) & " WHERE pcode='" & ts_code & "'", 0)
+            EjecutaParam("UPDATE productos SET ptrasladoenviado=ptrasladoenviado+" & PrepararMontosDBLparaDB(ts_quanty) & " WHERE pcode=@pcode", "@pcode", ts_code)
             Return 1
         Else
             Return 3
@@ -2160,8 +2203,8 @@ Public Class Stock
         If ts_dateprocess = "" Then
             ts_dateprocess = "1999-01-01"
         End If
-        Dim insertcontrolcreated As String = "Update trasladomain set ts_tipotras=" & Nopcion & ",ts_userlocal='" & ts_userlocal & "',ts_pclocal='" & ts_pclocal & "',ts_dateprocess='" & FechaFormatedYMD(ts_dateprocess) & "',ts_d0=" & PrepararMontosDBLparaDB(ts_d0) & ",ts_d1=" & PrepararMontosDBLparaDB(ts_d1) & ",ts_d2=" & PrepararMontosDBLparaDB(ts_d2) & ",ts_d3=" & PrepararMontosDBLparaDB(ts_d3) & ",ts_d4=" & PrepararMontosDBLparaDB(ts_d4) & ",ts_d5=" & PrepararMontosDBLparaDB(ts_d5) & ",ts_d6=" & PrepararMontosDBLparaDB(ts_d6) & ",ts_d7=" & PrepararMontosDBLparaDB(ts_d7) & ",ts_d8=" & PrepararMontosDBLparaDB(ts_d8) & ",ts_d9=" & PrepararMontosDBLparaDB(ts_d9) & ",ts_fail=" & PrepararMontosDBLparaDB(ts_fail) & ",ts_d10=" & PrepararMontosDBLparaDB(ts_d10) & " where ts_idorder=" & ts_idorder & " and ts_code='" & ts_code & "' and ts_quanty=" & PrepararMontosDBLparaDB(ts_quant) & ""
-        If CrearVarios(insertcontrolcreated, 1) Then
+        Dim insertcontrolcreated As String = "Update trasladomain set ts_tipotras=" & Nopcion & ",ts_userlocal=@ts_userlocal,ts_pclocal=@ts_pclocal,ts_dateprocess='" & FechaFormatedYMD(ts_dateprocess) & "',ts_d0=" & PrepararMontosDBLparaDB(ts_d0) & ",ts_d1=" & PrepararMontosDBLparaDB(ts_d1) & ",ts_d2=" & PrepararMontosDBLparaDB(ts_d2) & ",ts_d3=" & PrepararMontosDBLparaDB(ts_d3) & ",ts_d4=" & PrepararMontosDBLparaDB(ts_d4) & ",ts_d5=" & PrepararMontosDBLparaDB(ts_d5) & ",ts_d6=" & PrepararMontosDBLparaDB(ts_d6) & ",ts_d7=" & PrepararMontosDBLparaDB(ts_d7) & ",ts_d8=" & PrepararMontosDBLparaDB(ts_d8) & ",ts_d9=" & PrepararMontosDBLparaDB(ts_d9) & ",ts_fail=" & PrepararMontosDBLparaDB(ts_fail) & ",ts_d10=" & PrepararMontosDBLparaDB(ts_d10) & " where ts_idorder=" & ts_idorder & " and ts_code=@ts_code and ts_quanty=" & PrepararMontosDBLparaDB(ts_quant) & ""
+        If EjecutaParam(insertcontrolcreated, "@ts_userlocal", ts_userlocal, "@ts_pclocal", ts_pclocal, "@ts_code", ts_code) Then
             Return True
         Else
             Return False
@@ -2229,8 +2272,8 @@ Public Class Stock
             ",pporc4=" & PrepararMontosDBLparaDB(ts_pr4) & _
             ",pventa5=" & PrepararMontosDBLparaDB(ts_pv5) & _
             ",pporc5=" & PrepararMontosDBLparaDB(ts_pr5) & _
-            ",ptrasladorecibido=ptrasladorecibido+" & PrepararMontosDBLparaDB(ts_quanty) & semento & " WHERE pcode='" & ts_code & "';"
-        If CrearVarios(insertcontrolcreated, 1) Then
+            ",ptrasladorecibido=ptrasladorecibido+" & PrepararMontosDBLparaDB(ts_quanty) & semento & " WHERE pcode=@pcode;"
+        If EjecutaParam(insertcontrolcreated, "@pcode", ts_code) Then
             Set_MarcarTrasladadoRecibidoFromMain(ts_idorder, 1, Main.lblfecaja.Text, ts_userlocal, ts_pclocal, ts_code, ts_quanty, ts_d0, ts_d1, ts_d2, ts_d3, ts_d4, ts_d5, ts_d6, ts_d7, ts_d8, ts_d9, ts_d10, ts_fail)
             Return 1
         Else
@@ -2246,7 +2289,8 @@ Public Class Stock
         If Set_RellenarExistenciasRemotas(elcodigo) Then
 
             Dim Suma As Double = CDbl(My_Formati(Lexist + Ldep1 + Ldep2 + Ldep3 + Ldep4 + Ldep5 + Ldep6 + Ldep7 + Ldep8 + Ldep9 + Ldep10 + Lcomprmtd + Lapart + Lprduc, 3, 0))
-            If CrearVariosSuc(Suc_localHost.ToString(), UserDordaBexRoot, PassDordaBexRoot, Suc_Global.ToString(), "INSERT INTO moveproducts(mcode,mdate,mdescribe,mdoc,mcantidad,mcosto,mmoney,mlink,mprser,mexistefinal,mdocinternal) VALUES('" & elcodigo & "','" & FechaFormatedYMD(lafecha1) & "','" & Replace(descrip, "'", "") & "','" & NroDoc & "'," & Replace(SuCantidad, ",", ".") & "," & Replace(SuPrecio, ",", ".") & "," & Lvmoney & "," & EntraSaleInt & "," & 0 & "," & Replace(Suma, ",", ".") & "," & InternalCode & ")", 0) Then
+            If CrearVariosSuc(Suc_localHost.ToString(), UserDordaBexRoot, PassDordaBexRoot, Suc_Global.ToString(), "INSERT INTO moveproducts(mcode,mdate,mdescribe,mdoc,mcantidad,mcosto,mmoney,mlink,mprser,mexistefinal,mdocinternal) VALUES(@mcode,'" & FechaFormatedYMD(lafecha1) & "',@mdescribe,@mdoc," & Replace(SuCantidad, ",", ".") & "," & Replace(SuPrecio, ",", ".") & "," & Lvmoney & "," & EntraSaleInt & "," & 0 & "," & Replace(Suma, ",", ".") & "," & InternalCode & ")", 0,
+                              "@mcode", elcodigo, "@mdescribe", Replace(descrip, "'", ""), "@mdoc", NroDoc) Then
                 HistoricoMovimientosProductosDiarioSucursal = True
             End If
 
@@ -2260,7 +2304,7 @@ Public Class Stock
         If Set_RellenarExistenciasLocales(elcodigo) Then
 
             Dim Suma As Double = CDbl(My_Formati(Lexist + Ldep1 + Ldep2 + Ldep3 + Ldep4 + Ldep5 + Ldep6 + Ldep7 + Ldep8 + Ldep9 + Ldep10 + Lcomprmtd + Lapart + Lprduc, 3, 0))
-            If CrearVarios("INSERT INTO Moveproducts(mcode,mdate,mdescribe,mdoc,mcantidad,mcosto,mmoney,mlink,mprser,mexistefinal,mdocinternal) VALUES('" & elcodigo & "','" & FechaFormatedYMD(lafecha1) & "','" & Replace(descrip, "'", "") & "','" & NroDoc & "'," & Replace(SuCantidad, ",", ".") & "," & Replace(SuPrecio, ",", ".") & "," & Lvmoney & "," & EntraSaleInt & "," & 0 & "," & Replace(Suma, ",", ".") & "," & InternalCode & ")", 0) Then
+            If EjecutaParam("INSERT INTO Moveproducts(mcode,mdate,mdescribe,mdoc,mcantidad,mcosto,mmoney,mlink,mprser,mexistefinal,mdocinternal) VALUES(@mcode,'" & FechaFormatedYMD(lafecha1) & "',@mdescribe,@mdoc," & Replace(SuCantidad, ",", ".") & "," & Replace(SuPrecio, ",", ".") & "," & Lvmoney & "," & EntraSaleInt & "," & 0 & "," & Replace(Suma, ",", ".") & "," & InternalCode & ")", "@mcode", elcodigo, "@mdescribe", Replace(descrip, "'", ""), "@mdoc", NroDoc) Then
                 HistoricoMovimientosProductosDiarioLocaL = True
             End If
 
@@ -2274,7 +2318,7 @@ Public Class Stock
         Dim tiposerv As Integer = Get_ExisteServicio(elcodigo)
         If Not tiposerv = 0 Then
             Dim Suma As Double = 0
-            If CrearVarios("INSERT INTO Moveproducts(mcode,mdate,mdescribe,mdoc,mcantidad,mcosto,mmoney,mlink,mprser,mexistefinal,mdocinternal) VALUES('" & elcodigo & "','" & FechaFormatedYMD(lafecha1) & "','" & Replace(descrip, "'", "") & "','" & NroDoc & "'," & Replace(SuCantidad, ",", ".") & "," & Replace(SuPrecio, ",", ".") & "," & Lvmoney & "," & EntraSaleInt & "," & 1 & "," & Replace(Suma, ",", ".") & "," & InternalCode & ")", 0) Then
+            If EjecutaParam("INSERT INTO Moveproducts(mcode,mdate,mdescribe,mdoc,mcantidad,mcosto,mmoney,mlink,mprser,mexistefinal,mdocinternal) VALUES(@mcode,'" & FechaFormatedYMD(lafecha1) & "',@mdescribe,@mdoc," & Replace(SuCantidad, ",", ".") & "," & Replace(SuPrecio, ",", ".") & "," & Lvmoney & "," & EntraSaleInt & "," & 1 & "," & Replace(Suma, ",", ".") & "," & InternalCode & ")", "@mcode", elcodigo, "@mdescribe", Replace(descrip, "'", ""), "@mdoc", NroDoc) Then
                 HistoricoMovimientosServicioDiarioLocaL = True
             End If
 

@@ -531,6 +531,23 @@ Public Class InventarioTests
     End Sub
 
     <Fact>
+    Public Sub UnCodigoYUnLoteConApostrofoMuevenSuExistencia()
+        Producto("O''NEIL-1", 10, 2)
+        ' Sold as a sale takes it: set aside from local stock, then sold, with its movement.
+        Dim stk As New Stock
+        Assert.Equal(1, stk.Set_ComprometeProducts("O'NEIL-1", 3, 0, False))
+        Assert.Equal(1, stk.Set_Vender("O'NEIL-1", 3, 12, "FCT-ON", 1, 0))
+        Assert.Equal(7.0, Existe("O''NEIL-1"))
+        Assert.Equal(7.0, stk.GET_ExistenceInUbicaTry("O'NEIL-1", 0))
+        Assert.Equal(1L, CLng(bd.Valor("select count(*) from moveproducts where mcode='O''NEIL-1' and mdoc='FCT-ON'")))
+        ' Its lot D'ORO is made, added to and taken from.
+        Assert.True(stk.SET_Add_lotes("O'NEIL-1", "D'ORO", Today.ToString("dd/MM/yyyy"), 5, False, 0, 0))
+        Assert.True(stk.SET_Add_lotes("O'NEIL-1", "D'ORO", Today.ToString("dd/MM/yyyy"), 2, False, 0, 0))
+        Assert.True(stk.SET_Remover_lote("O'NEIL-1", "D'ORO", 3, 0))
+        Assert.Equal(4.0, stk.GET_TotalExisteLotes("O'NEIL-1", "D'ORO", 0))
+    End Sub
+
+    <Fact>
     Public Sub InventarioDeServiciosCreaYModificaElServicio()
         Dim s As iServicios = Abrir(Of iServicios)(Ventanas.Main.InventariosDeServiciosToolStripMenuItem)
         Dim d As New Dialogos With {.OtraVentana = AddressOf Clave}
