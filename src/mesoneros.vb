@@ -532,8 +532,9 @@ Public Class mesoneros
     End Sub
 
     ''' <summary>
-    ''' Prints the receipt through RecibosGenerales, then closes the period with
-    ''' FinalizarLaComision, which zeroes vonce and vdoce.
+    ''' Asks for confirmation and for permission 58, as the clear action does, then prints the
+    ''' receipt through RecibosGenerales and closes the period with FinalizarLaComision, which
+    ''' zeroes vonce and vdoce.
     ''' </summary>
     Private Sub PagarComisiónAcumuladaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PagarComisiónAcumuladaToolStripMenuItem.Click
         If TlSave.Enabled = True Then Return
@@ -542,6 +543,12 @@ Public Class mesoneros
             MsgBox("¡No existen Acumulado que finalizar!", MsgBoxStyle.Exclamation, "Comisiones")
             Return
         End If
+        Dim truak As Short
+        truak = MsgBox("¿Desea pagar y finalizar el total Acumulado de este vendedor?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Total acumuladas")
+        If truak = vbNo Then Return
+        HRespA = False
+        Seguro(58, "")
+        If HRespA = False Then Return
         Dim vcomision As Double
         vcomision = 0
         If IsNumeric(lblcomision.Text) Then vcomision = lblcomision.Text
