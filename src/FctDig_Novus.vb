@@ -86,9 +86,8 @@ Public Class FctDig_Novus
         Dim resultsWS As String = "199|Error no Identificado"
         Dim altm As New System.Text.StringBuilder
         altm.Clear()
-        ' Values are joined into the JSON without escaping, so they must not contain double quotes
-        ' or backslashes.
-        altm.Append("{""idtipodocumento"":""" & TipoDocumentoNew & """,""numerodocumento"":""" & ObtnumDoc & """,""observacion"":""" & Observaciones & """,""rif"":""" & RifEmisor & """}")
+        ' Typed text goes through JsonTexto, so quotes and backslashes stay inside their value.
+        altm.Append("{""idtipodocumento"":""" & TipoDocumentoNew & """,""numerodocumento"":""" & ObtnumDoc & """,""observacion"":""" & JsonTexto(Observaciones) & """,""rif"":""" & JsonTexto(RifEmisor) & """}")
 
         Dim linkAction As String = ObtenerIPaction(1)
         Dim rescall As String = PostComProcesar(linkAction, altm.ToString, "Bearer " & NovaToken)
@@ -105,7 +104,7 @@ Public Class FctDig_Novus
         If NovaToken = "" Then : AbrirConfLocal() : End If
         Dim altm As New System.Text.StringBuilder
         altm.Clear()
-        altm.Append("{""numerodocumento"":""" & NroControl & """,""rif"":""" & RifEmisor & """,""email"":""" & emailstr & """}")
+        altm.Append("{""numerodocumento"":""" & NroControl & """,""rif"":""" & JsonTexto(RifEmisor) & """,""email"":""" & JsonTexto(emailstr) & """}")
 
         Dim linkAction As String = ObtenerIPaction(2)
         Dim rescall As String = PostComProcesar(linkAction, altm.ToString, "Bearer " & NovaToken)
@@ -481,7 +480,7 @@ Public Class FctDig_Novus
             ' The detail entry must not be Nothing when its amount is positive. A detail of one
             ' character or less is left out; otherwise it is added in parentheses.
             If MontosPagadosDet(1).Length > 1 Then
-                Addittionalstr = " (" & MontosPagadosDet(1) & ")"
+                Addittionalstr = " (" & JsonTexto(MontosPagadosDet(1)) & ")"
             End If
             Formasdepago.Append("{""forma"":""" & prEPT.DevCategoriaMedioPagoSTR(2) & Addittionalstr & """,""valor"":""" & PrepararMontosDBLparaDB(MontosPagados(1)) & """}")
             EsDeatilPayHaySelect = True
@@ -492,7 +491,7 @@ Public Class FctDig_Novus
             End If
             Dim Addittionalstr As String = ""
             If MontosPagadosDet(2).Length > 1 Then
-                Addittionalstr = " (" & MontosPagadosDet(2) & ")"
+                Addittionalstr = " (" & JsonTexto(MontosPagadosDet(2)) & ")"
             End If
             Formasdepago.Append("{""forma"":""" & prEPT.DevCategoriaMedioPagoSTR(3) & Addittionalstr & """,""valor"":""" & PrepararMontosDBLparaDB(MontosPagados(2)) & """}")
             EsDeatilPayHaySelect = True
@@ -504,7 +503,7 @@ Public Class FctDig_Novus
             End If
             Dim Addittionalstr As String = ""
             If MontosPagadosDet(3).Length > 1 Then
-                Addittionalstr = " (" & MontosPagadosDet(3) & ")"
+                Addittionalstr = " (" & JsonTexto(MontosPagadosDet(3)) & ")"
             End If
             Formasdepago.Append("{""forma"":""" & prEPT.DevCategoriaMedioPagoSTR(4) & Addittionalstr & """,""valor"":""" & PrepararMontosDBLparaDB(MontosPagados(3)) & """}")
             EsDeatilPayHaySelect = True
@@ -516,7 +515,7 @@ Public Class FctDig_Novus
             End If
             Dim Addittionalstr As String = ""
             If MontosPagadosDet(4).Length > 1 Then
-                Addittionalstr = " (" & MontosPagadosDet(4) & ")"
+                Addittionalstr = " (" & JsonTexto(MontosPagadosDet(4)) & ")"
             End If
             Formasdepago.Append("{""forma"":""" & prEPT.DevCategoriaMedioPagoSTR(10) & Addittionalstr & """,""valor"":""" & PrepararMontosDBLparaDB(MontosPagados(4)) & """}")
             EsDeatilPayHaySelect = True
@@ -528,7 +527,7 @@ Public Class FctDig_Novus
             End If
             Dim Addittionalstr As String = ""
             If MontosPagadosDet(5).Length > 1 Then
-                Addittionalstr = " (" & MontosPagadosDet(5) & ")"
+                Addittionalstr = " (" & JsonTexto(MontosPagadosDet(5)) & ")"
             End If
             Formasdepago.Append("{""forma"":""" & prEPT.DevCategoriaMedioPagoSTR(6) & Addittionalstr & """,""valor"":""" & PrepararMontosDBLparaDB(MontosPagados(5)) & """}")
             EsDeatilPayHaySelect = True
@@ -540,7 +539,7 @@ Public Class FctDig_Novus
             End If
             Dim Addittionalstr As String = ""
             If MontosPagadosDet(6).Length > 1 Then
-                Addittionalstr = " (" & MontosPagadosDet(6) & ")"
+                Addittionalstr = " (" & JsonTexto(MontosPagadosDet(6)) & ")"
             End If
             Formasdepago.Append("{""forma"":""" & prEPT.DevCategoriaMedioPagoSTR(5) & Addittionalstr & """,""valor"":""" & PrepararMontosDBLparaDB(MontosPagados(6)) & """}")
             EsDeatilPayHaySelect = True
@@ -552,7 +551,7 @@ Public Class FctDig_Novus
             End If
             Dim Addittionalstr As String = ""
             If MontosPagadosDet(7).Length > 1 Then
-                Addittionalstr = " (" & MontosPagadosDet(7) & ")"
+                Addittionalstr = " (" & JsonTexto(MontosPagadosDet(7)) & ")"
             End If
             Formasdepago.Append("{""forma"":""" & prEPT.DevCategoriaMedioPagoSTR(7) & Addittionalstr & """,""valor"":""" & PrepararMontosDBLparaDB(MontosPagados(7)) & """}")
             EsDeatilPayHaySelect = True
@@ -564,7 +563,7 @@ Public Class FctDig_Novus
             End If
             Dim Addittionalstr As String = ""
             If MontosPagadosDet(9).Length > 1 Then
-                Addittionalstr = " (" & MontosPagadosDet(9) & ")"
+                Addittionalstr = " (" & JsonTexto(MontosPagadosDet(9)) & ")"
             End If
             Formasdepago.Append("{""forma"":""" & prEPT.DevCategoriaMedioPagoSTR(4) & Addittionalstr & """,""valor"":""" & PrepararMontosDBLparaDB(MontosPagados(9)) & """}")
             EsDeatilPayHaySelect = True
@@ -576,7 +575,7 @@ Public Class FctDig_Novus
             End If
             Dim Addittionalstr As String = ""
             If MontosPagadosDet(10).Length > 1 Then
-                Addittionalstr = " (" & MontosPagadosDet(10) & ")"
+                Addittionalstr = " (" & JsonTexto(MontosPagadosDet(10)) & ")"
             End If
             Formasdepago.Append("{""forma"":""" & prEPT.DevCategoriaMedioPagoSTR(10) & Addittionalstr & """,""valor"":""" & PrepararMontosDBLparaDB(MontosPagados(10)) & """}")
             EsDeatilPayHaySelect = True
@@ -636,7 +635,7 @@ Public Class FctDig_Novus
         altm.Clear()
         ' Tax slots: index 0 with Iva1 (g), 1 with Iva2 (r), 2 with Iva3 (a). BasesImpo(4) is the
         ' exempt base. The branch name is cut to 10 characters and the address to 500.
-        altm.Append("{""rif"":""" & RifEmisor & """,""trackingid"":""" & PedNum & """,""nombrecliente"":""" & clinti & """,""rifcedulacliente"":""" & cii & """,""emailcliente"":""" & Nemail & """,""idtipocedulacliente"":""" & Idtipoci & """,""idtipodocumento"":""" & TipoDocumentoNew & """,""direccioncliente"":""" & Ndireccione & """,""telefonocliente"":""" & Ntelefcliente & """,""subtotal"":""" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(ntasaCambioMoneda, Nsubtotal - totalSumDsc, NtipoMOnedaX), DefinirDecimalesStr)) & """,""exento"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, BasesImpo(4), NtipoMOnedaX)) & """,""tasag"":""" & PrepararMontosDBLparaDB(Iva1) & """,""baseg"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, BasesImpo(0), NtipoMOnedaX)) & """,""impuestog"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, TaxAmount(0), NtipoMOnedaX)) & """,""tasar"":""" & PrepararMontosDBLparaDB(Iva2) & """,""baser"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, BasesImpo(1), NtipoMOnedaX)) & """,""impuestor"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, TaxAmount(1), NtipoMOnedaX)) & """,""tasaa"":""" & PrepararMontosDBLparaDB(Iva3) & """,""basea"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, BasesImpo(2), NtipoMOnedaX)) & """,""impuestoa"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, TaxAmount(2), NtipoMOnedaX)) & """,""tasaigtf"":""" & PrepararMontosDBLparaDB(Tasaigtf) & """,""baseigtf"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, NmontoIGTF, NtipoMOnedaX)) & """,""impuestoigtf"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, NmontoIGTFdea, NtipoMOnedaX)) & """,""total"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, MontoTotalPropio, NtipoMOnedaX)) & """,""sendmail"":""" & EnviarEmailconFct & """,""relacionado"":""" & nroControlAenviar & """,""sucursal"":""" & Left(nombreSucursal, 10) & """,""direccionsucursal "":""" & Left(direccSucursal, 500) & """,""numerointerno"":""" & ObtnumDoc & """,""tasacambio"":""" & PrepararMontosDBLparaDB(My_Formati(ntasaCambioMoneda, 4)) & """,""tipomoneda"":""" & tipomonedaFisc & """,""cuerpofactura"":[" & CuerpoCollection.ToString & "],""formasdepago"":[" & Formasdepago.ToString & "]}")
+        altm.Append("{""rif"":""" & JsonTexto(RifEmisor) & """,""trackingid"":""" & PedNum & """,""nombrecliente"":""" & JsonTexto(clinti) & """,""rifcedulacliente"":""" & JsonTexto(cii) & """,""emailcliente"":""" & JsonTexto(Nemail) & """,""idtipocedulacliente"":""" & Idtipoci & """,""idtipodocumento"":""" & TipoDocumentoNew & """,""direccioncliente"":""" & JsonTexto(Ndireccione) & """,""telefonocliente"":""" & JsonTexto(Ntelefcliente) & """,""subtotal"":""" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(ntasaCambioMoneda, Nsubtotal - totalSumDsc, NtipoMOnedaX), DefinirDecimalesStr)) & """,""exento"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, BasesImpo(4), NtipoMOnedaX)) & """,""tasag"":""" & PrepararMontosDBLparaDB(Iva1) & """,""baseg"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, BasesImpo(0), NtipoMOnedaX)) & """,""impuestog"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, TaxAmount(0), NtipoMOnedaX)) & """,""tasar"":""" & PrepararMontosDBLparaDB(Iva2) & """,""baser"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, BasesImpo(1), NtipoMOnedaX)) & """,""impuestor"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, TaxAmount(1), NtipoMOnedaX)) & """,""tasaa"":""" & PrepararMontosDBLparaDB(Iva3) & """,""basea"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, BasesImpo(2), NtipoMOnedaX)) & """,""impuestoa"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, TaxAmount(2), NtipoMOnedaX)) & """,""tasaigtf"":""" & PrepararMontosDBLparaDB(Tasaigtf) & """,""baseigtf"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, NmontoIGTF, NtipoMOnedaX)) & """,""impuestoigtf"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, NmontoIGTFdea, NtipoMOnedaX)) & """,""total"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, MontoTotalPropio, NtipoMOnedaX)) & """,""sendmail"":""" & EnviarEmailconFct & """,""relacionado"":""" & nroControlAenviar & """,""sucursal"":""" & JsonTexto(Left(nombreSucursal, 10)) & """,""direccionsucursal "":""" & JsonTexto(Left(direccSucursal, 500)) & """,""numerointerno"":""" & ObtnumDoc & """,""tasacambio"":""" & PrepararMontosDBLparaDB(My_Formati(ntasaCambioMoneda, 4)) & """,""tipomoneda"":""" & tipomonedaFisc & """,""cuerpofactura"":[" & CuerpoCollection.ToString & "],""formasdepago"":[" & Formasdepago.ToString & "]}")
         Dim linkAction As String = ObtenerIPaction(0)
         Dim rescall As String = PostComProcesar(linkAction, altm.ToString, "Bearer " & NovaToken)
         If AdministraResultadoNovus(rescall) Then
