@@ -648,9 +648,10 @@ Public Class FctDig_TheFhkaVE
 
     End Function
     ''' <summary>
-    ''' Sends a request with the caller's method and returns the same "status|body" form as
-    ''' PostComProcesar when the request completes. On any exception the result is the text "False"
-    ''' (the Boolean converted to String), not a "199|" marker.
+    ''' Sends a request with the caller's method, with paramSTR as its body unless the method is
+    ''' GET, and returns the same "status|body" form as PostComProcesar when the request completes.
+    ''' On any exception the result is the text "False" (the Boolean converted to String), not a
+    ''' "199|" marker.
     ''' </summary>
     Private Function GetDeleteComProcesar(ByVal emtgod As String, ByVal laadressStr As String,
                                      ByVal paramSTR As String, ByVal TokenBearer As String) As String
@@ -669,6 +670,12 @@ Public Class FctDig_TheFhkaVE
         Dim encoding As New System.Text.UTF8Encoding()
         Dim data As Byte() = encoding.GetBytes(paramSTR)
         Try
+            ' The body goes with every method that may carry one; a GET request cannot.
+            If emtgod <> "GET" Then
+                Using stream As Stream = request.GetRequestStream()
+                    stream.Write(data, 0, data.Length)
+                End Using
+            End If
             ' Obtener la respuesta
 
             Dim Response As WebResponse = request.GetResponse()
