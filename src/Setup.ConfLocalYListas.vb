@@ -325,8 +325,7 @@ Partial Public Class Setup
 
     ''' <summary>
     ''' Maps positions in a1o to checkboxes. Position 5 fills chksend7 and position 7 fills
-    ''' chksend5. chksend8, chksend9 and chksend10 all take position 1, so they always match
-    ''' chksend1.
+    ''' chksend5, as the save writes them; chksend8, chksend9 and chksend10 take positions 8 to 10.
     ''' </summary>
     Sub LLenarMailOPTSend(ByVal a1o As String)
         chksend1.CheckState = DevuelveParametroEmailstoSend(1, a1o)
@@ -336,9 +335,9 @@ Partial Public Class Setup
         chksend7.CheckState = DevuelveParametroEmailstoSend(5, a1o)
         chksend6.CheckState = DevuelveParametroEmailstoSend(6, a1o)
         chksend5.CheckState = DevuelveParametroEmailstoSend(7, a1o)
-        chksend8.CheckState = DevuelveParametroEmailstoSend(1, a1o)
-        chksend9.CheckState = DevuelveParametroEmailstoSend(1, a1o)
-        chksend10.CheckState = DevuelveParametroEmailstoSend(1, a1o)
+        chksend8.CheckState = DevuelveParametroEmailstoSend(8, a1o)
+        chksend9.CheckState = DevuelveParametroEmailstoSend(9, a1o)
+        chksend10.CheckState = DevuelveParametroEmailstoSend(10, a1o)
     End Sub
 
 End Class
