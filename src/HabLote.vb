@@ -35,7 +35,7 @@ Public Class HabLote
         clasformat = numnum.Length
         ' The suggested start is the sample number plus one, zero-padded to the same width: "001"
         ' becomes "002".
-        txtref.Text = Format(CDbl(numnum) + 1, StrDup(clasformat, "0"))
+        txtref.Text = Format(Val(numnum) + 1, StrDup(clasformat, "0"))
 
         Call Preparacositas()
     End Sub

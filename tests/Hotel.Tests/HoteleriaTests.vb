@@ -466,6 +466,16 @@ Public Class HoteleriaTests
     End Sub
 
     <Fact>
+    Public Sub CrearLoteDeUnModeloSinNumerosEmpiezaEnUno()
+        Dim inicia As String = Nothing
+        Lote("SUITE", Sub(l)
+                          inicia = l.lblinicia.Text
+                          l.cmdexit.PerformClick()
+                      End Sub)
+        Assert.Equal("SUITE1", inicia)
+    End Sub
+
+    <Fact>
     Public Sub LaReservaAbiertaDesdeElLobbyMuestraLaDireccionDelHuesped()
         Dim plan As Integer = HabitacionConPlan("DI-1", 1, 14, 10)
         Dim idh As Integer = Huesped("HUESPED DIRECCION", "DI800")
