@@ -13,13 +13,13 @@ Partial Public Class AdminProceso
         Dim bin() As Double
         ReDim bin(6)
         ' Index 4 is the exempt band. Every band sums three label sources, so each label must hold
-        ' a number or CDbl throws.
+        ' a number or CDbl throws. Band 5's rooms are in lbltbb5.Tag, as lbltbb5 shows its result.
         bin(0) = CDbl(lbltb1.Text) + CDbl(lb1r.Text) + CDbl(lb1o.Text)
         bin(1) = CDbl(lbltb2.Text) + CDbl(lb2r.Text) + CDbl(lb2o.Text)
         bin(2) = CDbl(lbltb3.Text) + CDbl(lb3r.Text) + CDbl(lb3o.Text)
         bin(3) = CDbl(lbltb4.Text) + CDbl(lb4r.Text) + CDbl(lb4o.Text)
         bin(4) = CDbl(lbltexento.Text) + CDbl(lbexr.Text) + CDbl(lbexo.Text)
-        bin(5) = CDbl(lbltbb5.Text) + CDbl(lb5r.Text) + CDbl(lb5o.Text)
+        bin(5) = CDbl(lbltbb5.Tag) + CDbl(lb5r.Text) + CDbl(lb5o.Text)
         Dim despor As Double = 0
         If IsNumeric(lblprd.Text) Then despor = lblprd.Text
 

@@ -225,7 +225,7 @@ Partial Public Class AdminProceso
     Public Sub SumarReservacion()
         Dim subtotales As Double() = New Double(7) {}
         lblthabitaciones.Text = 0 : lbltb1.Text = 0 : lbltb2.Text = 0 : lbltb3.Text = 0 : lbltb4.Text = 0
-        lbltbb5.Text = 0 : lbltexento.Text = 0
+        lbltbb5.Tag = 0 : lbltexento.Text = 0
         Dim k As Integer
         For k = 0 To dbreser.Rows.Count - 1
             ' Slot 6 counts only rows that have a room in column 0.
@@ -259,7 +259,7 @@ Partial Public Class AdminProceso
         lbltb2.Text = My_Formati(subtotales(2), decTot, 1)
         lbltb3.Text = My_Formati(subtotales(3), decTot, 1)
         lbltb4.Text = My_Formati(subtotales(4), decTot, 1)
-        lbltbb5.Text = My_Formati(subtotales(5), decTot, 1)
+        lbltbb5.Tag = My_Formati(subtotales(5), decTot, 1)
         lbltexento.Text = My_Formati(subtotales(0), decTot, 1)
         LblHabAsignada.Text = subtotales(6)
     End Sub

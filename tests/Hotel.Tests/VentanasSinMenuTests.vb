@@ -154,6 +154,23 @@ Public Class VentanasSinMenuTests
         Assert.Equal(0, Ventanas.AdminProceso.ObtieneReservasFecha(CStr(d), CStr(d.AddDays(2)), 7, 17))
     End Sub
     <Fact>
+    Public Sub AdminProcesoNoVuelveASumarLoPercibidoAlRecalcular()
+        Dim hoy As String = Today.ToString("yyyy-MM-dd"), manana As String = Today.AddDays(1).ToString("yyyy-MM-dd")
+        bd.Valor("INSERT INTO prereserv(prdatersv,prchin,prchout,prnoches,prnrohabita,pradultos,prname,prstatus,prcheck) VALUES('" & hoy & "','" & hoy & "','" & manana & "',1,1,1,'TITULAR B5',2,1)")
+        Dim id As String = CStr(bd.Valor("select max(prid) from prereserv"))
+        ' One night of 100 and a service of 10, both taxed in band 5 (Percibido).
+        bd.Valor("INSERT INTO reservlst(pidpresereva,pdatestart,pdatefinish,ptipo,pcate,pprice,pnoche,ptax,ptnrohab) VALUES(" & id & ",'" & hoy & "','" & manana & "',1,1,100,1,5,'B5-101')")
+        bd.Valor("INSERT INTO npedido(lmesa,ltipoi,lcuenta,lcant,lcode,ldescribe,lprecio,lsubtotal,liva,lcosto) VALUES(" & id & "," & DevTiposPuestosINT("H") & ",1,1,'B5-SERV','SERVICIO B5',10,10,5,0)")
+        Dim a As AdminProceso = Ventanas.AdminProceso
+        Dim d As New Dialogos
+        d.Ejecutar(Sub()
+                       a.Show()
+                       a.FindCuentaLocal(CInt(id))
+                       a.SumarCuentas()
+                   End Sub)
+        Assert.Equal(My_Formati(110, decTot, 1), a.lbltbb5.Text)
+    End Sub
+    <Fact>
     Public Sub ReservacionesCuentaLaHabitacionYaIncluidaPeroNoLaQueEmpiezaElDiaDeSalida()
         ' A Salon Septuple taken from day 200 to day 202, in the database and in the room list.
         Dim d As Date = Today.AddDays(200)
