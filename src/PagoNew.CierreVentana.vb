@@ -2,18 +2,6 @@ Partial Public Class PagoNew
     Inherits System.Windows.Forms.Form
 
     Private Sub Pagos_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        If lbltotigtf.Text <> 0 Then
-            ' The surcharge was added on the calling screen; 1 means Facturador, otherwise Ventas,
-            ' and that screen's surcharge is zeroed and its totals recomputed.
-            If Val(lblllamada.Text) = 1 Then
-                Facturador.lbligtf.Text = 0
-                Facturador.AutoSumaFac()
-            Else
-                Ventas.lbligtf.Text = 0
-                Ventas.AutoSumaFac()
-            End If
-
-        End If
         ' Leaving after full payment needs a Yes answer and then the Seguro check; PlugDoneExit
         ' then lets a later close skip these prompts.
         If CDbl(LblPagado.Text) >= CDbl(LblFinal.Text) And PlugDoneExit = False Then
@@ -34,6 +22,18 @@ Partial Public Class PagoNew
             For Each fila As DataGridViewRow In DbPagos.Rows
                 If DevCategoriaMedioPagoBYTE(fila.Cells(9).Value) = 0 Then Inst_Borrar_Pago(Val(fila.Cells(7).Value), Val(fila.Cells(24).Value))
             Next
+        End If
+        If lbltotigtf.Text <> 0 Then
+            ' The surcharge was added on the calling screen; 1 means Facturador, otherwise Ventas,
+            ' and that screen's surcharge is zeroed and its totals recomputed.
+            If Val(lblllamada.Text) = 1 Then
+                Facturador.lbligtf.Text = 0
+                Facturador.AutoSumaFac()
+            Else
+                Ventas.lbligtf.Text = 0
+                Ventas.AutoSumaFac()
+            End If
+
         End If
         TxtSearch.Text = "" : LblNcliente.Text = "" : TxtRif.Text = ""
         LocalConfSave()
