@@ -597,22 +597,19 @@ Public Class RepHoteleria
     End Function
     Private Function ListarHuespedesPorLlegar(ByVal leOrden As Byte, ByVal fechaInicio As String, ByVal fechaFin As String) As Boolean
         Db1.Columns.Clear()
-        Db1.Columns.Add(CStr(0), "Nro Reserva")
-        Db1.Columns.Add(CStr(1), "Nombre Titular")
-        Db1.Columns.Add(CStr(2), "Id Titular")
-        Db1.Columns.Add(CStr(3), "Edad")
-        Db1.Columns.Add(CStr(4), "F. Entrada")
-        Db1.Columns.Add(CStr(5), "F. Salida")
-        Db1.Columns.Add(CStr(6), "Noches")
-        Db1.Columns.Add(CStr(7), "Tipo Hab.")
-        Db1.Columns.Add(CStr(8), "T.PAX")
-        Db1.Columns.Add(CStr(9), "Adultos")
-        Db1.Columns.Add(CStr(10), "Niños")
-        Db1.Columns.Add(CStr(11), "T. Reserva")
-        Db1.Columns.Add(CStr(12), "T. Facturado")
+        Db1.Columns.Add(CStr(0), "Nombre Titular")
+        Db1.Columns.Add(CStr(1), "Edad")
+        Db1.Columns.Add(CStr(2), "Cuenta Nro.")
+        Db1.Columns.Add(CStr(3), "F. Entrada")
+        Db1.Columns.Add(CStr(4), "F. Salida")
+        Db1.Columns.Add(CStr(5), "Hab Nro.")
+        Db1.Columns.Add(CStr(6), "Tipo Hab.")
+        Db1.Columns.Add(CStr(7), "T.PAX")
+        Db1.Columns.Add(CStr(8), "Adultos")
+        Db1.Columns.Add(CStr(9), "Niños")
 
-        Db1.Columns(1).Width = 150
-        Db1.Columns(7).Width = 150
+        Db1.Columns(0).Width = 150
+        Db1.Columns(6).Width = 150
         If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then Return False
         Try
             MyData = New DataTable
@@ -1107,12 +1104,12 @@ Public Class RepHoteleria
                 ReDim RowTotales(11)
                 opPrinted.MadeReportPrinted(iNorma, Db1, Db1.RowCount - 1, lblReporteTit.Text, "Del " & date1.Text & " Al " & date2.Text, 7, 7, True, aListCol, anchosL, cabecWith_P, cabecWith, LogicAlign, RowTotales, 0, True)
             Case 3 'Huéspedes Pendiente por Llegar
-                aListCol = {0, 1, 2, 3, 5, 6, 7, 8, 9, 10, 11, 12}
-                anchosL = {70, 170, 50, 250, 90, 70, 70, 45, 70, 70, 70, 70}
-                cabecWith_P = {0, 70, 170, 50, 250, 90, 70, 70, 45, 70, 70, 70} 'para impresoras ðpuntual
-                ReDim cabecWith(11)
-                LogicAlign = {"", "", "", "", "", "", "", "", "", "", "", ""}
-                ReDim RowTotales(11)
+                aListCol = {0, 1, 2, 3, 4, 5, 6, 7, 8, 9}
+                anchosL = {80, 150, 50, 60, 100, 100, 60, 50, 50, 50}
+                cabecWith_P = {0, 80, 150, 50, 60, 100, 100, 60, 50, 50} 'para impresoras ðpuntual
+                ReDim cabecWith(9)
+                LogicAlign = {"", "", "", "", "", "", "", "", "", ""}
+                ReDim RowTotales(9)
                 opPrinted.MadeReportPrinted(iNorma, Db1, Db1.RowCount - 1, lblReporteTit.Text, "Del " & date1.Text & " Al " & date2.Text, 7, 7, True, aListCol, anchosL, cabecWith_P, cabecWith, LogicAlign, RowTotales, 0, True)
             Case 4 'Reporte de Ocupación
                 aListCol = {0, 1, 2, 3, 4, 5, 6, 7, 8, 9}

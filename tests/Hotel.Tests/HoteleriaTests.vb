@@ -561,6 +561,25 @@ Public Class HoteleriaTests
     End Sub
 
     <Fact>
+    Public Sub ElReporteDeLlegadasPendientesPoneElTitularBajoSuEncabezado()
+        Dim plan As Integer = HabitacionConPlan("LL-1", 2, 4, 30)
+        Dim idh As Integer = Huesped("HUESPED POR LLEGAR", "LL800")
+        Dim cta As Integer = Reserva(2, 4, plan, idh, 1, 30)
+        ' Its guest taken in, the room still to be given.
+        bd.Valor("INSERT INTO hostinhab(hidcta,hidhuesped,hnombre,hage,hnrohab,hstatus) SELECT " & cta & ",hid,hnombre,hage,'',1 FROM huespedes WHERE hid=" & idh)
+        Dim d As New Dialogos With {.OtraVentana = AddressOf Clave}
+        d.Ejecutar(Sub()
+                       Ventanas.Main.TlRepHot.PerformClick()
+                       Ventanas.RepHoteleria.ReportToolStripMenuItem.PerformClick()
+                   End Sub)
+        Dim g As DataGridView = Ventanas.RepHoteleria.db1
+        Dim fila As DataGridViewRow = g.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(2).Value) = CStr(cta))
+        Dim bajo = Function(titulo As String) CStr(fila.Cells(g.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.HeaderText = titulo).Index).Value)
+        Assert.Equal("HUESPED POR LLEGAR", bajo("Nombre Titular"))
+        Assert.Equal("1", bajo("Adultos"))
+    End Sub
+
+    <Fact>
     Public Sub UnaHabitacionBloqueadaEnEsasFechasNoSeOfreceNiSeCuentaDisponible()
         HabitacionConPlan("BL-1", 5, 12, 10)
         bd.Valor("INSERT INTO habitalockin(hidreserva,hnrohab,hfechain,hfechaout,hstatcta) VALUES(9902,'BL-1','" & Sql(Today.AddDays(10).AddHours(13)) & "','" & Sql(Today.AddDays(13).AddHours(11)) & "',0)")
