@@ -212,6 +212,13 @@ Partial Public Class Reservaciones
             Dim precios As Double = dbservicios.Item(3, Slrow41).Value
             Dim pcosto As Double = dbservicios.Item(4, Slrow41).Value
             Dim isrecarg As Double = dbservicios.Item(9, Slrow41).Value
+            ' LlenarServicios showed these converted when Iscambiado is set; they are stored back
+            ' in the original currency.
+            If Iscambiado Then
+                precios = PriceInDifMoneyUPS(precios, DevMonedaValorcambioInternaDBL(LblmonedaProceso.Text))
+                pcosto = PriceInDifMoneyUPS(pcosto, DevMonedaValorcambioInternaDBL(LblmonedaProceso.Text))
+                isrecarg = PriceInDifMoneyUPS(isrecarg, DevMonedaValorcambioInternaDBL(LblmonedaProceso.Text))
+            End If
             ' The column indexes read here must line up with the order in which LlenarServicios
             ' adds cells.
             If AddProductenPlaces(Val(lblidreserva.Text), 4, 1, dbservicios.Item(0, Slrow41).Value, dbservicios.Item(1, Slrow41).Value, dbservicios.Item(2, Slrow41).Value, precios, pcosto, DevTaxNameINT(dbservicios.Item(5, Slrow41).Value), dbservicios.Item(6, Slrow41).Value, dbservicios.Item(7, Slrow41).Value, Val(dbservicios.Item(8, Slrow41).Value), isrecarg, Val(dbservicios.Item(10, Slrow41).Value), dbservicios.Item(11, Slrow41).Value, dbservicios.Item(12, Slrow41).Value, dbservicios.Item(13, Slrow41).Value, dbservicios.Item(14, Slrow41).Value, YoSoy, dbservicios.Item(15, Slrow41).Value, 0, 0, dbservicios.Item(19, Slrow41).Value, Val(dbservicios.Item(20, Slrow41).Value), dbservicios.Item(21, Slrow41).Value, 0, 0) Then la += 1
