@@ -159,7 +159,7 @@ Partial Public Class Espreports
                                     "<td align='left'>" & RventasNew.Db1.Item(7, i).Value & "</td>" & _
                                     "<td align='right'>" & RventasNew.Db1.Item(8, i).Value & "</td>" & _
                                     "</tr>", "", Tamaño.Small1, False, "")
-                ' Document type codes counted here: FCT, NTE, NCD, NDB and COB. Each feeds one
+                ' Document type codes counted here: FCT, NTE, NCD, NDB, ADM and COB. Each feeds one
                 ' summary line printed after the table. The amount in column 8 is converted
                 ' implicitly to Double.
                 If RventasNew.Db1.Item(1, i).Value = "FCT" Then
@@ -178,7 +178,7 @@ Partial Public Class Espreports
                     iPc += 1
                     dPc += RventasNew.Db1.Item(8, i).Value
                 End If
-                If RventasNew.Db1.Item(1, i).Value = "COB" Then
+                If RventasNew.Db1.Item(1, i).Value = "ADM" Then
                     iPd += 1
                     dPd += RventasNew.Db1.Item(8, i).Value
                 End If

@@ -491,4 +491,17 @@ Public Class DiaYReportesTests
         Assert.Contains("<td>Notas de Crédito</td><td>2</td><td>100</td>", pagina)
         Assert.Contains("<td>Notas de Débito</td><td>1</td><td>40</td>", pagina)
     End Sub
+
+    <Fact>
+    Public Sub LaVitacoraCuentaCadaReciboEnUnaSolaLineaDeIngresos()
+        Dim dia As Date = Today.AddDays(-23)
+        DiaDelPrograma(dia)
+        bd.Valor("INSERT INTO ventas(fpedid,fnumero,ftipo,fdate,fhora,fclienten,ftotal,fcondicion) VALUES" &
+                 "('611','VIT-1','COB','" & EnSql(dia) & "','10:00','COBRO VIT',80,'CONTADO'),('612','VIT-2','ADM','" & EnSql(dia) & "','11:00','CAJA CHICA VIT',30,'CONTADO')")
+        Dim rep As New Espreports
+        rep.VitacoradeUsuario("", "", dia.ToString("dd/MM/yyyy"), "")
+        Dim pagina As String = IO.File.ReadAllText(Ventanas.web1.wbro1.Direccion.Replace("\"c, IO.Path.DirectorySeparatorChar))
+        Assert.Contains("Ingresos por Cobros de Facturas a Crédito <strong>1</strong> por " & Mone.ToString & " <strong>" & My_Formati(80, decTot, 1) & "</strong>", pagina)
+        Assert.Contains("Abonos de Apartados <strong>1</strong> por " & Mone.ToString & " <strong>" & My_Formati(30, decTot, 1) & "</strong>", pagina)
+    End Sub
 End Class
