@@ -246,6 +246,7 @@ Partial Module ModMain
         FileOpen(1, hfile, OpenMode.Output)
 
         If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then
+            FileClose(1)
             Exit Function
         End If
         MyData = New DataTable
