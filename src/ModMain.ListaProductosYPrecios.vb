@@ -30,7 +30,11 @@ Partial Module ModMain
             ' never run at the same time. OpenMode.Output empties an existing file, so a failed
             ' run can leave a partial list behind.
             FileOpen(1, RutaTXT, OpenMode.Output)
-            ' With no priced products, the file is still created empty and the call returns True.
+            ' The xml variant is a Productos element with one Producto per line, in the encoding
+            ' the file is written in.
+            If ExtDoc = "xml" Then PrintLine(1, "<?xml version=""1.0"" encoding=""" & System.Text.Encoding.Default.WebName & """?>" & vbCrLf & "<Productos>")
+            ' With no priced products, the file is still created with no product in it and the call
+            ' returns True.
             If MyData.Rows.Count > 0 Then
                 Dim i As Integer
                 For i = 0 To MyData.Rows.Count - 1
@@ -50,11 +54,14 @@ Partial Module ModMain
                     Dim PrecioFn As String = PrepararMontosDBLparaDB(My_Formati(Nprice, decTot, 0))
                     Dim Psini As String = PrepararMontosDBLparaDB(My_Formati(PrecioIn, decTot, 0))
                     ' Lines are numbered from 1 and separated by "|", e.g. the first row starts
-                    ' with "1|" followed by pcode.
+                    ' with "1|" followed by pcode. The xml variant puts the same five fields in
+                    ' elements.
                     Dim XP$ = CStr(i + 1) & "|" & MyData.Rows(i).Item("pcode").ToString & "|" & ReemP(MyData.Rows(i).Item("pdescribe").ToString) & "|" & PrecioFn & "|" & Psini
+                    If ExtDoc = "xml" Then XP$ = "<Producto><Numero>" & CStr(i + 1) & "</Numero><Codigo>" & System.Security.SecurityElement.Escape(MyData.Rows(i).Item("pcode").ToString) & "</Codigo><Descripcion>" & System.Security.SecurityElement.Escape(ReemP(MyData.Rows(i).Item("pdescribe").ToString)) & "</Descripcion><Precio>" & PrecioFn & "</Precio><PrecioMoneda>" & Psini & "</PrecioMoneda></Producto>"
                     PrintLine(1, XP$)
                 Next
             End If
+            If ExtDoc = "xml" Then PrintLine(1, "</Productos>")
             CN_Close(CoN)
             FileClose(1)
             Return True

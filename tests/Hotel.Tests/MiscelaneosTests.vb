@@ -762,4 +762,13 @@ Public Class MiscelaneosTests
         Assert.NotNull(Hotel.My.Resources.Resources.flag_green)
         Assert.NotNull(Hotel.My.Resources.Resources._16__Print_preview_)
     End Sub
+
+    <Fact>
+    Public Sub LaListaDePreciosEnXmlSeLeeComoXml()
+        bd.Valor("INSERT INTO productos(pcode,pdescribe,pventa1,pmoneydif) VALUES('XML-1','CAFE & LECHE XML',12,0)")
+        Assert.True(MakeListProdTXTorXML(2))
+        Dim x As New Xml.XmlDocument
+        x.Load((RutaLocal.ToString & "PRD" & RifEmpresa.ToString & ".xml").Replace("\"c, IO.Path.DirectorySeparatorChar))
+        Assert.Equal("CAFE & LECHE XML", x.SelectSingleNode("/Productos/Producto[Codigo='XML-1']/Descripcion").InnerText)
+    End Sub
 End Class
