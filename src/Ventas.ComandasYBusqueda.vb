@@ -90,16 +90,18 @@ Partial Public Class ventas
     ''' <summary>
     ''' Returns -1 when the update succeeds and 0 when CrearVarios fails.
     ''' </summary>
-    Private Function SetChangeStateCmds(ByVal nmesa As Integer, ByVal Incta As Integer) As Integer
+    Private Function SetChangeStateCmds(ByVal nmesa As Integer, ByVal Incta As Integer, Optional ByVal estaciones As String = "") As Integer
 
         Dim NnTipoP As Integer = DevTiposPuestosINT(Strings.Left(lblTipoPlace.Text, 1))
         Dim agregar2 As String = ""
 
         If NnTipoP = 2 Then agregar2 = " and lempty=@yosoy" Else If NnTipoP = 0 Or NnTipoP = 1 Then If Incta > 0 Then agregar2 = " and lcuenta=" & Incta - 1
+        ' Stations given as "1,3" limit the change to the lines of those stations.
+        If estaciones <> "" Then agregar2 &= " and find_in_set(lcmd, @estaciones)"
         ' This WHERE clause must match the one GetAllCmdsOrders uses to load the lines, so that
         ' only the lines just shown are marked 'i' (sent) and none are missed.
         Dim UPsenT As String = "UPDATE npedido SET lcmdr='i' where lmesa=" & nmesa & " and ltipoi=" & NnTipoP & " and lcmd > 0 and lcmdr <>'i'" & agregar2
-        If EjecutaParam(UPsenT, "@yosoy", YoSoy) Then Return -1 Else Return 0
+        If EjecutaParam(UPsenT, "@yosoy", YoSoy, "@estaciones", estaciones) Then Return -1 Else Return 0
     End Function
 
 #End Region

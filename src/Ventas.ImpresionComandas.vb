@@ -119,6 +119,9 @@ Partial Public Class ventas
             ' failed ticket ("0|Error") is not counted. A count above zero is what leads to marking
             ' the order as sent. It starts at 0 because False converts to 0 in a Short.
             Dim NroErroImpresora As Short = False
+            ' The stations whose ticket printed or showed, as "1,3"; only their lines are marked
+            ' as sent.
+            Dim Impresas As String = ""
             ' Pause in milliseconds after every PrintComandas call, and Thread.Sleep blocks the
             ' calling thread. A station with both audit copies waits 3 × 500 = 1500 ms, so ten
             ' such stations hold the thread for 15 s.
@@ -179,7 +182,7 @@ Partial Public Class ventas
                 ' the station's own printer and never the audit printers.
                 Reportar_InformedeComandas(LaImpA.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, True)
 
-                If Strings.Left(texto, 2) = "1|" Then NroErroImpresora += 1
+                If Strings.Left(texto, 2) = "1|" Then NroErroImpresora += 1 : Impresas &= "," & Nroimpresora
 
 
             End If
@@ -216,7 +219,7 @@ Partial Public Class ventas
                     texto = PreparComandas_OnScreen(0, Nroimpresora)
                 End If
                 Reportar_InformedeComandas(LaImpB.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, True)
-                If Strings.Left(texto, 2) = "1|" Then NroErroImpresora += 1
+                If Strings.Left(texto, 2) = "1|" Then NroErroImpresora += 1 : Impresas &= "," & Nroimpresora
 
             End If
 
@@ -252,7 +255,7 @@ Partial Public Class ventas
                     texto = PreparComandas_OnScreen(0, Nroimpresora)
                 End If
                 Reportar_InformedeComandas(LaImpC.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, True)
-                If Strings.Left(texto, 2) = "1|" Then NroErroImpresora += 1
+                If Strings.Left(texto, 2) = "1|" Then NroErroImpresora += 1 : Impresas &= "," & Nroimpresora
 
             End If
 
@@ -287,7 +290,7 @@ Partial Public Class ventas
                     texto = PreparComandas_OnScreen(0, Nroimpresora)
                 End If
                 Reportar_InformedeComandas(LaImpD.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, True)
-                If Strings.Left(texto, 2) = "1|" Then NroErroImpresora += 1
+                If Strings.Left(texto, 2) = "1|" Then NroErroImpresora += 1 : Impresas &= "," & Nroimpresora
 
             End If
 
@@ -322,7 +325,7 @@ Partial Public Class ventas
                     texto = PreparComandas_OnScreen(0, Nroimpresora)
                 End If
                 Reportar_InformedeComandas(LaImpE.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, True)
-                If Strings.Left(texto, 2) = "1|" Then NroErroImpresora += 1
+                If Strings.Left(texto, 2) = "1|" Then NroErroImpresora += 1 : Impresas &= "," & Nroimpresora
 
             End If
 
@@ -357,7 +360,7 @@ Partial Public Class ventas
                     texto = PreparComandas_OnScreen(0, Nroimpresora)
                 End If
                 Reportar_InformedeComandas(LaImpF.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, True)
-                If Strings.Left(texto, 2) = "1|" Then NroErroImpresora += 1
+                If Strings.Left(texto, 2) = "1|" Then NroErroImpresora += 1 : Impresas &= "," & Nroimpresora
 
             End If
 
@@ -392,7 +395,7 @@ Partial Public Class ventas
                     texto = PreparComandas_OnScreen(0, Nroimpresora)
                 End If
                 Reportar_InformedeComandas(LaImpG.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, True)
-                If Strings.Left(texto, 2) = "1|" Then NroErroImpresora += 1
+                If Strings.Left(texto, 2) = "1|" Then NroErroImpresora += 1 : Impresas &= "," & Nroimpresora
 
             End If
             If LaH Then 'ImpComandaLexmarkH
@@ -425,7 +428,7 @@ Partial Public Class ventas
                     texto = PreparComandas_OnScreen(0, Nroimpresora)
                 End If
                 Reportar_InformedeComandas(LaImpH.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, True)
-                If Strings.Left(texto, 2) = "1|" Then NroErroImpresora += 1
+                If Strings.Left(texto, 2) = "1|" Then NroErroImpresora += 1 : Impresas &= "," & Nroimpresora
 
             End If
             If LaI Then 'ImpComandaLexmarkI
@@ -458,7 +461,7 @@ Partial Public Class ventas
                     texto = PreparComandas_OnScreen(0, Nroimpresora)
                 End If
                 Reportar_InformedeComandas(LaImpI.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, True)
-                If Strings.Left(texto, 2) = "1|" Then NroErroImpresora += 1
+                If Strings.Left(texto, 2) = "1|" Then NroErroImpresora += 1 : Impresas &= "," & Nroimpresora
 
             End If
             If LaJ Then 'ImpComandaLexmarkJ
@@ -491,16 +494,17 @@ Partial Public Class ventas
                     texto = PreparComandas_OnScreen(0, Nroimpresora)
                 End If
                 Reportar_InformedeComandas(LaImpJ.ToString, Nroimpresora, dbchanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), Me.lblTipoPlace.Text, NroPedidoInterno, Me.lblNroPlace.Text, Me.lblncliente.Text, Me.LblMesname.Text, Me.LblAreaMesas.Text, True)
-                If Strings.Left(texto, 2) = "1|" Then NroErroImpresora += 1
+                If Strings.Left(texto, 2) = "1|" Then NroErroImpresora += 1 : Impresas &= "," & Nroimpresora
 
             End If
 
             ' A single station whose ticket printed is enough to reach this branch, even if
-            ' other stations did not print. The state change uses the same place and NroCuenta
-            ' values used to load the commands.
+            ' other stations did not print; only the lines of the stations that printed are marked
+            ' as sent, so the others go out again with the next send. The state change uses the
+            ' same place and NroCuenta values used to load the commands.
             If NroErroImpresora > 0 Then
                 'procedo a guardar los datos de la comanda.
-                Dim resul As Integer = SetChangeStateCmds(Val(Me.lblNroPlace.Text), NroCuenta)
+                Dim resul As Integer = SetChangeStateCmds(Val(Me.lblNroPlace.Text), NroCuenta, Mid(Impresas, 2))
 
                 If (resul <> 0) Then
 
