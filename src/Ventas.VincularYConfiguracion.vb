@@ -95,12 +95,13 @@ Partial Public Class ventas
                 idcod = ItemCodeSignatureUnique() 'garantiza un c0d unico
                 AddProductenPlaces(ncta, idpuestot, 0, 1, "SERVICIOS", "SERV - RECARGO DEL " & lblporser.Text & "%", m1, m1, DevTaxNameINT(0), DevUniMedidaStr(0), "Extras", 4, 0, 0, 0, "", "", "", YoSoy, "", 0, 0, CDbl(lbllitros.Text), CInt(Val(lblgrados.Text)), lblespecie.Text, 0, 0, idcod, 0)
             End If
+            ' The total is read before RecargarPuestos reloads the emptied place into the labels,
+            ' and is converted to the chosen currency. When ncta is 0 or less, the items are
+            ' still copied but no room total is updated.
+            Dim totalVinculado As Double = CDbl(lbltotalVenta.Text)
             RecargarPuestos()
             EscribeInVisorPublicity(True, lblncliente.Text, lbltotalVenta.Text, lbltotalarticulos.Text)
-            ' The total is read before Local_Clears empties the labels and is converted to the
-            ' chosen currency. When ncta is 0 or less, the items are still copied but no room
-            ' total is updated.
-            Dim mio5b = CDbl(lbltotalVenta.Text) : If Not monedap = Mone.ToString Then mio5b = PriceInDifMoneyDownS(mio5b, DevMonedaValorcambioDeCobroDBL(monedap))
+            Dim mio5b = totalVinculado : If Not monedap = Mone.ToString Then mio5b = PriceInDifMoneyDownS(mio5b, DevMonedaValorcambioDeCobroDBL(monedap))
             'cargar total a la cuenta habitación
             If ncta > 0 Then
                 ' The amount is added to cmontorestaurant rather than assigned, so each successful
