@@ -53,8 +53,9 @@ Partial Public Class ventas
         EstructurarComandas(paraBarr, 0)
         ' The restaurant order rows are deleted before anything is copied, and the rows are then
         ' read back from the dbcuenta grid, not from the database. If the delete fails, nothing is
-        ' copied and the function returns False. The account number is stored one lower than the
-        ' number shown in lblcuenta.
+        ' copied and the function returns False. A row that cannot be copied goes back to the
+        ' restaurant order, and the function returns False with it left on the table. The account
+        ' number is stored one lower than the number shown in lblcuenta.
         If CrearVarios("delete from npedido where lmesa=" & Val(lblNroPlace.Text) & " and ltipoi=" & idpuestot & " and lcuenta=" & Val(lblcuenta.Text) - 1 & ";", 0) = True Then 'no aplica el factor x numero de cuenta
             Dim p As Integer, pr1 As Double, pr2 As Double, noex As Double, idcod As String
             Dim ucnt As Integer = 0
@@ -80,9 +81,15 @@ Partial Public Class ventas
                                dbcuenta.Item(7, p).Value, Val(dbcuenta.Item(8, p).Value), noex, Val(dbcuenta.Item(10, p).Value), dbcuenta.Item(11, p).Value, dbcuenta.Item(12, p).Value, dbcuenta.Item(13, p).Value,
                                dbcuenta.Item(14, p).Value, YoSoy, dbcuenta.Item(15, p).Value, CDbl(lblmiserv.Text), CDbl(lblmidesc.Text), CDbl(dbcuenta.Item(19, p).Value),
         CInt(Val(dbcuenta.Item(20, p).Value)), dbcuenta.Item(21, p).Value, Val(dbcuenta.Item(24, p).Value), Val(dbcuenta.Item(25, p).Value), idcod, Val(lblidDisc.Text)) = False Then
-                    ' A failed insert is reported and the loop moves on to the next row.
+                    ' A failed insert is reported, the row is written back to the restaurant order
+                    ' and the loop moves on to the next row.
                     MsgBox("Error al registrar producto en Pedido, Informe a su gerente acerca de este error", 48 + 0, "Error al generar Pedido")
                     ReportarInicidencia()
+                    AddProductenPlaces(Val(lblNroPlace.Text), DevTiposPuestosINT(lblTipoPlace.Text), Val(lblcuenta.Text) - 1, CDbl(dbcuenta.Item(0, p).Value), dbcuenta.Item(1, p).Value, dbcuenta.Item(2, p).Value, CDbl(dbcuenta.Item(3, p).Value), CDbl(dbcuenta.Item(4, p).Value), DevTaxNameINT(dbcuenta.Item(5, p).Value), dbcuenta.Item(6, p).Value,
+                               dbcuenta.Item(7, p).Value, Val(dbcuenta.Item(8, p).Value), CDbl(dbcuenta.Item(9, p).Value), Val(dbcuenta.Item(10, p).Value), dbcuenta.Item(11, p).Value, dbcuenta.Item(12, p).Value, dbcuenta.Item(13, p).Value,
+                               dbcuenta.Item(14, p).Value, YoSoy, dbcuenta.Item(15, p).Value, CDbl(lblmiserv.Text), CDbl(lblmidesc.Text), CDbl(dbcuenta.Item(19, p).Value),
+        CInt(Val(dbcuenta.Item(20, p).Value)), dbcuenta.Item(21, p).Value, Val(dbcuenta.Item(24, p).Value), Val(dbcuenta.Item(25, p).Value), dbcuenta.Item(26, p).Value, Val(lblidDisc.Text))
+                    ucnt += 1
                 End If
                 TrazasLogs("Inclusión de Item Producto|Pedido: " & LblPedido.Text & "|" & CDbl(dbcuenta.Item(0, p).Value) & " x " & LblCode.Text & " " & lblfind.Text & " x " & My_Formati(pr1, decTot, 1))
                 ContornearHere(idcod) : Grid_Autoscrolling(dbcuenta)
@@ -93,15 +100,16 @@ Partial Public Class ventas
             If CDbl(lblserv1.Text) > 0 Then
                 Dim m1 As Double = CDbl(lblserv1.Text) : If Not monedap = Mone.ToString Then m1 = PriceInDifMoneyDownS(CDbl(lblserv1.Text), DevMonedaValorcambioDeCobroDBL(monedap))
                 idcod = ItemCodeSignatureUnique() 'garantiza un c0d unico
-                AddProductenPlaces(ncta, idpuestot, 0, 1, "SERVICIOS", "SERV - RECARGO DEL " & lblporser.Text & "%", m1, m1, DevTaxNameINT(0), DevUniMedidaStr(0), "Extras", 4, 0, 0, 0, "", "", "", YoSoy, "", 0, 0, CDbl(lbllitros.Text), CInt(Val(lblgrados.Text)), lblespecie.Text, 0, 0, idcod, 0)
+                If Not AddProductenPlaces(ncta, idpuestot, 0, 1, "SERVICIOS", "SERV - RECARGO DEL " & lblporser.Text & "%", m1, m1, DevTaxNameINT(0), DevUniMedidaStr(0), "Extras", 4, 0, 0, 0, "", "", "", YoSoy, "", 0, 0, CDbl(lbllitros.Text), CInt(Val(lblgrados.Text)), lblespecie.Text, 0, 0, idcod, 0) Then ucnt += 1
             End If
-            ' The total is read before RecargarPuestos reloads the emptied place into the labels,
-            ' and is converted to the chosen currency. When ncta is 0 or less, the items are
-            ' still copied but no room total is updated.
+            ' The total is read before RecargarPuestos reloads the place into the labels; what the
+            ' reload still finds on the table (the rows written back) is taken off it, and the rest
+            ' is converted to the chosen currency. When ncta is 0 or less, the items are still
+            ' copied but no room total is updated.
             Dim totalVinculado As Double = CDbl(lbltotalVenta.Text)
             RecargarPuestos()
             EscribeInVisorPublicity(True, lblncliente.Text, lbltotalVenta.Text, lbltotalarticulos.Text)
-            Dim mio5b = totalVinculado : If Not monedap = Mone.ToString Then mio5b = PriceInDifMoneyDownS(mio5b, DevMonedaValorcambioDeCobroDBL(monedap))
+            Dim mio5b = totalVinculado - CDbl(lbltotalVenta.Text) : If Not monedap = Mone.ToString Then mio5b = PriceInDifMoneyDownS(mio5b, DevMonedaValorcambioDeCobroDBL(monedap))
             'cargar total a la cuenta habitación
             If ncta > 0 Then
                 ' The amount is added to cmontorestaurant rather than assigned, so each successful
@@ -111,6 +119,9 @@ Partial Public Class ventas
 
                 End If
             End If
+            ' After a failed copy the table keeps on screen what stayed on it, and the linking is
+            ' reported as failed.
+            If ucnt > 0 Then Return False
             Local_Clears()
             LimpiarClientes()
             lblmidesc.Text = 0
