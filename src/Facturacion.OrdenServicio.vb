@@ -345,8 +345,8 @@ Partial Public Class Facturacion
         ' Padding with ten extra separators guarantees at least eleven elements, so indexes 0 to 7
         ' below always exist even when fewer fields were entered. For example, "A|~|B" yields
         ' twelve elements, with indexes 2 to 7 empty. Fields after the eighth are never printed.
-        Dim stlLines() As String = Split(det_pago1.ToString & StrDup(10, "|~|"), "|~|")
-        Dim stlLinesd() As String = Split(NdetallesExtras.ToString & StrDup(10, "|~|"), "|~|")
+        Dim stlLines() As String = Split(det_pago1.ToString & Replace(Space(10), " ", "|~|"), "|~|")
+        Dim stlLinesd() As String = Split(NdetallesExtras.ToString & Replace(Space(10), " ", "|~|"), "|~|")
 
         ' Labels are right-aligned to end at x 150 and values start at 160, leaving a 10-unit gap.
         ' The x values are fixed and do not follow the margins.

@@ -187,8 +187,8 @@ Partial Public Class Facturacion
 
         Cory += (FuenteBold.GetHeight(ev.Graphics) + 2)
         '=======================DATOS DEL DETALLE
-        Dim det_pago11 As String() = Split(det_pago1.ToString + StrDup(10, "|~|"), "|~|")
-        Dim det_pago12 As String() = Split(NdetallesExtras.ToString + StrDup(10, "|~|"), "|~|")
+        Dim det_pago11 As String() = Split(det_pago1.ToString + Replace(Space(10), " ", "|~|"), "|~|")
+        Dim det_pago12 As String() = Split(NdetallesExtras.ToString + Replace(Space(10), " ", "|~|"), "|~|")
         FuenteBold = New System.Drawing.Font("Arial", 10, FontStyle.Bold)
         ' Eight features are always read, indexes 0 to 7. Each has a bold title from det_pago1
         ' over a regular line from NdetallesExtras, both split on "|~|".
