@@ -415,16 +415,18 @@ Partial Public Class Facturacion
                         For j = ancho + 1 To fila.Length
                             Dim contador As Integer
                             Dim gt As Integer
-                            If contador = ancho Or j = fila.Length Then
+                            ' A line is drawn when it holds ancho characters or the text ends;
+                            ' it starts contador characters before j.
+                            If contador = ancho - 1 Or j = fila.Length Then
                                 gt = 1
-                                contador = 0
                             Else
                                 contador += 1
                             End If
                             If gt = 1 Then
-                                ev.Graphics.DrawString(Microsoft.VisualBasic.Mid(fila, ancho + 1, ancho), drawFontA, Brushes.Black, 0, Cory)
+                                ev.Graphics.DrawString(Microsoft.VisualBasic.Mid(fila, j - contador, ancho), drawFontA, Brushes.Black, 0, Cory)
                                 Cory += tamaFueny
                                 gt = 0
+                                contador = 0
                             End If
                         Next
                     End If
