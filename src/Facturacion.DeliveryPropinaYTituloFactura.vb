@@ -52,12 +52,12 @@ Partial Public Class Facturacion
         Dim largo_mensaje As Integer = Len(Ramita(2))
         Dim inicio As Integer = 1
         Dim ojo As String
-        Do While inicio < largo_mensaje
+        Do While inicio <= largo_mensaje
             ojo = Mid(Ramita(2), inicio, ancho_linea - 1)
             ev.Graphics.DrawString(ojo, fuente, Brushes.Black, 0, Cory)
             Cory += tam_espacio
             inicio += ancho_linea - 1
-            If inicio >= largo_mensaje Then Exit Do
+            If inicio > largo_mensaje Then Exit Do
         Loop
         'FIN DEL MENSAJE INICIAL
         ev.Graphics.DrawString(StrDup(ancho_linea, "-"), fuente, Brushes.Black, 0, Cory)
