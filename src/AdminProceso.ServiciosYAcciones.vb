@@ -65,6 +65,13 @@ Partial Public Class AdminProceso
             Dim Cant As Double = Me.dbservicios.Item(3, P).Value
             Dim Precio As Double = Me.dbservicios.Item(4, P).Value
             Dim Total As Double = Me.dbservicios.Item(9, P).Value
+            ' LlenarServicios showed the price, subtotal and cost (columns 3, 4 and 9) converted when
+            ' Iscambiado is set; they are stored back in the original currency.
+            If Iscambiado Then
+                Cant = PriceInDifMoneyUPS(Cant, DevMonedaValorcambioInternaDBL(lblmonedaProceso.Text))
+                Precio = PriceInDifMoneyUPS(Precio, DevMonedaValorcambioInternaDBL(lblmonedaProceso.Text))
+                Total = PriceInDifMoneyUPS(Total, DevMonedaValorcambioInternaDBL(lblmonedaProceso.Text))
+            End If
             ' The 4 and 1 passed here match the delete filter above, so saving again replaces the
             ' lines instead of adding duplicates. A failed insert leaves Ly uncounted.
             If AddProductenPlaces(Val(Me.lblidcta.Text), 4, 1, Me.dbservicios.Item(0, P).Value, Me.dbservicios.Item(1, P).Value, Me.dbservicios.Item(2, P).Value, Cant, Precio, DevTaxNameINT(Me.dbservicios.Item(5, P).Value), Me.dbservicios.Item(6, P).Value, Me.dbservicios.Item(7, P).Value, Val(Me.dbservicios.Item(8, P).Value), Total, Val(Me.dbservicios.Item(10, P).Value), Me.dbservicios.Item(11, P).Value, Me.dbservicios.Item(12, P).Value, Me.dbservicios.Item(13, P).Value, Me.dbservicios.Item(14, P).Value, YoSoy, Me.dbservicios.Item(15, P).Value, 0, 0, Me.dbservicios.Item(19, P).Value, Val(Me.dbservicios.Item(20, P).Value), Me.dbservicios.Item(21, P).Value, 0, 0) = True Then

@@ -221,6 +221,36 @@ Public Class VentanasSinMenuTests
         End Try
     End Sub
     <Fact>
+    Public Sub AdminProcesoQuitaUnServicioYDejaLosOtrosConSuPrecioGuardado()
+        ' The account is worked in USD at 40, and it was stored in the main currency.
+        bd.Valor("UPDATE otrmoney SET vnomb1='USD', vcambioa1=40, vcambiob1=40 WHERE vdecov=10")
+        bd.Valor("UPDATE fijos SET hinv19=1, hinv22=1 WHERE hdecov=10")
+        Try
+            Assert.True(CargarSetupValues())
+            ReCargarTasasdeCambio()
+            bd.Valor("INSERT INTO prereserv(prdatersv,prchin,prchout,prnoches,prnrohabita,pradultos,prname,prstatus,prcheck,prmon1) VALUES(CURDATE(),CURDATE(),CURDATE()+INTERVAL 1 DAY,1,1,1,'TITULAR AP',3,1,0)")
+            Dim id As String = CStr(bd.Valor("select max(prid) from prereserv"))
+            bd.Valor("INSERT INTO npedido(lmesa,ltipoi,lcuenta,lcant,lcode,ldescribe,lprecio,lsubtotal,liva,lcosto) VALUES" &
+                     "(" & id & ",4,1,1,'SV-1','LAVANDERIA',100,100,0,40),(" & id & ",4,1,1,'SV-2','TRASLADO',200,200,0,80)")
+            Dim a As AdminProceso = Ventanas.AdminProceso
+            Dim d As New Dialogos
+            a.lblllamada.Text = id
+            d.Ejecutar(Sub()
+                           a.Show()
+                           Fila(a.dbservicios, 1, "SV-1")
+                           Clic(a.dbservicios)
+                           a.tlquitaservicio.PerformClick()
+                       End Sub)
+            Assert.Contains("¡Servicio Removido Satisfactoriamente!", d.Mensajes)
+            Assert.Equal("SV-2|200|200|80", CStr(bd.Valor("select group_concat(concat_ws('|',lcode,0+lprecio,0+lsubtotal,0+lcosto)) from npedido where ltipoi=4 and lcode like 'SV-%' and lmesa=" & id)))
+        Finally
+            bd.Valor("UPDATE otrmoney SET vnomb1='', vcambioa1=0, vcambiob1=0 WHERE vdecov=10")
+            bd.Valor("UPDATE fijos SET hinv19=0, hinv22=0 WHERE hdecov=10")
+            CargarSetupValues()
+            ReCargarTasasdeCambio()
+        End Try
+    End Sub
+    <Fact>
     Public Sub ReservacionesGuardaLaDireccionQueTerminaEnBarraInvertida()
         Dim r As Reservaciones = Ventanas.Reservaciones
         Dim d As New Dialogos
