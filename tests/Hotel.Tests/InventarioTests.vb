@@ -540,9 +540,9 @@ Public Class InventarioTests
         Assert.Equal(7.0, Existe("O''NEIL-1"))
         Assert.Equal(7.0, stk.GET_ExistenceInUbicaTry("O'NEIL-1", 0))
         Assert.Equal(1L, CLng(bd.Valor("select count(*) from moveproducts where mcode='O''NEIL-1' and mdoc='FCT-ON'")))
-        ' Its lot D'ORO is made, added to and taken from.
+        ' Its lot D'ORO is made, added to (with the lot's price) and taken from.
         Assert.True(stk.SET_Add_lotes("O'NEIL-1", "D'ORO", Today.ToString("dd/MM/yyyy"), 5, False, 0, 0))
-        Assert.True(stk.SET_Add_lotes("O'NEIL-1", "D'ORO", Today.ToString("dd/MM/yyyy"), 2, False, 0, 0))
+        Assert.True(stk.SET_Add_lotes("O'NEIL-1", "D'ORO", Today.ToString("dd/MM/yyyy"), 2, True, 9, 0))
         Assert.True(stk.SET_Remover_lote("O'NEIL-1", "D'ORO", 3, 0))
         Assert.Equal(4.0, stk.GET_TotalExisteLotes("O'NEIL-1", "D'ORO", 0))
     End Sub
