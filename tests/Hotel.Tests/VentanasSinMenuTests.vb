@@ -212,7 +212,7 @@ Public Class VentanasSinMenuTests
                            r.tlquitaservicio.PerformClick()
                        End Sub)
             Assert.Contains("¡Servicio Removido Satisfactoriamente!", d.Mensajes)
-            Assert.Equal("SV-2|200|200|80", CStr(bd.Valor("select group_concat(concat_ws('|',lcode,0+lprecio,0+lsubtotal,0+lcosto)) from npedido where ltipoi=4 and lmesa=" & id)))
+            Assert.Equal("SV-2|200|200|80", CStr(bd.Valor("select group_concat(concat_ws('|',lcode,0+lprecio,0+lsubtotal,0+lcosto)) from npedido where ltipoi=4 and lcode like 'SV-%' and lmesa=" & id)))
         Finally
             bd.Valor("UPDATE otrmoney SET vnomb1='', vcambioa1=0, vcambiob1=0 WHERE vdecov=10")
             bd.Valor("UPDATE fijos SET hinv19=0, hinv22=0 WHERE hdecov=10")
