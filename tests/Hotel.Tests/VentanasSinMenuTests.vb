@@ -190,26 +190,27 @@ Public Class VentanasSinMenuTests
         Assert.Equal(0, r.ObtieneReservasFechaMontada(CStr(d.AddDays(-2)), CStr(d), 4, 9))
         Assert.Equal(0, r.ObtieneReservasFecha(CStr(d.AddDays(-2)), CStr(d), 4, 9))
     End Sub
-    <Fact>
-    Public Sub ReservacionesQuitaUnServicioYDejaLosOtrosConSuPrecioGuardado()
-        ' Reservations are worked in USD at 40, and this one was stored in the main currency.
+    ''' <summary>
+    ''' An account stored in the main currency and worked in USD at 40, with the services SV-1 and SV-2:
+    ''' the window that abrir opens on it (its services grid and remove button) removes SV-1, and SV-2
+    ''' keeps its stored price, total and cost.
+    ''' </summary>
+    Private Sub QuitaUnServicioYDejaElOtroConSuPrecioGuardado(ByVal prstatus As Integer, ByVal prcheck As Integer, ByVal abrir As Func(Of String, (Servicios As DataGridView, Quitar As ToolStripItem)))
         bd.Valor("UPDATE otrmoney SET vnomb1='USD', vcambioa1=40, vcambiob1=40 WHERE vdecov=10")
         bd.Valor("UPDATE fijos SET hinv19=1, hinv22=1 WHERE hdecov=10")
         Try
             Assert.True(CargarSetupValues())
             ReCargarTasasdeCambio()
-            bd.Valor("INSERT INTO prereserv(prdatersv,prchin,prchout,prnoches,prnrohabita,pradultos,prname,prstatus,prcheck,prmon1) VALUES(CURDATE(),CURDATE(),CURDATE()+INTERVAL 1 DAY,1,1,1,'TITULAR SV',1,0,0)")
+            bd.Valor("INSERT INTO prereserv(prdatersv,prchin,prchout,prnoches,prnrohabita,pradultos,prname,prstatus,prcheck,prmon1) VALUES(CURDATE(),CURDATE(),CURDATE()+INTERVAL 1 DAY,1,1,1,'TITULAR SV'," & prstatus & "," & prcheck & ",0)")
             Dim id As String = CStr(bd.Valor("select max(prid) from prereserv"))
             bd.Valor("INSERT INTO npedido(lmesa,ltipoi,lcuenta,lcant,lcode,ldescribe,lprecio,lsubtotal,liva,lcosto) VALUES" &
                      "(" & id & ",4,1,1,'SV-1','LAVANDERIA',100,100,0,40),(" & id & ",4,1,1,'SV-2','TRASLADO',200,200,0,80)")
-            Dim r As Reservaciones = Ventanas.Reservaciones
             Dim d As New Dialogos
             d.Ejecutar(Sub()
-                           r.Show()
-                           r.FindReservaX(CInt(id))
-                           Fila(r.dbservicios, 1, "SV-1")
-                           Clic(r.dbservicios)
-                           r.tlquitaservicio.PerformClick()
+                           Dim v = abrir(id)
+                           Fila(v.Servicios, 1, "SV-1")
+                           Clic(v.Servicios)
+                           v.Quitar.PerformClick()
                        End Sub)
             Assert.Contains("¡Servicio Removido Satisfactoriamente!", d.Mensajes)
             Assert.Equal("SV-2|200|200|80", CStr(bd.Valor("select group_concat(concat_ws('|',lcode,0+lprecio,0+lsubtotal,0+lcosto)) from npedido where ltipoi=4 and lcode like 'SV-%' and lmesa=" & id)))
@@ -221,34 +222,22 @@ Public Class VentanasSinMenuTests
         End Try
     End Sub
     <Fact>
+    Public Sub ReservacionesQuitaUnServicioYDejaLosOtrosConSuPrecioGuardado()
+        QuitaUnServicioYDejaElOtroConSuPrecioGuardado(1, 0, Function(id)
+                                                                Dim r As Reservaciones = Ventanas.Reservaciones
+                                                                r.Show()
+                                                                r.FindReservaX(CInt(id))
+                                                                Return (r.dbservicios, r.tlquitaservicio)
+                                                            End Function)
+    End Sub
+    <Fact>
     Public Sub AdminProcesoQuitaUnServicioYDejaLosOtrosConSuPrecioGuardado()
-        ' The account is worked in USD at 40, and it was stored in the main currency.
-        bd.Valor("UPDATE otrmoney SET vnomb1='USD', vcambioa1=40, vcambiob1=40 WHERE vdecov=10")
-        bd.Valor("UPDATE fijos SET hinv19=1, hinv22=1 WHERE hdecov=10")
-        Try
-            Assert.True(CargarSetupValues())
-            ReCargarTasasdeCambio()
-            bd.Valor("INSERT INTO prereserv(prdatersv,prchin,prchout,prnoches,prnrohabita,pradultos,prname,prstatus,prcheck,prmon1) VALUES(CURDATE(),CURDATE(),CURDATE()+INTERVAL 1 DAY,1,1,1,'TITULAR AP',3,1,0)")
-            Dim id As String = CStr(bd.Valor("select max(prid) from prereserv"))
-            bd.Valor("INSERT INTO npedido(lmesa,ltipoi,lcuenta,lcant,lcode,ldescribe,lprecio,lsubtotal,liva,lcosto) VALUES" &
-                     "(" & id & ",4,1,1,'SV-1','LAVANDERIA',100,100,0,40),(" & id & ",4,1,1,'SV-2','TRASLADO',200,200,0,80)")
-            Dim a As AdminProceso = Ventanas.AdminProceso
-            Dim d As New Dialogos
-            a.lblllamada.Text = id
-            d.Ejecutar(Sub()
-                           a.Show()
-                           Fila(a.dbservicios, 1, "SV-1")
-                           Clic(a.dbservicios)
-                           a.tlquitaservicio.PerformClick()
-                       End Sub)
-            Assert.Contains("¡Servicio Removido Satisfactoriamente!", d.Mensajes)
-            Assert.Equal("SV-2|200|200|80", CStr(bd.Valor("select group_concat(concat_ws('|',lcode,0+lprecio,0+lsubtotal,0+lcosto)) from npedido where ltipoi=4 and lcode like 'SV-%' and lmesa=" & id)))
-        Finally
-            bd.Valor("UPDATE otrmoney SET vnomb1='', vcambioa1=0, vcambiob1=0 WHERE vdecov=10")
-            bd.Valor("UPDATE fijos SET hinv19=0, hinv22=0 WHERE hdecov=10")
-            CargarSetupValues()
-            ReCargarTasasdeCambio()
-        End Try
+        QuitaUnServicioYDejaElOtroConSuPrecioGuardado(3, 1, Function(id)
+                                                                Dim a As AdminProceso = Ventanas.AdminProceso
+                                                                a.lblllamada.Text = id
+                                                                a.Show()
+                                                                Return (a.dbservicios, a.tlquitaservicio)
+                                                            End Function)
     End Sub
     <Fact>
     Public Sub ReservacionesGuardaLaDireccionQueTerminaEnBarraInvertida()
