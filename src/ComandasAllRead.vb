@@ -560,9 +560,10 @@ Public Class ComandasAllRead
             Dim NumRowsQtys As Double = 0
             Dim conta As Integer
             For conta = 0 To objtt.RowCount - 1
-                ' This is the same filter as the caller, plus the printer number, so each
-                ' printer's block holds only its own lines.
-                If (Not Val(objtt.Item(10, conta).Value) = 0) And (objtt.Item(11, conta).Value <> "i") Then
+                ' This is the same filter as the ticket's, plus the printer number, so each
+                ' printer's block holds only its own lines: pending lines for a preparation, lines
+                ' already sent ('i') for an annulment.
+                If (Not Val(objtt.Item(10, conta).Value) = 0) And ((objtt.Item(11, conta).Value <> "i") = NAnulaciones) Then
                     If (Val(objtt.Item(10, conta).Value) = numerocmd) Then
                         Dim QtyOrder As Double = 0
                         ' Column 4 is the subtotal text formatted "0.00". Non-numeric text adds
@@ -675,7 +676,7 @@ Public Class ComandasAllRead
     End Function
     ''' <summary>
     ''' Reprint path for lines already sent: prints them again to each flagged printer and logs
-    ''' them, then resets them to pending.
+    ''' them as an annulment, then resets them to pending.
     ''' </summary>
     Friend Sub EstructurarComandasRemoveAnular(ByVal NitemSignedAfected As String, ByVal ImprimeSoloCuentaActual As Boolean, ByVal NroPedidoInterno As Integer, ByVal NroPuestoMesaoBarra As Integer, ByVal TipoPuestoSTR As String, ByVal nroCuenta As Integer, ByVal NombreCliente As String, ByVal MesonerNameSTR As String, ByVal WorkAreaSTR As String, ByVal TelefCliente As String)
         If SiComandas = 0 Then Exit Sub
@@ -766,7 +767,7 @@ Public Class ComandasAllRead
                 ElseIf SiComandas = 2 Then
                     TaskResult = PreparComandas_OnScreen(0, NumeroImpresora)
                 End If
-                Reportar_InformedeComandas(LaImpA.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, True)
+                Reportar_InformedeComandas(LaImpA.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, False)
             End If
             If BImp Then
                 TaskResult = "0|Empty"
@@ -794,7 +795,7 @@ Public Class ComandasAllRead
                 ElseIf SiComandas = 2 Then
                     TaskResult = PreparComandas_OnScreen(0, NumeroImpresora)
                 End If
-                Reportar_InformedeComandas(LaImpB.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, True)
+                Reportar_InformedeComandas(LaImpB.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, False)
             End If
             If CImp Then
                 TaskResult = "0|Empty"
@@ -822,7 +823,7 @@ Public Class ComandasAllRead
                 ElseIf SiComandas = 2 Then
                     TaskResult = PreparComandas_OnScreen(0, NumeroImpresora)
                 End If
-                Reportar_InformedeComandas(LaImpC.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, True)
+                Reportar_InformedeComandas(LaImpC.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, False)
             End If
             If DImp Then
                 TaskResult = "0|Empty"
@@ -850,7 +851,7 @@ Public Class ComandasAllRead
                 ElseIf SiComandas = 2 Then
                     TaskResult = PreparComandas_OnScreen(0, NumeroImpresora)
                 End If
-                Reportar_InformedeComandas(LaImpD.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, True)
+                Reportar_InformedeComandas(LaImpD.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, False)
             End If
             If EImp Then
                 TaskResult = "0|Empty"
@@ -878,7 +879,7 @@ Public Class ComandasAllRead
                 ElseIf SiComandas = 2 Then
                     TaskResult = PreparComandas_OnScreen(0, NumeroImpresora)
                 End If
-                Reportar_InformedeComandas(LaImpE.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, True)
+                Reportar_InformedeComandas(LaImpE.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, False)
             End If
             If FImp Then
                 TaskResult = "0|Empty"
@@ -906,7 +907,7 @@ Public Class ComandasAllRead
                 ElseIf SiComandas = 2 Then
                     TaskResult = PreparComandas_OnScreen(0, NumeroImpresora)
                 End If
-                Reportar_InformedeComandas(LaImpF.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, True)
+                Reportar_InformedeComandas(LaImpF.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, False)
             End If
             If GImp Then
                 TaskResult = "0|Empty"
@@ -934,7 +935,7 @@ Public Class ComandasAllRead
                 ElseIf SiComandas = 2 Then
                     TaskResult = PreparComandas_OnScreen(0, NumeroImpresora)
                 End If
-                Reportar_InformedeComandas(LaImpG.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, True)
+                Reportar_InformedeComandas(LaImpG.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, False)
             End If
             If HImp Then
                 TaskResult = "0|Empty"
@@ -962,7 +963,7 @@ Public Class ComandasAllRead
                 ElseIf SiComandas = 2 Then
                     TaskResult = PreparComandas_OnScreen(0, NumeroImpresora)
                 End If
-                Reportar_InformedeComandas(LaImpH.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, True)
+                Reportar_InformedeComandas(LaImpH.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, False)
             End If
             If IImp Then
                 TaskResult = "0|Empty"
@@ -990,7 +991,7 @@ Public Class ComandasAllRead
                 ElseIf SiComandas = 2 Then
                     TaskResult = PreparComandas_OnScreen(0, NumeroImpresora)
                 End If
-                Reportar_InformedeComandas(LaImpI.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, True)
+                Reportar_InformedeComandas(LaImpI.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, False)
             End If
             If JImp Then
                 TaskResult = "0|Empty"
@@ -1018,7 +1019,7 @@ Public Class ComandasAllRead
                 ElseIf SiComandas = 2 Then
                     TaskResult = PreparComandas_OnScreen(0, NumeroImpresora)
                 End If
-                Reportar_InformedeComandas(LaImpJ.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, True)
+                Reportar_InformedeComandas(LaImpJ.ToString, NumeroImpresora, DbChanges, Main.lblfecaja.Text, PrepararFormatoTimeFree(Main.LblHora.Text), TipoPuestoSTR, NroPedidoInterno, NroPuestoMesaoBarra, NombreCliente, MesonerNameSTR, WorkAreaSTR, False)
             End If
             ' Incta is nroCuenta here, the same account filter the read used. niditem, when given,
             ' narrows the reset further. Matching rows go back to lcmdr '' and become
