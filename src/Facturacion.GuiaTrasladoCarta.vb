@@ -94,6 +94,7 @@ Partial Public Class Facturacion
         ev.Graphics.DrawString("Destino: ", New Font("Arial", Plt_Opciones(47), FontStyle.Bold), Brushes.Black, Plt_Opciones(22) + 300, Cory)
         ev.Graphics.DrawString(FechaVence1.ToString, New Font("Arial", Plt_Opciones(47), FontStyle.Regular), Brushes.Black, Plt_Opciones(22) + 380, Cory)
 
+        Cory += 20
         ev.Graphics.DrawString("Cantidad de Items: ", New Font("Arial", Plt_Opciones(47), FontStyle.Regular), Brushes.Black, Plt_Opciones(22) + 300, Cory)
         ev.Graphics.DrawString(prdes1, New Font("Arial", Plt_Opciones(47), FontStyle.Regular), Brushes.Black, Plt_Opciones(22) + 450, Cory)
 
