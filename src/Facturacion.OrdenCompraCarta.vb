@@ -315,9 +315,9 @@ Partial Public Class Facturacion
                 ' The rate comes from Monex1 when the selection matches it, otherwise from Monex2.
                 If Mone.ToString <> MonedaSe.ToString Then
                     If MonedaSe.ToString = Monex1.ToString Then
-                        ev.Graphics.DrawString("Total General en Moneda Nacional " & MonedaSe.ToString & " " & My_Formati(montoApagar1, decTot, 1) & " Calculado en Base a " & MonedaSe.ToString & " " & DevMonedaValorcambioInternaDBL(Monex1.ToString) & " Por " & MonedaSe.ToString, font, Brushes.Black, CorX, CorY)
+                        ev.Graphics.DrawString("Total General en Moneda Nacional " & Mone.ToString & " " & My_Formati(montoApagar1 * DevMonedaValorcambioInternaDBL(Monex1.ToString), decTot, 1) & " Calculado en Base a " & Mone.ToString & " " & DevMonedaValorcambioInternaDBL(Monex1.ToString) & " Por " & MonedaSe.ToString, font, Brushes.Black, CorX, CorY)
                     Else
-                        ev.Graphics.DrawString("Total General en Moneda Nacional " & MonedaSe.ToString & " " & My_Formati(montoApagar1, decTot, 1) & " Calculado en Base a " & MonedaSe.ToString & " " & DevMonedaValorcambioInternaDBL(Monex2.ToString) & " Por " & MonedaSe.ToString, font, Brushes.Black, CorX, CorY)
+                        ev.Graphics.DrawString("Total General en Moneda Nacional " & Mone.ToString & " " & My_Formati(montoApagar1 * DevMonedaValorcambioInternaDBL(Monex2.ToString), decTot, 1) & " Calculado en Base a " & Mone.ToString & " " & DevMonedaValorcambioInternaDBL(Monex2.ToString) & " Por " & MonedaSe.ToString, font, Brushes.Black, CorX, CorY)
                     End If
                     CorY += font.GetHeight(ev.Graphics) + 2
                 End If

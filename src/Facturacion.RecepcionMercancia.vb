@@ -418,9 +418,9 @@ Partial Public Class Facturacion
             ' Monex2 otherwise.
             If Mone.ToString <> MonedaSe.ToString Then
                 If MonedaSe.ToString = Monex1.ToString Then
-                    ev.Graphics.DrawString("Total General en Moneda Nacional " & MonedaSe.ToString & " " & My_Formati(montoApagar1, decTot, 1) & " Calculado en Base a " & MonedaSe.ToString & " " & DevMonedaValorcambioInternaDBL(Monex1.ToString) & " Por " & MonedaSe.ToString, fntx, Brushes.Black, CorX, Cory)
+                    ev.Graphics.DrawString("Total General en Moneda Nacional " & Mone.ToString & " " & My_Formati(montoApagar1 * DevMonedaValorcambioInternaDBL(Monex1.ToString), decTot, 1) & " Calculado en Base a " & Mone.ToString & " " & DevMonedaValorcambioInternaDBL(Monex1.ToString) & " Por " & MonedaSe.ToString, fntx, Brushes.Black, CorX, Cory)
                 Else
-                    ev.Graphics.DrawString("Total General en Moneda Nacional " & MonedaSe.ToString & " " & My_Formati(montoApagar1, decTot, 1) & " Calculado en Base a " & MonedaSe.ToString & " " & DevMonedaValorcambioInternaDBL(Monex2.ToString) & " Por " & MonedaSe.ToString, fntx, Brushes.Black, CorX, Cory)
+                    ev.Graphics.DrawString("Total General en Moneda Nacional " & Mone.ToString & " " & My_Formati(montoApagar1 * DevMonedaValorcambioInternaDBL(Monex2.ToString), decTot, 1) & " Calculado en Base a " & Mone.ToString & " " & DevMonedaValorcambioInternaDBL(Monex2.ToString) & " Por " & MonedaSe.ToString, fntx, Brushes.Black, CorX, Cory)
 
                 End If
 
