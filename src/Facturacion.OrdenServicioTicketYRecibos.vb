@@ -422,6 +422,7 @@ Partial Public Class Facturacion
                 ' Print raises the page handlers on this thread, so their exceptions reach the
                 ' Catch below.
                 Recibo.Print()
+                RecibosAll = True
             End If
         Catch ex As Exception
 
