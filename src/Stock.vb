@@ -1149,7 +1149,7 @@ Public Class Stock
                                & ",ptotalproducido=ptotalproducido+" _
                                & Replace(My_Formati(CDbl(rtz.Item(2, k).Value) * lacantcortada, decTot, 0), ",", ".") & " WHERE pcode=@pcode", "@pcode", rtz.Item(1, k).Value) Then
                     'insert not prove if is a servicio o producto
-                    HistoricoMovimientosProductosDiarioLocaL(Main.lblfecaja.Text, laIdenti, "Uso en producción " & ldetproduce,
+                    HistoricoMovimientosProductosDiarioLocaL(Main.lblfecaja.Text, rtz.Item(1, k).Value, "Uso en producción " & ldetproduce,
                                                          "",
                                                          lacantcortada,
                                                          CDbl(My_Formati(CDbl(rtz.Item(2, k).Value) * lacantcortada, decTot, 0)), 1, 0)

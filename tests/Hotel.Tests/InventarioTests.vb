@@ -449,6 +449,21 @@ Public Class InventarioTests
         Assert.Equal(28.0, Existe("PR-F", "ptotinproduce"))
     End Sub
 
+    <Fact>
+    Public Sub ProducirUnCompuestoAnotaElUsoDeCadaComponenteConSuCodigo()
+        Producto("CP-A", 10, 2)
+        Producto("CP-B", 10, 3)
+        Producto("CP-F", 0, 0)
+        bd.Valor("INSERT INTO combosS(ccode1,ccode2,pdepaid,ccosto,cporc1) VALUES('CP-F','CP-A',0,2,2),('CP-F','CP-B',0,3,1)")
+        ' Making 3 of CP-F takes 6 of CP-A and 3 of CP-B into production, then uses them.
+        Dim stk As New Stock
+        Assert.Equal(1, stk.Set_ComBO_ProducirINI("CP-F", 3, 0))
+        Assert.Equal(1, stk.Set_ComBO_ProducirFIN("CP-F", 3, "CP-F"))
+        Assert.Equal(6.0, CDbl(bd.Valor("select mcantidad from moveproducts where mcode='CP-A' and mdescribe like 'Uso en produc%'")))
+        Assert.Equal(3.0, CDbl(bd.Valor("select mcantidad from moveproducts where mcode='CP-B' and mdescribe like 'Uso en produc%'")))
+        Assert.Equal(0L, CLng(bd.Valor("select count(*) from moveproducts where mcode='CP-F'")))
+    End Sub
+
     ''' <summary>
     ''' Answers the program's text prompt (InputBox) with texto, and the permission prompt.
     ''' </summary>
