@@ -358,7 +358,7 @@ Partial Module ModMain
                             "ccorreo, cobservaciones, cestado, caplicaiva," &
                             "cdeuda, " &
                             "cpagado, ccompras, cultimacompra, cfechainicio, cfechaulcompra, cfechapago, cidvende, cvende1, civendefijo, civacio1, civacio2, ciafavor,ciafavor1,ciafavor2, cigrupo, climitar, cfechamaxlim, " &
-                            "cvendesimp, ccontribuy, cidentifica,cjuridic,cinterndtas,ckeyafavor) values('" &
+                            "cvendesimp, ccontribuy, cidentifica,cjuridic,cinterndtas,ckeyafavor,cclassfif,cfechabloquea) values('" &
                 TextoSql(Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Replace(crif, "'", "´"), 22)) & "','" &
                 TextoSql(Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Replace(cnombre, "'", "´"), 150)) & "','" &
                 TextoSql(Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Replace(cdireccion, "'", "´"), 200)) & "','" &
@@ -378,7 +378,7 @@ Partial Module ModMain
                 TextoSql(Microsoft.VisualBasic.Replace(civacio1, "'", "")) & "'," & civacio2 & "," & PrepararMontosDBLparaDB(ciafavor) & "," &
                 PrepararMontosDBLparaDB(ciafavor1) & "," &
                 PrepararMontosDBLparaDB(ciafavor2) & "," & cigrupo & "," & climitar & "," & cfechamaxlim & "," &
-                cvendesimp & "," & ccontribuy & "," & cidentifica & "," & cjuridic & ",'" & TextoSql(Microsoft.VisualBasic.Left(cinterndtas, 255)) & "','" & TextoSql(Replace(ckeyafavor, "'", "")) & "')"
+                cvendesimp & "," & ccontribuy & "," & cidentifica & "," & cjuridic & ",'" & TextoSql(Microsoft.VisualBasic.Left(cinterndtas, 255)) & "','" & TextoSql(Replace(ckeyafavor, "'", "")) & "','" & TextoSql(cclassfif) & "','" & FechaFormatedYMD(cfechabloquea) & "')"
         AquiCopiasParam.Length = 0
         If ilugar = 0 Then
             Try
