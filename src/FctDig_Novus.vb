@@ -72,13 +72,15 @@ Public Class FctDig_Novus
         Dim nerrWS As Byte = 1
         Dim ObtnumDoc As String = NroControl
         Dim TipoDocumentoNew As Byte = 1 'Factura
-        ' Types 1 to 3 map as in ProcesaInvoice. Type 4 falls to the Else and is sent as 1.
+        ' Types 1 to 4 map as in ProcesaInvoice.
         If Idtipoc = 1 Then
             TipoDocumentoNew = 3 'Nota de Crédito 
         ElseIf Idtipoc = 2 Then
             TipoDocumentoNew = 2 'Debito
         ElseIf Idtipoc = 3 Then
             TipoDocumentoNew = 4 'Nota entrega
+        ElseIf Idtipoc = 4 Then
+            TipoDocumentoNew = 5 'Guia
         Else
             TipoDocumentoNew = 1 'Factura
         End If
