@@ -462,7 +462,7 @@ Public Class FctDig_Novus
             If EsDeatilPayHaySelect = True Then
                 Formasdepago.Append(",")
             End If
-            Formasdepago.Append("{""forma"":""" & prEPT.DevCategoriaMedioPagoSTR(0) & """,""valor"":""" & PrepararMontosDBLparaDB(MontoTotalPropio) & """}")
+            Formasdepago.Append("{""forma"":""" & prEPT.DevCategoriaMedioPagoSTR(0) & """,""valor"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, MontoTotalPropio, NtipoMOnedaX)) & """}")
             EsDeatilPayHaySelect = True
         End If
         'Transferencia -> forma:efectivo/cheque/cesta/debito/transferencia/crédito/deposito/otro   
@@ -470,7 +470,7 @@ Public Class FctDig_Novus
             If EsDeatilPayHaySelect = True Then
                 Formasdepago.Append(",")
             End If
-            Formasdepago.Append("{""forma"":""" & prEPT.DevCategoriaMedioPagoSTR(1) & """,""valor"":""" & PrepararMontosDBLparaDB(MontosPagados(0)) & """}")
+            Formasdepago.Append("{""forma"":""" & prEPT.DevCategoriaMedioPagoSTR(1) & """,""valor"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, MontosPagados(0), NtipoMOnedaX)) & """}")
             EsDeatilPayHaySelect = True
         End If
         'Cheque -> forma:efectivo/cheque/cesta/debito/transferencia/crédito/deposito/otro   
@@ -484,7 +484,7 @@ Public Class FctDig_Novus
             If MontosPagadosDet(1).Length > 1 Then
                 Addittionalstr = " (" & JsonTexto(MontosPagadosDet(1)) & ")"
             End If
-            Formasdepago.Append("{""forma"":""" & prEPT.DevCategoriaMedioPagoSTR(2) & Addittionalstr & """,""valor"":""" & PrepararMontosDBLparaDB(MontosPagados(1)) & """}")
+            Formasdepago.Append("{""forma"":""" & prEPT.DevCategoriaMedioPagoSTR(2) & Addittionalstr & """,""valor"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, MontosPagados(1), NtipoMOnedaX)) & """}")
             EsDeatilPayHaySelect = True
         End If
         If MontosPagados(2) > 0 Then
@@ -495,7 +495,7 @@ Public Class FctDig_Novus
             If MontosPagadosDet(2).Length > 1 Then
                 Addittionalstr = " (" & JsonTexto(MontosPagadosDet(2)) & ")"
             End If
-            Formasdepago.Append("{""forma"":""" & prEPT.DevCategoriaMedioPagoSTR(3) & Addittionalstr & """,""valor"":""" & PrepararMontosDBLparaDB(MontosPagados(2)) & """}")
+            Formasdepago.Append("{""forma"":""" & prEPT.DevCategoriaMedioPagoSTR(3) & Addittionalstr & """,""valor"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, MontosPagados(2), NtipoMOnedaX)) & """}")
             EsDeatilPayHaySelect = True
         End If
         'Debito -> forma:efectivo/cheque/cesta/debito/transferencia/crédito/deposito/otro   
@@ -507,7 +507,7 @@ Public Class FctDig_Novus
             If MontosPagadosDet(3).Length > 1 Then
                 Addittionalstr = " (" & JsonTexto(MontosPagadosDet(3)) & ")"
             End If
-            Formasdepago.Append("{""forma"":""" & prEPT.DevCategoriaMedioPagoSTR(4) & Addittionalstr & """,""valor"":""" & PrepararMontosDBLparaDB(MontosPagados(3)) & """}")
+            Formasdepago.Append("{""forma"":""" & prEPT.DevCategoriaMedioPagoSTR(4) & Addittionalstr & """,""valor"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, MontosPagados(3), NtipoMOnedaX)) & """}")
             EsDeatilPayHaySelect = True
         End If
         'crédito -> forma:efectivo/cheque/cesta/debito/transferencia/crédito/deposito/otro   
@@ -519,7 +519,7 @@ Public Class FctDig_Novus
             If MontosPagadosDet(4).Length > 1 Then
                 Addittionalstr = " (" & JsonTexto(MontosPagadosDet(4)) & ")"
             End If
-            Formasdepago.Append("{""forma"":""" & prEPT.DevCategoriaMedioPagoSTR(10) & Addittionalstr & """,""valor"":""" & PrepararMontosDBLparaDB(MontosPagados(4)) & """}")
+            Formasdepago.Append("{""forma"":""" & prEPT.DevCategoriaMedioPagoSTR(10) & Addittionalstr & """,""valor"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, MontosPagados(4), NtipoMOnedaX)) & """}")
             EsDeatilPayHaySelect = True
         End If
         'Giftcard -> forma:efectivo/cheque/cesta/debito/transferencia/crédito/deposito/otro   
@@ -531,7 +531,7 @@ Public Class FctDig_Novus
             If MontosPagadosDet(5).Length > 1 Then
                 Addittionalstr = " (" & JsonTexto(MontosPagadosDet(5)) & ")"
             End If
-            Formasdepago.Append("{""forma"":""" & prEPT.DevCategoriaMedioPagoSTR(6) & Addittionalstr & """,""valor"":""" & PrepararMontosDBLparaDB(MontosPagados(5)) & """}")
+            Formasdepago.Append("{""forma"":""" & prEPT.DevCategoriaMedioPagoSTR(6) & Addittionalstr & """,""valor"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, MontosPagados(5), NtipoMOnedaX)) & """}")
             EsDeatilPayHaySelect = True
         End If
         'Deposito / Nosecomo lo van a mostrar por ahora solo hay la opcion efectivo-> forma:efectivo/cheque/cesta/debito/transferencia/crédito/deposito/otro   
@@ -543,7 +543,7 @@ Public Class FctDig_Novus
             If MontosPagadosDet(6).Length > 1 Then
                 Addittionalstr = " (" & JsonTexto(MontosPagadosDet(6)) & ")"
             End If
-            Formasdepago.Append("{""forma"":""" & prEPT.DevCategoriaMedioPagoSTR(5) & Addittionalstr & """,""valor"":""" & PrepararMontosDBLparaDB(MontosPagados(6)) & """}")
+            Formasdepago.Append("{""forma"":""" & prEPT.DevCategoriaMedioPagoSTR(5) & Addittionalstr & """,""valor"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, MontosPagados(6), NtipoMOnedaX)) & """}")
             EsDeatilPayHaySelect = True
         End If
         'Puntos de lealtad -> forma:efectivo/cheque/cesta/debito/transferencia/crédito/deposito/otro   
@@ -555,7 +555,7 @@ Public Class FctDig_Novus
             If MontosPagadosDet(7).Length > 1 Then
                 Addittionalstr = " (" & JsonTexto(MontosPagadosDet(7)) & ")"
             End If
-            Formasdepago.Append("{""forma"":""" & prEPT.DevCategoriaMedioPagoSTR(7) & Addittionalstr & """,""valor"":""" & PrepararMontosDBLparaDB(MontosPagados(7)) & """}")
+            Formasdepago.Append("{""forma"":""" & prEPT.DevCategoriaMedioPagoSTR(7) & Addittionalstr & """,""valor"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, MontosPagados(7), NtipoMOnedaX)) & """}")
             EsDeatilPayHaySelect = True
         End If
         'Debito Inmediato -> forma:efectivo/cheque/cesta/debito/transferencia/crédito/deposito/otro   
@@ -567,7 +567,7 @@ Public Class FctDig_Novus
             If MontosPagadosDet(9).Length > 1 Then
                 Addittionalstr = " (" & JsonTexto(MontosPagadosDet(9)) & ")"
             End If
-            Formasdepago.Append("{""forma"":""" & prEPT.DevCategoriaMedioPagoSTR(4) & Addittionalstr & """,""valor"":""" & PrepararMontosDBLparaDB(MontosPagados(9)) & """}")
+            Formasdepago.Append("{""forma"":""" & prEPT.DevCategoriaMedioPagoSTR(4) & Addittionalstr & """,""valor"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, MontosPagados(9), NtipoMOnedaX)) & """}")
             EsDeatilPayHaySelect = True
         End If
         'Pago Movil -> forma:efectivo/cheque/cesta/debito/transferencia/crédito/deposito/otro   
@@ -579,7 +579,7 @@ Public Class FctDig_Novus
             If MontosPagadosDet(10).Length > 1 Then
                 Addittionalstr = " (" & JsonTexto(MontosPagadosDet(10)) & ")"
             End If
-            Formasdepago.Append("{""forma"":""" & prEPT.DevCategoriaMedioPagoSTR(10) & Addittionalstr & """,""valor"":""" & PrepararMontosDBLparaDB(MontosPagados(10)) & """}")
+            Formasdepago.Append("{""forma"":""" & prEPT.DevCategoriaMedioPagoSTR(10) & Addittionalstr & """,""valor"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, MontosPagados(10), NtipoMOnedaX)) & """}")
             EsDeatilPayHaySelect = True
         End If
         ' If no method had a positive amount, the whole MontoTotalPropio is reported under
@@ -588,7 +588,7 @@ Public Class FctDig_Novus
             If EsDeatilPayHaySelect = True Then
                 Formasdepago.Append(",")
             End If
-            Formasdepago.Append("{""forma"":""" & prEPT.DevCategoriaMedioPagoSTR(0) & """,""valor"":""" & PrepararMontosDBLparaDB(MontoTotalPropio) & """}")
+            Formasdepago.Append("{""forma"":""" & prEPT.DevCategoriaMedioPagoSTR(0) & """,""valor"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, MontoTotalPropio, NtipoMOnedaX)) & """}")
             EsDeatilPayHaySelect = True
         End If
         'Detallar productos -------------------------------------------------------------------------------------------------
