@@ -1063,7 +1063,7 @@ Public Class FctDig_emisionCo
                           )
         End If
 
-        JStringArm.Append("""number"":""" & NumeroDocumento & """,""prefix"":""" & PrefixDocument & """,""operation_type_code"":""10"",""document_type_code"":""" & typeDocument & """,""resolution_number"":" & ResoltionNUmber & ",""date"":""" & Femisiona & """,""time"":""" & horaActual & """,""currency_type_code"":""COP"",")
+        JStringArm.Append("""number"":""" & NumeroDocumento & """,""prefix"":""" & PrefixDocument & """,""operation_type_code"":""" & tipoOperadorC & """,""document_type_code"":""" & typeDocument & """,""resolution_number"":" & ResoltionNUmber & ",""date"":""" & Femisiona & """,""time"":""" & horaActual & """,""currency_type_code"":""COP"",")
 
         JStringArm.Append("""send"":true,")
 
