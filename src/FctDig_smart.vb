@@ -804,7 +804,7 @@ Public Class FctDig_smart
         If Cond_pago Then
             If Auxcomas Then strFormasPago.Append(",")
             strFormasPago.Append("{""forma"":""" & oPRH.DevCategoriaMedioPagoSTR(0) _
-                                     & """,""valor"":""" & PrepararMontosDBLparaDB(MontoTotalPropio) & """}")
+                                     & """,""valor"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, MontoTotalPropio, NtipoMOnedaX)) & """}")
 
             Auxcomas = True
         Else
@@ -817,7 +817,7 @@ Public Class FctDig_smart
             If MontosPagados(0) > 0 Then
                 If Auxcomas Then strFormasPago.Append(",")
                 strFormasPago.Append("{""forma"":""" & oPRH.DevCategoriaMedioPagoSTR(1) _
-                                 & """,""valor"":""" & PrepararMontosDBLparaDB(MontosPagados(0)) & """}")
+                                 & """,""valor"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, MontosPagados(0), NtipoMOnedaX)) & """}")
                 Auxcomas = True
             End If
             If MontosPagados(1) > 0 Then
@@ -825,7 +825,7 @@ Public Class FctDig_smart
                 Dim bi As String = ""
                 If MontosPagadosDet(1).Length > 1 Then bi = " (" & TextoJson(MontosPagadosDet(1)) & ")"
                 strFormasPago.Append("{""forma"":""" & oPRH.DevCategoriaMedioPagoSTR(2) & bi _
-                                 & """,""valor"":""" & PrepararMontosDBLparaDB(MontosPagados(1)) & """}")
+                                 & """,""valor"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, MontosPagados(1), NtipoMOnedaX)) & """}")
                 Auxcomas = True
             End If
             If MontosPagados(2) > 0 Then
@@ -833,7 +833,7 @@ Public Class FctDig_smart
                 Dim pi As String = ""
                 If MontosPagadosDet(2).Length > 1 Then pi = " (" & TextoJson(MontosPagadosDet(2)) & ")"
                 strFormasPago.Append("{""forma"":""" & oPRH.DevCategoriaMedioPagoSTR(3) & pi _
-                                 & """,""valor"":""" & PrepararMontosDBLparaDB(MontosPagados(2)) & """}")
+                                 & """,""valor"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, MontosPagados(2), NtipoMOnedaX)) & """}")
                 Auxcomas = True
             End If
             If MontosPagados(3) > 0 Then
@@ -841,7 +841,7 @@ Public Class FctDig_smart
                 Dim ti As String = ""
                 If MontosPagadosDet(3).Length > 1 Then ti = " (" & TextoJson(MontosPagadosDet(3)) & ")"
                 strFormasPago.Append("{""forma"":""" & oPRH.DevCategoriaMedioPagoSTR(4) & ti _
-                                 & """,""valor"":""" & PrepararMontosDBLparaDB(MontosPagados(3)) & """}")
+                                 & """,""valor"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, MontosPagados(3), NtipoMOnedaX)) & """}")
                 Auxcomas = True
             End If
 
@@ -850,7 +850,7 @@ Public Class FctDig_smart
                 Dim iba1 As String = ""
                 If MontosPagadosDet(4).Length > 1 Then iba1 = " (" & TextoJson(MontosPagadosDet(4)) & ")"
                 strFormasPago.Append("{""forma"":""" & oPRH.DevCategoriaMedioPagoSTR(10) & iba1 _
-                            & """,""valor"":""" & PrepararMontosDBLparaDB(MontosPagados(4)) & """}")
+                            & """,""valor"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, MontosPagados(4), NtipoMOnedaX)) & """}")
                 Auxcomas = True
             End If
             If MontosPagados(5) > 0 Then
@@ -858,7 +858,7 @@ Public Class FctDig_smart
                 Dim Zel As String = ""
                 If MontosPagadosDet(5).Length > 1 Then Zel = " (" & TextoJson(MontosPagadosDet(5)) & ")"
                 strFormasPago.Append("{""forma"":""" & oPRH.DevCategoriaMedioPagoSTR(6) & Zel _
-                      & """,""valor"":""" & PrepararMontosDBLparaDB(MontosPagados(5)) & """}")
+                      & """,""valor"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, MontosPagados(5), NtipoMOnedaX)) & """}")
                 Auxcomas = True
             End If
 
@@ -867,7 +867,7 @@ Public Class FctDig_smart
                 Dim Split As String = ""
                 If MontosPagadosDet(6).Length > 1 Then Split = " (" & TextoJson(MontosPagadosDet(6)) & ")"
                 strFormasPago.Append("{""forma"":""" & oPRH.DevCategoriaMedioPagoSTR(5) & Split _
-                    & """,""valor"":""" & PrepararMontosDBLparaDB(MontosPagados(6)) & """}")
+                    & """,""valor"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, MontosPagados(6), NtipoMOnedaX)) & """}")
                 Auxcomas = True
             End If
 
@@ -876,7 +876,7 @@ Public Class FctDig_smart
                 Dim ipo As String = ""
                 If MontosPagadosDet(7).Length > 1 Then ipo = " (" & TextoJson(MontosPagadosDet(7)) & ")"
                 strFormasPago.Append("{""forma"":""" & oPRH.DevCategoriaMedioPagoSTR(7) & ipo _
-                     & """,""valor"":""" & PrepararMontosDBLparaDB(MontosPagados(7)) & """}")
+                     & """,""valor"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, MontosPagados(7), NtipoMOnedaX)) & """}")
                 Auxcomas = True
             End If
 
@@ -885,7 +885,7 @@ Public Class FctDig_smart
                 Dim MiBank As String = ""
                 If MontosPagadosDet(9).Length > 1 Then MiBank = " (" & TextoJson(MontosPagadosDet(9)) & ")"
                 strFormasPago.Append("{""forma"":""" & oPRH.DevCategoriaMedioPagoSTR(4) & MiBank _
-                     & """,""valor"":""" & PrepararMontosDBLparaDB(MontosPagados(9)) & """}")
+                     & """,""valor"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, MontosPagados(9), NtipoMOnedaX)) & """}")
                 Auxcomas = True
             End If
             If MontosPagados(10) > 0 Then
@@ -893,7 +893,7 @@ Public Class FctDig_smart
                 Dim Banplus As String = ""
                 If MontosPagadosDet(10).Length > 1 Then Banplus = " (" & TextoJson(MontosPagadosDet(10)) & ")"
                 strFormasPago.Append("{""forma"":""" & oPRH.DevCategoriaMedioPagoSTR(10) & Banplus _
-                         & """,""valor"":""" & PrepararMontosDBLparaDB(MontosPagados(10)) & """}")
+                         & """,""valor"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, MontosPagados(10), NtipoMOnedaX)) & """}")
                 Auxcomas = True
             End If
 
