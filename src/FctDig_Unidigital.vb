@@ -1314,7 +1314,7 @@ Public Class FctDig_Unidigital
             strMessage = "201|" & LocalAnswer
         Else
             strMessage = "199|" & LocalAnswer
-            If Idtipoc = 3 Then
+            If Idtipoc = 3 Or Idtipoc = 4 Then
                 If Nrft = "0" Then DisminuirNumbers("d")
             End If
         End If
