@@ -464,11 +464,12 @@ Public Class FctDig_Unidigital
 
         Catch ex As Exception
 
-            ' The 401 check matches the exact localized exception text, so it only fires under a
-            ' Spanish runtime. It refreshes the cached token for the next call and does not retry
-            ' this request.
-            If Err.Description = "Error en el servidor remoto: (401) No autorizado." Then
-
+            ' A 401 to a call that carried a token means the service no longer takes it, whatever
+            ' its stored expiry says, in any runtime language: the expiry is cleared so that a new
+            ' login replaces the cached token for the next call. This request is not retried, and
+            ' the login itself, which carries no token, does not log in again.
+            If TokenBearer <> "" AndAlso InStr(Err.Description, "(401)") > 0 Then
+                DateExpireToken = ""
                 ObtenerTokenValid()
             End If
 
